@@ -1,0 +1,53 @@
+Partial Class frmAtendimentoComercial
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuInformacao1011 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuInformacao1012 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbReclamacao As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents mnuReclamacao2001 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReclamacao2002 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReclamacao2003 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReclamacao2004 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReclamacao2005 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReclamacao2006 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReclamacao2007 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReclamacao2008 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReclamacao2009 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReclamacao2010 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReclamacao2011 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReclamacao2012 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReclamacao2013 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReclamacao2014 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReclamacao2015 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReclamacao2017 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbSolicitacaoServico As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents mnuSolicitacaoServicos3001 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolicitacaoServicos3002 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolicitacaoServicos3003 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolicitacaoServicos3004 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolicitacaoServicos3005 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolicitacaoServicos3006 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolicitacaoServicos3007 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolicitacaoServicos3008 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolicitacaoServicos3009 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolicitacaoServicos3010 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolicitacaoServicos3012 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtCpfCnpjConsumidor As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents txtCodigoUc As System.Windows.Forms.TextBox
+    Friend WithEvents txtCodigoConsumidor As System.Windows.Forms.TextBox
+    Friend WithEvents gpbTipoAtendimento As System.Windows.Forms.GroupBox
+    Friend WithEvents rbTipoPessoal As System.Windows.Forms.RadioButton
+    Friend WithEvents rbTipoTelefonico As System.Windows.Forms.RadioButton
+    Friend WithEvents mnuSolicitacaoServicos301201 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsMenuSuperior As Modulos.ToolStripEx
+    Friend WithEvents tsMenuInferior As Modulos.ToolStripEx
+    Friend WithEvents mnuSolicitacaoServicos301202 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolicitacaoServicos300201 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolicitacaoServicos300202 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPageConsumidor As System.Windows.Forms.TabPage
+    Friend WithEvents TabPageUnidadeConsumidora As System.Windows.Forms.TabPage
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents txtDistrito As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmAtendimentoFatura
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmTransfLigacao
+    Inherits System.Windows.Forms.Form
+
+End Class
