@@ -70,7 +70,7 @@ Partial Class frmOrdemServicoParcelamento
         Me.txtCodigoUCVinculada = New System.Windows.Forms.TextBox()
         Me.Label5 = New System.Windows.Forms.Label()
         Me.txtCodigoPrincipal = New System.Windows.Forms.TextBox()
-        Me.ts_Principal = New MelreLia.ToolStripEx()
+        Me.ts_Principal = New Modulos.ToolStripEx()
         Me.tsb_Salvar = New System.Windows.Forms.ToolStripButton()
         Me.tsb_Cancelar = New System.Windows.Forms.ToolStripButton()
         Me.txtCodigoC = New System.Windows.Forms.TextBox()
@@ -620,7 +620,7 @@ Partial Class frmOrdemServicoParcelamento
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
     Friend WithEvents tsb_Salvar As System.Windows.Forms.ToolStripButton
     Friend WithEvents tsb_Cancelar As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ts_Principal As MelreLia.ToolStripEx
+    Friend WithEvents ts_Principal As Modulos.ToolStripEx
     Friend WithEvents txtZLC As System.Windows.Forms.TextBox
     Friend WithEvents txtQuantParcela As System.Windows.Forms.TextBox
     Friend WithEvents Label4 As System.Windows.Forms.Label

@@ -28,7 +28,7 @@ Partial Class frmPacLigReligDeslig
         Me.dtpFim = New System.Windows.Forms.DateTimePicker()
         Me.dtpInicio = New System.Windows.Forms.DateTimePicker()
         Me.Label4 = New System.Windows.Forms.Label()
-        Me.ToolStrip1 = New MelreLia.ToolStripEx()
+        Me.ToolStrip1 = New Modulos.ToolStripEx()
         Me.btExportar = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.btFechar = New System.Windows.Forms.ToolStripButton()
@@ -153,7 +153,7 @@ Partial Class frmPacLigReligDeslig
     Friend WithEvents dtpFim As System.Windows.Forms.DateTimePicker
     Friend WithEvents dtpInicio As System.Windows.Forms.DateTimePicker
     Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents ToolStrip1 As MelreLia.ToolStripEx
+    Friend WithEvents ToolStrip1 As Modulos.ToolStripEx
     Friend WithEvents btExportar As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents btFechar As System.Windows.Forms.ToolStripButton

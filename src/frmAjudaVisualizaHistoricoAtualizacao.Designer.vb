@@ -23,7 +23,7 @@ Partial Class frmAjudaVisualizaHistoricoAtualizacao
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmAjudaVisualizaHistoricoAtualizacao))
-        Me.tsMenuSuperior = New MelreLia.ToolStripEx()
+        Me.tsMenuSuperior = New Modulos.ToolStripEx()
         Me.btFechar = New System.Windows.Forms.ToolStripButton()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.rtbHistorico = New System.Windows.Forms.RichTextBox()
@@ -94,7 +94,7 @@ Partial Class frmAjudaVisualizaHistoricoAtualizacao
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents tsMenuSuperior As MelreLia.ToolStripEx
+    Friend WithEvents tsMenuSuperior As Modulos.ToolStripEx
     Friend WithEvents btFechar As System.Windows.Forms.ToolStripButton
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents rtbHistorico As System.Windows.Forms.RichTextBox

@@ -74,7 +74,7 @@ Partial Class frmAtendimentoFatura
     Friend WithEvents MenuDemonstrativo As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CMSFaturasPagas As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents MenuDemonstrativoPagas As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStrip1 As MelreLia.ToolStripEx
+    Friend WithEvents ToolStrip1 As Modulos.ToolStripEx
     Friend WithEvents btFechar As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents btSegundaVia As System.Windows.Forms.ToolStripButton
@@ -129,7 +129,7 @@ Partial Class frmAtendimentoFatura
     Friend WithEvents colPagasGrupo As System.Windows.Forms.ColumnHeader
     Friend WithEvents colPagasMesAnoFat As System.Windows.Forms.ColumnHeader
     Friend WithEvents colReservaMesAnoFat As System.Windows.Forms.ColumnHeader
-    Friend WithEvents MenuStripEx1 As Medicao.UI.MenuStripEx
+    Friend WithEvents MenuStripEx1 As Modulos.MenuStripEx
 
 
 End Class

@@ -30,7 +30,7 @@ Partial Class frmBackup
         Me.txtCaminhoBackup = New System.Windows.Forms.TextBox()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.FolderBrowserDialog1 = New System.Windows.Forms.FolderBrowserDialog()
-        Me.tsMenuPrincipal = New MelreLia.ToolStripEx()
+        Me.tsMenuPrincipal = New Modulos.ToolStripEx()
         Me.btBackUp = New System.Windows.Forms.ToolStripButton()
         Me.separador1 = New System.Windows.Forms.ToolStripSeparator()
         Me.btFechar = New System.Windows.Forms.ToolStripButton()
@@ -153,7 +153,7 @@ Partial Class frmBackup
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents tsMenuPrincipal As MelreLia.ToolStripEx
+    Friend WithEvents tsMenuPrincipal As Modulos.ToolStripEx
     Friend WithEvents btBackUp As System.Windows.Forms.ToolStripButton
     Friend WithEvents separador1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents btFechar As System.Windows.Forms.ToolStripButton

@@ -30,7 +30,7 @@ Partial Class frmEspelhoTabelaMedidor
         Me.tsslblPerc = New System.Windows.Forms.ToolStripStatusLabel
         Me.tsslblInfo = New System.Windows.Forms.ToolStripStatusLabel
         Me.sfd = New System.Windows.Forms.FolderBrowserDialog
-        Me.ToolStrip1 = New MelreLia.ToolStripEx
+        Me.ToolStrip1 = New Modulos.ToolStripEx
         Me.tsbExportar = New System.Windows.Forms.ToolStripButton
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator
         Me.tsbFechar = New System.Windows.Forms.ToolStripButton
@@ -160,7 +160,7 @@ Partial Class frmEspelhoTabelaMedidor
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents ToolStrip1 As MelreLia.ToolStripEx
+    Friend WithEvents ToolStrip1 As Modulos.ToolStripEx
     Friend WithEvents tsbExportar As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents tsbFechar As System.Windows.Forms.ToolStripButton

@@ -24,7 +24,7 @@ Partial Class frmOrdemServicoAgenda
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmOrdemServicoAgenda))
-        Me.ToolStrip1 = New MelreLia.ToolStripEx
+        Me.ToolStrip1 = New Modulos.ToolStripEx
         Me.btSalvar = New System.Windows.Forms.ToolStripButton
         Me.btExcluir = New System.Windows.Forms.ToolStripButton
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator
@@ -1087,7 +1087,7 @@ Partial Class frmOrdemServicoAgenda
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents ToolStrip1 As MelreLia.ToolStripEx
+    Friend WithEvents ToolStrip1 As Modulos.ToolStripEx
     Friend WithEvents btExcluir As System.Windows.Forms.ToolStripButton
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents txtHistorico As System.Windows.Forms.TextBox

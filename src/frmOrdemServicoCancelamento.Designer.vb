@@ -54,7 +54,7 @@ Partial Class frmOrdemServicoCancelamento
         Me.txtData = New System.Windows.Forms.DateTimePicker()
         Me.Label16 = New System.Windows.Forms.Label()
         Me.txtCodigoConsumidor = New System.Windows.Forms.TextBox()
-        Me.tsMenuSuperior = New MelreLia.ToolStripEx()
+        Me.tsMenuSuperior = New Modulos.ToolStripEx()
         Me.btSalvar = New System.Windows.Forms.ToolStripButton()
         Me.btCancelar = New System.Windows.Forms.ToolStripButton()
         Me.txtNovaligacao = New System.Windows.Forms.TextBox()
@@ -489,7 +489,7 @@ Partial Class frmOrdemServicoCancelamento
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents tsMenuSuperior As MelreLia.ToolStripEx
+    Friend WithEvents tsMenuSuperior As Modulos.ToolStripEx
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
     Friend WithEvents Label4 As System.Windows.Forms.Label

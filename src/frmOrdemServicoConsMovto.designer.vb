@@ -61,7 +61,7 @@ Partial Class frmOrdemServicoConsMovto
         Me.lvColaborador = New System.Windows.Forms.ListView()
         Me.ColumnHeader13 = (CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader))
         Me.ColumnHeader14 = (CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader))
-        Me.tsMenuSuperior = New MelreLia.ToolStripEx()
+        Me.tsMenuSuperior = New Modulos.ToolStripEx()
         Me.btFechar = New System.Windows.Forms.ToolStripButton()
         Me.GroupBox2.SuspendLayout()
         Me.TabControl1.SuspendLayout()
@@ -471,7 +471,7 @@ Partial Class frmOrdemServicoConsMovto
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents tsMenuSuperior As MelreLia.ToolStripEx
+    Friend WithEvents tsMenuSuperior As Modulos.ToolStripEx
     Friend WithEvents btFechar As System.Windows.Forms.ToolStripButton
     Friend WithEvents lvHistorico As System.Windows.Forms.ListView
     Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader

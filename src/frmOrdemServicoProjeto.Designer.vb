@@ -52,7 +52,7 @@ Partial Class frmOrdemServicoProjeto
         Me.Label4 = New System.Windows.Forms.Label()
         Me.txtDescricaoMotivo = New System.Windows.Forms.TextBox()
         Me.Label3 = New System.Windows.Forms.Label()
-        Me.tsMenuSuperior = New MelreLia.ToolStripEx()
+        Me.tsMenuSuperior = New Modulos.ToolStripEx()
         Me.btSalvar = New System.Windows.Forms.ToolStripButton()
         Me.btCancelar = New System.Windows.Forms.ToolStripButton()
         Me.GroupBox1.SuspendLayout()
@@ -436,7 +436,7 @@ Partial Class frmOrdemServicoProjeto
     Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
     Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-    Friend WithEvents tsMenuSuperior As ToolStripEx
+    Friend WithEvents tsMenuSuperior As Modulos.ToolStripEx
     Friend WithEvents btCancelar As System.Windows.Forms.ToolStripButton
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents Label1 As System.Windows.Forms.Label

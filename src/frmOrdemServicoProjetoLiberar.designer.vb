@@ -22,7 +22,7 @@ Partial Class frmOrdemServicoProjetoLiberar
     'Não o modifique usando o editor de códigos.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.tsMenuSuperior = New MelreLia.ToolStripEx
+        Me.tsMenuSuperior = New Modulos.ToolStripEx
         Me.btSalvar = New System.Windows.Forms.ToolStripButton
         Me.btCancelar = New System.Windows.Forms.ToolStripButton
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
@@ -748,7 +748,7 @@ Partial Class frmOrdemServicoProjetoLiberar
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents tsMenuSuperior As MelreLia.ToolStripEx
+    Friend WithEvents tsMenuSuperior As Modulos.ToolStripEx
     Friend WithEvents btSalvar As System.Windows.Forms.ToolStripButton
     Friend WithEvents btCancelar As System.Windows.Forms.ToolStripButton
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox

@@ -78,7 +78,7 @@ Partial Class frmOrdemServicoVisualizacao
         Me.Label20 = New System.Windows.Forms.Label()
         Me.txtMediacao = New System.Windows.Forms.TextBox()
         Me.txtHistoricoConclusao = New System.Windows.Forms.TextBox()
-        Me.tsMenuSuperior = New MelreLia.ToolStripEx()
+        Me.tsMenuSuperior = New Modulos.ToolStripEx()
         Me.btSalvar = New System.Windows.Forms.ToolStripButton()
         Me.btImpReclamacao = New System.Windows.Forms.ToolStripButton()
         Me.btImpSolicitacao = New System.Windows.Forms.ToolStripButton()

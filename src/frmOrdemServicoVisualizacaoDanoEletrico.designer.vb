@@ -101,7 +101,7 @@ Partial Class frmOrdemServicoVisualizacaoDanoEletrico
         Me.Label22 = New System.Windows.Forms.Label()
         Me.txtMediacao = New System.Windows.Forms.TextBox()
         Me.txtHistoricoConclusao = New System.Windows.Forms.TextBox()
-        Me.tsMenuSuperior = New MelreLia.ToolStripEx()
+        Me.tsMenuSuperior = New Modulos.ToolStripEx()
         Me.btSalvar = New System.Windows.Forms.ToolStripButton()
         Me.tsbUrgenciaEmergencia = New System.Windows.Forms.ToolStripDropDownButton()
         Me.mnuReclamacao = New System.Windows.Forms.ToolStripMenuItem()
@@ -1041,7 +1041,7 @@ Partial Class frmOrdemServicoVisualizacaoDanoEletrico
     Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
     Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
     Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents tsMenuSuperior As MelreLia.ToolStripEx
+    Friend WithEvents tsMenuSuperior As Modulos.ToolStripEx
     Friend WithEvents btFechar As System.Windows.Forms.ToolStripButton
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents Label5 As System.Windows.Forms.Label

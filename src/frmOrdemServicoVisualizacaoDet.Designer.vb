@@ -35,7 +35,7 @@ Partial Class frmOrdemServicoVisualizacaoDet
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
         Me.tvOrdemServico = New System.Windows.Forms.TreeView()
         Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
-        Me.tsMenuSuperior = New MelreLia.ToolStripEx()
+        Me.tsMenuSuperior = New Modulos.ToolStripEx()
         Me.btFechar = New System.Windows.Forms.ToolStripButton()
         Me.GroupBox3 = New System.Windows.Forms.GroupBox()
         Me.lvDetalhe = New System.Windows.Forms.ListBox()
@@ -243,7 +243,7 @@ Partial Class frmOrdemServicoVisualizacaoDet
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents tsMenuSuperior As MelreLia.ToolStripEx
+    Friend WithEvents tsMenuSuperior As Modulos.ToolStripEx
     Friend WithEvents btFechar As System.Windows.Forms.ToolStripButton
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox

@@ -50,7 +50,7 @@ Partial Class frmOrdensServicosEstorno
         Me.txtMotivo = New System.Windows.Forms.TextBox
         Me.Label14 = New System.Windows.Forms.Label
         Me.cmbMotivos = New System.Windows.Forms.ComboBox
-        Me.tspPrincipal = New MelreLia.ToolStripEx
+        Me.tspPrincipal = New Modulos.ToolStripEx
         Me.tsbPesquisar = New System.Windows.Forms.ToolStripButton
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator
         Me.tsbEstornar = New System.Windows.Forms.ToolStripButton

@@ -24,7 +24,7 @@ Partial Class frmPACReclamacoes
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmPACReclamacoes))
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
-        Me.ToolStrip1 = New MelreLia.ToolStripEx()
+        Me.ToolStrip1 = New Modulos.ToolStripEx()
         Me.btExportar = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.btFechar = New System.Windows.Forms.ToolStripButton()
@@ -144,7 +144,7 @@ Partial Class frmPACReclamacoes
 
     End Sub
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-    Friend WithEvents ToolStrip1 As MelreLia.ToolStripEx
+    Friend WithEvents ToolStrip1 As Modulos.ToolStripEx
     Friend WithEvents btExportar As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents btFechar As System.Windows.Forms.ToolStripButton

@@ -75,7 +75,7 @@ Partial Class frmReclamacaoDanoEletrico
         Me.Label13 = New System.Windows.Forms.Label()
         Me.TabPage2 = New System.Windows.Forms.TabPage()
         Me.chkManterDados = New System.Windows.Forms.CheckBox()
-        Me.ToolStrip1 = New ToolStripEx()
+        Me.ToolStrip1 = New Modulos.ToolStripEx()
         Me.btSalvar = New System.Windows.Forms.ToolStripButton()
         Me.btFechar = New System.Windows.Forms.ToolStripButton()
         Me.GroupBox2.SuspendLayout()
@@ -692,7 +692,7 @@ Partial Class frmReclamacaoDanoEletrico
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents ToolStrip1 As ToolStripEx
+    Friend WithEvents ToolStrip1 As Modulos.ToolStripEx
     Friend WithEvents btSalvar As System.Windows.Forms.ToolStripButton
     Friend WithEvents btFechar As System.Windows.Forms.ToolStripButton
     Friend WithEvents Label1 As System.Windows.Forms.Label

@@ -34,7 +34,7 @@ Partial Class frmReclamacaoEdit
         Me.txtReclamacao = New System.Windows.Forms.TextBox
         Me.dtpAgenda = New System.Windows.Forms.DateTimePicker
         Me.Label3 = New System.Windows.Forms.Label
-        Me.ToolStrip1 = New MelreLia.ToolStripEx
+        Me.ToolStrip1 = New Modulos.ToolStripEx
         Me.btSalvar = New System.Windows.Forms.ToolStripButton
         Me.btFechar = New System.Windows.Forms.ToolStripButton
         Me.GroupBox1.SuspendLayout()
@@ -231,7 +231,7 @@ Partial Class frmReclamacaoEdit
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents ToolStrip1 As MelreLia.ToolStripEx
+    Friend WithEvents ToolStrip1 As Modulos.ToolStripEx
     Friend WithEvents btSalvar As System.Windows.Forms.ToolStripButton
     Friend WithEvents btFechar As System.Windows.Forms.ToolStripButton
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox

@@ -80,7 +80,7 @@ Partial Class frmRegistraCorte
         Me.txtSequencia = New System.Windows.Forms.TextBox()
         Me.Label10 = New System.Windows.Forms.Label()
         Me.btnLocalizar = New System.Windows.Forms.Button()
-        Me.tspPrincipal = New MelreLia.ToolStripEx()
+        Me.tspPrincipal = New Modulos.ToolStripEx()
         Me.tsbPesquisar = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.tsbSalvar = New System.Windows.Forms.ToolStripButton()
@@ -827,7 +827,7 @@ Partial Class frmRegistraCorte
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents tspPrincipal As ToolStripEx
+    Friend WithEvents tspPrincipal As Modulos.ToolStripEx
     Friend WithEvents tsbPesquisar As System.Windows.Forms.ToolStripButton
     Friend WithEvents tsbFechar As System.Windows.Forms.ToolStripButton
     Friend WithEvents tsbSalvar As System.Windows.Forms.ToolStripButton

@@ -25,7 +25,7 @@ Partial Class frmRegistraCorteConsulta
         Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Me.tspPrincipal = New MelreLia.ToolStripEx()
+        Me.tspPrincipal = New Modulos.ToolStripEx()
         Me.tsbPesquisar = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.tsbFechar = New System.Windows.Forms.ToolStripButton()
@@ -238,7 +238,7 @@ Partial Class frmRegistraCorteConsulta
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents tspPrincipal As MelreLia.ToolStripEx
+    Friend WithEvents tspPrincipal As Modulos.ToolStripEx
     Friend WithEvents tsbPesquisar As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents tsbFechar As System.Windows.Forms.ToolStripButton

@@ -36,7 +36,7 @@ Partial Class frmRelAdesaoConvenio
     Me.RadioButton3 = New System.Windows.Forms.RadioButton
     Me.RadioButton2 = New System.Windows.Forms.RadioButton
     Me.RadioButton1 = New System.Windows.Forms.RadioButton
-    Me.tsMenuPrincipal = New ToolStripEx
+    Me.tsMenuPrincipal = New Modulos.ToolStripEx
     Me.btImprimir = New System.Windows.Forms.ToolStripButton
     Me.separador1 = New System.Windows.Forms.ToolStripSeparator
     Me.btFechar = New System.Windows.Forms.ToolStripButton
@@ -259,7 +259,7 @@ Partial Class frmRelAdesaoConvenio
     Me.PerformLayout()
 
   End Sub
-  Friend WithEvents tsMenuPrincipal As MelreLia.ToolStripEx
+  Friend WithEvents tsMenuPrincipal As Modulos.ToolStripEx
   Friend WithEvents btImprimir As System.Windows.Forms.ToolStripButton
   Friend WithEvents separador1 As System.Windows.Forms.ToolStripSeparator
   Friend WithEvents btFechar As System.Windows.Forms.ToolStripButton

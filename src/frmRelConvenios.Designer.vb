@@ -28,7 +28,7 @@ Partial Class frmRelConvenios
         Me.Label16 = New System.Windows.Forms.Label
         Me.cmbSituacao = New System.Windows.Forms.ComboBox
         Me.Label9 = New System.Windows.Forms.Label
-        Me.ToolStrip1 = New Medicao.UI.ToolStripEx
+        Me.ToolStrip1 = New Modulos.ToolStripEx
         Me.btImprimir = New System.Windows.Forms.ToolStripButton
         Me.btFechar = New System.Windows.Forms.ToolStripButton
         Me.GroupBox1.SuspendLayout()
@@ -148,6 +148,6 @@ Partial Class frmRelConvenios
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents btImprimir As System.Windows.Forms.ToolStripButton
     Friend WithEvents btFechar As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStrip1 As Medicao.UI.ToolStripEx
+    Friend WithEvents ToolStrip1 As Modulos.ToolStripEx
     Friend WithEvents dtpMesAno As System.Windows.Forms.DateTimePicker
 End Class

@@ -31,7 +31,7 @@ Partial Class frmRelFichaMatricula
         Me.txtCodigo = New System.Windows.Forms.TextBox
         Me.rbReclamante = New System.Windows.Forms.RadioButton
         Me.rbConsumidor = New System.Windows.Forms.RadioButton
-        Me.ToolStrip1 = New Medicao.UI.ToolStripEx
+        Me.ToolStrip1 = New Modulos.ToolStripEx
         Me.btImprimir = New System.Windows.Forms.ToolStripButton
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator
         Me.btFechar = New System.Windows.Forms.ToolStripButton
@@ -193,7 +193,7 @@ Partial Class frmRelFichaMatricula
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents ToolStrip1 As Medicao.UI.ToolStripEx
+    Friend WithEvents ToolStrip1 As Modulos.ToolStripEx
     Friend WithEvents btImprimir As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents btFechar As System.Windows.Forms.ToolStripButton

@@ -38,7 +38,7 @@ Partial Class frmRelUCDesligadaRamal
         Me.Label2 = New System.Windows.Forms.Label
         Me.txtDias = New System.Windows.Forms.TextBox
         Me.Label1 = New System.Windows.Forms.Label
-        Me.ToolStrip1 = New MelreLia.ToolStripEx
+        Me.ToolStrip1 = New Modulos.ToolStripEx
         Me.btPesquisar = New System.Windows.Forms.ToolStripButton
         Me.btGerarOS = New System.Windows.Forms.ToolStripButton
         Me.btFechar = New System.Windows.Forms.ToolStripButton
@@ -230,7 +230,7 @@ Partial Class frmRelUCDesligadaRamal
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents ToolStrip1 As ToolStripEx
+    Friend WithEvents ToolStrip1 As Modulos.ToolStripEx
     Friend WithEvents btFechar As System.Windows.Forms.ToolStripButton
     Friend WithEvents btPesquisar As System.Windows.Forms.ToolStripButton
     Friend WithEvents btGerarOS As System.Windows.Forms.ToolStripButton

@@ -23,7 +23,7 @@ Partial Class frmRelatorioAnexo3QualidadeAtendimento
         Me.pgb = New System.Windows.Forms.ToolStripProgressBar()
         Me.tsslblPerc = New System.Windows.Forms.ToolStripStatusLabel()
         Me.tsslblInfo = New System.Windows.Forms.ToolStripStatusLabel()
-        Me.ToolStrip1 = New MelreLia.ToolStripEx()
+        Me.ToolStrip1 = New Modulos.ToolStripEx()
         Me.tsbProcessar = New System.Windows.Forms.ToolStripButton()
         Me.tsbPesquisar = New System.Windows.Forms.ToolStripButton()
         Me.tsbImprimir = New System.Windows.Forms.ToolStripButton()
@@ -419,7 +419,7 @@ Partial Class frmRelatorioAnexo3QualidadeAtendimento
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents dwgResultado As System.Windows.Forms.DataGridView
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
-    Friend WithEvents ToolStrip1 As MelreLia.ToolStripEx
+    Friend WithEvents ToolStrip1 As Modulos.ToolStripEx
     Friend WithEvents tsbProcessar As System.Windows.Forms.ToolStripButton
     Friend WithEvents tsbImprimir As System.Windows.Forms.ToolStripButton
     Friend WithEvents separador1 As System.Windows.Forms.ToolStripSeparator

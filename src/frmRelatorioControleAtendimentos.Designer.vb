@@ -64,7 +64,7 @@ Partial Class frmRelatorioControleAtendimentos
         Me.pnlConfiguraGrafico = New System.Windows.Forms.Panel()
         Me.chkGraficoLinhaHorizontal = New System.Windows.Forms.CheckBox()
         Me.chkGraficoLinhaVertical = New System.Windows.Forms.CheckBox()
-        Me.tsMenuPrincipal = New MelreLia.ToolStripEx()
+        Me.tsMenuPrincipal = New Modulos.ToolStripEx()
         Me.tsbProcessar = New System.Windows.Forms.ToolStripButton()
         Me.tsbImprimir = New System.Windows.Forms.ToolStripButton()
         Me.tspSeparador2 = New System.Windows.Forms.ToolStripSeparator()
@@ -629,7 +629,7 @@ Partial Class frmRelatorioControleAtendimentos
     Friend WithEvents rbtPeriodoPeriodoFaixa As System.Windows.Forms.RadioButton
     Friend WithEvents dtpMesAno As System.Windows.Forms.DateTimePicker
     Friend WithEvents rbtPeriodoReferencia As System.Windows.Forms.RadioButton
-    Friend WithEvents tsMenuPrincipal As ToolStripEx
+    Friend WithEvents tsMenuPrincipal As Modulos.ToolStripEx
     Friend WithEvents tsbImprimir As System.Windows.Forms.ToolStripButton
     Friend WithEvents tspSeparador1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents tsbFechar As System.Windows.Forms.ToolStripButton

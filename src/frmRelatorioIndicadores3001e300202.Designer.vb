@@ -26,7 +26,7 @@ Partial Class frmRelatorioIndicadores3001e300202
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.DateTimePicker1 = New System.Windows.Forms.DateTimePicker
         Me.Label1 = New System.Windows.Forms.Label
-        Me.ToolStrip1 = New MelreLia.ToolStripEx
+        Me.ToolStrip1 = New Modulos.ToolStripEx
         Me.btExportar = New System.Windows.Forms.ToolStripButton
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator
         Me.btFechar = New System.Windows.Forms.ToolStripButton
@@ -125,7 +125,7 @@ Partial Class frmRelatorioIndicadores3001e300202
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents ToolStrip1 As MelreLia.ToolStripEx
+    Friend WithEvents ToolStrip1 As Modulos.ToolStripEx
     Friend WithEvents btExportar As System.Windows.Forms.ToolStripButton
     Friend WithEvents btFechar As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator

@@ -49,7 +49,7 @@ Partial Class frmSolicitacaoMedidor
         Me.Label2 = New System.Windows.Forms.Label()
         Me.llMarcarTodas = New System.Windows.Forms.LinkLabel()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.ToolStrip1 = New ToolStripEx()
+        Me.ToolStrip1 = New Modulos.ToolStripEx()
         Me.btSolicitar = New System.Windows.Forms.ToolStripButton()
         Me.btFechar = New System.Windows.Forms.ToolStripButton()
         Me.TabPage2.SuspendLayout()
@@ -295,7 +295,7 @@ Partial Class frmSolicitacaoMedidor
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents ToolStrip1 As ToolStripEx
+    Friend WithEvents ToolStrip1 As Modulos.ToolStripEx
     Friend WithEvents btSolicitar As System.Windows.Forms.ToolStripButton
     Friend WithEvents btFechar As System.Windows.Forms.ToolStripButton
     Friend WithEvents lvOrdensServico As System.Windows.Forms.ListView

@@ -480,8 +480,4 @@ Partial Module modImpressaoFatwin
 
     End Sub
 
-    Private Function EscaparTextoSql(ByVal pValor As String) As String
-        Return Replace(Replace(pValor, "\", "\\"), "'", "''")
-    End Function
-
 End Module

@@ -171,7 +171,7 @@ Module modPrincipal
 
     Public Function getUltimoDiaMes(mes As Integer, ano As Integer) As Integer
         Dim day1 As Date = DateSerial(ano, mes + 1, 1)
-        Return Day(DateSerial(Year(day1), Month(day1), Day(day1) - 1))
+        Return DateAndTime.Day(DateSerial(Year(day1), Month(day1), DateAndTime.Day(day1) - 1))
     End Function
 
     Public Function BuscarDadosEmpresa(ByVal astrParametro As String) As String
@@ -229,7 +229,7 @@ Module modPrincipal
         End If
     End Sub
 
-    Public Sub CarregarComboColaborador(ByRef cmb As ComboBox, modo As Integer)
+    Public Sub CarregarComboColaborador(ByRef cmb As ComboBox, Optional modo As Integer = 0)
         Dim strSQL As String = "select id, nome from " & classPrincipal.strBD_Veiculos & ".colaborador order by id"
         Dim rs As New ADODB.Recordset
         cmb.Items.Clear()
@@ -270,7 +270,9 @@ Module modPrincipal
     End Function
 
 
-    Public Sub SomenteInteger(ByRef pKeyAscii As Char)
+    Public Sub SomenteInteger(ByRef pKeyAscii As Char, Optional pControle As Object = Nothing, Optional pNegativo As Boolean = False)
+        ' pNegativo aceita o sinal "-" no início do campo pControle
+        If pNegativo AndAlso pKeyAscii = "-" AndAlso pControle IsNot Nothing AndAlso pControle.SelectionStart = 0 Then Exit Sub
         If Asc(pKeyAscii) < 48 Or Asc(pKeyAscii) > 57 Then
             If Asc(pKeyAscii) <> 8 Then
                 pKeyAscii = ""
