@@ -1110,6 +1110,7 @@ CREATE TABLE `e_rel_medidores` (
 
 CREATE TABLE `familia` (
   `id` bigint(20) NOT NULL AUTO_INCREMENT,
+  `descricao` text DEFAULT NULL,
   `perecivel` tinyint(1) DEFAULT NULL,
   PRIMARY KEY (`id`)
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
@@ -1174,6 +1175,13 @@ CREATE TABLE `fx_dan_ele_equipamentos` (
   `id_fx_dan_ele_eq_tipos` bigint(20) DEFAULT NULL,
   `prazo` bigint(20) DEFAULT NULL,
   `sg_fx_dan_ele_eq_prazos` varchar(255) DEFAULT NULL,
+  PRIMARY KEY (`id`)
+) ENGINE=InnoDB DEFAULT CHARSET=latin1;
+
+CREATE TABLE `fx_dan_ele_eq_familia` (
+  `id` bigint(20) NOT NULL AUTO_INCREMENT,
+  `ativo` tinyint(1) DEFAULT NULL,
+  `descricao` text DEFAULT NULL,
   PRIMARY KEY (`id`)
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
@@ -1488,7 +1496,7 @@ CREATE TABLE `modelos_cartas` (
   `id` bigint(20) NOT NULL AUTO_INCREMENT,
   `descricao` text DEFAULT NULL,
   `descricao_modelos_cartas_tipos` varchar(255) DEFAULT NULL,
-  `modelo_rtf` longblob DEFAULT NULL,
+  `modelo_rtf` longtext DEFAULT NULL,
   PRIMARY KEY (`id`)
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
@@ -2099,6 +2107,12 @@ CREATE TABLE `rel_medidores` (
   `tipo_fase` varchar(255) DEFAULT NULL,
   `tipo_medidor` varchar(255) DEFAULT NULL,
   KEY `idx_os` (`id`,`id_sub`)
+) ENGINE=InnoDB DEFAULT CHARSET=latin1;
+
+CREATE TABLE `rota` (
+  `id` bigint(20) NOT NULL,
+  `descricao` text DEFAULT NULL,
+  PRIMARY KEY (`id`)
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
 CREATE TABLE `solicitacao_medidor` (

@@ -1337,7 +1337,9 @@ CREATE TABLE `condutor` (
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
 CREATE TABLE `corrente` (
-  `descricao` text DEFAULT NULL
+  `id` bigint(20) NOT NULL AUTO_INCREMENT,
+  `descricao` text DEFAULT NULL,
+  PRIMARY KEY (`id`)
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
 CREATE TABLE `disjuntor` (
@@ -1353,8 +1355,34 @@ CREATE TABLE `fabricante` (
   PRIMARY KEY (`id`)
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
+CREATE TABLE `formacao` (
+  `id` bigint(20) NOT NULL AUTO_INCREMENT,
+  `descricao` text DEFAULT NULL,
+  PRIMARY KEY (`id`)
+) ENGINE=InnoDB DEFAULT CHARSET=latin1;
+
 CREATE TABLE `grandeza_medida` (
-  `descricao` text DEFAULT NULL
+  `id` bigint(20) NOT NULL AUTO_INCREMENT,
+  `descricao` text DEFAULT NULL,
+  PRIMARY KEY (`id`)
+) ENGINE=InnoDB DEFAULT CHARSET=latin1;
+
+CREATE TABLE `isolacao` (
+  `id` bigint(20) NOT NULL AUTO_INCREMENT,
+  `descricao` text DEFAULT NULL,
+  PRIMARY KEY (`id`)
+) ENGINE=InnoDB DEFAULT CHARSET=latin1;
+
+CREATE TABLE `local_instalacao` (
+  `id` bigint(20) NOT NULL AUTO_INCREMENT,
+  `descricao` text DEFAULT NULL,
+  PRIMARY KEY (`id`)
+) ENGINE=InnoDB DEFAULT CHARSET=latin1;
+
+CREATE TABLE `material` (
+  `id` bigint(20) NOT NULL AUTO_INCREMENT,
+  `descricao` text DEFAULT NULL,
+  PRIMARY KEY (`id`)
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
 CREATE TABLE `medidor` (
@@ -1481,6 +1509,18 @@ CREATE TABLE `medidor_auditoria` (
   PRIMARY KEY (`id_auditoria`)
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
+CREATE TABLE `potencia` (
+  `id` bigint(20) NOT NULL AUTO_INCREMENT,
+  `descricao` text DEFAULT NULL,
+  PRIMARY KEY (`id`)
+) ENGINE=InnoDB DEFAULT CHARSET=latin1;
+
+CREATE TABLE `proprietario` (
+  `id` bigint(20) NOT NULL AUTO_INCREMENT,
+  `descricao` text DEFAULT NULL,
+  PRIMARY KEY (`id`)
+) ENGINE=InnoDB DEFAULT CHARSET=latin1;
+
 CREATE TABLE `ramal` (
   `id` bigint(20) NOT NULL AUTO_INCREMENT,
   `almox_destino` varchar(255) DEFAULT NULL,
@@ -1540,8 +1580,22 @@ CREATE TABLE `ramal_historico` (
   KEY `id_ramal` (`id_ramal`)
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
+CREATE TABLE `situacao` (
+  `id` varchar(1) NOT NULL,
+  `descricao` text DEFAULT NULL,
+  PRIMARY KEY (`id`)
+) ENGINE=InnoDB DEFAULT CHARSET=latin1;
+
+CREATE TABLE `tensao` (
+  `id` bigint(20) NOT NULL AUTO_INCREMENT,
+  `descricao` text DEFAULT NULL,
+  PRIMARY KEY (`id`)
+) ENGINE=InnoDB DEFAULT CHARSET=latin1;
+
 CREATE TABLE `tipo_fase` (
-  `descricao` text DEFAULT NULL
+  `id` bigint(20) NOT NULL AUTO_INCREMENT,
+  `descricao` text DEFAULT NULL,
+  PRIMARY KEY (`id`)
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
 CREATE TABLE `tipo_medidor` (
@@ -1562,6 +1616,7 @@ CREATE TABLE `tipo_medidor_almox` (
   `id_tensao` bigint(20) DEFAULT NULL,
   `id_tipo_fase` bigint(20) DEFAULT NULL,
   `id_tipo_grandeza_medida` bigint(20) DEFAULT NULL,
+  `id_tipo_medidor` bigint(20) DEFAULT NULL,
   `tipo_medicao` varchar(255) DEFAULT NULL,
   PRIMARY KEY (`id`)
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
@@ -1575,7 +1630,9 @@ CREATE TABLE `tipo_padrao_medicao` (
 
 CREATE TABLE `transformador` (
   `id` bigint(20) NOT NULL AUTO_INCREMENT,
+  `ativo` tinyint(1) DEFAULT NULL,
   `descricao_almox` varchar(255) DEFAULT NULL,
+  `id_almox` bigint(20) DEFAULT NULL,
   PRIMARY KEY (`id`)
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 

@@ -23,9 +23,7 @@ Public Class frmBackup
         End If
 
 
-        ' Shell starts "mysqldump.exe" without a path; Windows searches the application folder
-        ' first, which is the folder checked here.
-        If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\mysqldump.exe") = False Then  'Procura se existe o arquivo mysqldump no sistema...
+        If ProgramaMySql("mysqldump", "mariadb-dump") = "" Then  'Procura se existe o arquivo mysqldump no sistema...
             MsgBox("O arquivo ""mysqldump.exe"" não foi encontrado na pasta do sistema!" & vbNewLine & vbNewLine & "Sem esse arquivo é impossível realizar o back-up do banco de dados.", MsgBoxStyle.Exclamation)
             Exit Sub
         Else
@@ -37,31 +35,24 @@ Public Class frmBackup
         frmAguarde.Show(Me)
         frmAguarde.Top -= 75
 
-        Dim strMySql As String = ""
-
         'Banco Arquivamento Eletrônico
         intBancoAtual = 1
-        ' Shell below blocks the UI thread until mysqldump exits, so without this forced paint the
+        ' BackupBanco below blocks the UI thread until mysqldump exits, so without this forced paint the
         ' icons would not update until the end.
         Me.Refresh()
-        ' The password must follow -p with no space; with a space mysqldump would prompt for it
-        ' and read the next word as the database name.
-        strMySql = "mysqldump.exe -h " & ArgumentoSeguro(mySqlHostName) & " -P " & ArgumentoSeguro(mySqlPort) & " -u " & ArgumentoSeguro(mySqlUserName) & " -p" & ArgumentoSeguro(mySqlPassWord) & " -R --skip-lock-tables " & ArgumentoSeguro(strBD_ArquivamentoEletronico) & " --result-file=" & ArgumentoSeguro(txtCaminhoBackup.Text & "\ae_" & LCase(strNomeEmpresa) & "_" & Format(GetDataHoraMySQL, "yyyyMMdd") & "_" & Format(GetDataHoraMySQL, "HHmmss") & ".sql")
-        Shell(strMySql, AppWinStyle.Hide, True)
+        BackupBanco(strBD_ArquivamentoEletronico, txtCaminhoBackup.Text, "ae_" & LCase(strNomeEmpresa) & "_" & Format(GetDataHoraMySQL, "yyyyMMdd") & "_" & Format(GetDataHoraMySQL, "HHmmss") & ".sql")
 
         'Banco MelreLia
         intBancoAtual = 2
         Me.Refresh()
         ' GetDataHoraMySQL is read separately for date, time and each database, so the three files
         ' can carry different timestamps.
-        strMySql = "mysqldump.exe -h " & ArgumentoSeguro(mySqlHostName) & " -P " & ArgumentoSeguro(mySqlPort) & " -u " & ArgumentoSeguro(mySqlUserName) & " -p" & ArgumentoSeguro(mySqlPassWord) & " -R --skip-lock-tables " & ArgumentoSeguro(mySqlDataBase) & " --result-file=" & ArgumentoSeguro(txtCaminhoBackup.Text & "\fatd_" & LCase(strNomeEmpresa) & "_" & Format(GetDataHoraMySQL, "yyyyMMdd") & "_" & Format(GetDataHoraMySQL, "HHmmss") & ".sql")
-        Shell(strMySql, AppWinStyle.Hide, True)
+        BackupBanco(mySqlDataBase, txtCaminhoBackup.Text, "fatd_" & LCase(strNomeEmpresa) & "_" & Format(GetDataHoraMySQL, "yyyyMMdd") & "_" & Format(GetDataHoraMySQL, "HHmmss") & ".sql")
 
         'Banco Medição
         intBancoAtual = 3
         Me.Refresh()
-        strMySql = "mysqldump.exe -h " & ArgumentoSeguro(mySqlHostName) & " -P " & ArgumentoSeguro(mySqlPort) & " -u " & ArgumentoSeguro(mySqlUserName) & " -p" & ArgumentoSeguro(mySqlPassWord) & " -R --skip-lock-tables " & ArgumentoSeguro(strBD_Medicao) & " --result-file=" & ArgumentoSeguro(txtCaminhoBackup.Text & "\medicao_" & LCase(strNomeEmpresa) & "_" & Format(GetDataHoraMySQL, "yyyyMMdd") & "_" & Format(GetDataHoraMySQL, "HHmmss") & ".sql")
-        Shell(strMySql, AppWinStyle.Hide, True)
+        BackupBanco(strBD_Medicao, txtCaminhoBackup.Text, "medicao_" & LCase(strNomeEmpresa) & "_" & Format(GetDataHoraMySQL, "yyyyMMdd") & "_" & Format(GetDataHoraMySQL, "HHmmss") & ".sql")
         intBancoAtual = 4
         Me.Refresh()
 
@@ -130,8 +121,62 @@ Public Class frmBackup
         End If
     End Sub
 
+    'Grava o backup de um banco (mysqldump, com as rotinas) num arquivo da pasta; devolve o erro do mysqldump, "" quando deu certo
+    Friend Shared Function BackupBanco(ByVal banco As String, ByVal pasta As String, ByVal nomeArquivo As String) As String
+        Return ExecutarClienteMySql(ProgramaMySql("mysqldump", "mariadb-dump"), ArgumentosConexao() & " -R --skip-lock-tables " & ArgumentoSeguro(banco) & " --result-file=" & ArgumentoSeguro(System.IO.Path.Combine(pasta, nomeArquivo)))
+    End Function
+
+    'Argumentos de conexão dos programas do cliente MySQL: o servidor e o usuário lidos pelo login
+    Friend Shared Function ArgumentosConexao() As String
+        ' The password must follow -p with no space; with a space mysqldump would prompt for it
+        ' and read the next word as the database name.
+        Return "-h " & ArgumentoSeguro(mySqlHostName) & " -P " & ArgumentoSeguro(mySqlPort) & " -u " & ArgumentoSeguro(mySqlUserName) & " -p" & ArgumentoSeguro(mySqlPassWord)
+    End Function
+
+    'Caminho de um programa do cliente MySQL: o primeiro dos nomes achado na pasta do sistema ou nas pastas do PATH,
+    'como .exe (Windows) ou sem extensão (Linux: mysqldump ou mariadb-dump, mysql ou mariadb); "" quando não há
+    Friend Shared Function ProgramaMySql(ByVal ParamArray nomes() As String) As String
+        For Each nome As String In nomes
+            For Each pasta As String In (My.Application.Info.DirectoryPath & System.IO.Path.PathSeparator & Environment.GetEnvironmentVariable("PATH")).Split(System.IO.Path.PathSeparator)
+                For Each arquivo As String In New String() {nome & ".exe", nome}
+                    If pasta <> "" AndAlso System.IO.File.Exists(System.IO.Path.Combine(pasta, arquivo)) Then Return System.IO.Path.Combine(pasta, arquivo)
+                Next
+            Next
+        Next
+        Return ""
+    End Function
+
+    'Roda um programa do cliente MySQL até o fim, sem janela; o arquivoEntrada, quando dado, é a entrada dele
+    '(o mysql lê dela os comandos do backup). Devolve o que ele escreveu como erro, "" quando terminou bem
+    Friend Shared Function ExecutarClienteMySql(ByVal programa As String, ByVal argumentos As String, Optional ByVal arquivoEntrada As String = "") As String
+        If programa = "" Then Return "O programa do cliente MySQL (mysqldump, mysql) não foi encontrado na pasta do sistema nem no PATH."
+        Dim entrada As System.IO.FileStream = Nothing
+        If arquivoEntrada <> "" Then entrada = System.IO.File.OpenRead(arquivoEntrada)
+        Dim info As New ProcessStartInfo(programa, argumentos)
+        info.UseShellExecute = False
+        info.CreateNoWindow = True
+        info.RedirectStandardError = True
+        info.RedirectStandardInput = (entrada IsNot Nothing)
+        Using processo As Process = Process.Start(info)
+            Dim erro = processo.StandardError.ReadToEndAsync()
+            If entrada IsNot Nothing Then
+                Using entrada
+                    Try
+                        entrada.CopyTo(processo.StandardInput.BaseStream)
+                        processo.StandardInput.Close()
+                    Catch ex As System.IO.IOException
+                        'O programa parou de ler (erro no arquivo); o código de saída dele diz o erro
+                    End Try
+                End Using
+            End If
+            processo.WaitForExit()
+            If processo.ExitCode = 0 Then Return ""
+            Return IIf(erro.Result.Trim = "", programa & ": código " & processo.ExitCode, erro.Result.Trim)
+        End Using
+    End Function
+
     'Coloca o valor entre aspas como um único argumento da linha de comando
-    Private Function ArgumentoSeguro(ByVal valor As String) As String
+    Friend Shared Function ArgumentoSeguro(ByVal valor As String) As String
         If valor Is Nothing Then valor = ""
         ' Each quote becomes \" and the backslashes right before it are doubled, so a\"b becomes
         ' a\\\"b and the quote stays literal inside the argument.

@@ -75,7 +75,6 @@ Partial Public Class frmConveniosTaxasDiversos
     ''' </summary>
     Private Sub ImprimirAutorizacaoDebito(ByVal pListView As ListView, ByVal pSelectedIndex As Integer)
 
-        Dim rpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
         Dim op As String = ""
         Dim rs As ADODB.Recordset
         Dim sql As String
@@ -172,34 +171,8 @@ Partial Public Class frmConveniosTaxasDiversos
 
         If classMySQL.Consultar(sql, rs, True, True) Then
 
-            If rs.RecordCount > 0 Then
-
-                Try
-                    'carrega o arquivo do relatório
-                    rpt.Load(My.Application.Info.DirectoryPath & "\rel\AutorizacaoDebito.rpt")
-                Catch ex As Exception
-                    MsgBox("Não foi possível localizar o arquivo `\rel\AutorizacaoDebito.rpt`!", MsgBoxStyle.Critical)
-                    Return
-                End Try
-
-                rpt.SetDataSource(rs)
-
-                If pListView.Items(pSelectedIndex).BackColor = Color.OrangeRed Then
-                    ' The subreport name must match the one embedded in AutorizacaoDebito.rpt.
-                    rpt.Subreports("cab_retrato.rpt").SetDataSource(classPrincipal.GetCabecalhoRelatorio("PEDIDO DE CANCELAMENTO DE DÉBITO", "", ""))
-                Else
-                    rpt.Subreports("cab_retrato.rpt").SetDataSource(classPrincipal.GetCabecalhoRelatorio("PEDIDO DE AUTORIZAÇÃO DE DÉBITO", "", ""))
-                End If
-
-                rpt.SetParameterValue("pNomeEmpresa", modPrincipal.BuscarDadosEmpresa("razao_social"))
-
-                Dim frm As New Apoio.UI.frmRelatorio
-
-                frm.Text = "PEDIDO DE AUTORIZAÇÃO"
-                frm.cryRpt = rpt
-                frm.Show(Me)
-
-            End If
+            ' The OrangeRed back colour marks a removed agreement, printed as a cancellation request.
+            Relatorio.UI.modImpressao.ImprimirAutorizacaoDebito(rs, "AutorizacaoDebito.rpt", IIf(pListView.Items(pSelectedIndex).BackColor = Color.OrangeRed, "PEDIDO DE CANCELAMENTO DE DÉBITO", "PEDIDO DE AUTORIZAÇÃO DE DÉBITO"), Me, False)
 
             rs.Close()
 

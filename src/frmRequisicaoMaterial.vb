@@ -604,7 +604,7 @@ Public Class frmRequisicaoMaterial
 
     ''' <summary>
     ''' A request must be saved before it can be sent. An empty or missing PDF ends here without a
-    ''' message.
+    ''' further message (the report routine has already said why).
     ''' </summary>
     Private Sub btEmail_Click(sender As Object, e As EventArgs) Handles btEmail.Click
         If txtCodigoPrincipal.Text.Length > 0 Then
@@ -630,14 +630,7 @@ Public Class frmRequisicaoMaterial
     ''' </summary>
     Private Function GerarPDF(ByVal id As Double) As System.IO.Stream
         Dim sArquivo As String
-        Dim rpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-        Dim sProtocolo As String
-        Dim rs As ADODB.Recordset, rsDet As ADODB.Recordset
-        Dim sSql As String = ""
-        Dim sSqlDet As String = ""
-        rs = New ADODB.Recordset
-        rsDet = New ADODB.Recordset
-        sProtocolo = ""
+        Dim rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument
         sArquivo = GetConfig("integracao.anexos", Nothing, "", "")
         ' A trailing backslash is added only when the configured folder lacks one, so "C:\anexos"
         ' becomes "C:\anexos\RM_00012_5.pdf".
@@ -646,47 +639,12 @@ Public Class frmRequisicaoMaterial
             System.IO.File.Delete(sArquivo)
         End If
 
-        ' Sector and cost-centre descriptions are read first and embedded as literal columns,
-        ' because the report receives only the saida row.
-        sSql = "SELECT setor.descricao as sDescr,centro_custo.descricao as cDescr FROM " & strBD_Almox & ".saida," & strBD_Almox & ".setor," & strBD_Almox & _
-            ".centro_custo WHERE saida.id=" & id & " AND setor.id=saida.id_setor  AND centro_custo.id=saida.id_centro_custo"
-        Consultar(sSql, rs, True, True)
-        sSql = "SELECT `id`, protocolo,sub_protocolo,sequencia_os,`data_requisicao`, `almox`, `natureza`, '" & SetStringMySql(Convert.ToString(rs.Fields("sDescr").Value), False) & "' AS `setor`, `id_orcamento`, `ordem`, `subordem`," & _
-               " `conta_deb`, '" & SetStringMySql(Convert.ToString(rs.Fields("cDescr").Value), False) & "' AS `descr_centrocusto`, `beneficiado`, `endereco`, `descricao`, `numero_circuito`, " & _
-               "`chave`, `numero_ligacao`, `requisitante`, `recebedor`, '" & SetStringMySql(Convert.ToString(GetConfig("empresa.Almoxarife", Nothing, "", "")), False) & "' AS `almoxarife`, `posto_transformador`," & _
-               "`ponto_orcamento` "
-        sSql = sSql & "FROM " & strBD_Almox & ".`saida` "
-        sSql = sSql & "WHERE `id` = " & id & " "
-        rs.Close()
-
-        sSqlDet = "SELECT * "
-        sSqlDet = sSqlDet & "FROM " & strBD_Almox & ".`saida_det` "
-        sSqlDet = sSqlDet & "WHERE `id_saida` = " & id & " "
-        sSqlDet &= " order by `descricao`"
-
-        ' Both queries are always run, because And does not short-circuit; both must succeed.
-        If Consultar(sSql, rs, True, True) And Consultar(sSqlDet, rsDet, True, True) Then
-            If rs.RecordCount > 0 And rsDet.RecordCount > 0 Then
-                Try
-                    rpt.Load(My.Application.Info.DirectoryPath & "\rel\repRequisicao.rpt")
-                Catch ex As Exception
-                    MsgBox("Não foi possível localizar o arquivo `repRequisicao.rpt`!", MsgBoxStyle.Critical)
-                    Return Nothing
-                End Try
-                ' The protocol label appears only for protocol numbers above 0, as
-                ' protocolo-sub/sequencia, such as 120-1/45.
-                If rs.Fields("protocolo").Value > 0 Then
-                    sProtocolo = rs.Fields("protocolo").Value.ToString & "-" & rs.Fields("sub_protocolo").Value.ToString & "/" & rs.Fields("sequencia_os").Value.ToString
-                End If
-                rpt.SetDataSource(rs)
-                ' These subreport names must match the ones inside repRequisicao.rpt.
-                rpt.Subreports("repRequisicaoDet").SetDataSource(rsDet)
-                rpt.Subreports("cab_retrato.rpt").SetDataSource(GetCabecalhoRelatorio("Requisição de Materiais", "Regional: " & GetRegional(1, False, strBD_Almox) & "", ""))
-                rpt.SetParameterValue("pProtocolo", sProtocolo)
-                Return rpt.ExportToStream(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat)
-            End If
+        ' The report is the one the print button shows (Relatorio.UI.modImpressao).
+        rpt = Relatorio.UI.modImpressao.RelatorioRequisicaoMaterialAlmox(id)
+        If rpt Is Nothing Then
+            Return Nothing
         End If
-        Return Nothing
+        Return rpt.ExportToStream(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat)
     End Function
 
 End Class

@@ -309,75 +309,7 @@ Partial Public Class frmTestes
     ''' and instalment subreports.
     ''' </summary>
     Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
-        Dim strSQL As String = ""
-        Dim rptDoc As New ReportDocument()
-        Dim rsPrev As Recordset
-
-        rsPrev = New Recordset
-        Dim rsPrevNF As New ADODB.Recordset
-        Dim rsPrevParc As New ADODB.Recordset
-
-        strSQL = "SELECT"
-        strSQL = strSQL & " protocolo,"
-        strSQL = strSQL & " sub_protocolo,"
-        strSQL = strSQL & " os.id_uc,"
-        strSQL = strSQL & " zlc,"
-        strSQL = strSQL & " os.nome,"
-        strSQL = strSQL & " valor_total_divida,"
-        strSQL = strSQL & " valor_parcelado,"
-        strSQL = strSQL & " quantidade_parcelas,"
-        strSQL = strSQL & " os.id_usuario,"
-        strSQL = strSQL & " os.data_hora_usuario,"
-        strSQL = strSQL & " (SELECT"
-        strSQL = strSQL & " nome"
-        strSQL = strSQL & " FROM nss.usuarios"
-        strSQL = strSQL & " WHERE nss.usuarios.id = os.id_usuario) AS nome_usuario,"
-        strSQL = strSQL & " DATA                AS data_solicitacao,"
-        strSQL = strSQL & " data_conclusao"
-        ' The instalment plan is joined to its service order on protocol and sub-protocol.
-        strSQL = strSQL & " FROM os_parcela, os"
-        strSQL = strSQL & " WHERE"
-        strSQL = strSQL & " protocolo=os.id AND"
-        strSQL = strSQL & " sub_protocolo=os.id_sub AND"
-        strSQL = strSQL & " os_parcela.id = 3"
-
-        If classMySQL.Consultar(strSQL, rsPrev, True, True) Then
-            If rsPrev.RecordCount > 0 Then
-                Try
-                    ' Without the .rpt file nothing can be shown, so the method stops here.
-                    rptDoc.Load(My.Application.Info.DirectoryPath & "\rel\relParcelamentoConclusao.rpt")
-                Catch ex As Exception
-                    MsgBox("Não foi possível localizar o arquivo `relParcelamentoConclusao.rpt`!", MsgBoxStyle.Critical)
-                    Exit Sub
-                End Try
-
-                ' The header subreport gets its data from a generated table, not from the queries
-                ' here.
-                rptDoc.Subreports.Item("cab_retrato.rpt").SetDataSource(classPrincipal.GetCabecalhoRelatorio("30.12.09 - Parcelamento de Dívidas", "Protocolo: -", ""))
-
-                If classMySQL.Consultar("select * from os_parcela_nf where id_parcela=3", rsPrevNF, True, True) Then
-                    ' Subreport names must match those inside the .rpt exactly. If a query fails,
-                    ' that subreport is left without data.
-                    rptDoc.Subreports.Item("relParcelamentoConclusaoNF").SetDataSource(rsPrevNF)
-                End If
-
-                If classMySQL.Consultar("select numero_parcela parcela,valor from os_parcela_det where id_parcela=3", rsPrevParc, True, True) Then
-                    rptDoc.Subreports.Item("relParcalementoConclusaoParc").SetDataSource(rsPrevParc)
-                End If
-
-                rptDoc.SetDataSource(rsPrev)
-
-                Dim rpt As New Apoio.UI.frmRelatorio
-                rpt.Text = "Conclusão de Parcelamento de Dívidas"
-                rpt.cryRpt = rptDoc
-                rpt.Show(Me)
-            Else
-                MsgBox("Sem registros para imprimir!", MsgBoxStyle.Exclamation)
-            End If
-        Else
-            MsgBox("Erro ao consultar!", MsgBoxStyle.Critical)
-        End If
-
+        Relatorio.UI.modImpressao.ImprimirConclusaoParcelamento(Me, 3, False)
     End Sub
 
     ''' <summary>

@@ -294,44 +294,7 @@ Partial Public Class frmTestes
     End Sub
 
     Private Sub Button28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button28.Click
-
-        'Chamada SCD 998
-        Dim oRelatorio As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-        Dim strSQLuc As String = ""
-        Dim rstUC As New Recordset
-
-        strSQLuc = "SELECT nome,id AS id_uc,zlc,endereco,bairro,cidade,id_classe AS classe,descricao_classe,rota,sequencia,"
-        ' The meter number comes from the measurement schema named inline, matched by
-        ' uc.id_medidor.
-        strSQLuc &= "(SELECT numero FROM medicao_selritra.`medidor` m WHERE m.id=uc.id_medidor) AS numero_medidor FROM uc WHERE id=145"
-        If classMySQL.Consultar(strSQLuc, rstUC, True, True) Then
-            If rstUC.RecordCount > 0 Then
-                Try
-                    oRelatorio.Load(My.Application.Info.DirectoryPath & "\rel\repPadronizacaoMedicao.rpt")
-                Catch ex As Exception
-                    ' If the report file cannot be loaded, nothing is shown.
-                    MsgBox("Não foi possível localizar o arquivo `repPadronizacaoMedicao.rpt`!", MsgBoxStyle.Critical)
-                    Exit Sub
-                End Try
-
-                ' Subreport 0 takes the standard header and the main report takes the uc
-                ' recordset, so the .rpt layout must keep that order.
-                oRelatorio.Subreports(0).SetDataSource(classPrincipal.GetCabecalhoRelatorio("30.13.05 - Padronização em Medição", "Protocolo: -", ""))
-                oRelatorio.SetDataSource(rstUC)
-
-                oRelatorio.SetParameterValue("pPrazo", 10)
-
-                Dim f As New Apoio.UI.frmRelatorio
-                f.Text = "Padronização em Medição"
-                f.cryRpt = oRelatorio
-                f.Show(Me)
-
-            Else
-                MsgBox("Sem registros para imprimir!", MsgBoxStyle.Exclamation)
-            End If
-        Else
-            MsgBox("Erro ao consultar!", MsgBoxStyle.Critical)
-        End If
+        ImprimirPadronizacaoMedicao(145, Me, 10, "", "", False)
     End Sub
 
     Private Sub Button29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button29.Click

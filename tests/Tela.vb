@@ -112,6 +112,25 @@ Public Class Tela
         Return Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Name = nome AndAlso f.Visible)
     End Function
 
+    ''' <summary>
+    ''' Responde Sim à próxima caixa de mensagem (a Tela responde OK, que não confirma), guardando o texto dela.
+    ''' Posta na fila da janela antes do clique, a resposta roda no laço da caixa antes do timer da Tela.
+    ''' </summary>
+    Public Shared Sub ResponderSim(frm As Form, textos As List(Of String))
+        frm.BeginInvoke(New MethodInvoker(
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                    Dim campo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                    If campo IsNot Nothing AndAlso f.Modal Then
+                        textos.Add(CStr(campo.GetValue(f)))
+                        f.DialogResult = DialogResult.Yes
+                        Exit Sub
+                    End If
+                Next
+                ResponderSim(frm, textos)
+            End Sub))
+    End Sub
+
     Shared Sub New()
         threadTela = New Thread(AddressOf Laco) With {.IsBackground = True, .Name = "Tela"}
         threadTela.SetApartmentState(ApartmentState.STA)

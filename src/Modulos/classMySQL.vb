@@ -95,13 +95,25 @@ Namespace Global.Modulos
         ''' <summary>
         ''' Liga o resultado de pSql à grade; os nomes das colunas são os apelidos do SQL. Colunas sem nenhum valor
         ''' (as de imagem, img_*) ficam como colunas de imagem, para as telas porem ali os ícones de situação.
+        ''' pValores, quando dados, preenchem os marcadores ? de pSql, como em ExecutarComParametros.
         ''' </summary>
-        Public Sub FillDataGrid(ByVal pSql As String, ByVal pDataGridView As DataGridView)
+        Public Sub FillDataGrid(ByVal pSql As String, ByVal pDataGridView As DataGridView, ByVal ParamArray pValores() As Object)
             Dim rs As New ADODB.Recordset
             Dim tabela As New DataTable
             Dim linhas As New List(Of Object())
+            Dim consultou As Boolean = False
 
-            If Consultar(pSql, rs, True, True) Then
+            If pValores.Length = 0 Then
+                consultou = Consultar(pSql, rs, True, True)
+            Else
+                Try
+                    rs = ExecutarComParametros(pSql, pValores)
+                    consultou = True
+                Catch ex As Exception
+                    TratarErro("FillDataGrid", pSql, ex, True, True)
+                End Try
+            End If
+            If consultou Then
                 If rs.State = ADODB.ObjectStateEnum.adStateOpen Then
                     Dim n As Integer = rs.Fields.Count
                     Do While Not rs.EOF
