@@ -3,8 +3,6 @@
 -- apply this file inside it, as db/start-server does for fatd_exemplo:
 --   CREATE DATABASE fatd_<company>;  USE fatd_<company>;  then this file
 --   (mariadb --default-character-set=utf8mb4 fatd_<company> < db/empresa.sql).
--- The e_<table> tables are the reversal/deletion copies of frmOrdensServicosEstorno: the columns
--- of <table> in the same order, then the audit columns.
 SET SESSION sql_mode = '';
 SET SESSION innodb_strict_mode = OFF;
 
@@ -85,10 +83,15 @@ CREATE TABLE `analise_perturbacao` (
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
 CREATE TABLE `anexoiii` (
+  `artigo` varchar(10) DEFAULT '',
+  `descricao` text DEFAULT NULL,
+  `grupo` char(1) DEFAULT '',
   `id_classificacao_comercial` varchar(10) DEFAULT NULL,
   `id_modelo` bigint(20) DEFAULT NULL,
   `ordem` bigint(20) DEFAULT NULL,
+  `padrao` varchar(30) DEFAULT '',
   `prazo` bigint(20) DEFAULT NULL,
+  `ti` char(1) DEFAULT '',
   `tipo_padrao` varchar(255) DEFAULT NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
@@ -425,11 +428,6 @@ CREATE TABLE `consumidor` (
   PRIMARY KEY (`id`)
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
-CREATE TABLE `consumidor_auditoria` (
-  `id` bigint(20) NOT NULL AUTO_INCREMENT,
-  PRIMARY KEY (`id`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
 CREATE TABLE `consumidor_nis` (
   `id_consumidor` bigint(20) DEFAULT NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
@@ -482,630 +480,6 @@ CREATE TABLE `empresa` (
   `id_empresa` bigint(20) DEFAULT NULL,
   `logotipo` longblob DEFAULT NULL,
   `razao_social` varchar(255) DEFAULT NULL
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE TABLE `e_afericao_medidor_laudo` (
-  `id` bigint(20) NOT NULL DEFAULT 0,
-  `colaborador_instalacao` varchar(255) DEFAULT NULL,
-  `colaborador_retirada` varchar(255) DEFAULT NULL,
-  `data_agendamento_instalacao` datetime DEFAULT NULL,
-  `data_envio` datetime DEFAULT NULL,
-  `data_hora_usuario` datetime DEFAULT NULL,
-  `data_instalacao` datetime DEFAULT NULL,
-  `data_retirada` datetime DEFAULT NULL,
-  `data_retorno` datetime DEFAULT NULL,
-  `descricao` text DEFAULT NULL,
-  `descricao_fornecedor` varchar(255) DEFAULT NULL,
-  `estado_padrao` varchar(255) DEFAULT NULL,
-  `id_colaborador_instalacao` bigint(20) DEFAULT NULL,
-  `id_colaborador_retirada` bigint(20) DEFAULT NULL,
-  `id_fornecedor` bigint(20) DEFAULT NULL,
-  `id_medidor_instalado` bigint(20) DEFAULT NULL,
-  `id_medidor_retirado` bigint(20) DEFAULT NULL,
-  `id_usuario` bigint(20) DEFAULT NULL,
-  `lacre_inserido` varchar(255) DEFAULT NULL,
-  `lacre_medidor_instalado` varchar(255) DEFAULT NULL,
-  `lacre_medidor_retirado` varchar(255) DEFAULT NULL,
-  `lacre_removido` varchar(255) DEFAULT NULL,
-  `leitura_medidor_instalado` decimal(15,4) DEFAULT NULL,
-  `leitura_medidor_retirado` decimal(15,4) DEFAULT NULL,
-  `medidor_defeito` tinyint(1) DEFAULT NULL,
-  `medidor_substituido` tinyint(1) DEFAULT NULL,
-  `motivo_procedencia` text DEFAULT NULL,
-  `motivo_substituicao` text DEFAULT NULL,
-  `procedente` tinyint(1) DEFAULT NULL,
-  `protocolo` bigint(20) DEFAULT NULL,
-  `sub_protocolo` bigint(20) DEFAULT NULL,
-  `tipo_afericao` varchar(255) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(20) DEFAULT NULL,
-  `id_motivo_estorno_exclusao` bigint(20) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao` varchar(255) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao_outros` text DEFAULT NULL,
-  `id_usuario_auditoria` bigint(20) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE TABLE `e_analise_perturbacao` (
-  `id` bigint(20) NOT NULL DEFAULT 0,
-  `data` datetime DEFAULT NULL,
-  `data_fim` datetime DEFAULT NULL,
-  `data_hora_usuario` datetime DEFAULT NULL,
-  `data_inicio` datetime DEFAULT NULL,
-  `data_solicitacao` datetime DEFAULT NULL,
-  `descricao_causa` varchar(255) DEFAULT NULL,
-  `descricao_class_comercial` varchar(255) DEFAULT NULL,
-  `descricao_motivo` text DEFAULT NULL,
-  `descricao_servico` varchar(255) DEFAULT NULL,
-  `documento_externo` varchar(255) DEFAULT NULL,
-  `historico` text DEFAULT NULL,
-  `id_causa` bigint(20) DEFAULT NULL,
-  `id_class_comercial` varchar(10) DEFAULT NULL,
-  `id_colaborador` bigint(20) DEFAULT NULL,
-  `id_laudo` bigint(20) DEFAULT NULL,
-  `id_servico` bigint(20) DEFAULT NULL,
-  `id_uc` bigint(20) DEFAULT NULL,
-  `id_usuario` bigint(20) DEFAULT NULL,
-  `nome_colaborador` varchar(255) DEFAULT NULL,
-  `nome_solicitante` varchar(255) DEFAULT NULL,
-  `nome_uc` varchar(255) DEFAULT NULL,
-  `numero_ocorrencia` varchar(255) DEFAULT NULL,
-  `observacao_analise` text DEFAULT NULL,
-  `procedente` tinyint(1) DEFAULT NULL,
-  `protocolo` bigint(20) DEFAULT NULL,
-  `sub_protocolo` bigint(20) DEFAULT NULL,
-  `ti` varchar(255) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(20) DEFAULT NULL,
-  `id_motivo_estorno_exclusao` bigint(20) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao` varchar(255) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao_outros` text DEFAULT NULL,
-  `id_usuario_auditoria` bigint(20) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE TABLE `e_comunicacao` (
-  `id` bigint(20) NOT NULL DEFAULT 0,
-  `agendamento` decimal(18,4) DEFAULT NULL,
-  `data` datetime DEFAULT NULL,
-  `data_solicitacao` datetime DEFAULT NULL,
-  `data_variavel` datetime DEFAULT NULL,
-  `descricao_class_comercial` varchar(255) DEFAULT NULL,
-  `descricao_motivo` text DEFAULT NULL,
-  `historico` text DEFAULT NULL,
-  `id_class_comercial` varchar(10) DEFAULT NULL,
-  `id_colaborador` bigint(20) DEFAULT NULL,
-  `id_origem` bigint(20) DEFAULT NULL,
-  `id_uc` bigint(20) DEFAULT NULL,
-  `nome_colaborador` varchar(255) DEFAULT NULL,
-  `nome_solicitante` varchar(255) DEFAULT NULL,
-  `nome_uc` varchar(255) DEFAULT NULL,
-  `observacao` text DEFAULT NULL,
-  `protocolo` bigint(20) DEFAULT NULL,
-  `protocolo_sub` bigint(20) DEFAULT NULL,
-  `responsavel` varchar(255) DEFAULT NULL,
-  `ti` varchar(255) DEFAULT NULL,
-  `tipo_origem` varchar(255) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(20) DEFAULT NULL,
-  `id_motivo_estorno_exclusao` bigint(20) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao` varchar(255) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao_outros` text DEFAULT NULL,
-  `id_usuario_auditoria` bigint(20) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE TABLE `e_laudo_dano_eletrico` (
-  `id` bigint(20) NOT NULL DEFAULT 0,
-  `data` datetime DEFAULT NULL,
-  `data_hora_usuario` datetime DEFAULT NULL,
-  `data_laudo_assistencia` date DEFAULT NULL,
-  `data_limite_retirada_equipamento` date DEFAULT NULL,
-  `data_ressarcimento` date DEFAULT NULL,
-  `data_solicitacao` datetime DEFAULT NULL,
-  `descricao_class_comercial` varchar(255) DEFAULT NULL,
-  `descricao_fornecedor` varchar(255) DEFAULT NULL,
-  `descricao_motivo` text DEFAULT NULL,
-  `historico` text DEFAULT NULL,
-  `id_class_comercial` varchar(10) DEFAULT NULL,
-  `id_colaborador` bigint(20) DEFAULT NULL,
-  `id_fornecedor` bigint(20) DEFAULT NULL,
-  `id_uc` bigint(20) DEFAULT NULL,
-  `id_usuario` bigint(20) DEFAULT NULL,
-  `nome_colaborador` varchar(255) DEFAULT NULL,
-  `nome_solicitante` varchar(255) DEFAULT NULL,
-  `nome_uc` varchar(255) DEFAULT NULL,
-  `observacao_laudo` text DEFAULT NULL,
-  `procedente` tinyint(1) DEFAULT NULL,
-  `protocolo` bigint(20) DEFAULT NULL,
-  `responsavel_assistencia` varchar(255) DEFAULT NULL,
-  `sub_protocolo` bigint(20) DEFAULT NULL,
-  `ti` varchar(255) DEFAULT NULL,
-  `tipo_ressarcimento` varchar(255) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(20) DEFAULT NULL,
-  `id_motivo_estorno_exclusao` bigint(20) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao` varchar(255) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao_outros` text DEFAULT NULL,
-  `id_usuario_auditoria` bigint(20) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE TABLE `e_laudo_tensao` (
-  `id` bigint(20) NOT NULL DEFAULT 0,
-  `data` datetime DEFAULT NULL,
-  `data_final` date DEFAULT NULL,
-  `data_inicial` date DEFAULT NULL,
-  `data_solicitacao` datetime DEFAULT NULL,
-  `descricao_class_comercial` varchar(255) DEFAULT NULL,
-  `descricao_motivo` text DEFAULT NULL,
-  `drc` decimal(15,4) DEFAULT NULL,
-  `drcm` decimal(15,4) DEFAULT NULL,
-  `drp` decimal(15,4) DEFAULT NULL,
-  `drpm` decimal(15,4) DEFAULT NULL,
-  `historico` text DEFAULT NULL,
-  `id_class_comercial` varchar(10) DEFAULT NULL,
-  `id_colaborador` bigint(20) DEFAULT NULL,
-  `id_uc` bigint(20) DEFAULT NULL,
-  `intervalo` decimal(15,4) DEFAULT NULL,
-  `leitura` decimal(15,4) DEFAULT NULL,
-  `nome_colaborador` varchar(255) DEFAULT NULL,
-  `nome_solicitante` varchar(255) DEFAULT NULL,
-  `nome_uc` varchar(255) DEFAULT NULL,
-  `observacao` text DEFAULT NULL,
-  `procedente` tinyint(1) DEFAULT NULL,
-  `protocolo` bigint(20) DEFAULT NULL,
-  `protocolo_sub` bigint(20) DEFAULT NULL,
-  `ti` varchar(255) DEFAULT NULL,
-  `tipo` varchar(255) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(20) DEFAULT NULL,
-  `id_motivo_estorno_exclusao` bigint(20) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao` varchar(255) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao_outros` text DEFAULT NULL,
-  `id_usuario_auditoria` bigint(20) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE TABLE `e_laudo_tensao_det` (
-  `id` bigint(20) NOT NULL DEFAULT 0,
-  `descricao` text DEFAULT NULL,
-  `eficiencia` decimal(15,4) DEFAULT NULL,
-  `id_laudo` bigint(20) DEFAULT NULL,
-  `id_tipo_tensao` bigint(20) DEFAULT NULL,
-  `intervalo` varchar(255) DEFAULT NULL,
-  `leitura` decimal(15,4) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(20) DEFAULT NULL,
-  `id_motivo_estorno_exclusao` bigint(20) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao` varchar(255) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao_outros` text DEFAULT NULL,
-  `id_usuario_auditoria` bigint(20) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE TABLE `e_os` (
-  `id` bigint(20) NOT NULL,
-  `acao` text DEFAULT NULL,
-  `consumidor_novo_socio` decimal(18,4) DEFAULT NULL,
-  `data` datetime DEFAULT NULL,
-  `data_agendamento` datetime DEFAULT NULL,
-  `data_atend_alocacao` date DEFAULT NULL,
-  `data_atend_chegada` date DEFAULT NULL,
-  `data_atend_desalocacao` date DEFAULT NULL,
-  `data_atend_fim` datetime DEFAULT NULL,
-  `data_atend_fim_previsto` date DEFAULT NULL,
-  `data_atend_liberado_inicio` datetime DEFAULT NULL,
-  `data_atend_localizacao` date DEFAULT NULL,
-  `data_cancelamento` datetime DEFAULT NULL,
-  `data_conclusao` datetime DEFAULT NULL,
-  `data_desligamento` datetime DEFAULT NULL,
-  `data_encaminhamento` date DEFAULT NULL,
-  `data_hora_usuario` datetime DEFAULT NULL,
-  `data_ocorrencia` datetime DEFAULT NULL,
-  `data_prevista_religamento` datetime DEFAULT NULL,
-  `data_projeto` datetime DEFAULT NULL,
-  `data_reprovacao` datetime DEFAULT NULL,
-  `descr_class_comercial` varchar(255) DEFAULT NULL,
-  `descricao_motivo` text DEFAULT NULL,
-  `ds_tipo_conclusao_os` varchar(255) DEFAULT NULL,
-  `forma_abertura` varchar(255) DEFAULT NULL,
-  `forma_contato` varchar(255) DEFAULT NULL,
-  `historico` text DEFAULT NULL,
-  `id_class_comercial` varchar(10) DEFAULT NULL,
-  `id_consumidor` bigint(20) DEFAULT NULL,
-  `id_medidor` bigint(20) DEFAULT NULL,
-  `id_motivo` bigint(20) DEFAULT NULL,
-  `id_reclamante` bigint(20) DEFAULT NULL,
-  `id_sub` bigint(20) DEFAULT NULL,
-  `id_sub_parent` bigint(20) DEFAULT NULL,
-  `id_tipo_conclusao_os` bigint(20) DEFAULT NULL,
-  `id_uc` bigint(20) DEFAULT NULL,
-  `id_usuario` bigint(20) DEFAULT NULL,
-  `img_agendamento` varchar(255) DEFAULT NULL,
-  `img_atend_liberado` varchar(255) DEFAULT NULL,
-  `img_prazo` varchar(255) DEFAULT NULL,
-  `img_projeto` varchar(255) DEFAULT NULL,
-  `img_reprovacao` varchar(255) DEFAULT NULL,
-  `img_veiculo` varchar(255) DEFAULT NULL,
-  `mediacao` text DEFAULT NULL,
-  `medidor_constante` decimal(18,4) DEFAULT NULL,
-  `medidor_corrente` varchar(255) DEFAULT NULL,
-  `medidor_lacre` varchar(255) DEFAULT NULL,
-  `medidor_lacre_caixa` varchar(255) DEFAULT NULL,
-  `medidor_leitura_kwh` decimal(18,4) DEFAULT NULL,
-  `medidor_marca` varchar(255) DEFAULT NULL,
-  `medidor_modelo` varchar(255) DEFAULT NULL,
-  `medidor_num_digitos` varchar(255) DEFAULT NULL,
-  `medidor_numero` varchar(255) DEFAULT NULL,
-  `medidor_outros_lacres` varchar(255) DEFAULT NULL,
-  `medidor_tensao` varchar(255) DEFAULT NULL,
-  `nome` varchar(255) DEFAULT NULL,
-  `prazo` bigint(20) DEFAULT NULL,
-  `sequencia_os` bigint(20) NOT NULL DEFAULT 0,
-  `solicitante` varchar(255) DEFAULT NULL,
-  `status` varchar(255) DEFAULT NULL,
-  `status_sub` varchar(255) DEFAULT NULL,
-  `ti` varchar(255) DEFAULT NULL,
-  `tipo_fase` varchar(255) DEFAULT NULL,
-  `uc` varchar(255) DEFAULT NULL,
-  `uc_nova_ligacao` decimal(18,4) DEFAULT NULL,
-  `unidade` varchar(255) DEFAULT NULL,
-  `valor` decimal(15,4) DEFAULT NULL,
-  `kw` decimal(15,4) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(20) DEFAULT NULL,
-  `id_motivo_estorno_exclusao` bigint(20) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao` varchar(255) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao_outros` text DEFAULT NULL,
-  `id_usuario_auditoria` bigint(20) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE TABLE `e_os_agenda` (
-  `id` bigint(20) NOT NULL DEFAULT 0,
-  `data_hora` datetime DEFAULT NULL,
-  `protocolo` bigint(20) DEFAULT NULL,
-  `sub_protocolo` bigint(20) DEFAULT NULL,
-  `tempo` decimal(18,4) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(20) DEFAULT NULL,
-  `id_motivo_estorno_exclusao` bigint(20) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao` varchar(255) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao_outros` text DEFAULT NULL,
-  `id_usuario_auditoria` bigint(20) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE TABLE `e_os_agenda_equipe` (
-  `descricao_equipe` varchar(255) DEFAULT NULL,
-  `id_colaborador` bigint(20) DEFAULT NULL,
-  `id_equipe` bigint(20) DEFAULT NULL,
-  `id_os_agenda` bigint(20) DEFAULT NULL,
-  `nome_colaborador` varchar(255) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(20) DEFAULT NULL,
-  `id_motivo_estorno_exclusao` bigint(20) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao` varchar(255) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao_outros` text DEFAULT NULL,
-  `id_usuario_auditoria` bigint(20) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE TABLE `e_os_agenda_notas` (
-  `id` bigint(20) NOT NULL DEFAULT 0,
-  `data_hora` datetime DEFAULT NULL,
-  `descricao` text DEFAULT NULL,
-  `id_os_agenda` bigint(20) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(20) DEFAULT NULL,
-  `id_motivo_estorno_exclusao` bigint(20) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao` varchar(255) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao_outros` text DEFAULT NULL,
-  `id_usuario_auditoria` bigint(20) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE TABLE `e_os_agenda_veiculo` (
-  `descricao` text DEFAULT NULL,
-  `id_os_agenda` bigint(20) DEFAULT NULL,
-  `id_veiculo` bigint(20) DEFAULT NULL,
-  `indicativo` varchar(255) DEFAULT NULL,
-  `placa` varchar(255) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(20) DEFAULT NULL,
-  `id_motivo_estorno_exclusao` bigint(20) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao` varchar(255) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao_outros` text DEFAULT NULL,
-  `id_usuario_auditoria` bigint(20) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE TABLE `e_os_cancelamento` (
-  `id` bigint(20) NOT NULL DEFAULT 0,
-  `data_hora` datetime DEFAULT NULL,
-  `data_hora_usuario` datetime DEFAULT NULL,
-  `id_usuario` bigint(20) DEFAULT NULL,
-  `motivo` text DEFAULT NULL,
-  `protocolo` bigint(20) DEFAULT NULL,
-  `solicitante` varchar(255) DEFAULT NULL,
-  `sub_protocolo` bigint(20) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(20) DEFAULT NULL,
-  `id_motivo_estorno_exclusao` bigint(20) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao` varchar(255) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao_outros` text DEFAULT NULL,
-  `id_usuario_auditoria` bigint(20) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE TABLE `e_os_conclusao` (
-  `id` bigint(20) DEFAULT NULL,
-  `data` datetime DEFAULT NULL,
-  `data_hora_usuario` datetime DEFAULT NULL,
-  `descr_class_comercial` varchar(255) DEFAULT NULL,
-  `historico` text DEFAULT NULL,
-  `id_class_comercial` varchar(10) DEFAULT NULL,
-  `id_medidor` bigint(20) DEFAULT NULL,
-  `id_medidor_anterior` bigint(20) DEFAULT NULL,
-  `id_ramal` bigint(20) DEFAULT NULL,
-  `id_ramal_anterior` bigint(20) DEFAULT NULL,
-  `id_sub` bigint(20) DEFAULT NULL,
-  `id_usuario` bigint(20) DEFAULT NULL,
-  `justificativa` varchar(255) DEFAULT NULL,
-  `medidor_anterior_leitura_kwh` decimal(18,4) DEFAULT NULL,
-  `medidor_capacidade` varchar(255) DEFAULT NULL,
-  `medidor_constante` decimal(18,4) DEFAULT NULL,
-  `medidor_corrente` varchar(255) DEFAULT NULL,
-  `medidor_lacre` varchar(255) DEFAULT NULL,
-  `medidor_lacre_caixa` varchar(255) DEFAULT NULL,
-  `medidor_leitura_kwh` decimal(18,4) DEFAULT NULL,
-  `medidor_marca` varchar(255) DEFAULT NULL,
-  `medidor_modelo` varchar(255) DEFAULT NULL,
-  `medidor_num_digitos` varchar(255) DEFAULT NULL,
-  `medidor_numero` varchar(255) DEFAULT NULL,
-  `medidor_outros_lacres` varchar(255) DEFAULT NULL,
-  `medidor_tensao` varchar(255) DEFAULT NULL,
-  `procedente` tinyint(1) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(20) DEFAULT NULL,
-  `id_motivo_estorno_exclusao` bigint(20) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao` varchar(255) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao_outros` text DEFAULT NULL,
-  `id_usuario_auditoria` bigint(20) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE TABLE `e_os_conclusao_colaborador` (
-  `id` bigint(20) DEFAULT NULL,
-  `id_colaborador` bigint(20) DEFAULT NULL,
-  `id_sub` bigint(20) DEFAULT NULL,
-  `nome` varchar(255) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(20) DEFAULT NULL,
-  `id_motivo_estorno_exclusao` bigint(20) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao` varchar(255) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao_outros` text DEFAULT NULL,
-  `id_usuario_auditoria` bigint(20) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE TABLE `e_os_historico` (
-  `id` bigint(20) NOT NULL DEFAULT 0,
-  `data` datetime DEFAULT NULL,
-  `data_hora_usuario` datetime DEFAULT NULL,
-  `historico` text DEFAULT NULL,
-  `id_atendimento` bigint(20) DEFAULT NULL,
-  `id_consumidor` bigint(20) DEFAULT NULL,
-  `id_reclamante` bigint(20) DEFAULT NULL,
-  `id_sub` bigint(20) DEFAULT NULL,
-  `id_uc` bigint(20) DEFAULT NULL,
-  `id_usuario` bigint(20) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(20) DEFAULT NULL,
-  `id_motivo_estorno_exclusao` bigint(20) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao` varchar(255) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao_outros` text DEFAULT NULL,
-  `id_usuario_auditoria` bigint(20) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE TABLE `e_os_parcela` (
-  `id` bigint(20) NOT NULL DEFAULT 0,
-  `data_hora_usuario` datetime DEFAULT NULL,
-  `id_uc` bigint(20) DEFAULT NULL,
-  `id_usuario` bigint(20) DEFAULT NULL,
-  `img_ctrl` varchar(255) DEFAULT NULL,
-  `nome` varchar(255) DEFAULT NULL,
-  `numero_cartao` varchar(255) DEFAULT NULL,
-  `protocolo` bigint(20) DEFAULT NULL,
-  `quantidade_parcelas` decimal(15,4) DEFAULT NULL,
-  `sub_protocolo` bigint(20) DEFAULT NULL,
-  `tipo_parcela` varchar(255) DEFAULT NULL,
-  `titular_cartao` varchar(255) DEFAULT NULL,
-  `valor_entrada` decimal(15,4) DEFAULT NULL,
-  `valor_parcelado` decimal(15,4) DEFAULT NULL,
-  `valor_total_divida` decimal(15,4) DEFAULT NULL,
-  `zlc` varchar(255) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(20) DEFAULT NULL,
-  `id_motivo_estorno_exclusao` bigint(20) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao` varchar(255) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao_outros` text DEFAULT NULL,
-  `id_usuario_auditoria` bigint(20) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE TABLE `e_os_parcela_det` (
-  `id` bigint(20) NOT NULL DEFAULT 0,
-  `data_hora_usuario` datetime DEFAULT NULL,
-  `data_pagamento` date DEFAULT NULL,
-  `data_referencia_faturamento` date DEFAULT NULL,
-  `descricao_banco` varchar(255) DEFAULT NULL,
-  `id_banco` bigint(20) DEFAULT NULL,
-  `id_parcela` bigint(20) DEFAULT NULL,
-  `id_usuario` bigint(20) DEFAULT NULL,
-  `numero_parcela` decimal(18,4) DEFAULT NULL,
-  `valor` decimal(15,4) DEFAULT NULL,
-  `valor_pago` decimal(15,4) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(20) DEFAULT NULL,
-  `id_motivo_estorno_exclusao` bigint(20) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao` varchar(255) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao_outros` text DEFAULT NULL,
-  `id_usuario_auditoria` bigint(20) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE TABLE `e_os_parcela_nf` (
-  `data_hora_usuario` datetime DEFAULT NULL,
-  `data_pagamento` date DEFAULT NULL,
-  `descricao_banco` varchar(255) DEFAULT NULL,
-  `id_banco` bigint(20) DEFAULT NULL,
-  `id_parcela` bigint(20) DEFAULT NULL,
-  `id_uc` bigint(20) DEFAULT NULL,
-  `id_usuario` bigint(20) DEFAULT NULL,
-  `mesano` varchar(255) DEFAULT NULL,
-  `numero_nf` bigint(20) DEFAULT NULL,
-  `origem_nf` varchar(255) DEFAULT NULL,
-  `valor` decimal(15,4) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(20) DEFAULT NULL,
-  `id_motivo_estorno_exclusao` bigint(20) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao` varchar(255) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao_outros` text DEFAULT NULL,
-  `id_usuario_auditoria` bigint(20) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE TABLE `e_os_reprovacao` (
-  `id` bigint(20) NOT NULL DEFAULT 0,
-  `data_hora` datetime DEFAULT NULL,
-  `data_hora_usuario` datetime DEFAULT NULL,
-  `id_usuario` bigint(20) DEFAULT NULL,
-  `motivo` text DEFAULT NULL,
-  `protocolo` bigint(20) DEFAULT NULL,
-  `sub_protocolo` bigint(20) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(20) DEFAULT NULL,
-  `id_motivo_estorno_exclusao` bigint(20) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao` varchar(255) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao_outros` text DEFAULT NULL,
-  `id_usuario_auditoria` bigint(20) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE TABLE `e_os_reprovacao_motivo` (
-  `descricao_motivo` text DEFAULT NULL,
-  `id_motivo` bigint(20) DEFAULT NULL,
-  `protocolo` bigint(20) DEFAULT NULL,
-  `sub_protocolo` bigint(20) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(20) DEFAULT NULL,
-  `id_motivo_estorno_exclusao` bigint(20) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao` varchar(255) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao_outros` text DEFAULT NULL,
-  `id_usuario_auditoria` bigint(20) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE TABLE `e_reclamacao_equipamento` (
-  `id` bigint(20) NOT NULL DEFAULT 0,
-  `data_encaminhamento` datetime DEFAULT NULL,
-  `data_entrega` datetime DEFAULT NULL,
-  `descricao` text DEFAULT NULL,
-  `descricao_equipamento` varchar(255) DEFAULT NULL,
-  `descricao_fornecedor` varchar(255) DEFAULT NULL,
-  `descricao_motivo` text DEFAULT NULL,
-  `id_equipamento` bigint(20) DEFAULT NULL,
-  `id_fornecedor` bigint(20) DEFAULT NULL,
-  `id_laudo` bigint(20) DEFAULT NULL,
-  `id_usuario_encaminhamento` bigint(20) DEFAULT NULL,
-  `id_usuario_entrega` bigint(20) DEFAULT NULL,
-  `marca` varchar(255) DEFAULT NULL,
-  `modelo` varchar(255) DEFAULT NULL,
-  `motivo_indeferimento` text DEFAULT NULL,
-  `perecivel` tinyint(1) DEFAULT NULL,
-  `protocolo` bigint(20) DEFAULT NULL,
-  `responsavel_entrega` varchar(255) DEFAULT NULL,
-  `sub_protocolo` bigint(20) DEFAULT NULL,
-  `tipo_procedencia` varchar(255) DEFAULT NULL,
-  `valor_conserto` decimal(15,4) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(20) DEFAULT NULL,
-  `id_motivo_estorno_exclusao` bigint(20) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao` varchar(255) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao_outros` text DEFAULT NULL,
-  `id_usuario_auditoria` bigint(20) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE TABLE `e_rel_medidores` (
-  `id` bigint(20) DEFAULT NULL,
-  `data` datetime DEFAULT NULL,
-  `data_hora_usuario` datetime DEFAULT NULL,
-  `descr_class_comercial` varchar(255) DEFAULT NULL,
-  `id_class_comercial` varchar(10) DEFAULT NULL,
-  `id_consumidor` bigint(20) DEFAULT NULL,
-  `id_medidor` bigint(20) DEFAULT NULL,
-  `id_sub` bigint(20) DEFAULT NULL,
-  `id_uc` bigint(20) DEFAULT NULL,
-  `id_usuario` bigint(20) DEFAULT NULL,
-  `quantidade` decimal(15,4) DEFAULT NULL,
-  `ti` varchar(255) DEFAULT NULL,
-  `tipo_fase` varchar(255) DEFAULT NULL,
-  `tipo_medidor` varchar(255) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(20) DEFAULT NULL,
-  `id_motivo_estorno_exclusao` bigint(20) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao` varchar(255) DEFAULT NULL,
-  `ds_motivo_estorno_exclusao_outros` text DEFAULT NULL,
-  `id_usuario_auditoria` bigint(20) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
 CREATE TABLE `familia` (
@@ -1622,9 +996,9 @@ CREATE TABLE `os` (
   `consumidor_novo_socio` decimal(18,4) DEFAULT NULL,
   `data` datetime DEFAULT NULL,
   `data_agendamento` datetime DEFAULT NULL,
-  `data_atend_alocacao` date DEFAULT NULL,
+  `data_atend_alocacao` datetime DEFAULT NULL,
   `data_atend_chegada` date DEFAULT NULL,
-  `data_atend_desalocacao` date DEFAULT NULL,
+  `data_atend_desalocacao` datetime DEFAULT NULL,
   `data_atend_fim` datetime DEFAULT NULL,
   `data_atend_fim_previsto` date DEFAULT NULL,
   `data_atend_liberado_inicio` datetime DEFAULT NULL,
@@ -2022,53 +1396,7 @@ CREATE TABLE `reclamacao_fatwin` (
   `zona` varchar(255) DEFAULT NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
-CREATE TABLE `reclamante` (
-  `id` bigint(20) NOT NULL AUTO_INCREMENT,
-  `agencia` varchar(255) DEFAULT NULL,
-  `bairro` varchar(255) DEFAULT NULL,
-  `celular` varchar(255) DEFAULT NULL,
-  `cep` varchar(255) DEFAULT NULL,
-  `complemento` varchar(255) DEFAULT NULL,
-  `consreg_fatwin` bigint(20) DEFAULT NULL,
-  `conta_corrente` varchar(255) DEFAULT NULL,
-  `cpf_cnpj` varchar(255) DEFAULT NULL,
-  `data_cadastro` date DEFAULT NULL,
-  `data_hora_usuario` datetime DEFAULT NULL,
-  `data_nascimento` date DEFAULT NULL,
-  `descricao_banco` varchar(255) DEFAULT NULL,
-  `descricao_nacionalidade` varchar(255) DEFAULT NULL,
-  `distrito` varchar(255) DEFAULT NULL,
-  `email` varchar(255) DEFAULT NULL,
-  `endereco` varchar(255) DEFAULT NULL,
-  `estado_civil` varchar(255) DEFAULT NULL,
-  `fax` varchar(255) DEFAULT NULL,
-  `id_banco` bigint(20) DEFAULT NULL,
-  `id_endereco` bigint(20) DEFAULT NULL,
-  `id_nacionalidade` bigint(20) DEFAULT NULL,
-  `id_usuario` bigint(20) DEFAULT NULL,
-  `ie` varchar(255) DEFAULT NULL,
-  `img_tipo_c` varchar(255) DEFAULT NULL,
-  `lote` varchar(255) DEFAULT NULL,
-  `matricula` bigint(20) DEFAULT NULL,
-  `municipio` varchar(255) DEFAULT NULL,
-  `nome` varchar(255) DEFAULT NULL,
-  `nome_mae` varchar(255) DEFAULT NULL,
-  `nome_pai` varchar(255) DEFAULT NULL,
-  `numero` varchar(255) DEFAULT NULL,
-  `observacao` text DEFAULT NULL,
-  `orgao_expedicao` varchar(255) DEFAULT NULL,
-  `profissao` varchar(255) DEFAULT NULL,
-  `quadra` varchar(255) DEFAULT NULL,
-  `rg` varchar(255) DEFAULT NULL,
-  `telefone` varchar(255) DEFAULT NULL,
-  `tipo` varchar(255) DEFAULT NULL,
-  `uf` varchar(255) DEFAULT NULL,
-  `uf_nascimento` varchar(255) DEFAULT NULL,
-  `conjuge` varchar(255) DEFAULT NULL,
-  `img_situacao` varchar(255) DEFAULT NULL,
-  `sexo` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
+CREATE TABLE `reclamante` LIKE `consumidor`;
 
 CREATE TABLE `registro_entrega_documento` (
   `id` bigint(20) NOT NULL AUTO_INCREMENT,
@@ -2408,108 +1736,6 @@ CREATE TABLE `uc` (
   PRIMARY KEY (`id`)
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
-CREATE TABLE `uc_auditoria` (
-  `id` bigint(20) NOT NULL DEFAULT 0,
-  `agencia` varchar(255) DEFAULT NULL,
-  `aliquota_diferente` decimal(15,4) DEFAULT NULL,
-  `aparelho_saude` tinyint(1) DEFAULT NULL,
-  `bairro` varchar(255) DEFAULT NULL,
-  `bairro_entrega` varchar(255) DEFAULT NULL,
-  `celular` varchar(255) DEFAULT NULL,
-  `cep` varchar(255) DEFAULT NULL,
-  `cep_entrega` varchar(255) DEFAULT NULL,
-  `cidade` varchar(255) DEFAULT NULL,
-  `cidade_entrega` varchar(255) DEFAULT NULL,
-  `codigo_cnae` bigint(20) DEFAULT NULL,
-  `complemento` varchar(255) DEFAULT NULL,
-  `complemento_entrega` varchar(255) DEFAULT NULL,
-  `conjuge_fatura` varchar(255) DEFAULT NULL,
-  `conjunto` varchar(255) DEFAULT NULL,
-  `conta_corrente` varchar(255) DEFAULT NULL,
-  `cpf_cnpj` varchar(255) DEFAULT NULL,
-  `data_cadastro` datetime DEFAULT NULL,
-  `data_contrato_demanda` date DEFAULT NULL,
-  `data_corte` date DEFAULT NULL,
-  `data_desligamento` date DEFAULT NULL,
-  `data_hora_usuario` datetime DEFAULT NULL,
-  `data_ligacao` datetime DEFAULT NULL,
-  `demanda_contratada` varchar(255) DEFAULT NULL,
-  `demanda_contratada_fp` varchar(255) DEFAULT NULL,
-  `demanda_contratada_ponta` varchar(255) DEFAULT NULL,
-  `descricao_banco` varchar(255) DEFAULT NULL,
-  `descricao_classe` varchar(255) DEFAULT NULL,
-  `descricao_classe_tar` varchar(255) DEFAULT NULL,
-  `descricao_cnae` varchar(255) DEFAULT NULL,
-  `descricao_nacionalidade` varchar(255) DEFAULT NULL,
-  `dia_vencimento` varchar(255) DEFAULT NULL,
-  `distrito` varchar(255) DEFAULT NULL,
-  `distrito_entrega` varchar(255) DEFAULT NULL,
-  `endereco` varchar(255) DEFAULT NULL,
-  `endereco_entrega` varchar(255) DEFAULT NULL,
-  `estado_civil` varchar(255) DEFAULT NULL,
-  `fase_ligacao` varchar(255) DEFAULT NULL,
-  `fax` varchar(255) DEFAULT NULL,
-  `grupo` varchar(255) DEFAULT NULL,
-  `historico` text DEFAULT NULL,
-  `id_agrupamento` bigint(20) DEFAULT NULL,
-  `id_banco` bigint(20) DEFAULT NULL,
-  `id_cidade` bigint(20) DEFAULT NULL,
-  `id_classe` bigint(20) DEFAULT NULL,
-  `id_classe_tarifaria` bigint(20) DEFAULT NULL,
-  `id_cnae` bigint(20) DEFAULT NULL,
-  `id_consumidor` bigint(20) DEFAULT NULL,
-  `id_endereco` bigint(20) DEFAULT NULL,
-  `id_endereco_entrega` bigint(20) DEFAULT NULL,
-  `id_medidor` bigint(20) DEFAULT NULL,
-  `id_nacionalidade` bigint(20) DEFAULT NULL,
-  `id_ramal` bigint(20) DEFAULT NULL,
-  `id_uc_agrupamento` bigint(20) DEFAULT NULL,
-  `id_usuario` bigint(20) DEFAULT NULL,
-  `ie` varchar(255) DEFAULT NULL,
-  `isento_iluminacao` varchar(255) DEFAULT NULL,
-  `latitude` varchar(255) DEFAULT NULL,
-  `longitude` varchar(255) DEFAULT NULL,
-  `lote` varchar(255) DEFAULT NULL,
-  `lote_entrega` varchar(255) DEFAULT NULL,
-  `nome` varchar(255) DEFAULT NULL,
-  `numero` varchar(255) DEFAULT NULL,
-  `numero_entrega` varchar(255) DEFAULT NULL,
-  `numero_medidor` varchar(255) DEFAULT NULL,
-  `orgao_expedicao` varchar(255) DEFAULT NULL,
-  `pagamento_duvidoso` varchar(255) DEFAULT NULL,
-  `pagamento_governo` varchar(255) DEFAULT NULL,
-  `qh` varchar(255) DEFAULT NULL,
-  `quadra` varchar(255) DEFAULT NULL,
-  `quadra_entrega` varchar(255) DEFAULT NULL,
-  `regiao` varchar(255) DEFAULT NULL,
-  `registro_imovel` varchar(255) DEFAULT NULL,
-  `rg` varchar(255) DEFAULT NULL,
-  `rota` decimal(18,4) DEFAULT NULL,
-  `sequencia` bigint(20) DEFAULT NULL,
-  `situacao` varchar(255) DEFAULT NULL,
-  `telefone` varchar(255) DEFAULT NULL,
-  `tensao` varchar(255) DEFAULT NULL,
-  `tipo` varchar(255) DEFAULT NULL,
-  `tipo_fase` varchar(255) DEFAULT NULL,
-  `tipo_ligacao` varchar(255) DEFAULT NULL,
-  `uf` varchar(255) DEFAULT NULL,
-  `uf_entrega` varchar(255) DEFAULT NULL,
-  `unid_id_fatwin` varchar(255) DEFAULT NULL,
-  `vencimento_prox_mes` varchar(255) DEFAULT NULL,
-  `vip_comercial` varchar(255) DEFAULT NULL,
-  `vip_tecnico` varchar(255) DEFAULT NULL,
-  `zlc` varchar(255) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(1) DEFAULT NULL,
-  `protocolo` bigint(20) DEFAULT NULL,
-  `sub_protocolo` int(11) DEFAULT NULL,
-  `id_class_comercial` varchar(20) DEFAULT NULL,
-  `id_usuario_auditoria` int(11) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
 CREATE TABLE `uc_historico_auditoria` (
   `data_auditoria` datetime DEFAULT NULL,
   `evento_auditoria` varchar(255) DEFAULT NULL,
@@ -2524,115 +1750,98 @@ CREATE TABLE `uc_interface_auditoria` (
   `id_consumidor` bigint(20) DEFAULT NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
-CREATE TABLE `uc_nova_ligacao` (
-  `id` bigint(20) NOT NULL AUTO_INCREMENT,
-  `agencia` varchar(255) DEFAULT NULL,
-  `aparelho_saude` tinyint(1) DEFAULT NULL,
-  `bairro` varchar(255) DEFAULT NULL,
-  `bairro_entrega` varchar(255) DEFAULT NULL,
-  `celular` varchar(255) DEFAULT NULL,
-  `cep` varchar(255) DEFAULT NULL,
-  `cep_entrega` varchar(255) DEFAULT NULL,
-  `cidade` varchar(255) DEFAULT NULL,
-  `cidade_entrega` varchar(255) DEFAULT NULL,
-  `codigo_cnae` bigint(20) DEFAULT NULL,
-  `complemento` varchar(255) DEFAULT NULL,
-  `complemento_entrega` varchar(255) DEFAULT NULL,
-  `conjunto` varchar(255) DEFAULT NULL,
-  `conta_corrente` varchar(255) DEFAULT NULL,
-  `cpf_cnpj` varchar(255) DEFAULT NULL,
-  `data_cadastro` datetime DEFAULT NULL,
-  `data_hora_usuario` datetime DEFAULT NULL,
-  `data_ligacao` datetime DEFAULT NULL,
-  `descricao_banco` varchar(255) DEFAULT NULL,
-  `descricao_classe` varchar(255) DEFAULT NULL,
-  `descricao_classe_tar` varchar(255) DEFAULT NULL,
-  `descricao_cnae` varchar(255) DEFAULT NULL,
-  `descricao_local_referencia` varchar(255) DEFAULT NULL,
-  `descricao_nacionalidade` varchar(255) DEFAULT NULL,
-  `dia_vencimento` varchar(255) DEFAULT NULL,
-  `distrito` varchar(255) DEFAULT NULL,
-  `distrito_entrega` varchar(255) DEFAULT NULL,
-  `doacao_material` varchar(255) DEFAULT NULL,
-  `doacao_material_kit` tinyint(1) DEFAULT NULL,
-  `doacao_material_padrao` tinyint(1) DEFAULT NULL,
-  `doacao_material_ramal` tinyint(1) DEFAULT NULL,
-  `endereco` varchar(255) DEFAULT NULL,
-  `endereco_entrega` varchar(255) DEFAULT NULL,
-  `estado_civil` varchar(255) DEFAULT NULL,
-  `fase_ligacao` varchar(255) DEFAULT NULL,
-  `fax` varchar(255) DEFAULT NULL,
-  `grupo` varchar(255) DEFAULT NULL,
-  `id_agrupamento` bigint(20) DEFAULT NULL,
-  `id_banco` bigint(20) DEFAULT NULL,
-  `id_cidade` bigint(20) DEFAULT NULL,
-  `id_classe` bigint(20) DEFAULT NULL,
-  `id_classe_tarifaria` bigint(20) DEFAULT NULL,
-  `id_cnae` bigint(20) DEFAULT NULL,
-  `id_consumidor` bigint(20) DEFAULT NULL,
-  `id_endereco` bigint(20) DEFAULT NULL,
-  `id_endereco_entrega` bigint(20) DEFAULT NULL,
-  `id_medidor` bigint(20) DEFAULT NULL,
-  `id_nacionalidade` bigint(20) DEFAULT NULL,
-  `id_ramal` bigint(20) DEFAULT NULL,
-  `id_uc_agrupamento` bigint(20) DEFAULT NULL,
-  `id_uc_referencia` bigint(20) DEFAULT NULL,
-  `id_usuario` bigint(20) DEFAULT NULL,
-  `ie` varchar(255) DEFAULT NULL,
-  `lote` varchar(255) DEFAULT NULL,
-  `lote_entrega` varchar(255) DEFAULT NULL,
-  `nome` varchar(255) DEFAULT NULL,
-  `numero` varchar(255) DEFAULT NULL,
-  `numero_entrega` varchar(255) DEFAULT NULL,
-  `numero_medidor` varchar(255) DEFAULT NULL,
-  `orgao_expedicao` varchar(255) DEFAULT NULL,
-  `quadra` varchar(255) DEFAULT NULL,
-  `quadra_entrega` varchar(255) DEFAULT NULL,
-  `regiao` varchar(255) DEFAULT NULL,
-  `registro_imovel` varchar(255) DEFAULT NULL,
-  `rg` varchar(255) DEFAULT NULL,
-  `rota` decimal(18,4) DEFAULT NULL,
-  `sequencia` bigint(20) DEFAULT NULL,
-  `situacao` varchar(255) DEFAULT NULL,
-  `telefone` varchar(255) DEFAULT NULL,
-  `tensao` varchar(255) DEFAULT NULL,
-  `tipo` varchar(255) DEFAULT NULL,
-  `tipo_fase` varchar(255) DEFAULT NULL,
-  `tipo_ligacao` varchar(255) DEFAULT NULL,
-  `uf` varchar(255) DEFAULT NULL,
-  `uf_entrega` varchar(255) DEFAULT NULL,
-  `unid_id_fatwin` varchar(255) DEFAULT NULL,
-  `zlc` varchar(255) DEFAULT NULL,
-  `aliquota_diferente` decimal(15,4) DEFAULT NULL,
-  `conjuge_fatura` varchar(255) DEFAULT NULL,
-  `data_contrato_demanda` date DEFAULT NULL,
-  `data_corte` date DEFAULT NULL,
-  `data_desligamento` date DEFAULT NULL,
-  `demanda_contratada` varchar(255) DEFAULT NULL,
-  `demanda_contratada_fp` varchar(255) DEFAULT NULL,
-  `demanda_contratada_ponta` varchar(255) DEFAULT NULL,
-  `historico` text DEFAULT NULL,
-  `isento_iluminacao` varchar(255) DEFAULT NULL,
-  `latitude` varchar(255) DEFAULT NULL,
-  `longitude` varchar(255) DEFAULT NULL,
-  `pagamento_duvidoso` varchar(255) DEFAULT NULL,
-  `pagamento_governo` varchar(255) DEFAULT NULL,
-  `qh` varchar(255) DEFAULT NULL,
-  `vencimento_prox_mes` varchar(255) DEFAULT NULL,
-  `vip_comercial` varchar(255) DEFAULT NULL,
-  `vip_tecnico` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
+-- The units of new connections until their order is concluded, when
+-- frmOrdemServicoConclusaoNovaLigacao moves the row to uc column by column: the columns of uc,
+-- then those of the new connection.
+CREATE TABLE `uc_nova_ligacao` LIKE `uc`;
+ALTER TABLE `uc_nova_ligacao`
+  ADD `descricao_local_referencia` varchar(255) DEFAULT NULL,
+  ADD `doacao_material` varchar(255) DEFAULT NULL,
+  ADD `doacao_material_kit` tinyint(1) DEFAULT NULL,
+  ADD `doacao_material_padrao` tinyint(1) DEFAULT NULL,
+  ADD `doacao_material_ramal` tinyint(1) DEFAULT NULL,
+  ADD `id_uc_referencia` bigint(20) DEFAULT NULL;
 
 CREATE TABLE `uc_transf` (
-  `tipo_reg` varchar(255) DEFAULT NULL
+  `id` bigint(20) DEFAULT NULL,
+  `cpf_cnpj` varchar(255) DEFAULT NULL,
+  `grupo` varchar(255) DEFAULT NULL,
+  `nome` varchar(255) DEFAULT NULL,
+  `rota` decimal(18,4) DEFAULT NULL,
+  `sequencia` bigint(20) DEFAULT NULL,
+  `tipo_reg` varchar(255) DEFAULT NULL,
+  `zlc` varchar(255) DEFAULT NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
+
+-- The audit copies: the columns of their table in the same order, as CREATE TABLE ... SELECT *
+-- copies them (no keys; the AUTO_INCREMENT column becomes NOT NULL DEFAULT 0), then the audit
+-- columns: <table>_auditoria those that SalvarAuditoria writes, e_<table> (the reversal/deletion
+-- copies of frmOrdensServicosEstorno) those that its INSERT writes after <table>.*.
+SET @auditoria = 'ADD `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  ADD `data_auditoria` datetime DEFAULT NULL, ADD `evento_auditoria` varchar(1) DEFAULT NULL,
+  ADD `protocolo` bigint(20) DEFAULT NULL, ADD `sub_protocolo` int(11) DEFAULT NULL,
+  ADD `id_class_comercial` varchar(20) DEFAULT NULL, ADD `id_usuario_auditoria` int(11) DEFAULT NULL,
+  ADD `nome_usuario_auditoria` varchar(255) DEFAULT NULL';
+SET @estorno = 'ADD `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  ADD `data_auditoria` datetime DEFAULT NULL, ADD `evento_auditoria` varchar(20) DEFAULT NULL,
+  ADD `id_motivo_estorno_exclusao` bigint(20) DEFAULT NULL,
+  ADD `ds_motivo_estorno_exclusao` varchar(255) DEFAULT NULL,
+  ADD `ds_motivo_estorno_exclusao_outros` text DEFAULT NULL,
+  ADD `id_usuario_auditoria` bigint(20) DEFAULT NULL, ADD `nome_usuario_auditoria` varchar(255) DEFAULT NULL';
+CREATE TABLE `consumidor_auditoria` SELECT * FROM `consumidor` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `consumidor_auditoria` ', @auditoria);
+CREATE TABLE `uc_auditoria` SELECT * FROM `uc` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `uc_auditoria` ', @auditoria);
+CREATE TABLE `e_afericao_medidor_laudo` SELECT * FROM `afericao_medidor_laudo` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_afericao_medidor_laudo` ', @estorno);
+CREATE TABLE `e_analise_perturbacao` SELECT * FROM `analise_perturbacao` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_analise_perturbacao` ', @estorno);
+CREATE TABLE `e_comunicacao` SELECT * FROM `comunicacao` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_comunicacao` ', @estorno);
+CREATE TABLE `e_laudo_dano_eletrico` SELECT * FROM `laudo_dano_eletrico` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_laudo_dano_eletrico` ', @estorno);
+CREATE TABLE `e_laudo_tensao` SELECT * FROM `laudo_tensao` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_laudo_tensao` ', @estorno);
+CREATE TABLE `e_laudo_tensao_det` SELECT * FROM `laudo_tensao_det` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_laudo_tensao_det` ', @estorno);
+CREATE TABLE `e_os` SELECT * FROM `os` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_os` ', @estorno);
+CREATE TABLE `e_os_agenda` SELECT * FROM `os_agenda` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_os_agenda` ', @estorno);
+CREATE TABLE `e_os_agenda_equipe` SELECT * FROM `os_agenda_equipe` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_os_agenda_equipe` ', @estorno);
+CREATE TABLE `e_os_agenda_notas` SELECT * FROM `os_agenda_notas` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_os_agenda_notas` ', @estorno);
+CREATE TABLE `e_os_agenda_veiculo` SELECT * FROM `os_agenda_veiculo` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_os_agenda_veiculo` ', @estorno);
+CREATE TABLE `e_os_cancelamento` SELECT * FROM `os_cancelamento` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_os_cancelamento` ', @estorno);
+CREATE TABLE `e_os_conclusao` SELECT * FROM `os_conclusao` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_os_conclusao` ', @estorno);
+CREATE TABLE `e_os_conclusao_colaborador` SELECT * FROM `os_conclusao_colaborador` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_os_conclusao_colaborador` ', @estorno);
+CREATE TABLE `e_os_historico` SELECT * FROM `os_historico` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_os_historico` ', @estorno);
+CREATE TABLE `e_os_parcela` SELECT * FROM `os_parcela` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_os_parcela` ', @estorno);
+CREATE TABLE `e_os_parcela_det` SELECT * FROM `os_parcela_det` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_os_parcela_det` ', @estorno);
+CREATE TABLE `e_os_parcela_nf` SELECT * FROM `os_parcela_nf` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_os_parcela_nf` ', @estorno);
+CREATE TABLE `e_os_reprovacao` SELECT * FROM `os_reprovacao` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_os_reprovacao` ', @estorno);
+CREATE TABLE `e_os_reprovacao_motivo` SELECT * FROM `os_reprovacao_motivo` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_os_reprovacao_motivo` ', @estorno);
+CREATE TABLE `e_reclamacao_equipamento` SELECT * FROM `reclamacao_equipamento` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_reclamacao_equipamento` ', @estorno);
+CREATE TABLE `e_rel_medidores` SELECT * FROM `rel_medidores` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_rel_medidores` ', @estorno);
 
 -- The consumer search of frmAtendimentoComercial: one row per consumer unit (tipo_c 'U') and
 -- one per consumer without a unit (tipo_c 'C', id_uc 0), laid out as
 -- frmReclamacaoOuvidoriaAbreAtendimento builds the same list.
 CREATE SQL SECURITY INVOKER VIEW `vwpesquisa_consumidores` AS
-SELECT '' AS `img_situacao`,
+SELECT NULL AS `img_situacao`,
        `c`.`id` AS `id_consumidor`,
        `c`.`nome` AS `nome_consumidor`,
        `c`.`cpf_cnpj` AS `cpf_cnpj_consumidor`,

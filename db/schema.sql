@@ -1094,6 +1094,7 @@ CREATE TABLE `unida` (
   `dem_contr_fp` varchar(255) DEFAULT NULL,
   `dem_contr_ponta` varchar(255) DEFAULT NULL,
   `demanda_contr` varchar(255) DEFAULT NULL,
+  `diavenc` varchar(255) DEFAULT NULL,
   `dis_entrega` varchar(255) DEFAULT NULL,
   `distrito` varchar(255) DEFAULT NULL,
   `eletr` varchar(255) DEFAULT NULL,
@@ -1443,72 +1444,6 @@ CREATE TABLE `medidor` (
   PRIMARY KEY (`id`)
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
-CREATE TABLE `medidor_auditoria` (
-  `id` bigint(20) NOT NULL DEFAULT 0,
-  `ativo` tinyint(1) DEFAULT NULL,
-  `const_kvarh` decimal(15,4) DEFAULT NULL,
-  `const_kvarh_fp` decimal(15,4) DEFAULT NULL,
-  `const_kvarh_p` decimal(15,4) DEFAULT NULL,
-  `const_kw` decimal(15,4) DEFAULT NULL,
-  `const_kw_fp` decimal(15,4) DEFAULT NULL,
-  `const_kw_p` decimal(15,4) DEFAULT NULL,
-  `const_kwh` decimal(15,4) DEFAULT NULL,
-  `const_kwh_fp` decimal(15,4) DEFAULT NULL,
-  `const_kwh_p` decimal(15,4) DEFAULT NULL,
-  `data_aquisicao` datetime DEFAULT NULL,
-  `data_desativacao` datetime DEFAULT NULL,
-  `data_fabricacao` datetime DEFAULT NULL,
-  `data_hora_usuario` datetime DEFAULT NULL,
-  `data_instalacao` datetime DEFAULT NULL,
-  `descricao_corrente` varchar(255) DEFAULT NULL,
-  `descricao_disjuntor` varchar(255) DEFAULT NULL,
-  `descricao_fabricante` varchar(255) DEFAULT NULL,
-  `descricao_tensao` varchar(255) DEFAULT NULL,
-  `descricao_tipo_fase` varchar(255) DEFAULT NULL,
-  `descricao_tipo_grandeza_medida` varchar(255) DEFAULT NULL,
-  `descricao_tipo_medidor` varchar(255) DEFAULT NULL,
-  `descricao_tipo_medidor_almox` varchar(255) DEFAULT NULL,
-  `descricao_tipo_padrao_medicao` varchar(255) DEFAULT NULL,
-  `descricao_transformador` varchar(255) DEFAULT NULL,
-  `fase_ligacao` varchar(255) DEFAULT NULL,
-  `id_almox` bigint(20) DEFAULT NULL,
-  `id_corrente` bigint(20) DEFAULT NULL,
-  `id_disjuntor` bigint(20) DEFAULT NULL,
-  `id_fabricante` bigint(20) DEFAULT NULL,
-  `id_medidor` bigint(20) DEFAULT NULL,
-  `id_tensao` bigint(20) DEFAULT NULL,
-  `id_tipo_fase` bigint(20) DEFAULT NULL,
-  `id_tipo_grandeza_medida` bigint(20) DEFAULT NULL,
-  `id_tipo_medidor` bigint(20) DEFAULT NULL,
-  `id_tipo_medidor_almox` bigint(20) DEFAULT NULL,
-  `id_tipo_padrao_medicao` bigint(20) DEFAULT NULL,
-  `id_transformador` bigint(20) DEFAULT NULL,
-  `id_usuario` bigint(20) DEFAULT NULL,
-  `lacre_caixa` varchar(255) DEFAULT NULL,
-  `lacre_medidor` varchar(255) DEFAULT NULL,
-  `modelo` varchar(255) DEFAULT NULL,
-  `numero` varchar(255) DEFAULT NULL,
-  `numero_digitos` bigint(20) DEFAULT NULL,
-  `observacoes` text DEFAULT NULL,
-  `observacoes_rtf` text DEFAULT NULL,
-  `outros_lacres` varchar(255) DEFAULT NULL,
-  `situacao` varchar(255) DEFAULT NULL,
-  `tipo_medicao` varchar(255) DEFAULT NULL,
-  `ultima_leitura_kwh` decimal(18,4) DEFAULT NULL,
-  `ultima_leitura_kwh_fora_ponta` varchar(255) DEFAULT NULL,
-  `ultima_leitura_kwh_intermediaria` varchar(255) DEFAULT NULL,
-  `ultima_leitura_kwh_ponta` varchar(255) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(1) DEFAULT NULL,
-  `protocolo` bigint(20) DEFAULT NULL,
-  `sub_protocolo` int(11) DEFAULT NULL,
-  `id_class_comercial` varchar(20) DEFAULT NULL,
-  `id_usuario_auditoria` int(11) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
 CREATE TABLE `potencia` (
   `id` bigint(20) NOT NULL AUTO_INCREMENT,
   `descricao` text DEFAULT NULL,
@@ -1537,32 +1472,6 @@ CREATE TABLE `ramal` (
   `situacao` varchar(255) DEFAULT NULL,
   `tipo_ligacao` varchar(255) DEFAULT NULL,
   PRIMARY KEY (`id`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE TABLE `ramal_auditoria` (
-  `id` bigint(20) NOT NULL DEFAULT 0,
-  `almox_destino` varchar(255) DEFAULT NULL,
-  `ativo` tinyint(1) DEFAULT NULL,
-  `data_desativacao` datetime DEFAULT NULL,
-  `data_servico` datetime DEFAULT NULL,
-  `descricao_almox` varchar(255) DEFAULT NULL,
-  `descricao_formacao` varchar(255) DEFAULT NULL,
-  `fase_a` tinyint(1) DEFAULT NULL,
-  `fase_b` tinyint(1) DEFAULT NULL,
-  `fase_c` tinyint(1) DEFAULT NULL,
-  `fase_n` tinyint(1) DEFAULT NULL,
-  `id_almox` bigint(20) DEFAULT NULL,
-  `situacao` varchar(255) DEFAULT NULL,
-  `tipo_ligacao` varchar(255) DEFAULT NULL,
-  `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_auditoria` datetime DEFAULT NULL,
-  `evento_auditoria` varchar(1) DEFAULT NULL,
-  `protocolo` bigint(20) DEFAULT NULL,
-  `sub_protocolo` int(11) DEFAULT NULL,
-  `id_class_comercial` varchar(20) DEFAULT NULL,
-  `id_usuario_auditoria` int(11) DEFAULT NULL,
-  `nome_usuario_auditoria` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id_auditoria`)
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
 CREATE TABLE `ramal_historico` (
@@ -1636,6 +1545,19 @@ CREATE TABLE `transformador` (
   PRIMARY KEY (`id`)
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
+-- The audit copies of SalvarAuditoria: the columns of their table in the same order, as CREATE
+-- TABLE ... SELECT * copies them (no keys; the AUTO_INCREMENT column becomes NOT NULL DEFAULT 0),
+-- then the audit columns (as <table>_auditoria in empresa.sql).
+SET @auditoria = 'ADD `id_auditoria` bigint(20) NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  ADD `data_auditoria` datetime DEFAULT NULL, ADD `evento_auditoria` varchar(1) DEFAULT NULL,
+  ADD `protocolo` bigint(20) DEFAULT NULL, ADD `sub_protocolo` int(11) DEFAULT NULL,
+  ADD `id_class_comercial` varchar(20) DEFAULT NULL, ADD `id_usuario_auditoria` int(11) DEFAULT NULL,
+  ADD `nome_usuario_auditoria` varchar(255) DEFAULT NULL';
+CREATE TABLE `medidor_auditoria` SELECT * FROM `medidor` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `medidor_auditoria` ', @auditoria);
+CREATE TABLE `ramal_auditoria` SELECT * FROM `ramal` LIMIT 0;
+EXECUTE IMMEDIATE CONCAT('ALTER TABLE `ramal_auditoria` ', @auditoria);
+
 -- veiculos (integracao.bd.veiculos): staff, teams and vehicle trips.
 CREATE DATABASE `veiculos` DEFAULT CHARACTER SET latin1;
 USE `veiculos`;
@@ -1671,8 +1593,8 @@ CREATE TABLE `movto_veiculo` (
   `descricao` text DEFAULT NULL,
   `descricao_ordem` varchar(255) DEFAULT NULL,
   `descricao_veiculo` varchar(255) DEFAULT NULL,
-  `hora_chegada` varchar(20) DEFAULT NULL,
-  `hora_saida` varchar(20) DEFAULT NULL,
+  `hora_chegada` datetime DEFAULT NULL,
+  `hora_saida` datetime DEFAULT NULL,
   `id_usuario` bigint(20) DEFAULT NULL,
   `id_veiculo` bigint(20) DEFAULT NULL,
   `indicativo` varchar(255) DEFAULT NULL,
@@ -1723,35 +1645,9 @@ CREATE TABLE `cad_ordem` (
   `sub_ordem` varchar(255) DEFAULT NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
--- medicao_pritavex, medicao_selritra: metering databases that the Testes form names inline
--- ("medidores vs uc" in frmTestes.9, "Imp Padronizacao" in frmTestes.7).
+-- medicao_pritavex: a metering database that the Testes form names inline ("medidores vs uc" in
+-- frmTestes.9); its meters are those of medicao.
 CREATE DATABASE `medicao_pritavex` DEFAULT CHARACTER SET latin1;
 USE `medicao_pritavex`;
 
-CREATE TABLE `medidor` (
-  `id` bigint(20) NOT NULL AUTO_INCREMENT,
-  `data_desativacao` datetime DEFAULT NULL,
-  `data_fabricacao` datetime DEFAULT NULL,
-  `data_instalacao` datetime DEFAULT NULL,
-  `descricao_corrente` varchar(255) DEFAULT NULL,
-  `descricao_fabricante` varchar(255) DEFAULT NULL,
-  `descricao_tensao` varchar(255) DEFAULT NULL,
-  `descricao_tipo_fase` varchar(255) DEFAULT NULL,
-  `descricao_tipo_grandeza_medida` varchar(255) DEFAULT NULL,
-  `descricao_tipo_medidor` varchar(255) DEFAULT NULL,
-  `descricao_tipo_medidor_almox` varchar(255) DEFAULT NULL,
-  `descricao_tipo_padrao_medicao` varchar(255) DEFAULT NULL,
-  `fase_ligacao` varchar(255) DEFAULT NULL,
-  `numero` varchar(255) DEFAULT NULL,
-  `situacao` varchar(255) DEFAULT NULL,
-  `tipo_medicao` varchar(255) DEFAULT NULL,
-  PRIMARY KEY (`id`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
-
-CREATE DATABASE `medicao_selritra` DEFAULT CHARACTER SET latin1;
-USE `medicao_selritra`;
-
-CREATE TABLE `medidor` (
-  `id` bigint(20) NOT NULL AUTO_INCREMENT,
-  PRIMARY KEY (`id`)
-) ENGINE=InnoDB DEFAULT CHARSET=latin1;
+CREATE TABLE `medidor` LIKE `medicao`.`medidor`;

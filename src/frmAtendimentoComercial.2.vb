@@ -236,7 +236,7 @@ Partial Public Class frmAtendimentoComercial
             txtCriterios.Select()
             ' Key codes for A-Z and D0-D9 equal their ASCII codes: Keys.A is 65, Chr gives "A" and
             ' LCase gives "a". Shift is ignored, so letters are always lower case.
-            txtCriterios.Text &= LCase$(Chr$(e.KeyCode))
+            txtCriterios.Text &= LCase(Chr(e.KeyCode))
             If txtCriterios.Text <> "" Then txtCriterios.SelectionStart = txtCriterios.Text.Length
         ElseIf e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9 Then
             txtCriterios.Select()

@@ -1,6 +1,5 @@
 Imports Veiculos.Movto
 Imports Medicao.Movto
-Imports apoio = Apoio.Valida
 Imports Microsoft.VisualBasic.Compatibility
 Imports Cadastro.UI
 Imports GemBox.Spreadsheet

@@ -413,6 +413,59 @@ Partial Public Class frmAtendimentoFatura
         End If
     End Sub
 
+    ''' <summary>
+    ''' Extrato sem o FatWin: os dados da unidade na `uc` e as faturas e consumos que a tela mostra, no relatório do
+    ''' extrato do FatWin (modFatwin.MostrarExtrato).
+    ''' </summary>
+    Private Sub ImprimirExtrato()
+        Dim strSQL As String = "SELECT `nome`, `id` AS `id_uc`, `rota`, `sequencia`, `descricao_classe` AS `classe`, `cpf_cnpj`, `rg`, `ie`, `situacao`, " &
+                               "`endereco`, `bairro`, `numero`, `cep`, `uf`, `complemento`, `cidade`, `tipo_fase`, " &
+                               "LEFT(`zlc`, 3) AS `zona`, SUBSTRING(`zlc`, 4, 2) AS `livro`, SUBSTRING(`zlc`, 6) AS `conta`, `descricao_banco` AS `descricao_banco_pagamento` " &
+                               "FROM `uc` WHERE `id` = ?"
+        Dim rs As ADODB.Recordset
+        Try
+            rs = Modulos.classMySQL.ExecutarComParametros(strSQL, id_uc)
+        Catch ex As Exception
+            Modulos.classMySQL.TratarErro("ImprimirExtrato", strSQL, ex, True, True)
+            MsgBox("Erro ao consultar!", MsgBoxStyle.Critical)
+            Exit Sub
+        End Try
+        If rs.RecordCount > 0 Then
+            Dim consumos(,) As Object
+            If grupo = "A" Then
+                consumos = {{"ano_mes", 0}, {"consumo_faturado_qtdade", 1}, {"consumo_lido_qtdade", 1}, {"leitura_atual", 6}, {"leitura_anterior", 7}}
+            Else
+                consumos = {{"ano_mes", 0}, {"consumo_lido_qtdade", 2}, {"consumo_faturado_qtdade", 3}, {"leitura_atual", 5}, {"leitura_anterior", 6}}
+            End If
+            modFatwin.MostrarExtrato(rs,
+                TabelaExtrato(lvFaturasAberto, {{"ano_mes", colAbertoMesAno.Index}, {"data_vencimento", colAbertoVencimento.Index}, {"valor_total", colAbertoValor.Index}, {"id_nf", colAbertoFatura.Index}}),
+                TabelaExtrato(lvFaturasPagas, {{"ano_mes", colPagasMesAno.Index}, {"data_vencimento", colPagasVencimento.Index}, {"valor_total", colPagasValor.Index}, {"id_nf", colPagasFatura.Index}, {"data_pagamento", colPagasPagamento.Index}, {"descricao_banco_pagamento", colPagasDescricaoBanco.Index}}),
+                TabelaExtrato(lvFaturasReserva, {{"ano_mes", colReservaMesAno.Index}, {"data_vencimento", colReservaVencimento.Index}, {"valor_total", colReservaValor.Index}, {"id_nf", colReservaFatura.Index}}),
+                TabelaExtrato(lvConsumos, consumos), id_uc, Me)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' As linhas de uma lista da tela para um sub-relatório do extrato: cada campo {nome, índice da coluna na lista}
+    ''' recebe o texto daquela coluna; id_uc é a unidade da tela.
+    ''' </summary>
+    Private Function TabelaExtrato(ByVal lista As ListView, ByVal campos(,) As Object) As DataTable
+        Dim tabela As New DataTable
+        For i As Integer = 0 To campos.GetUpperBound(0)
+            tabela.Columns.Add(CStr(campos(i, 0)), GetType(String))
+        Next
+        tabela.Columns.Add("id_uc", GetType(Integer))
+        For Each item As ListViewItem In lista.Items
+            Dim linha As DataRow = tabela.NewRow
+            For i As Integer = 0 To campos.GetUpperBound(0)
+                linha(i) = item.SubItems(campos(i, 1)).Text
+            Next
+            linha("id_uc") = id_uc
+            tabela.Rows.Add(linha)
+        Next
+        Return tabela
+    End Function
+
 #End Region
 
 End Class

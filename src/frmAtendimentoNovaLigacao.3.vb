@@ -266,9 +266,9 @@ Partial Public Class frmAtendimentoNovaLigacao
                         ' zlc is split by position: the first 3 chars are the zone, chars 4-5 are
                         ' the book, and the last 6 are the account. For example, "00112000345"
                         ' gives "001", "12" and "000345".
-                        txtZona.Text = Left("" & rst.Fields("zlc").Value & "", 3)
+                        txtZona.Text = Microsoft.VisualBasic.Left("" & rst.Fields("zlc").Value & "", 3)
                         txtLivro.Text = Mid("" & rst.Fields("zlc").Value & "", 4, 2)
-                        txtConta.Text = Right("" & rst.Fields("zlc").Value & "", 6)
+                        txtConta.Text = Microsoft.VisualBasic.Right("" & rst.Fields("zlc").Value & "", 6)
                         ' Once a zlc is loaded the search button is disabled, and nothing in this
                         ' method turns it back on.
                         btPesqZLC.Enabled = False

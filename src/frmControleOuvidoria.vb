@@ -799,7 +799,7 @@ Public Class frmControleOuvidoria
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ' The designer leaves Timer1 enabled with the default 100 ms interval. Painting runs only
         ' while this form is the thread's active window, so a form in the background does no work.
-        If GetActiveWindow() = Me.Handle Then PintaPrazos()
+        If ActiveForm Is Me Then PintaPrazos()
     End Sub
 
     'Desenha as legendas na tela.

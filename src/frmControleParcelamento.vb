@@ -439,7 +439,10 @@ Public Class frmControleParcelamento
 
 #Region "imports user32.dll"
 
-    Private Declare Function GetActiveWindow Lib "user32" () As IntPtr
+    '// Sob o Mono não há user32: a janela ativa da thread é a do formulário ativo.
+    Private Function GetActiveWindow() As IntPtr
+        Return If(Form.ActiveForm Is Nothing, IntPtr.Zero, Form.ActiveForm.Handle)
+    End Function
 
 #End Region
 

@@ -5,7 +5,10 @@ Public Class frmControleProjeto
     Private istrColunasFiltro() As String = {"os.id", "orcamento_projeto.id", "os.nome", "os.data", "os.id_consumidor", "os.id_uc", "os.id_class_comercial", "os.descr_class_comercial", "os.ti", "os.solicitante", "os.descricao_motivo", "CONCAT(LEFT(uc.zlc, 3), '.', MID(uc.zlc, 4, 2), '.', RIGHT(uc.zlc, 6))"}
     Private istrColunasFiltroUCNovaLigacao() As String = {"os.id", "orcamento_projeto.id", "os.nome", "os.data", "os.id_consumidor", "os.id_uc", "os.id_class_comercial", "os.descr_class_comercial", "os.ti", "os.solicitante", "os.descricao_motivo", "CONCAT(LEFT(uc_nova_ligacao.zlc, 3), '.', MID(uc_nova_ligacao.zlc, 4, 2), '.', RIGHT(uc_nova_ligacao.zlc, 6))"}
 
-    Private Declare Function GetActiveWindow Lib "user32" () As IntPtr
+    '// Sob o Mono não há user32: a janela ativa da thread é a do formulário ativo.
+    Private Function GetActiveWindow() As IntPtr
+        Return If(Form.ActiveForm Is Nothing, IntPtr.Zero, Form.ActiveForm.Handle)
+    End Function
 #End Region
 
 #Region "Métodos"

@@ -2,12 +2,16 @@ Imports Modulos.classPrincipal
 Public Class frmMySqlBackUp
 
     Private Sub frmMySqlBackUp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ListarBancos(clbBancos.Items)
+    End Sub
+
+    'Lista os bancos do servidor em pItens, para o usuário escolher os do backup (e, no frmMySqlRestore, onde carregar um)
+    Friend Shared Sub ListarBancos(ByVal pItens As IList)
         Dim objRecordset As New ADODB.Recordset
 
-        'Lista os bancos do servidor para o usuário escolher os do backup
         If classMySQL.Consultar("SHOW DATABASES", objRecordset, True, True) Then
             Do While Not objRecordset.EOF
-                clbBancos.Items.Add(objRecordset.Fields(0).Value)
+                pItens.Add(objRecordset.Fields(0).Value)
                 objRecordset.MoveNext()
             Loop
             objRecordset.Close()

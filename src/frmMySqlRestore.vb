@@ -1,16 +1,7 @@
 Public Class frmMySqlRestore
 
     Private Sub frmMySqlRestore_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim objRecordset As New ADODB.Recordset
-
-        'Lista os bancos do servidor para o usuário escolher onde carregar o backup
-        If classMySQL.Consultar("SHOW DATABASES", objRecordset, True, True) Then
-            Do While Not objRecordset.EOF
-                cmbBanco.Items.Add(objRecordset.Fields(0).Value)
-                objRecordset.MoveNext()
-            Loop
-            objRecordset.Close()
-        End If
+        frmMySqlBackUp.ListarBancos(cmbBanco.Items)
     End Sub
 
     Private Sub btRestaurar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btRestaurar.Click

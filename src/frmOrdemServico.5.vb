@@ -346,7 +346,7 @@ Partial Public Class frmOrdemServico
         ' Regrading runs only while this form is the active window of the UI thread, so the grid
         ' is not repainted every tick when another window has focus. DebuggerStepThrough keeps the
         ' debugger from stepping into this handler on each tick.
-        If (GetActiveWindow() = Me.Handle) Then
+        If (ActiveForm Is Me) Then
             PintaPrazos()
         End If
     End Sub

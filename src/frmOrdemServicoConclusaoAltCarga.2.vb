@@ -124,7 +124,7 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
                                         ' DateValue drops the time of day before the term is
                                         ' added. For example, a request at 05/03/2020 14:30:00
                                         ' with a term of 10 days is due on 15/03/2020.
-                                        txtDataVencto.Text = Format(DateAdd(DateInterval.Day, txtPrazo.Text, DateValue(txtDataSolicitacao.Text)), "dd/MM/yyyy")
+                                        txtDataVencto.Text = Format(DateAdd(DateInterval.Day, CDbl(txtPrazo.Text), DateValue(txtDataSolicitacao.Text)), "dd/MM/yyyy")
                                     End If
                                 End If
                             End If

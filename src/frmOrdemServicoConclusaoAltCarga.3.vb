@@ -128,6 +128,19 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
 
     End Sub
 
+    ''' <summary>
+    ''' Verdadeiro quando as fases marcadas não cabem no tipo de fase do medidor, pela primeira letra como em
+    ''' LocalizarMedidor: monofásico uma fase, bifásico duas, trifásico (ou polifásico) três. Sem tipo, nada a validar.
+    ''' </summary>
+    Private Function ValidaFasesLigacao(ByVal pTipoFaseMedidor As String, ByVal pFases As String) As Boolean
+        Select Case Microsoft.VisualBasic.Left(pTipoFaseMedidor, 1)
+            Case "M" : Return pFases.Length <> 1
+            Case "B" : Return pFases.Length <> 2
+            Case "T", "P" : Return pFases.Length <> 3
+        End Select
+        Return False
+    End Function
+
 #End Region
 
 End Class

@@ -387,4 +387,14 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
 
     End Sub
 
+    ''' <summary>
+    ''' A vistoria (30.01.01) aberta para esta OS (id_sub_parent, como frmAtendimentoAltCarga a abre). pEmAberto:
+    ''' verdadeiro quando ela segue em aberto; senão, verdadeiro quando não há vistoria concluída e aprovada.
+    ''' </summary>
+    Private Function VerificaVistoria(ByVal pProtocolo As Double, ByVal pSubProtocolo As Integer, ByVal pEmAberto As Boolean) As Boolean
+        If Not pEmAberto Then Return classPrincipal.GetDataConclusaoVistoria(pProtocolo, pSubProtocolo, 0) = Nothing
+        Return Not classMySQL.ExecutarComParametros("SELECT `id_sub` FROM `os` WHERE `id` = ? AND `id_sub_parent` = ? AND `id_class_comercial` = '30.01.01' " &
+                                                    "AND `data_conclusao` IS NULL AND `data_cancelamento` IS NULL", pProtocolo, pSubProtocolo).EOF
+    End Function
+
 End Class

@@ -288,4 +288,55 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
         ' Only connections with ativo=1 are offered.
         Medicao.UI.modPesquisa.PesquisarRamal(Me, "LocalizarRamal", strBD_Medicao, "ativo=1")
     End Sub
+
+    Private Sub btPesqRamalAgrupado_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btPesqRamalAgrupado.Click
+        modPesquisa.PesquisarRamalAgrupado(Me, "LocalizarRamal", "`id_ramal` <> 0 ")
+    End Sub
+
+    Private Sub btLimparRamal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btLimparRamal.Click
+        txtCodigoRamal.Clear()
+        txtTipoLigacaoRamal.Clear()
+        txtFaseLigacaoRamal.Clear()
+        txtDescricaoAlmoxRamal.Clear()
+        txtCodigoAlmoxRamal.Clear()
+        txtFormacaoRamal.Clear()
+    End Sub
+
+    Private Sub chkRetiradaRamal_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkRetiradaRamal.CheckedChanged
+        grpRamal.Enabled = chkRetiradaRamal.Checked
+    End Sub
+
+    ''' <summary>
+    ''' Loads active ramal pIdRamal into the ramal group, with the units that share it, as the other
+    ''' conclusion forms do. Called by the ramal search, by frmCadastroRamal and on load with the
+    ''' unit's current ramal. An id that is not found or not active leaves the group blank.
+    ''' </summary>
+    Public Sub LocalizarRamal(ByVal pIdRamal As Integer)
+        Dim rsDados As ADODB.Recordset
+
+        btLimparRamal_Click(btLimparRamal, EventArgs.Empty)
+        lvRamalAgrupado.Items.Clear()
+
+        Try
+            rsDados = classMySQL.ExecutarComParametros("SELECT * FROM `" & strBD_Medicao & "`.`ramal` WHERE `id` = ? AND `ativo` = 1", pIdRamal)
+            If rsDados.EOF Then Exit Sub
+
+            txtCodigoRamal.Text = pIdRamal
+            For Each fase As String In {"A", "B", "C", "N"}
+                If Val(rsDados.Fields("fase_" & fase).Value.ToString) <> 0 Then txtFaseLigacaoRamal.Text &= fase
+            Next
+            txtTipoLigacaoRamal.Text = IIf(rsDados.Fields("tipo_ligacao").Value.ToString = "A", "Aérea", "Subterrânea")
+            txtCodigoAlmoxRamal.Text = rsDados.Fields("id_almox").Value.ToString
+            txtDescricaoAlmoxRamal.Text = rsDados.Fields("descricao_almox").Value.ToString
+            txtFormacaoRamal.Text = rsDados.Fields("descricao_formacao").Value.ToString
+
+            rsDados = classMySQL.ExecutarComParametros("SELECT `id`, `nome` FROM `uc` WHERE `id_ramal` = ?", pIdRamal)
+            While Not rsDados.EOF
+                lvRamalAgrupado.Items.Add(rsDados.Fields("id").Value.ToString).SubItems.Add(rsDados.Fields("nome").Value.ToString)
+                rsDados.MoveNext()
+            End While
+        Catch ex As Exception
+            classMySQL.TratarErro("LocalizarRamal", "", ex, True, True)
+        End Try
+    End Sub
 End Class

@@ -333,7 +333,7 @@ Public Class frmOrdemServicoConclusaoTrocaMedidor
     End Sub
 
     Private Sub btPesqMedidor_Click(sender As System.Object, e As System.EventArgs) Handles btPesqMedidor.Click
-        Call modPesquisa.PesquisarMedidor(Me, "LocalizarMedidor", classPrincipal.strBD_Medicao, "`md`.`situacao` = 'V'")
+        Call Medicao.UI.modPesquisa.PesquisarMedidor(Me, "LocalizarMedidor", classPrincipal.strBD_Medicao, "`md`.`situacao` = 'V'")
     End Sub
 
     Sub LocalizarMedidor(ByVal pIdMedidor As Integer)
@@ -409,7 +409,7 @@ Public Class frmOrdemServicoConclusaoTrocaMedidor
             End If
         ElseIf e.KeyCode = Keys.F3 Then
             e.SuppressKeyPress = True
-            Call modPesquisa.PesquisarMedidor(Me, "LocalizarMedidor", classPrincipal.strBD_Medicao, "`md`.`situacao` = 'V'")
+            Call Medicao.UI.modPesquisa.PesquisarMedidor(Me, "LocalizarMedidor", classPrincipal.strBD_Medicao, "`md`.`situacao` = 'V'")
         End If
     End Sub
 

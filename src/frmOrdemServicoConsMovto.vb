@@ -147,6 +147,7 @@ Public Class frmOrdemServicoConsMovto
         Dim hora_saida As DateTime
         Dim hora_chegada As DateTime
         Dim TemPo As TimeSpan
+        Dim emAberto As Boolean
 
         lvMovto.Items.Clear()
 
@@ -156,7 +157,9 @@ Public Class frmOrdemServicoConsMovto
                 Do While Not rs.EOF
 
                     hora_saida = CDate(rs.Fields("hora_saida").Value)
-                    hora_chegada = CDate(rs.Fields("hora_chegada").Value)
+                    ' A trip still out (no arrival yet) shows no duration and no km.
+                    emAberto = IsDBNull(rs.Fields("hora_chegada").Value)
+                    If Not emAberto Then hora_chegada = CDate(rs.Fields("hora_chegada").Value)
                     TemPo = hora_chegada.Subtract(hora_saida)
 
                     itemLinha = Me.lvMovto.Items.Add(Format(rs.Fields("id").Value, "00000"))
@@ -168,8 +171,8 @@ Public Class frmOrdemServicoConsMovto
                     itemLinha.SubItems.Add(rs.Fields("subordem").Value)
                     ' Trip duration in hours with two decimals, e.g. 90 minutes gives TotalHours
                     ' 1.5 and shows "1.50". The decimal separator follows the current culture.
-                    itemLinha.SubItems.Add(Format(TemPo.TotalHours, "Standard"))
-                    itemLinha.SubItems.Add(rs.Fields("km_rodado").Value)
+                    itemLinha.SubItems.Add(IIf(emAberto, "", Format(TemPo.TotalHours, "Standard")))
+                    itemLinha.SubItems.Add(rs.Fields("km_rodado").Value.ToString)
 
                     rs.MoveNext()
                 Loop

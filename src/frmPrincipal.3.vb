@@ -281,7 +281,7 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub MedidoresLidadosDesligadosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MedidoresLidadosDesligadosToolStripMenuItem.Click
-        Dim medi As New Medicao.UI.frmRelMedidoresInstaladosRetirados()
+        Dim medi As New frmRelMedidores()
         medi.Show(Me)
     End Sub
 
@@ -391,7 +391,7 @@ Partial Public Class frmPrincipal
                             ' An open notification is only brought forward when the held form has
                             ' that Name. Any other form held here leads to a new notification
                             ' being created.
-                            If ifrmNotificacao.Name = "frmNotificacaoOuvidoria" Then
+                            If ifrmNotificacao IsNot Nothing AndAlso ifrmNotificacao.Name = "frmNotificacaoOuvidoria" Then
                                 ifrmNotificacao.BringToFront()
                             Else
                                 bMostrar = True
@@ -399,7 +399,7 @@ Partial Public Class frmPrincipal
 
                             ' A notification the user has closed or hidden is replaced by a new
                             ' one on the next tick that still finds pending rows.
-                            If ifrmNotificacao.Visible = False Then
+                            If ifrmNotificacao Is Nothing OrElse ifrmNotificacao.Visible = False Then
                                 bMostrar = True
                             End If
                         End If

@@ -260,8 +260,8 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
             .Columns("artigo").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
             .Columns("artigo").Width = 60
 
-            .Columns("Padrao").HeaderText = "Padrão"
-            .Columns("Padrao").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            .Columns("padrao").HeaderText = "Padrão"
+            .Columns("padrao").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 
             .Columns("quantidade").HeaderText = "Qtde"
             .Columns("quantidade").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight

@@ -48,7 +48,7 @@ Public Class frmSelecionarRegional
                 If CBool(objRecordset.Fields("id_permissao").Value) = True Then
                     frmPrincipal.Show()
                     frmPrincipal.BringToFront()
-                    Me.Dispose()
+                    Me.Close()
                 Else
                     MsgBox("Você não tem permissão para acessar a empresa selecionada!", vbExclamation)
                     ' Select stays disabled until the selection changes and SelectedIndexChanged
@@ -104,7 +104,7 @@ Public Class frmSelecionarRegional
                 frmPrincipal.Close()
             End If
         End If
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     ''' <summary>

@@ -23,6 +23,15 @@ Partial Public Class frmTransfLigacao
         pesquisa.Show(Me)
     End Sub
 
+    ''' <summary>
+    ''' Chamado pela pesquisa acima com o código da unidade consumidora escolhida (a primeira coluna de `uc_transf`):
+    ''' a transferência passa a ser dessa unidade, carregada como na abertura da tela.
+    ''' </summary>
+    Public Sub Localizar(ByVal pIdUC As Integer)
+        IdUC = pIdUC
+        Call LocalizarUC(pIdUC)
+    End Sub
+
     Private Sub btImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btImprimir.Click
         ImprimirTranseferenciaTitularidade(txtProtocolo.Text, Me)
     End Sub

@@ -521,16 +521,12 @@ Module modFatwin
     ' ****************************************************************************************************************
     ' *****************************************************************************************************************
     Public Sub ImprimirExtrato(ByVal codUc As String, ByVal grupo As String, ByVal Subclasse As String, ByVal extrato_completo As String, ByVal pFormOrigem As Form)
-        ' Abrir relatório
-        Dim rpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-
         Dim strSQL As String = ""
         Dim rs As New ADODB.Recordset
         Dim rsFaturasPagas As New ADODB.Recordset
         Dim RsFaturasAberto As New ADODB.Recordset
         Dim rsFaturasReservaJudice As New ADODB.Recordset
         Dim rsConsumos As New ADODB.Recordset
-        Dim dadosFatwinTratados As String = ""
 
         grupo = Microsoft.VisualBasic.Left(grupo, 1)
         Subclasse = Mid(Subclasse, 1, 2)
@@ -551,16 +547,6 @@ Module modFatwin
         If Consultar(strSQL, rs, True, True) Then
             If rs.RecordCount > 0 Then
 
-                dadosFatwinTratados = rs.Fields("zona").Value.ToString & "." & rs.Fields("livro").Value.ToString & "." & rs.Fields("conta").Value.ToString
-
-                Try
-                    rpt.Load(My.Application.Info.DirectoryPath & "\rel\ExtratoUC.rpt")
-                Catch ex As Exception
-                    MsgBox("Não foi possível localizar o arquivo `ExtratoUC.rpt`!", MsgBoxStyle.Critical)
-                    Exit Sub
-                End Try
-                rpt.SetDataSource(rs)
-
                 ' --------------------------------------------------------------------------------------------
                 ' Faturas em aberto (aguardando reserva ou pagamento)
                 ' --------------------------------------------------------------------------------------------
@@ -579,11 +565,7 @@ Module modFatwin
                 strSQL = strSQL & "ORDER BY nf.mesano_ref DESC "
                 If extrato_completo = "0" Then strSQL = strSQL & "LIMIT 12 "
 
-                If Consultar(strSQL, RsFaturasAberto, True, True) Then
-                    If RsFaturasAberto.RecordCount > 0 Then
-                        rpt.Subreports("FaturasAberto").SetDataSource(RsFaturasAberto)
-                    End If
-                End If
+                Consultar(strSQL, RsFaturasAberto, True, True)
 
                 ' --------------------------------------------------------------------------------------------
                 ' Faturas Pagas
@@ -602,11 +584,7 @@ Module modFatwin
                 strSQL = strSQL & "ORDER BY nf.mesano_ref DESC "
                 If extrato_completo = "0" Then strSQL = strSQL & "LIMIT 12 "
 
-                If Consultar(strSQL, rsFaturasPagas, True, True) Then
-                    If rsFaturasPagas.RecordCount > 0 Then
-                        rpt.Subreports("FaturasPagas").SetDataSource(rsFaturasPagas)
-                    End If
-                End If
+                Consultar(strSQL, rsFaturasPagas, True, True)
 
                 ' --------------------------------------------------------------------------------------------
                 ' Faturas em reserva/judice
@@ -625,11 +603,7 @@ Module modFatwin
                 strSQL = strSQL & "ORDER BY nf.mesano_ref DESC "
                 If extrato_completo = "0" Then strSQL = strSQL & "LIMIT 12 "
 
-                If Consultar(strSQL, rsFaturasReservaJudice, True, True) Then
-                    If rsFaturasReservaJudice.RecordCount > 0 Then
-                        rpt.Subreports("FaturasReservaJudice").SetDataSource(rsFaturasReservaJudice)
-                    End If
-                End If
+                Consultar(strSQL, rsFaturasReservaJudice, True, True)
 
                 ' --------------------------------------------------------------------------------------------
                 ' Consumo
@@ -673,27 +647,53 @@ Module modFatwin
                 strSQL = strSQL & "ORDER BY nf.mesano_ref DESC  "
                 strSQL = strSQL & "LIMIT 12 "
 
-                If Consultar(strSQL, rsConsumos, True, True) Then
-                    If rsConsumos.RecordCount > 0 Then
-                        rpt.Subreports("consumos").SetDataSource(rsConsumos)
-                    End If
-                End If
-                rpt.Subreports("cab_retrato.rpt").SetDataSource(GetCabecalhoRelatorio("Extrato", "Zona, Livro e Conta: " & dadosFatwinTratados, ""))
-
-                rpt.SetParameterValue("pOcultarFaturasAberto", IIf(RsFaturasAberto.RecordCount = 0, True, False))
-                rpt.SetParameterValue("pOcultarFaturasPagas", IIf(rsFaturasPagas.RecordCount = 0, True, False))
-                rpt.SetParameterValue("pOcultarFaturasReservaJudice", IIf(rsFaturasReservaJudice.RecordCount = 0, True, False))
-
-                Dim frm As New Apoio.UI.frmRelatorio
-                frm.Text = "Extrato - Unidade Consumidora " & Format(Convert.ToInt32(codUc), "00000")
-                frm.cryRpt = rpt
-                frm.Show(pFormOrigem)
+                Consultar(strSQL, rsConsumos, True, True)
+                MostrarExtrato(rs, RsFaturasAberto, rsFaturasPagas, rsFaturasReservaJudice, rsConsumos, codUc, pFormOrigem)
             End If
         Else
             MsgBox("Erro ao consultar!", MsgBoxStyle.Critical)
         End If
 
     End Sub
+
+    ' *****************************************************************************************************************
+    ' Mostra o extrato (rel\ExtratoUC.rpt): os dados da unidade (com zona, livro e conta) e, nos sub-relatórios, as
+    ' faturas em aberto, pagas, em reserva/júdice e os consumos, como Recordset (FatWin) ou DataTable (as listas de
+    ' frmAtendimentoFatura); as listas sem linhas ficam ocultas.
+    ' *****************************************************************************************************************
+    Public Sub MostrarExtrato(ByVal rs As ADODB.Recordset, ByVal RsFaturasAberto As Object, ByVal rsFaturasPagas As Object, ByVal rsFaturasReservaJudice As Object, ByVal rsConsumos As Object, ByVal codUc As String, ByVal pFormOrigem As Form)
+        ' Abrir relatório
+        Dim rpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+        Dim dadosFatwinTratados As String = rs.Fields("zona").Value.ToString & "." & rs.Fields("livro").Value.ToString & "." & rs.Fields("conta").Value.ToString
+
+        Try
+            rpt.Load(My.Application.Info.DirectoryPath & "\rel\ExtratoUC.rpt")
+        Catch ex As Exception
+            MsgBox("Não foi possível localizar o arquivo `ExtratoUC.rpt`!", MsgBoxStyle.Critical)
+            Exit Sub
+        End Try
+        rpt.SetDataSource(rs)
+
+        If QuantidadeLinhas(RsFaturasAberto) > 0 Then rpt.Subreports("FaturasAberto").SetDataSource(RsFaturasAberto)
+        If QuantidadeLinhas(rsFaturasPagas) > 0 Then rpt.Subreports("FaturasPagas").SetDataSource(rsFaturasPagas)
+        If QuantidadeLinhas(rsFaturasReservaJudice) > 0 Then rpt.Subreports("FaturasReservaJudice").SetDataSource(rsFaturasReservaJudice)
+        If QuantidadeLinhas(rsConsumos) > 0 Then rpt.Subreports("consumos").SetDataSource(rsConsumos)
+        rpt.Subreports("cab_retrato.rpt").SetDataSource(GetCabecalhoRelatorio("Extrato", "Zona, Livro e Conta: " & dadosFatwinTratados, ""))
+
+        rpt.SetParameterValue("pOcultarFaturasAberto", IIf(QuantidadeLinhas(RsFaturasAberto) = 0, True, False))
+        rpt.SetParameterValue("pOcultarFaturasPagas", IIf(QuantidadeLinhas(rsFaturasPagas) = 0, True, False))
+        rpt.SetParameterValue("pOcultarFaturasReservaJudice", IIf(QuantidadeLinhas(rsFaturasReservaJudice) = 0, True, False))
+
+        Dim frm As New Apoio.UI.frmRelatorio
+        frm.Text = "Extrato - Unidade Consumidora " & Format(Convert.ToInt32(codUc), "00000")
+        frm.cryRpt = rpt
+        frm.Show(pFormOrigem)
+    End Sub
+
+    Private Function QuantidadeLinhas(ByVal pDados As Object) As Integer
+        If TypeOf pDados Is DataTable Then Return CType(pDados, DataTable).Rows.Count
+        Return CType(pDados, ADODB.Recordset).RecordCount
+    End Function
 
     Public Sub BuscaHistorico(ByVal grupo As String, ByVal codUc As String, ByRef Historico As String)
         Dim rs As New ADODB.Recordset

@@ -6,14 +6,14 @@
 ''' columns.
 ''' </summary>
 Module modPesquisa
-    Dim p6_uc_colunas As Object = {{"Código", "D"},
+    Public p6_uc_colunas As Object = {{"Código", "D"},
                                   {"ZLC", "E"},
                                   {"Nome", "E"},
                                   {"Sequência", "D"},
                                   {"Rota", "D"},
                                   {"Grupo", "D"},
                                   {"Cpf/Cnpj", "D"}}
-    Dim p7_uc_colunasLista As Object = {"`id`",
+    Public p7_uc_colunasLista As Object = {"`id`",
                                         "zlc",
                                         "`nome`",
                                         "`sequencia`",
@@ -25,7 +25,7 @@ Module modPesquisa
     ''' list too. The sharing works only while every entry is a plain column with no AS alias,
     ''' because MySQL does not accept select-list aliases in WHERE.
     ''' </summary>
-    Dim p8_uc_colunasFiltro As Object = p7_uc_colunasLista
+    Public p8_uc_colunasFiltro As Object = p7_uc_colunasLista
     '########################################################################################
     Dim p6_uc_medidor_colunas As Object = {{"Código", "D"},
                                            {"ZLC", "E"},

@@ -7,11 +7,6 @@ Module modPrincipal
     Public mySqlDataBaseEsquema As String = "information_schema"
     Public mySqlDataBaseColunas As String = "columns"
 
-    Public Enum TipoUpdate As Integer
-        Internet = 0
-        RedeLocal = 1
-    End Enum
-
 #Region "DOWNLOAD FILE"
     Public Function DownloadFile(pArquivoOrigem As String, pArquivoDestino As String, Optional ByRef pProgressBar As ProgressBar = Nothing, Optional ByRef pLabelArquivo As Label = Nothing, Optional ByRef pLabelProgresso As Label = Nothing, Optional pProxy As Boolean = False, Optional pProxyHost As String = "", Optional pProxyUser As String = "", Optional pProxyPass As String = "") As String
         Try

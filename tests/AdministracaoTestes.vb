@@ -14,36 +14,26 @@ Public Class AdministracaoTestes
         Me.amb = amb
     End Sub
 
-    Private Sub UsarEmpresa()
-        classMySQL.Executar("USE `" & amb.Esquema & "`", True, True, 0)
-        classPrincipal.mySqlDataBase = amb.Esquema
-        classPrincipal.strBD_MelreLia = amb.Esquema
-    End Sub
-
-    Private Shared Sub Clicar(frm As Form, botao As String)
-        CType(Tela.Campo(frm, botao), ToolStripItem).PerformClick()
-    End Sub
-
     <Fact>
     Public Sub ConfiguracaoSalvaEOQueGetConfigDevolve()
         Dim nome = "testes.administracao." & pid
         Dim tela As New Tela
         tela.Executar(Sub()
-                          UsarEmpresa()
+                          amb.UsarEmpresa()
                           Dim frm As New Apoio.UI.frmConfiguracoes
                           frm.Show()
-                          Clicar(frm, "btNovo")
+                          Tela.Clicar(frm, "btNovo")
                           Tela.Campo(frm, "txtNome").Text = nome
                           Tela.Campo(frm, "txtValor").Text = "primeiro"
-                          Clicar(frm, "btSalvar")
+                          Tela.Clicar(frm, "btSalvar")
                           Assert.Equal("primeiro", classPrincipal.GetConfig(nome, Nothing, "", ""))
 
                           ' Alterada depois, escolhida na lista.
-                          Clicar(frm, "btNovo")
+                          Tela.Clicar(frm, "btNovo")
                           Dim lista As ListView = Tela.Campo(frm, "lvConfiguracoes")
                           lista.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = nome).Selected = True
                           Tela.Campo(frm, "txtValor").Text = "S"
-                          Clicar(frm, "btSalvar")
+                          Tela.Clicar(frm, "btSalvar")
                           Assert.Equal("S", classPrincipal.GetConfig(nome, Nothing, "", ""))
                           Assert.Equal(True, classPrincipal.GetConfig(nome, False, "", ""))
                       End Sub)
@@ -58,13 +48,13 @@ Public Class AdministracaoTestes
         tela.Executar(Sub()
                           Dim cad As New Apoio.UI.frmCadastroUsuarios
                           cad.Show()
-                          Clicar(cad, "btNovo")
+                          Tela.Clicar(cad, "btNovo")
                           Tela.Campo(cad, "txtLogin").Text = login
                           Tela.Campo(cad, "txtNome").Text = "USUARIO CADASTRADO"
                           Tela.Campo(cad, "txtSenha").Text = "nova senha"
                           Dim empresas As CheckedListBox = Tela.Campo(cad, "clbEmpresas")
                           empresas.SetItemChecked(empresas.Items.IndexOf(UCase(amb.Empresa)), True)
-                          Clicar(cad, "btSalvar")
+                          Tela.Clicar(cad, "btSalvar")
                           cad.Close()
 
                           Dim frm = Tela.Padrao("frmLogin")
@@ -97,12 +87,12 @@ Public Class AdministracaoTestes
                               Dim menu As MenuStrip = Tela.Campo(Tela.Padrao("frmPrincipal"), "MenuPrincipal")
                               Dim frm As New Apoio.UI.frmCadastroPermissaoMenu(menu)
                               frm.Show()
-                              Clicar(frm, "btNovo")
+                              Tela.Clicar(frm, "btNovo")
                               Tela.Campo(frm, "txtDescricao").Text = descricao
                               Dim arvore As TreeView = Tela.Campo(frm, "tvMenus")
                               arvore.Nodes.Find("MenuCadastrosContasUsuario", True).Single().Checked = False
                               arvore.Nodes.Find("MenuFerramentasConfiguracoes", True).Single().Checked = False
-                              Clicar(frm, "btSalvar")
+                              Tela.Clicar(frm, "btSalvar")
                               Assert.True(arvore.Nodes.Find("MenuCadastros", True).Single().Checked)
                               Assert.False(arvore.Nodes.Find("MenuCadastrosContasUsuario", True).Single().Checked)
 
@@ -115,7 +105,7 @@ Public Class AdministracaoTestes
 
                               ' Gravado de novo com um item remarcado: as linhas antigas do perfil saem.
                               arvore.Nodes.Find("MenuCadastrosContasUsuario", True).Single().Checked = True
-                              Clicar(frm, "btSalvar")
+                              Tela.Clicar(frm, "btSalvar")
                               Assert.Equal({"MenuFerramentasConfiguracoes=0"}, LinhasConfMenus())
                           End Sub)
             Assert.Empty(tela.Mensagens)
@@ -147,7 +137,7 @@ Public Class AdministracaoTestes
         Dim tabela = "tabela_inexistente_" & pid
         Dim tela As New Tela
         tela.Executar(Sub()
-                          UsarEmpresa()
+                          amb.UsarEmpresa()
                           ' Uma consulta que falha grava o erro (GravaErro) sem mostrar mensagem.
                           Dim rs As New ADODB.Recordset
                           Assert.False(classMySQL.Consultar("SELECT * FROM `" & tabela & "`", rs, False, True))
@@ -168,26 +158,26 @@ Public Class AdministracaoTestes
         Dim existente = amb.NovoUsuario("segredo")
         Dim tela As New Tela
         tela.Executar(Sub()
-                          UsarEmpresa()
+                          amb.UsarEmpresa()
                           Dim cad As New Apoio.UI.frmCadastroUsuarios
                           cad.Show()
-                          Clicar(cad, "btNovo")
-                          Clicar(cad, "btSalvar")
+                          Tela.Clicar(cad, "btNovo")
+                          Tela.Clicar(cad, "btSalvar")
                           Tela.Campo(cad, "txtLogin").Text = existente
                           Tela.Campo(cad, "txtNome").Text = "OUTRO USUARIO"
                           Tela.Campo(cad, "txtSenha").Text = "outra"
-                          Clicar(cad, "btSalvar")
+                          Tela.Clicar(cad, "btSalvar")
 
                           Dim cfg As New Apoio.UI.frmConfiguracoes
                           cfg.Show()
-                          Clicar(cfg, "btNovo")
+                          Tela.Clicar(cfg, "btNovo")
                           Tela.Campo(cfg, "txtValor").Text = "sem nome"
-                          Clicar(cfg, "btSalvar")
+                          Tela.Clicar(cfg, "btSalvar")
 
                           Dim perfil As New Apoio.UI.frmCadastroPermissaoMenu(New MenuStrip)
                           perfil.Show()
-                          Clicar(perfil, "btNovo")
-                          Clicar(perfil, "btSalvar")
+                          Tela.Clicar(perfil, "btNovo")
+                          Tela.Clicar(perfil, "btSalvar")
                       End Sub)
         Dim aviso = "Preencha o(s) campo(s) a seguir:" & vbCrLf & vbCrLf
         Assert.Equal({aviso & "- Login" & vbCrLf & "- Nome" & vbCrLf & "- Senha" & vbCrLf,

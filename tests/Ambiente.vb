@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Reflection
+Imports CrystalDecisions.CrystalReports.Engine
 Imports Modulos
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -9,10 +10,17 @@ Public Class ColecaoMelreLia
     Implements ICollectionFixture(Of Ambiente)
 End Class
 
+''' <summary>A entrada do projeto dos testes, que nada faz: ver Ambiente.New.</summary>
+Module Entrada
+    Sub Main()
+    End Sub
+End Module
+
 ''' <summary>
 ''' Ajuda dos testes: um registro do Mono na pasta dos testes com as informações do banco de testes
 ''' (MELRELIA_DB_*), os Modulos do programa conectados como o login conecta, e uma empresa própria
-''' (fatd_t&lt;pid&gt;, criada de db/empresa.sql) que se apaga ao fim, com os usuários criados.
+''' (fatd_t&lt;pid&gt;, criada de db/empresa.sql) com os seus bancos de integração (medicao_t&lt;pid&gt;, …), que se
+''' apagam ao fim, com os usuários criados.
 ''' </summary>
 Public Class Ambiente
     Implements IDisposable
@@ -28,6 +36,7 @@ Public Class Ambiente
     Public ReadOnly Esquema As String = "fatd_" & Empresa
 
     Private usuarios As Integer = 0
+    Private ReadOnly integracoes As New HashSet(Of String)
 
     Public Sub New()
         ' O Mono guarda HKEY_CURRENT_USER em ~/.mono/registry; os testes usam um registro novo na pasta deles.
@@ -43,16 +52,23 @@ Public Class Ambiente
         Dim app = projeto.GetProperty("Application", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
         GetType(ApplicationServices.ApplicationBase).GetField("m_AssemblyInfo", BindingFlags.NonPublic Or BindingFlags.Instance) _
             .SetValue(app, New ApplicationServices.AssemblyInfo(GetType(frmLogin).Assembly))
+        ' E o domínio dos testes não tem assembly de entrada (frmPrincipal lê o nome dele): executado aqui, com o seu
+        ' Main vazio, o deste projeto passa a sê-lo.
+        If Assembly.GetEntryAssembly() Is Nothing Then AppDomain.CurrentDomain.ExecuteAssembly(GetType(Ambiente).Assembly.Location)
 
         Sql("DROP DATABASE IF EXISTS `" & Esquema & "`; CREATE DATABASE `" & Esquema & "`")
         Sql(File.ReadAllText(Path.Combine(Raiz(), "db", "empresa.sql")), Esquema)
         Sql("INSERT INTO `empresa` (`id_empresa`, `razao_social`, `fone`, `cidade`, `logotipo`) VALUES " &
             "(1, 'EMPRESA DOS TESTES', '(11) 2222-3333', 'CIDADE DOS TESTES', FROM_BASE64('" & Convert.ToBase64String(Logotipo()) & "'));" &
-            "INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('integracao.bd.fatwin', 'fatwin_t'), " &
-            "('integracao.bd.medicao', 'medicao_t'), ('integracao.bd.almox', 'almox_t'), ('integracao.bd.veiculos', 'veiculos_t'), " &
-            "('integracao.bd.vida', 'vida_t'), ('integracao.bd.arquivamento_eletronico', 'arquivamento_t'), " &
-            "('integracao.bd.contab', 'contab_t'), ('integracao.bd.imob', 'imob_t')", Esquema)
+            "INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('integracao.bd.fatwin', '" & Banco("fatwin") & "'), " &
+            "('integracao.bd.medicao', '" & Banco("medicao") & "'), ('integracao.bd.almox', '" & Banco("almox") & "'), " &
+            "('integracao.bd.veiculos', '" & Banco("veiculos") & "'), ('integracao.bd.vida', '" & Banco("vida") & "'), " &
+            "('integracao.bd.arquivamento_eletronico', '" & Banco("arquivamento") & "'), ('integracao.bd.contab', '" & Banco("contab") & "'), " &
+            "('integracao.bd.imob', '" & Banco("imob") & "')", Esquema)
 
+        For Each modelo In {"fatwin", "medicao", "almox", "veiculos", "vida", "arquivamento"}
+            Integracao(modelo)
+        Next
         classPrincipal.strPrefixoTabelas = "fatd"
         Dim tela As New Tela
         tela.Executar(Sub() Assert.True(classMySQL.Conectar(Host, Porta, "", Usuario, Senha)))
@@ -77,26 +93,98 @@ Public Class Ambiente
         Return login
     End Function
 
-    ''' <summary>Em frmSelecionarRegional aberto, escolhe a empresa dos testes e clica em Selecionar.</summary>
+    ''' <summary>
+    ''' Em frmSelecionarRegional aberto, escolhe a empresa dos testes e clica em Selecionar. Recusada a empresa, a
+    ''' escolha avisa e fica aberta: fecha-se, para o teste falhar em vez de esperar.
+    ''' </summary>
     Public Sub EscolherEmpresa(frm As Form)
         Dim lista As ListView = Tela.Campo(frm, "lvEmpresas")
         For Each item As ListViewItem In lista.Items
             item.Selected = (item.Text = UCase(Empresa))
         Next
         Tela.Campo(frm, "btSelecionar").PerformClick()
+        If Not frm.IsDisposed Then frm.Close()
     End Sub
+
+    ''' <summary>A sessão do programa na empresa dos testes, como a escolha da empresa a deixa (na thread de interface).</summary>
+    Public Sub UsarEmpresa()
+        classMySQL.Executar("USE `" & Esquema & "`", True, True, 0)
+        classPrincipal.mySqlDataBase = Esquema
+        classPrincipal.strBD_MelreLia = Esquema
+    End Sub
+
+    ''' <summary>Roda SQL na empresa dos testes (ver Sql); devolve a saída.</summary>
+    Public Function Valor(comandos As String) As String
+        Return Sql(comandos, Esquema)
+    End Function
+
+    ''' <summary>Inclui uma linha na empresa dos testes; devolve o id dela.</summary>
+    Public Function Inserir(comando As String) As Integer
+        Return CInt(Sql(comando & "; SELECT LAST_INSERT_ID()", Esquema))
+    End Function
+
+    ''' <summary>Os eventos do protocolo em atendimento_comercial, na ordem ("30.03 I,30.03 F").</summary>
+    Public Function Eventos(protocolo As String) As String
+        Return Valor("SELECT GROUP_CONCAT(`codigo_classificacao_comercial`, ' ', `evento` ORDER BY `sub_protocolo`, `data_hora`) " &
+                     "FROM `atendimento_comercial` WHERE `protocolo` = " & protocolo)
+    End Function
+
+    ''' <summary>
+    ''' Na empresa dos testes, cria a tela e a abre modal (ShowDialog), fazendo nela a ação (sem ação, nada se faz: a tela
+    ''' que se recusa fecha sozinha); devolve as mensagens.
+    ''' </summary>
+    Public Function AbrirModal(criar As Func(Of Form), Optional acao As Action(Of Form) = Nothing) As List(Of String)
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          UsarEmpresa()
+                          Dim frm = criar()
+                          tela.AoAbrir(frm.Name, If(acao, Sub(f) Return))
+                          frm.ShowDialog()
+                      End Sub)
+        Return tela.Mensagens
+    End Function
+
+    ''' <summary>O banco de integração dos testes no lugar do banco entregue (fatwin, medicao, almox, veiculos, vida, arquivamento…).</summary>
+    Public Function Banco(modelo As String) As String
+        Return modelo & "_" & Empresa
+    End Function
+
+    ''' <summary>
+    ''' Cria de novo, vazio, o banco de integração dos testes com as tabelas do banco entregue e o dá ao programa, como
+    ''' a escolha da empresa dá (classPrincipal.strBD_*); devolve o nome.
+    ''' </summary>
+    Public Function Integracao(modelo As String) As String
+        Dim nome = Banco(modelo)
+        Dim tabelas = Sql("SELECT `table_name` FROM `information_schema`.`tables` WHERE `table_schema` = '" & modelo & "'").Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
+        Sql("SET SESSION innodb_strict_mode = OFF; DROP DATABASE IF EXISTS `" & nome & "`; CREATE DATABASE `" & nome & "`;" &
+            String.Concat(tabelas.Select(Function(t) "CREATE TABLE `" & nome & "`.`" & t & "` LIKE `" & modelo & "`.`" & t & "`;")))
+        integracoes.Add(nome)
+        Select Case modelo
+            Case "fatwin" : classPrincipal.strBD_FatWin = nome
+            Case "medicao" : classPrincipal.strBD_Medicao = nome
+            Case "almox" : classPrincipal.strBD_Almox = nome
+            Case "veiculos" : classPrincipal.strBD_Veiculos = nome
+            Case "vida" : classPrincipal.strBD_Vida = nome
+            Case "arquivamento" : classPrincipal.strBD_ArquivamentoEletronico = nome
+        End Select
+        Return nome
+    End Function
 
     ''' <summary>Roda SQL no banco de testes pelo cliente mariadb (fora da conexão do programa); devolve a saída.</summary>
     Public Shared Function Sql(comandos As String, Optional banco As String = "") As String
         Dim info As New ProcessStartInfo("mariadb", "--no-defaults -h " & Host & " -P " & Porta & " -u " & Usuario &
-                                         " --default-character-set=latin1 -N -B " & banco) With {
+                                         " --default-character-set=utf8mb4 -N -B " & banco) With {
             .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True, .RedirectStandardError = True}
         info.EnvironmentVariables("MYSQL_PWD") = Senha
+        ' Em UTF-8, o que o cliente espera, qualquer que seja o conjunto de caracteres do sistema.
+        info.StandardOutputEncoding = New Text.UTF8Encoding(False)
+        info.StandardErrorEncoding = info.StandardOutputEncoding
         Using p = Process.Start(info)
             Dim saida = p.StandardOutput.ReadToEndAsync()
             Dim erros = p.StandardError.ReadToEndAsync()
-            p.StandardInput.Write(comandos)
-            p.StandardInput.Close()
+            Using entrada As New StreamWriter(p.StandardInput.BaseStream, info.StandardOutputEncoding)
+                entrada.Write(comandos)
+            End Using
             p.WaitForExit()
             If p.ExitCode <> 0 Then Throw New Exception("mariadb: " & erros.Result)
             Return saida.Result.Trim()
@@ -132,7 +220,54 @@ Public Class Ambiente
         Dim logins = "SELECT `id` FROM `selteza`.`usuarios` WHERE `login` LIKE 'tst" & Process.GetCurrentProcess().Id & "\_%'"
         Sql("DELETE FROM `selteza`.`usuarios_empresas` WHERE `id_usuario` IN (" & logins & ");" &
             "DELETE FROM `selteza`.`usuarios` WHERE `id` IN (SELECT `id` FROM (" & logins & ") AS u);" &
-            "DROP DATABASE IF EXISTS `" & Esquema & "`")
+            "DROP DATABASE IF EXISTS `" & Esquema & "`;" & String.Concat(integracoes.Select(Function(b) "DROP DATABASE IF EXISTS `" & b & "`;")))
     End Sub
+
+End Class
+
+''' <summary>
+''' Base dos testes das impressões de Relatorio.UI.modImpressao: roda a impressão como as telas a chamam, com um
+''' formulário dono, e lê os relatórios que Apoio.UI.frmRelatorio mostrou.
+''' </summary>
+Public MustInherit Class TestesDeImpressao
+
+    Protected ReadOnly amb As Ambiente
+    ''' <summary>Se algum relatório da última impressão abriu com ShowDialog.</summary>
+    Protected modal As Boolean
+    ''' <summary>As mensagens da última impressão.</summary>
+    Protected mensagens As List(Of String)
+
+    Protected Sub New(amb As Ambiente)
+        Me.amb = amb
+    End Sub
+
+    ''' <summary>Roda a impressão na empresa dos testes; devolve os relatórios mostrados, na ordem.</summary>
+    Protected Function Mostrados(imprimir As Action(Of Form)) As List(Of ReportDocument)
+        Dim tela As New Tela
+        Dim abertos As New List(Of ReportDocument)
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Dim dono As New Form
+                          dono.Show()
+                          imprimir(dono)
+                          abertos.AddRange(Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio)().Where(Function(f) f.Visible).Select(Function(f) f.cryRpt))
+                      End Sub)
+        modal = tela.Relatorios.Count > 0
+        mensagens = tela.Mensagens
+        Return tela.Relatorios.Concat(abertos).ToList()
+    End Function
+
+    ''' <summary>O relatório que a impressão mostrou (Nothing se nenhum).</summary>
+    Protected Function Mostrado(imprimir As Action(Of Form)) As ReportDocument
+        Return Mostrados(imprimir).SingleOrDefault()
+    End Function
+
+    Protected Shared Function Linhas(rpt As ReportDocument) As DataRow()
+        Return rpt.Data.Tables(0).Rows.Cast(Of DataRow).ToArray()
+    End Function
+
+    Protected Shared Function Campos(r As DataRow, ParamArray nomes() As String) As String()
+        Return nomes.Select(Function(n) Convert.ToString(r(n))).ToArray()
+    End Function
 
 End Class

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports Modulos
 
 ''' <summary>
@@ -10,14 +9,12 @@ Imports Modulos
 Public Class ArquivamentoTestes
     Implements IDisposable
 
-    Private ReadOnly banco As String = "arquivamento_t" & Process.GetCurrentProcess().Id
+    Private ReadOnly banco As String
     Private ReadOnly arquivo As String = Path.Combine(Path.GetTempPath(), "arquivamento_t" & Process.GetCurrentProcess().Id & ".png")
     Private ReadOnly dados As Byte()
 
     Public Sub New(amb As Ambiente)
-        Ambiente.Sql("DROP DATABASE IF EXISTS `" & banco & "`; CREATE DATABASE `" & banco & "`;" &
-                     "CREATE TABLE `" & banco & "`.`documento` LIKE `arquivamento`.`documento`")
-        classPrincipal.strBD_ArquivamentoEletronico = banco
+        banco = amb.Integracao("arquivamento")
         classPrincipal.intIdSistema = 7
         classPrincipal.usuario.id = 42
         classPrincipal.usuario.nome = "ATENDENTE DOS TESTES"
@@ -30,7 +27,6 @@ Public Class ArquivamentoTestes
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Ambiente.Sql("DROP DATABASE IF EXISTS `" & banco & "`")
         File.Delete(arquivo)
     End Sub
 
@@ -47,25 +43,6 @@ Public Class ArquivamentoTestes
     Private Shared Function Bytes(hexa As String) As Byte()
         Return Enumerable.Range(0, hexa.Length \ 2).Select(Function(i) Convert.ToByte(hexa.Substring(i * 2, 2), 16)).ToArray()
     End Function
-
-    ''' <summary>
-    ''' Responde Sim à próxima caixa de mensagem (a Tela responde OK, que não confirma), guardando o texto dela.
-    ''' Posta na fila da janela antes do clique, a resposta roda no laço da caixa antes do timer da Tela.
-    ''' </summary>
-    Private Shared Sub ResponderSim(frm As Form, textos As List(Of String))
-        frm.BeginInvoke(New MethodInvoker(
-            Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                    Dim campo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                    If campo IsNot Nothing AndAlso f.Modal Then
-                        textos.Add(CStr(campo.GetValue(f)))
-                        f.DialogResult = DialogResult.Yes
-                        Exit Sub
-                    End If
-                Next
-                ResponderSim(frm, textos)
-            End Sub))
-    End Sub
 
     <Fact>
     Public Sub DocumentoAnexadoEListadoVoltaIgualEExcluiSeConfirmado()
@@ -92,7 +69,7 @@ Public Class ArquivamentoTestes
                               Assert.Equal(New Drawing.Size(120, 80), miniatura.Size)
                           End Using
 
-                          ResponderSim(frm, confirmacoes)
+                          Tela.ResponderSim(confirmacoes)
                           Tela.Campo(frm, "btExcluir").PerformClick()
                           Assert.Equal(0, Lista(frm).Items.Count)
                       End Sub)

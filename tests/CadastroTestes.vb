@@ -11,22 +11,17 @@ Public Class CadastroTestes
     Implements IDisposable
 
     Private ReadOnly amb As Ambiente
-    Private ReadOnly almox As String = "almox_c" & Process.GetCurrentProcess().Id
-    Private ReadOnly veiculos As String = "veiculos_c" & Process.GetCurrentProcess().Id
-    Private ReadOnly medicao As String = "medicao_c" & Process.GetCurrentProcess().Id
+    Private ReadOnly almox As String
+    Private ReadOnly veiculos As String
+    Private ReadOnly medicao As String
     Private ReadOnly idUsuario As String
     Private ReadOnly nomeUsuario As String
 
     Public Sub New(amb As Ambiente)
         Me.amb = amb
-        For Each par In {({"almox", almox}), ({"veiculos", veiculos}), ({"medicao", medicao})}
-            Dim tabelas = Ambiente.Sql("SELECT `table_name` FROM `information_schema`.`tables` WHERE `table_schema` = '" & par(0) & "'").Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
-            Ambiente.Sql("DROP DATABASE IF EXISTS `" & par(1) & "`; CREATE DATABASE `" & par(1) & "`;" &
-                         String.Concat(tabelas.Select(Function(t) "CREATE TABLE `" & par(1) & "`.`" & t & "` LIKE `" & par(0) & "`.`" & t & "`;")))
-        Next
-        classPrincipal.strBD_Almox = almox
-        classPrincipal.strBD_Veiculos = veiculos
-        classPrincipal.strBD_Medicao = medicao
+        almox = amb.Integracao("almox")
+        veiculos = amb.Integracao("veiculos")
+        medicao = amb.Integracao("medicao")
 
         Dim login = amb.NovoUsuario("ouvidoria")
         idUsuario = Ambiente.Sql("SELECT `id` FROM `selteza`.`usuarios` WHERE `login` = '" & login & "'")
@@ -38,13 +33,24 @@ Public Class CadastroTestes
                      "INSERT INTO `logra_bairro` (`id`, `descricao`) VALUES (903, 'BAIRRO T');" &
                      "INSERT INTO `ouvidoria_setor` (`id`, `descricao`) VALUES (904, 'SETOR T'), (907, 'SETOR T2');" &
                      "INSERT INTO `" & almox & "`.`fornecedor` (`id`, `nome`) VALUES (905, 'FORNECEDOR T'), (906, 'FORNECEDOR T2')", amb.Esquema)
+        ' As das listas das telas de Medicao.UI (medidor, tipo de medidor do almoxarifado, transformador).
+        Ambiente.Sql("INSERT INTO `" & almox & "`.`material` (`id`, `descricao`) VALUES (9101, 'MATERIAL T'), (9102, 'MEDIDOR ALMOX T'), (9103, 'MATERIAL T2');" &
+                     "INSERT INTO `fabricante` (`id`, `descricao`) VALUES (9301, 'FABRICANTE L'), (9311, 'FABRICANTE L2');" &
+                     "INSERT INTO `tipo_medidor` (`id`, `descricao`) VALUES (9302, 'ELETRONICO L');" &
+                     "INSERT INTO `tipo_fase` (`id`, `descricao`) VALUES (9303, 'MONOFASICO L');" &
+                     "INSERT INTO `grandeza_medida` (`id`, `descricao`) VALUES (9304, 'KWH L');" &
+                     "INSERT INTO `tensao` (`id`, `descricao`) VALUES (9305, '127 V L'), (9315, '220 V L');" &
+                     "INSERT INTO `corrente` (`id`, `descricao`) VALUES (9306, '15 A L');" &
+                     "INSERT INTO `disjuntor` (`id`, `descricao`) VALUES (9307, 'DISJUNTOR L');" &
+                     "INSERT INTO `tipo_padrao_medicao` (`id`, `descricao`) VALUES (9308, 'PADRAO L');" &
+                     "INSERT INTO `transformador` (`id`, `descricao_almox`) VALUES (9309, 'TRAFO L');" &
+                     "INSERT INTO `situacao` (`id`, `descricao`) VALUES ('V', 'VAGO'), ('I', 'INSTALADO')", medicao)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Ambiente.Sql("DELETE FROM `familia` WHERE `id` IN (901, 902); DELETE FROM `logra_municipio` WHERE `id` = 901;" &
                      "DELETE FROM `logra_distrito` WHERE `id` = 902; DELETE FROM `logra_bairro` WHERE `id` = 903;" &
-                     "DELETE FROM `ouvidoria_setor` WHERE `id` IN (904, 907);" &
-                     "DROP DATABASE IF EXISTS `" & almox & "`; DROP DATABASE IF EXISTS `" & veiculos & "`; DROP DATABASE IF EXISTS `" & medicao & "`", amb.Esquema)
+                     "DELETE FROM `ouvidoria_setor` WHERE `id` IN (904, 907)", amb.Esquema)
     End Sub
 
     ''' <summary>
@@ -58,7 +64,7 @@ Public Class CadastroTestes
             (Function() New Cadastro.UI.frmCadastroBanco, "banco", "descricao=BANCO T;codigo_febraban=341;id_fatwin=12;grupo=C;tipo_movimento=N;tipo=1;conta_padrao=1", "descricao=BANCO U;conta_padrao=0"),
             (Function() New Cadastro.UI.frmCadastroCaminhoHtmlInformacao, "classificacao_comercial", "descricao=CLASSIFICACAO T;id=T1.01;caminho_html=html/t101.htm", "caminho_html=html/t101b.htm"),
             (Function() New Cadastro.UI.frmCadastroColaborador, "`" & veiculos & "`.`colaborador`", "nome=COLABORADOR T;descricao_setor=LEITURA;profissao=ELETRICISTA;cpf=12345678909;rg=1234567;email=t@t.com;ativo=1", "nome=COLABORADOR U;ativo=0"),
-            (Function() New Cadastro.UI.frmCadastroConveniosTaxasDiversos, "codigo", "descricao=TAXA T;id=9040000001;fase=M;valor=12.5;alterar_valor=1;ativo=1", "descricao=TAXA U;valor=13"),
+            (Function() New Cadastro.UI.frmCadastroConveniosTaxasDiversos, "codigo", "descricao=TAXA T;id=9040000001;fase=M;valor=12;alterar_valor=1;ativo=1", "descricao=TAXA U;valor=13"),
             (Function() New Cadastro.UI.frmCadastroDanEleEqFamilia, "fx_dan_ele_eq_familia", "descricao=FAMILIA EQ T;ativo=1", "descricao=FAMILIA EQ U"),
             (Function() New Cadastro.UI.frmCadastroDanoEletricoCausaPerturbacao, "ocorrencia_causa", "descricao=CAUSA T;ativo=1", "descricao=CAUSA U;ativo=0"),
             (Function() New Cadastro.UI.frmCadastroDanoEletricoServicos, "ocorrencia_servicos", "descricao=SERVICO T;ativo=1", "descricao=SERVICO U"),
@@ -84,7 +90,23 @@ Public Class CadastroTestes
             (Function() New Cadastro.UI.frmCadastroOuvidoriaUsuarioSetorPadrao, "ouvidoria_usuario_setor", "id_ouvidoria_usuario={usuario};id_ouvidoria_setor=904;setor_padrao=1", "setor_padrao=0"),
             (Function() New Cadastro.UI.frmCadastroRota, "rota", "descricao=ROTA T;id=901", "descricao=ROTA U"),
             (Function() New Cadastro.UI.frmCadastroTipoAtendimento, "classificacao_comercial", "descricao=ATENDIMENTO T;id=T9.01;prazo_urbano=5;prazo_rural=10;consumidor=1;reclamante=0;ligado=1;desligado=0;cortado=1;desativado=0;verificar_divida=1", "descricao=ATENDIMENTO U;prazo_urbano=7"),
-            (Function() New Cadastro.UI.frmCadastroTipoDocumento, "tipo_documento", "descricao=DOCUMENTO T", "descricao=DOCUMENTO U")
+            (Function() New Cadastro.UI.frmCadastroTipoDocumento, "tipo_documento", "descricao=DOCUMENTO T", "descricao=DOCUMENTO U"),
+            (Function() New Medicao.UI.frmCadastroCorrente(classPrincipal.strBD_Medicao), "`" & medicao & "`.`corrente`", "descricao=CORRENTE T", "descricao=CORRENTE U"),
+            (Function() New Medicao.UI.frmCadastroDisjuntor(classPrincipal.strBD_Medicao), "`" & medicao & "`.`disjuntor`", "descricao=DISJUNTOR T;ativo=1", "descricao=DISJUNTOR U;ativo=0"),
+            (Function() New Medicao.UI.frmCadastroFabricante(classPrincipal.strBD_Medicao), "`" & medicao & "`.`fabricante`", "descricao=FABRICANTE T", "descricao=FABRICANTE U"),
+            (Function() New Medicao.UI.frmCadastroFormacao(classPrincipal.strBD_Medicao), "`" & medicao & "`.`formacao`", "descricao=FORMACAO T", "descricao=FORMACAO U"),
+            (Function() New Medicao.UI.frmCadastroGrandezaMedida(classPrincipal.strBD_Medicao), "`" & medicao & "`.`grandeza_medida`", "descricao=GRANDEZA T", "descricao=GRANDEZA U"),
+            (Function() New Medicao.UI.frmCadastroIsolacao(classPrincipal.strBD_Medicao), "`" & medicao & "`.`isolacao`", "descricao=ISOLACAO T", "descricao=ISOLACAO U"),
+            (Function() New Medicao.UI.frmCadastroLocalInstalacao(classPrincipal.strBD_Medicao), "`" & medicao & "`.`local_instalacao`", "descricao=LOCAL T", "descricao=LOCAL U"),
+            (Function() New Medicao.UI.frmCadastroMaterial(classPrincipal.strBD_Medicao), "`" & medicao & "`.`material`", "descricao=MATERIAL RAMAL T", "descricao=MATERIAL RAMAL U"),
+            (Function() New Medicao.UI.frmCadastroMedidor(classPrincipal.strBD_Medicao), "`" & medicao & "`.`medidor`", "numero=MED-T1;modelo=M1;id_fabricante=9301;descricao_fabricante=FABRICANTE L;id_tipo_medidor=9302;descricao_tipo_medidor=ELETRONICO L;id_tipo_fase=9303;descricao_tipo_fase=MONOFASICO L;fase_ligacao=ABN;id_tipo_grandeza_medida=9304;id_tensao=9305;descricao_tensao=127 V L;id_corrente=9306;id_disjuntor=9307;id_tipo_padrao_medicao=9308;id_transformador=9309;descricao_transformador=TRAFO L;numero_digitos=5;const_kwh=2;data_fabricacao=2020-05-10;situacao=V;lacre_medidor=L123;ativo=1", "numero=MED-T2;id_fabricante=9311;descricao_fabricante=FABRICANTE L2;situacao=I;ativo=0"),
+            (Function() New Medicao.UI.frmCadastroPotencia(classPrincipal.strBD_Medicao), "`" & medicao & "`.`potencia`", "descricao=POTENCIA T", "descricao=POTENCIA U"),
+            (Function() New Medicao.UI.frmCadastroProprietario(classPrincipal.strBD_Medicao), "`" & medicao & "`.`proprietario`", "descricao=PROPRIETARIO T", "descricao=PROPRIETARIO U"),
+            (Function() New Medicao.UI.frmCadastroSituacao(classPrincipal.strBD_Medicao), "`" & medicao & "`.`situacao`", "descricao=SITUACAO T;id=X", "descricao=SITUACAO U"),
+            (Function() New Medicao.UI.frmCadastroTensao(classPrincipal.strBD_Medicao), "`" & medicao & "`.`tensao`", "descricao=TENSAO T", "descricao=TENSAO U"),
+            (Function() New Medicao.UI.frmCadastroTipoMedidorAlmox(classPrincipal.strBD_Almox, classPrincipal.strBD_Medicao), "`" & medicao & "`.`tipo_medidor_almox`", "id_almox=9102;id_tipo_medidor=9302;descricao_tipo_medidor=ELETRONICO L;id_tipo_fase=9303;descricao_tipo_fase=MONOFASICO L;id_tipo_grandeza_medida=9304;id_tensao=9305;id_corrente=9306;descricao_corrente=15 A L;tipo_medicao=DIRETA", "id_tensao=9315;descricao_tensao=220 V L;tipo_medicao=INDIRETA"),
+            (Function() New Medicao.UI.frmCadastroTipoPadraoMedicao, "`" & medicao & "`.`tipo_padrao_medicao`", "descricao=PADRAO T;ativo=1", "descricao=PADRAO U;ativo=0"),
+            (Function() New Medicao.UI.frmCadastroTransformador(0), "`" & medicao & "`.`transformador`", "id_almox=9101;descricao_almox=MATERIAL T;ativo=1", "id_almox=9103;descricao_almox=MATERIAL T2;ativo=0")
         }
     End Function
 
@@ -133,15 +155,12 @@ Public Class CadastroTestes
         Dim confirmacoes As New List(Of String)
         For Each t In Telas()
             tela.Executar(Sub()
-                              classMySQL.Executar("USE `" & amb.Esquema & "`", True, True, 0)
-                              Dim dono As New Form
-                              dono.Show()
-                              Dim frm = t.Abrir()
-                              frm.Show(dono)
+                              amb.UsarEmpresa()
+                              Dim frm = Tela.Mostrar(t.Abrir())
                               Dim incluir = Valores(t.Incluir)
                               Dim alterar = Valores(t.Alterar)
                               ' Os valores depois da alteração: os incluídos com os alterados no lugar.
-                              Dim alterados = incluir.Select(Function(v) If(alterar.Any(Function(a) a.Campo = v.Campo), alterar.First(Function(a) a.Campo = v.Campo), v)).ToList()
+                              Dim alterados = incluir.Select(Function(v) alterar.Concat({v}).First(Function(a) a.Campo = v.Campo)).ToList()
 
                               Digitar(frm, incluir)
                               Tela.Campo(frm, "btSalvar").PerformClick()
@@ -153,7 +172,7 @@ Public Class CadastroTestes
                               Assert.True(Contar(t.Tabela, alterados) = 1 AndAlso Contar(t.Tabela, incluir) = 0, frm.Name & ": alterada")
 
                               Escolher(frm, alterados(0).Valor)
-                              Tela.ResponderSim(frm, confirmacoes)
+                              Tela.ResponderSim(confirmacoes)
                               Tela.Campo(frm, "btExcluir").PerformClick()
                               Assert.True(Contar(t.Tabela, alterados.Take(1)) = 0, frm.Name & ": excluída")
                           End Sub)
@@ -166,11 +185,8 @@ Public Class CadastroTestes
     Public Sub DescricaoVaziaERecusada()
         Dim tela As New Tela
         tela.Executar(Sub()
-                          classMySQL.Executar("USE `" & amb.Esquema & "`", True, True, 0)
-                          Dim dono As New Form
-                          dono.Show()
-                          Dim frm As New Cadastro.UI.frmCadastroFeriado
-                          frm.Show(dono)
+                          amb.UsarEmpresa()
+                          Dim frm = Tela.Mostrar(New Cadastro.UI.frmCadastroFeriado)
                           Tela.Campo(frm, "btSalvar").PerformClick()
                       End Sub)
         Assert.Equal({"Informe o campo Descrição."}, tela.Mensagens)

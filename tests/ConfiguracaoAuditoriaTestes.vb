@@ -85,9 +85,7 @@ Public Class ConfiguracaoAuditoriaTestes
         Dim idUC = CLng(Ambiente.Sql("INSERT INTO `uc` (`nome`, `situacao`) VALUES ('UC AUDITADA', 'L'); SELECT LAST_INSERT_ID()", amb.Esquema))
         Dim tela As New Tela
         tela.Executar(Sub()
-                          classMySQL.Executar("USE `" & amb.Esquema & "`", True, True, 0)
-                          classPrincipal.mySqlDataBase = amb.Esquema
-                          classPrincipal.strBD_MelreLia = amb.Esquema
+                          amb.UsarEmpresa()
                           classPrincipal.usuario.id = 77
                           classPrincipal.usuario.nome = nomeUsuario
 

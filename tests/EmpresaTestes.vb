@@ -32,7 +32,7 @@ Public Class EmpresaTestes
         Assert.Equal(amb.Esquema, classPrincipal.mySqlDataBase)
         Assert.Equal("EMPRESA DOS TESTES", classPrincipal.strRazaoSocial)
         Assert.Equal(1, classPrincipal.intIdEmpresa)
-        Assert.Equal({"fatwin_t", "medicao_t", "almox_t", "veiculos_t", "vida_t", "arquivamento_t", "contab_t", "imob_t"},
+        Assert.Equal({"fatwin", "medicao", "almox", "veiculos", "vida", "arquivamento", "contab", "imob"}.Select(AddressOf amb.Banco),
                      {classPrincipal.strBD_FatWin, classPrincipal.strBD_Medicao, classPrincipal.strBD_Almox, classPrincipal.strBD_Veiculos,
                       classPrincipal.strBD_Vida, classPrincipal.strBD_ArquivamentoEletronico, classPrincipal.strBD_Contab, classPrincipal.strBD_Imob})
     End Sub
@@ -47,7 +47,7 @@ Public Class EmpresaTestes
         Dim rpt = Path.Combine(Ambiente.PastaPrograma(), "rel", "RelVistoriaReligacao.rpt")
         Dim tela As New Tela
         tela.Executar(Sub()
-                          classMySQL.Executar("USE `" & amb.Esquema & "`", True, True, 0)
+                          amb.UsarEmpresa()
                           classPrincipal.strNomeEmpresa = amb.Empresa
                           Dim dono As New Form
                           dono.Show()

@@ -38,10 +38,6 @@ Public Class FerramentasBancoTestes
         Directory.Delete(pasta, True)
     End Sub
 
-    Private Shared Sub Clicar(frm As Form, botao As String)
-        CType(Tela.Campo(frm, botao), ToolStripItem).PerformClick()
-    End Sub
-
     <Fact>
     Public Sub BackupRestauradoNumBancoVazioTrazAsMesmasLinhas()
         Dim tela As New Tela
@@ -51,14 +47,14 @@ Public Class FerramentasBancoTestes
                           Dim bancos As CheckedListBox = Tela.Campo(bk, "clbBancos")
                           bancos.SetItemChecked(bancos.Items.IndexOf(origem), True)
                           Tela.Campo(bk, "txtCaminhoBackup").Text = pasta
-                          Clicar(bk, "btBackUp")
+                          Tela.Clicar(bk, "btBackUp")
                           bk.Close()
 
                           Dim rest As New frmMySqlRestore
                           rest.Show()
                           Tela.Campo(rest, "txtArquivoBackup").Text = Directory.GetFiles(pasta).Single()
                           CType(Tela.Campo(rest, "cmbBanco"), ComboBox).SelectedItem = destino
-                          Clicar(rest, "btRestaurar")
+                          Tela.Clicar(rest, "btRestaurar")
                       End Sub)
         Assert.Equal({"Backup concluído com sucesso!", "Backup restaurado com sucesso!"}, tela.Mensagens)
         Assert.Matches("^" & origem & "_\d{8}_\d{6}\.sql$", Path.GetFileName(Directory.GetFiles(pasta).Single()))
@@ -82,7 +78,7 @@ Public Class FerramentasBancoTestes
                               Dim frm As New frmBackup
                               frm.Show(New Form)
                               Tela.Campo(frm, "txtCaminhoBackup").Text = pasta
-                              Clicar(frm, "btBackUp")
+                              Tela.Clicar(frm, "btBackUp")
                               frm.Close()
                               Dim outro As New frmBackup
                               outro.Show(New Form)
@@ -110,23 +106,23 @@ Public Class FerramentasBancoTestes
                           Dim bk As New frmMySqlBackUp
                           bk.Show()
                           Tela.Campo(bk, "txtCaminhoBackup").Text = pasta
-                          Clicar(bk, "btBackUp")
+                          Tela.Clicar(bk, "btBackUp")
                           Dim bancos As CheckedListBox = Tela.Campo(bk, "clbBancos")
                           bancos.SetItemChecked(bancos.Items.IndexOf(origem), True)
                           Tela.Campo(bk, "txtCaminhoBackup").Text = ""
-                          Clicar(bk, "btBackUp")
+                          Tela.Clicar(bk, "btBackUp")
 
                           Dim rest As New frmMySqlRestore
                           rest.Show()
                           CType(Tela.Campo(rest, "cmbBanco"), ComboBox).SelectedItem = destino
-                          Clicar(rest, "btRestaurar")
+                          Tela.Clicar(rest, "btRestaurar")
                           CType(Tela.Campo(rest, "cmbBanco"), ComboBox).SelectedIndex = -1
                           Tela.Campo(rest, "txtArquivoBackup").Text = invalido
-                          Clicar(rest, "btRestaurar")
+                          Tela.Clicar(rest, "btRestaurar")
 
                           ' Um arquivo que o mysql recusa: o erro dele, não o sucesso.
                           CType(Tela.Campo(rest, "cmbBanco"), ComboBox).SelectedItem = destino
-                          Clicar(rest, "btRestaurar")
+                          Tela.Clicar(rest, "btRestaurar")
                       End Sub)
         Assert.Equal(5, tela.Mensagens.Count)
         Assert.Equal({"Por favor, selecione os bancos de dados do backup!", "Por favor, selecione o local do backup!",

@@ -6,50 +6,11 @@ Imports Relatorio.UI
 ''' da autorização de débito e da transferência de titularidade, chamadas como as telas chamam.</summary>
 <Collection("MelreLia")>
 Public Class ImpressaoContratoTestes
-
-    Private ReadOnly amb As Ambiente
-    Private modal As Boolean
-    Private mensagens As List(Of String)
+    Inherits TestesDeImpressao
 
     Public Sub New(amb As Ambiente)
-        Me.amb = amb
+        MyBase.New(amb)
     End Sub
-
-    ''' <summary>Roda a impressão na empresa dos testes com um formulário dono; devolve os relatórios mostrados em
-    ''' frmRelatorio, na ordem, e guarda em modal se algum abriu com ShowDialog.</summary>
-    Private Function Mostrados(imprimir As Action(Of Form)) As List(Of ReportDocument)
-        Dim rpts As New List(Of ReportDocument)
-        Dim tela As New Tela
-        modal = False
-        tela.AoAbrir("frmRelatorio", Sub(f)
-                                          rpts.Add(CType(f, Apoio.UI.frmRelatorio).cryRpt)
-                                          modal = True
-                                          f.Close()
-                                      End Sub)
-        tela.Executar(Sub()
-                          classMySQL.Executar("USE `" & amb.Esquema & "`", True, True, 0)
-                          Dim dono As New Form
-                          dono.Show()
-                          imprimir(dono)
-                          For Each f In Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio)().Where(Function(x) x.Visible)
-                              rpts.Add(f.cryRpt)
-                          Next
-                      End Sub)
-        mensagens = tela.Mensagens
-        Return rpts
-    End Function
-
-    Private Function Mostrado(imprimir As Action(Of Form)) As ReportDocument
-        Return Assert.Single(Mostrados(imprimir))
-    End Function
-
-    Private Shared Function Linhas(rpt As ReportDocument) As DataRow()
-        Return rpt.Data.Tables(0).Rows.Cast(Of DataRow).ToArray()
-    End Function
-
-    Private Shared Function Campos(r As DataRow, ParamArray nomes() As String) As String()
-        Return nomes.Select(Function(n) Convert.ToString(r(n))).ToArray()
-    End Function
 
     Private Shared Sub Cabecalho(rpt As ReportDocument, titulo As String, subtitulo As String)
         Dim cab = rpt.Subreports("cab_retrato.rpt").Data.Tables(0).Rows(0)
@@ -91,10 +52,8 @@ Public Class ImpressaoContratoTestes
 
     <Fact>
     Public Sub OficioDeAfericaoTrazOLaudoDaComunicacaoDaOrigemEOMedidorDaUnidade()
-        classPrincipal.strBD_Medicao = "medicao_t"
-        Ambiente.Sql("CREATE DATABASE IF NOT EXISTS `medicao_t`; CREATE TABLE IF NOT EXISTS `medicao_t`.`medidor` LIKE `medicao`.`medidor`;" &
-                     "DELETE FROM `medicao_t`.`medidor` WHERE `id` = 9201; INSERT INTO `medicao_t`.`medidor` (`id`, `numero`) VALUES (9201, 'MED-9201');" &
-                     "DELETE FROM `comunicacao`; DELETE FROM `afericao_medidor_laudo`; DELETE FROM `uc`;" &
+        Ambiente.Sql("INSERT INTO `medidor` (`id`, `numero`) VALUES (9201, 'MED-9201')", amb.Integracao("medicao"))
+        Ambiente.Sql("DELETE FROM `comunicacao`; DELETE FROM `afericao_medidor_laudo`; DELETE FROM `uc`;" &
                      "INSERT INTO `uc` (`id`, `endereco`, `id_medidor`) VALUES (91, 'RUA DO MEDIDOR', 9201);" &
                      "INSERT INTO `afericao_medidor_laudo` (`id`, `protocolo`, `sub_protocolo`, `descricao`, `procedente`) VALUES (93, 2024000801, 1, 'MEDIDOR DENTRO DA MARGEM', 0);" &
                      "INSERT INTO `comunicacao` (`id`, `protocolo`, `protocolo_sub`, `id_uc`, `id_origem`, `tipo_origem`) VALUES " &
@@ -155,7 +114,7 @@ Public Class ImpressaoContratoTestes
         ' A unidade muda de titular entre as auditorias antes ("O") e depois ("U"), como em frmTransfLigacao.2.
         Dim tela As New Tela
         tela.Executar(Sub()
-                          classMySQL.Executar("USE `" & amb.Esquema & "`", True, True, 0)
+                          amb.UsarEmpresa()
                           classPrincipal.AtualizaBancoDeDados()
                           classPrincipal.SalvarAuditoria("uc", 35, "O", protocolo, 0, "30.11")
                           classMySQL.Executar("UPDATE `uc` SET `id_consumidor` = 37 WHERE `id` = 35", True, True, 0)

@@ -6,56 +6,14 @@ Imports Relatorio.UI
 ''' troca de medidor, da padronização em medição e da requisição do almoxarifado, chamadas como as telas chamam.</summary>
 <Collection("MelreLia")>
 Public Class ImpressaoDiversosTestes
-
-    Private ReadOnly amb As Ambiente
-    Private modal As Boolean
-    Private mensagens As List(Of String)
+    Inherits TestesDeImpressao
 
     Public Sub New(amb As Ambiente)
-        Me.amb = amb
+        MyBase.New(amb)
     End Sub
-
-    ''' <summary>Roda a impressão na empresa dos testes com um formulário dono; devolve o relatório mostrado em
-    ''' frmRelatorio (Nothing se nenhum) e guarda em modal se a janela abriu com ShowDialog.</summary>
-    Private Function Mostrado(imprimir As Action(Of Form)) As ReportDocument
-        Dim rpt As ReportDocument = Nothing
-        Dim tela As New Tela
-        modal = False
-        tela.AoAbrir("frmRelatorio", Sub(f)
-                                          rpt = CType(f, Apoio.UI.frmRelatorio).cryRpt
-                                          modal = True
-                                          f.Close()
-                                      End Sub)
-        tela.Executar(Sub()
-                          classMySQL.Executar("USE `" & amb.Esquema & "`", True, True, 0)
-                          classPrincipal.strBD_Medicao = "medicao_t"
-                          classPrincipal.strBD_Almox = "almox_t"
-                          Dim dono As New Form
-                          dono.Show()
-                          imprimir(dono)
-                          Dim aberto = Tela.Aberto("frmRelatorio")
-                          If aberto IsNot Nothing Then rpt = CType(aberto, Apoio.UI.frmRelatorio).cryRpt
-                      End Sub)
-        mensagens = tela.Mensagens
-        Return rpt
-    End Function
-
-    Private Shared Function Campos(r As DataRow, ParamArray nomes() As String) As String()
-        Return nomes.Select(Function(n) Convert.ToString(r(n))).ToArray()
-    End Function
-
-    Private Shared Function Linhas(rpt As ReportDocument) As DataRow()
-        Return rpt.Data.Tables(0).Rows.Cast(Of DataRow).ToArray()
-    End Function
 
     Private Shared Sub Cabecalho(cab As ReportDocument, titulo As String, subtitulo As String)
         Assert.Equal({"EMPRESA DOS TESTES", titulo, subtitulo}, Campos(cab.Data.Tables(0).Rows(0), "razao_social", "titulo", "subtitulo"))
-    End Sub
-
-    '// Banco de integração dos testes (o nome que a empresa dos testes dá) com as tabelas do banco entregue
-    Private Shared Sub Integracao(banco As String, modelo As String, ParamArray tabelas() As String)
-        Ambiente.Sql("CREATE DATABASE IF NOT EXISTS `" & banco & "`;" &
-                     String.Concat(tabelas.Select(Function(t) "CREATE TABLE IF NOT EXISTS `" & banco & "`.`" & t & "` LIKE `" & modelo & "`.`" & t & "`;")))
     End Sub
 
     <Fact>
@@ -137,9 +95,8 @@ Public Class ImpressaoDiversosTestes
 
     <Fact>
     Public Sub AcompanhamentoDaTrocaDeMedidorTrazOMedidorDaUnidade()
-        Integracao("medicao_t", "medicao", "medidor")
-        Ambiente.Sql("DELETE FROM `medicao_t`.`medidor` WHERE `id` = 9401; INSERT INTO `medicao_t`.`medidor` (`id`, `numero`) VALUES (9401, 'MED-9401');" &
-                     "DELETE FROM `os` WHERE `id` = 2024000403; DELETE FROM `uc` WHERE `id` = 4722;" &
+        Ambiente.Sql("INSERT INTO `medidor` (`id`, `numero`) VALUES (9401, 'MED-9401')", amb.Integracao("medicao"))
+        Ambiente.Sql("DELETE FROM `os` WHERE `id` = 2024000403; DELETE FROM `uc` WHERE `id` = 4722;" &
                      "INSERT INTO `uc` (`id`, `nome`, `zlc`, `id_medidor`) VALUES (4722, 'PAULO DO MEDIDOR', '040506', 9401);" &
                      "INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `solicitante`) VALUES (2024000403, 1, 4722, 'PAULO')", amb.Esquema)
         ' Como o menu de frmPrincipal.2, que passa protocolo e sub como texto.
@@ -153,9 +110,8 @@ Public Class ImpressaoDiversosTestes
 
     <Fact>
     Public Sub PadronizacaoEmMedicaoLevaOPrazoEOMedidorDaUnidade()
-        Integracao("medicao_t", "medicao", "medidor")
-        Ambiente.Sql("DELETE FROM `medicao_t`.`medidor` WHERE `id` = 9402; INSERT INTO `medicao_t`.`medidor` (`id`, `numero`) VALUES (9402, 'MED-9402');" &
-                     "DELETE FROM `uc` WHERE `id` = 145;" &
+        Ambiente.Sql("INSERT INTO `medidor` (`id`, `numero`) VALUES (9402, 'MED-9402')", amb.Integracao("medicao"))
+        Ambiente.Sql("DELETE FROM `uc` WHERE `id` = 145;" &
                      "INSERT INTO `uc` (`id`, `nome`, `id_classe`, `id_medidor`) VALUES (145, 'SONIA DO PADRAO', 9100, 9402)", amb.Esquema)
         ' Como frmSolicitacaoServicosDiversos no serviço 30.13.05, com o prazo digitado.
         Dim rpt = Mostrado(Sub(dono) modImpressao.ImprimirPadronizacaoMedicao(145, dono, "15", "2024000404", 3, False))
@@ -169,14 +125,11 @@ Public Class ImpressaoDiversosTestes
 
     <Fact>
     Public Sub RequisicaoDeMateriaisTrazSetorCentroDeCustoItensEAlmoxarife()
-        Integracao("almox_t", "almox", "saida", "saida_det", "setor", "centro_custo", "regional")
-        Ambiente.Sql("DELETE FROM `almox_t`.`saida` WHERE `id` = 77; DELETE FROM `almox_t`.`saida_det` WHERE `id_saida` = 77;" &
-                     "DELETE FROM `almox_t`.`setor` WHERE `id` = 5; DELETE FROM `almox_t`.`centro_custo` WHERE `id` = 6; DELETE FROM `almox_t`.`regional` WHERE `id` = 1;" &
-                     "INSERT INTO `almox_t`.`saida` (`id`, `protocolo`, `sub_protocolo`, `sequencia_os`, `id_setor`, `id_centro_custo`, `beneficiado`) VALUES (77, 120, 1, 45, 5, 6, 'OBRA DA RUA A');" &
-                     "INSERT INTO `almox_t`.`saida_det` (`id_saida`, `descricao`, `quantidade_requisitada`) VALUES (77, 'POSTE', 1), (77, 'CABO', 30);" &
-                     "INSERT INTO `almox_t`.`setor` (`id`, `descricao`) VALUES (5, 'SETOR DE OBRAS');" &
-                     "INSERT INTO `almox_t`.`centro_custo` (`id`, `descricao`) VALUES (6, 'CENTRO DE REDES');" &
-                     "INSERT INTO `almox_t`.`regional` (`id`, `descricao`) VALUES (1, 'REGIONAL NORTE')")
+        Ambiente.Sql("INSERT INTO `saida` (`id`, `protocolo`, `sub_protocolo`, `sequencia_os`, `id_setor`, `id_centro_custo`, `beneficiado`) VALUES (77, 120, 1, 45, 5, 6, 'OBRA DA RUA A');" &
+                     "INSERT INTO `saida_det` (`id_saida`, `descricao`, `quantidade_requisitada`) VALUES (77, 'POSTE', 1), (77, 'CABO', 30);" &
+                     "INSERT INTO `setor` (`id`, `descricao`) VALUES (5, 'SETOR DE OBRAS');" &
+                     "INSERT INTO `centro_custo` (`id`, `descricao`) VALUES (6, 'CENTRO DE REDES');" &
+                     "INSERT INTO `regional` (`id`, `descricao`) VALUES (1, 'REGIONAL NORTE')", amb.Integracao("almox"))
         Ambiente.Sql("DELETE FROM `configuracoes` WHERE `nome` = 'empresa.Almoxarife'; INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('empresa.Almoxarife', 'ALMOXARIFE JOSE')", amb.Esquema)
         ' Como o botão Imprimir de frmRequisicaoMaterial.
         Dim rpt = Mostrado(Sub(dono) modImpressao.ImprimirRequisicaoMaterialAlmox(CDbl("77"), False, dono, 1, ""))
@@ -192,8 +145,8 @@ Public Class ImpressaoDiversosTestes
 
     <Fact>
     Public Sub RegistroInexistenteAvisaQueNaoHaOQueImprimir()
-        Integracao("almox_t", "almox", "saida", "saida_det", "setor", "centro_custo", "regional")
-        Ambiente.Sql("DELETE FROM `reclamante` WHERE `id` = 32; DELETE FROM `almox_t`.`saida` WHERE `id` = 78", amb.Esquema)
+        amb.Integracao("almox")
+        Ambiente.Sql("DELETE FROM `reclamante` WHERE `id` = 32", amb.Esquema)
         Dim rpt = Mostrado(Sub(dono)
                                modImpressao.ImprimirFichaMatricula(dono, 32, True, 1, False, False)
                                modImpressao.ImprimirRequisicaoMaterialAlmox(78, False, dono, 1, "")

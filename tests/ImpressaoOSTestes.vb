@@ -6,14 +6,11 @@ Imports Relatorio.UI
 ''' carga instalada e do histórico da OS, chamadas como as telas chamam.</summary>
 <Collection("MelreLia")>
 Public Class ImpressaoOSTestes
-
-    Private ReadOnly amb As Ambiente
-    Private modal As Boolean
-    Private mensagens As List(Of String)
+    Inherits TestesDeImpressao
 
     ' Uma OS de ligação nova (2024071001-1) da unidade 7102 do consumidor 7101.
     Public Sub New(amb As Ambiente)
-        Me.amb = amb
+        MyBase.New(amb)
         Ambiente.Sql("DELETE FROM `consumidor` WHERE `id` = 7101; DELETE FROM `uc` WHERE `id` = 7102; DELETE FROM `os` WHERE `id` = 2024071001;" &
                      "INSERT INTO `consumidor` (`id`, `nome`, `cpf_cnpj`) VALUES (7101, 'MARIA DAS DORES', '123.456.789-00');" &
                      "INSERT INTO `uc` (`id`, `id_consumidor`, `nome`, `endereco`, `numero`, `bairro`, `cidade`, `zlc`) VALUES " &
@@ -22,53 +19,15 @@ Public Class ImpressaoOSTestes
                      "(2024071001, 1, 7102, 7101, '30.01', 'LIGACAO NOVA', 'JOSE SOLICITANTE')", amb.Esquema)
     End Sub
 
-    ''' <summary>Roda a impressão na empresa dos testes com um formulário dono; devolve o relatório mostrado em
-    ''' frmRelatorio (Nothing se nenhum) e guarda em modal se a janela abriu com ShowDialog.</summary>
-    Private Function Mostrado(imprimir As Action(Of Form)) As ReportDocument
-        Dim rpt As ReportDocument = Nothing
-        Dim tela As New Tela
-        modal = False
-        tela.AoAbrir("frmRelatorio", Sub(f)
-                                          rpt = CType(f, Apoio.UI.frmRelatorio).cryRpt
-                                          modal = True
-                                          f.Close()
-                                      End Sub)
-        tela.Executar(Sub()
-                          classMySQL.Executar("USE `" & amb.Esquema & "`", True, True, 0)
-                          classPrincipal.strBD_Medicao = CStr(classPrincipal.GetConfig("integracao.bd.medicao"))
-                          Dim dono As New Form
-                          dono.Show()
-                          imprimir(dono)
-                          Dim aberto = Tela.Aberto("frmRelatorio")
-                          If aberto IsNot Nothing Then rpt = CType(aberto, Apoio.UI.frmRelatorio).cryRpt
-                      End Sub)
-        mensagens = tela.Mensagens
-        Return rpt
-    End Function
-
-    Private Shared Function Campos(r As DataRow, ParamArray nomes() As String) As String()
-        Return nomes.Select(Function(n) Convert.ToString(r(n))).ToArray()
-    End Function
-
-    Private Shared Function Linhas(rpt As ReportDocument) As DataRow()
-        Return rpt.Data.Tables(0).Rows.Cast(Of DataRow).ToArray()
-    End Function
-
     Private Shared Sub Cabecalho(cab As ReportDocument, titulo As String, subtitulo As String, complemento As String)
         Assert.Equal({"EMPRESA DOS TESTES", titulo, subtitulo, complemento}, Campos(cab.Data.Tables(0).Rows(0), "razao_social", "titulo", "subtitulo", "complemento"))
     End Sub
 
-    '// As listas do croqui: as tabelas do banco da medição entregue no banco da medição da empresa dos testes, com um item
-    '// marcado de cada (apagados antes, para as listas não passarem do tamanho da coluna)
-    Private Function MedicaoDoCroqui() As String
-        Dim banco = Ambiente.Sql("SELECT `valor` FROM `configuracoes` WHERE `nome` = 'integracao.bd.medicao'", amb.Esquema)
+    '// As listas do croqui: as tabelas do banco da medição dos testes, com um item marcado de cada
+    Private Sub MedicaoDoCroqui()
         Dim tabelas = {"tipo_fase", "tipo_medidor", "grandeza_medida", "tipo_padrao_medicao", "disjuntor", "corrente", "fabricante", "condutor"}
-        Ambiente.Sql("CREATE DATABASE IF NOT EXISTS `" & banco & "`;" &
-                     String.Concat(tabelas.Select(Function(t) "CREATE TABLE IF NOT EXISTS `" & banco & "`.`" & t & "` LIKE `medicao`.`" & t & "`;" &
-                                                              "DELETE FROM `" & banco & "`.`" & t & "` WHERE `descricao` LIKE '% T71';" &
-                                                              "INSERT INTO `" & banco & "`.`" & t & "` (`descricao`) VALUES ('" & UCase(t) & " T71');")))
-        Return banco
-    End Function
+        Ambiente.Sql(String.Concat(tabelas.Select(Function(t) "INSERT INTO `" & t & "` (`descricao`) VALUES ('" & UCase(t) & " T71');")), amb.Integracao("medicao"))
+    End Sub
 
     <Fact>
     Public Sub AtendimentoProtocoloMostraOComprovanteComOQueATelaPassa()
@@ -102,7 +61,7 @@ Public Class ImpressaoOSTestes
 
     <Fact>
     Public Sub ImprimeCroquiOSJuntaAsListasDaMedicaoAOSEAUnidade()
-        Dim banco = MedicaoDoCroqui()
+        MedicaoDoCroqui()
         ' Como o botão de croqui de frmOrdemServicoVisualizacao (configuração sistema.rpt.croqui ausente: o layout padrão).
         Dim rpt = Mostrado(Sub(dono) modImpressao.ImprimeCroquiOS(2024071001, 1, 7102, dono, False, "uc"))
         Assert.Empty(mensagens)

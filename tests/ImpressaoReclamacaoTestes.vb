@@ -6,41 +6,11 @@ Imports Relatorio.UI
 ''' chamadas como as telas chamam.</summary>
 <Collection("MelreLia")>
 Public Class ImpressaoReclamacaoTestes
-
-    Private ReadOnly amb As Ambiente
-    Private modal As Boolean
-    Private mensagens As List(Of String)
+    Inherits TestesDeImpressao
 
     Public Sub New(amb As Ambiente)
-        Me.amb = amb
+        MyBase.New(amb)
     End Sub
-
-    ''' <summary>Roda a impressão na empresa dos testes com um formulário dono; devolve o relatório mostrado em
-    ''' frmRelatorio (Nothing se nenhum) e guarda em modal se a janela abriu com ShowDialog.</summary>
-    Private Function Mostrado(imprimir As Action(Of Form)) As ReportDocument
-        Dim rpt As ReportDocument = Nothing
-        Dim tela As New Tela
-        modal = False
-        tela.AoAbrir("frmRelatorio", Sub(f)
-                                          rpt = CType(f, Apoio.UI.frmRelatorio).cryRpt
-                                          modal = True
-                                          f.Close()
-                                      End Sub)
-        tela.Executar(Sub()
-                          classMySQL.Executar("USE `" & amb.Esquema & "`", True, True, 0)
-                          Dim dono As New Form
-                          dono.Show()
-                          imprimir(dono)
-                          Dim aberto = Tela.Aberto("frmRelatorio")
-                          If aberto IsNot Nothing Then rpt = CType(aberto, Apoio.UI.frmRelatorio).cryRpt
-                      End Sub)
-        mensagens = tela.Mensagens
-        Return rpt
-    End Function
-
-    Private Shared Function Campos(r As DataRow, ParamArray nomes() As String) As String()
-        Return nomes.Select(Function(n) Convert.ToString(r(n))).ToArray()
-    End Function
 
     Private Shared Sub Cabecalho(rpt As ReportDocument, titulo As String, subtitulo As String, complemento As String)
         Dim cab = rpt.Subreports("cab_retrato.rpt").Data.Tables(0).Rows(0)

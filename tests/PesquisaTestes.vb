@@ -26,12 +26,8 @@ Public Class PesquisaTestes
 
     ''' <summary>Abre a tela dos motivos da reclamação como frmOrdemServico a abre (Show com dono).</summary>
     Private Function AbrirMotivos() As Form
-        classMySQL.Executar("USE `" & amb.Esquema & "`", True, True, 0)
-        Dim dono As New Form
-        dono.Show()
-        Dim frm As New frmDanoEletricoMotivosIndeferimento("2024000777", 1)
-        frm.Show(dono)
-        Return frm
+        amb.UsarEmpresa()
+        Return Tela.Mostrar(New frmDanoEletricoMotivosIndeferimento("2024000777", 1))
     End Function
 
     ''' <summary>Clica no botão que abre a pesquisa e, nela, pesquisa o texto (Nothing: a que já abre pesquisada).</summary>
@@ -115,12 +111,10 @@ Public Class PesquisaTestes
                         "FROM os_conclusao WHERE id=2024000777 AND id_sub=1"
         Dim tela As New Tela
         tela.Executar(Sub()
-                          classMySQL.Executar("USE `" & amb.Esquema & "`", True, True, 0)
-                          Dim dono As New Form
-                          dono.Show()
+                          amb.UsarEmpresa()
                           Dim frm As New Apoio.UI.frmResultado("Informações da OS", New String() {"Cancelamento", "Conclusão"},
                                                                New String() {cancelamento, conclusao}, 800, 600, FormWindowState.Normal)
-                          frm.Show(dono)
+                          Tela.Mostrar(frm)
                           Application.DoEvents()
                           Assert.Equal("Informações da OS", frm.Text)
                           Dim abas As TabControl = Tela.Campo(frm, "tabResultado")

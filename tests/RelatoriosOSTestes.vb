@@ -21,11 +21,6 @@ Public Class RelatoriosOSTestes
         Return grade.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", colunas.Select(Function(c) Convert.ToString(r.Cells(c).Value)))).ToArray()
     End Function
 
-    Private Sub UsarEmpresa()
-        classPrincipal.strBD_MelreLia = amb.Esquema
-        classMySQL.Executar("USE `" & amb.Esquema & "`", True, True, 0)
-    End Sub
-
     <Fact>
     Public Sub DuploCliqueNoAnexoIListaAsOSDoMesComOCodigoAneelDaLinha()
         Ambiente.Sql("DELETE FROM `anexoi_os`; DELETE FROM `anexoi_total`;" &
@@ -45,7 +40,7 @@ Public Class RelatoriosOSTestes
                                                   f.Close()
                                               End Sub)
         tela.Executar(Sub()
-                          UsarEmpresa()
+                          amb.UsarEmpresa()
                           Dim rel As New frmRelatorioAnexo1Reclamacao
                           rel.Show()
                           CType(Tela.Campo(rel, "dtpMesAno"), DateTimePicker).Value = New Date(2024, 3, 1)
@@ -71,7 +66,7 @@ Public Class RelatoriosOSTestes
                      "(202402, '30.01', 2024000204, 1, 'DANI', 2, 2, '2024-02-03 08:00:00', 0)", amb.Esquema)
         Dim tela As New Tela
         tela.Executar(Sub()
-                          UsarEmpresa()
+                          amb.UsarEmpresa()
                           ' Como o duplo clique de frmRelatorioAnexo3QualidadeAtendimento.7: 414 sem chkModAneel, 1 com ele.
                           Dim modelo414 As New frmRelatorioAnexo3OS(202403L, 2, 414)
                           modelo414.Show()
@@ -96,7 +91,7 @@ Public Class RelatoriosOSTestes
         Dim tela As New Tela
         Dim vazio As String() = Nothing
         tela.Executar(Sub()
-                          UsarEmpresa()
+                          amb.UsarEmpresa()
                           Dim rel As New frmRelRessarcimento
                           rel.Show(New Form)
                           CType(Tela.Campo(rel, "dtpInicial"), DateTimePicker).Value = New Date(2024, 3, 1)

@@ -32,7 +32,7 @@ Namespace Global.AutoUpdate
             bolUsarProxy = False
             If pTipo = TipoUpdate.tpINTERNET Then
                 strRemotePath = Modulos.classPrincipal.GetConfig("autoUpdate.urlRepositorio", "", "", "")
-                bolUsarProxy = pUsarProxy = "S" AndAlso Global.MelreLia.modPrincipal.GetProxyStatus()
+                bolUsarProxy = (pUsarProxy = "S") AndAlso Global.MelreLia.modPrincipal.GetProxyStatus()
             End If
             strMensagemErro = ""
 
@@ -84,7 +84,7 @@ Namespace Global.AutoUpdate
         ''' arquivo da pasta e das subpastas, menos os de pArquivosExcluidos (separados por ";"), e version.dat com a versão.
         ''' </summary>
         Public Sub MontaUpdateDat(ByVal pArquivosExcluidos As String, ByVal pCaminho As String)
-            Dim strPasta As String = IIf(pCaminho.Trim = "", My.Application.Info.DirectoryPath, pCaminho)
+            Dim strPasta As String = IIf(pCaminho.Trim = "", Global.MelreLia.My.Application.Info.DirectoryPath, pCaminho)
             Dim excluidos As New List(Of String)(pArquivosExcluidos.ToLower.Split(";"c))
             Dim linhas As New List(Of String) From {VersaoSistema()}
 

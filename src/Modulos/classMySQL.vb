@@ -147,6 +147,9 @@ Namespace Global.Modulos
                 End If
             End If
 
+            ' Célula de imagem ainda sem ícone: mostra nada (o Mono não formata DBNull como Image e falharia ao medir ou pintar).
+            RemoveHandler pDataGridView.CellFormatting, AddressOf ImagemSemValor
+            AddHandler pDataGridView.CellFormatting, AddressOf ImagemSemValor
             pDataGridView.DataSource = tabela
             For Each dc As DataColumn In tabela.Columns
                 If dc.DataType Is GetType(Image) AndAlso pDataGridView.Columns.Contains(dc.ColumnName) Then
@@ -160,6 +163,13 @@ Namespace Global.Modulos
                     coluna.DefaultCellStyle.NullValue = Nothing
                 End If
             Next
+        End Sub
+
+        Private Sub ImagemSemValor(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs)
+            If IsDBNull(e.Value) AndAlso TypeOf CType(sender, DataGridView).Columns(e.ColumnIndex) Is DataGridViewImageColumn Then
+                e.Value = Nothing
+                e.FormattingApplied = True
+            End If
         End Sub
 
 #End Region

@@ -191,7 +191,7 @@ Namespace Global.Modulos
                 Dim strArquivo As String = Path.Combine(strCaminho, "version.dat")
                 Dim publicada As Version = Nothing
                 Dim atual As Version = Nothing
-                If File.Exists(strArquivo) AndAlso Version.TryParse(File.ReadAllText(strArquivo).Trim, publicada) AndAlso Version.TryParse(Application.ProductVersion, atual) Then
+                If File.Exists(strArquivo) AndAlso Version.TryParse(File.ReadAllText(strArquivo).Trim, publicada) AndAlso Version.TryParse(Application.ProductVersion.Split("+"c)(0), atual) Then
                     Return atual >= publicada
                 End If
             Catch ex As Exception
@@ -534,7 +534,7 @@ Namespace Global.Modulos
 #Region "APOIO AO SQL NOVO"
 
         '// `banco`.`tabela`, ou só `tabela` quando o banco é o que está em uso
-        Private Function NomeTabela(ByVal pBanco As String, ByVal pTabela As String) As String
+        Friend Function NomeTabela(ByVal pBanco As String, ByVal pTabela As String) As String
             If pBanco Is Nothing OrElse pBanco.Trim = "" Then Return "`" & pTabela.Replace("`", "") & "`"
             Return "`" & pBanco.Replace("`", "") & "`.`" & pTabela.Replace("`", "") & "`"
         End Function
@@ -546,7 +546,7 @@ Namespace Global.Modulos
         End Function
 
         '// primeiro valor do comando, ou pPadrao quando não há linha, o valor é nulo ou o comando falha
-        Private Function LerValor(ByVal pFuncao As String, ByVal pSql As String, ByVal pPadrao As Object, ByVal ParamArray pValores() As Object) As Object
+        Friend Function LerValor(ByVal pFuncao As String, ByVal pSql As String, ByVal pPadrao As Object, ByVal ParamArray pValores() As Object) As Object
             Dim rs As ADODB.Recordset
             Dim retorno As Object = pPadrao
             Try
@@ -561,7 +561,8 @@ Namespace Global.Modulos
             Return retorno
         End Function
 
-        Private Function ExecutarParametros(ByVal pFuncao As String, ByVal pSql As String, ByVal ParamArray pValores() As Object) As Boolean
+        '// executa o comando; na falha mostra e grava o erro e devolve False
+        Friend Function ExecutarParametros(ByVal pFuncao As String, ByVal pSql As String, ByVal ParamArray pValores() As Object) As Boolean
             Try
                 classMySQL.ExecutarComParametros(pSql, pValores)
                 Return True

@@ -77,6 +77,8 @@ Namespace Global.Apoio.UI
             '
             'btCancelar
             '
+            Me.btCancelar.Image = Global.MelreLia.My.Resources.Resources.remove
+            Me.btCancelar.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
             Me.btCancelar.ImageTransparentColor = System.Drawing.Color.Magenta
             Me.btCancelar.Name = "btCancelar"
             Me.btCancelar.Size = New System.Drawing.Size(57, 51)

@@ -21,8 +21,7 @@ Namespace Global.Apoio.UI
     ''' - AdicionarCampoLista(campo, legenda, banco, tabela, campoId, campoDescricao[, campoCopiaDescricao]): coluna
     '''   que aponta para outra tabela (id_municipio de um distrito, …), escolhida numa lista com as linhas dela;
     '''   campoCopiaDescricao (opcional) recebe também a descrição escolhida (descricao_municipio, …).
-    ''' - AdicionarValorFixo(campo, valor): coluna gravada sempre com o valor e que filtra a lista.
-    ''' Os controles criados chamam-se txt/cmb/chk/dtp + nome da coluna (txtdescricao, cmbid_municipio, …).
+    ''' Os controles criados chamam-se txt/cmb/chk/dtp/rtf + nome da coluna (txtdescricao, cmbid_municipio, …).
     ''' </summary>
     Public Class frmCadastroTabela
 
@@ -35,7 +34,7 @@ Namespace Global.Apoio.UI
             Marcador
         End Enum
 
-        Protected Class Campo
+        Private Class Campo
             Public nome As String
             Public legenda As String
             Public tipo As TipoCampo
@@ -53,7 +52,6 @@ Namespace Global.Apoio.UI
         Private strTabela As String = ""
         Private strCampoChave() As String = {}
         Private lstCampos As New List(Of Campo)
-        Private lstValoresFixos As New List(Of KeyValuePair(Of String, Object))
         '// chave da linha em edição (Nothing = linha nova)
         Private chaveAtual() As Object = Nothing
 
@@ -106,15 +104,6 @@ Namespace Global.Apoio.UI
             IncluirControle(c)
         End Sub
 
-        Protected Sub AdicionarValorFixo(ByVal pCampo As String, ByVal pValor As Object)
-            lstValoresFixos.Add(New KeyValuePair(Of String, Object)(pCampo, pValor))
-        End Sub
-
-        '// `banco`.`tabela` (banco vazio = o da empresa escolhida)
-        Private Shared Function NomeTabela(ByVal pBanco As String, ByVal pTabela As String) As String
-            Return If(String.IsNullOrEmpty(pBanco), "", "`" & pBanco & "`.") & "`" & pTabela & "`"
-        End Function
-
         '// chaves que não são campos (lidas, não editadas): vêm antes dos campos em cada linha lida
         Private Function ChavesSomenteLidas() As List(Of String)
             Return New List(Of String)(Array.FindAll(strCampoChave, Function(k) IndiceCampo(k) < 0))
@@ -150,7 +139,7 @@ Namespace Global.Apoio.UI
         End Sub
 
         ''' <summary>
-        ''' Lista as linhas da tabela (as dos valores fixos); cada item guarda em Tag os valores lidos.
+        ''' Lista as linhas da tabela; cada item guarda em Tag os valores lidos.
         ''' </summary>
         Private Sub Listar()
             Dim colunas As New List(Of String)
@@ -160,20 +149,13 @@ Namespace Global.Apoio.UI
             For Each c As Campo In lstCampos
                 colunas.Add("`" & c.nome & "`")
             Next
-            Dim criterio As New List(Of String)
-            Dim valores As New List(Of Object)
-            For Each v As KeyValuePair(Of String, Object) In lstValoresFixos
-                criterio.Add("`" & v.Key & "` = ?")
-                valores.Add(v.Value)
-            Next
-            Dim strSQL As String = "SELECT " & String.Join(", ", colunas) & " FROM " & NomeTabela(strBanco, strTabela) & _
-                                   If(criterio.Count = 0, "", " WHERE " & String.Join(" AND ", criterio)) & " ORDER BY `" & lstCampos(0).nome & "`"
+            Dim strSQL As String = "SELECT " & String.Join(", ", colunas) & " FROM " & classPrincipal.NomeTabela(strBanco, strTabela) & " ORDER BY `" & lstCampos(0).nome & "`"
             Dim n As Integer = ChavesSomenteLidas().Count
 
             lvRegistros.BeginUpdate()
             lvRegistros.Items.Clear()
             Try
-                Dim rs As Recordset = classMySQL.ExecutarComParametros(strSQL, valores.ToArray)
+                Dim rs As Recordset = classMySQL.ExecutarComParametros(strSQL)
                 While Not rs.EOF
                     Dim linha(colunas.Count - 1) As Object
                     Dim item As ListViewItem = Nothing
@@ -309,7 +291,7 @@ Namespace Global.Apoio.UI
         End Sub
 
         ''' <summary>
-        ''' Inclui a linha nova ou altera a escolhida. A descrição (o primeiro campo) é obrigatória.
+        ''' Inclui a linha nova ou altera a escolhida. A descrição ("descricao", ou o primeiro campo) é obrigatória.
         ''' </summary>
         Private Sub btSalvar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSalvar.Click
             Dim descricao As Campo = lstCampos.Find(Function(c) c.nome = "descricao")
@@ -331,27 +313,19 @@ Namespace Global.Apoio.UI
                     valores.Add(If(IsDBNull(valor), valor, classPrincipal.GetValorComboBoxDDS(DirectCast(c.controle, ComboBox), 1)))
                 End If
             Next
-            For Each v As KeyValuePair(Of String, Object) In lstValoresFixos
-                colunas.Add("`" & v.Key & "`")
-                valores.Add(v.Value)
-            Next
 
             Dim strSQL As String
             If chaveAtual Is Nothing Then
-                strSQL = "INSERT INTO " & NomeTabela(strBanco, strTabela) & " (" & String.Join(", ", colunas) & ") VALUES (" & _
+                strSQL = "INSERT INTO " & classPrincipal.NomeTabela(strBanco, strTabela) & " (" & String.Join(", ", colunas) & ") VALUES (" & _
                          String.Join(", ", colunas.ConvertAll(Function(x) "?")) & ")"
             Else
-                strSQL = "UPDATE " & NomeTabela(strBanco, strTabela) & " SET " & String.Join(", ", colunas.ConvertAll(Function(x) x & " = ?")) & _
+                strSQL = "UPDATE " & classPrincipal.NomeTabela(strBanco, strTabela) & " SET " & String.Join(", ", colunas.ConvertAll(Function(x) x & " = ?")) & _
                          " WHERE " & CriterioChave(valores) & " LIMIT 1"
             End If
-            Try
-                classMySQL.ExecutarComParametros(strSQL, valores.ToArray)
-            Catch ex As Exception
-                classMySQL.TratarErro("Salvar", strSQL, ex, True, True)
-                Exit Sub
-            End Try
-            Listar()
-            Limpar()
+            If classPrincipal.ExecutarParametros("Salvar", strSQL, valores.ToArray) Then
+                Listar()
+                Limpar()
+            End If
         End Sub
 
         Private Sub btExcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExcluir.Click
@@ -359,15 +333,11 @@ Namespace Global.Apoio.UI
             If MsgBox("Deseja excluir o registro selecionado?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Exclusão") <> MsgBoxResult.Yes Then Exit Sub
 
             Dim valores As New List(Of Object)
-            Dim strSQL As String = "DELETE FROM " & NomeTabela(strBanco, strTabela) & " WHERE " & CriterioChave(valores) & " LIMIT 1"
-            Try
-                classMySQL.ExecutarComParametros(strSQL, valores.ToArray)
-            Catch ex As Exception
-                classMySQL.TratarErro("Excluir", strSQL, ex, True, True)
-                Exit Sub
-            End Try
-            Listar()
-            Limpar()
+            Dim strSQL As String = "DELETE FROM " & classPrincipal.NomeTabela(strBanco, strTabela) & " WHERE " & CriterioChave(valores) & " LIMIT 1"
+            If classPrincipal.ExecutarParametros("Excluir", strSQL, valores.ToArray) Then
+                Listar()
+                Limpar()
+            End If
         End Sub
 
         Private Sub btFechar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFechar.Click

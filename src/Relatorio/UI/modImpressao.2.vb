@@ -14,31 +14,28 @@ Namespace Global.Relatorio.UI
             Dim rpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
             Dim strSQL As String = SqlOSUnidadeReclamacao(pTabelaUC, "")
 
-            If Not ConsultarImpressaoReclamacao(strSQL, rs, pIdUC, pProtocolo, pSubProtocolo) Then Exit Sub
-            If Not CarregarImpressaoReclamacao(rpt, "ReprovacaoVistoriaNovaLigacao.rpt", rs) Then Exit Sub
+            If Not ConsultarImpressao(strSQL, rs, pIdUC, pProtocolo, pSubProtocolo) Then Exit Sub
+            If Not CarregarImpressao(rpt, "ReprovacaoVistoriaNovaLigacao.rpt", rs) Then Exit Sub
 
             strSQL = "SELECT m.`id`, m.`descricao`, (r.`id_motivo` IS NOT NULL) AS `reprovado` FROM `motivo_reprovacao` m"
             strSQL &= " LEFT JOIN `os_reprovacao_motivo` r ON (r.`id_motivo` = m.`id` AND r.`protocolo` = ? AND r.`sub_protocolo` = ?)"
             strSQL &= " WHERE m.`ativo` ORDER BY m.`descricao`"
-            If Not ConsultarImpressaoReclamacao(strSQL, rsMotivos, pProtocolo, pSubProtocolo) Then Exit Sub
+            If Not ConsultarImpressao(strSQL, rsMotivos, pProtocolo, pSubProtocolo) Then Exit Sub
             rpt.Subreports.Item("motivos").SetDataSource(rsMotivos)
 
-            MostrarImpressaoReclamacao(rpt, classPrincipal.GetCabecalhoRelatorio(pTitulo, pServico, "Protocolo: " & pProtocolo & " - " & pSubProtocolo), _
-                                       "Vistoria - Protocolo " & pProtocolo, pForm, pModal)
+            MostrarImpressao(rpt, pTitulo, pServico, "Protocolo: " & pProtocolo & " - " & pSubProtocolo, _
+                             "Vistoria - Protocolo " & pProtocolo, pForm, pModal)
         End Sub
 
         '// Indeferimento da solicitação de corte de árvore ou poda: a OS, a unidade e o motivo da reprovação
         Public Sub ImprimeRepovacaoPoda(ByVal pProtocolo As Object, ByVal pIdUC As Object, ByVal pTitulo As String, ByVal pDescricao As String, ByVal pForm As Form, ByVal pModal As Boolean, ByVal pSubProtocolo As Object, ByVal pTabelaUC As String)
             Dim rs As ADODB.Recordset = Nothing
-            Dim rpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
             Dim strSQL As String = SqlOSUnidadeReclamacao(pTabelaUC, ", (SELECT rp.`motivo` FROM `os_reprovacao` rp WHERE rp.`protocolo` = os.`id` AND rp.`sub_protocolo` = os.`id_sub`" & _
                                                                      " ORDER BY rp.`id` DESC LIMIT 1) AS `motivo_reprovacao`")
 
-            If Not ConsultarImpressaoReclamacao(strSQL, rs, pIdUC, pProtocolo, pSubProtocolo) Then Exit Sub
-            If Not CarregarImpressaoReclamacao(rpt, "ReprovacaoPoda.rpt", rs) Then Exit Sub
-
-            MostrarImpressaoReclamacao(rpt, classPrincipal.GetCabecalhoRelatorio(pTitulo, pDescricao, "Protocolo: " & pProtocolo & " - " & pSubProtocolo), _
-                                       "Indeferimento de Poda - Protocolo " & pProtocolo, pForm, pModal)
+            If Not ConsultarImpressao(strSQL, rs, pIdUC, pProtocolo, pSubProtocolo) Then Exit Sub
+            MostrarImpressao(rs, "ReprovacaoPoda.rpt", pTitulo, pDescricao, "Protocolo: " & pProtocolo & " - " & pSubProtocolo, _
+                             "Indeferimento de Poda - Protocolo " & pProtocolo, pForm, pModal)
         End Sub
 
         '// Formulário da reclamação (20.xx): a OS com a unidade, o consumidor e o reclamante; os equipamentos
@@ -59,17 +56,17 @@ Namespace Global.Relatorio.UI
             strSQL &= " LEFT JOIN `reclamante` r ON (r.`id` = os.`id_reclamante`)"
             strSQL &= " WHERE os.`id` = ? AND os.`id_sub` = ?"
 
-            If Not ConsultarImpressaoReclamacao(strSQL, rs, pProtocolo, pSubProtocolo) Then Exit Sub
-            If Not CarregarImpressaoReclamacao(rpt, "Reclamacao.rpt", rs) Then Exit Sub
+            If Not ConsultarImpressao(strSQL, rs, pProtocolo, pSubProtocolo) Then Exit Sub
+            If Not CarregarImpressao(rpt, "Reclamacao.rpt", rs) Then Exit Sub
 
             strSQL = "SELECT `descricao_equipamento`, `marca`, `modelo`, `descricao`, `perecivel` FROM `reclamacao_equipamento`"
             strSQL &= " WHERE `protocolo` = ? AND `sub_protocolo` = ? ORDER BY `id`"
-            If Not ConsultarImpressaoReclamacao(strSQL, rsEquipamentos, pProtocolo, pSubProtocolo) Then Exit Sub
+            If Not ConsultarImpressao(strSQL, rsEquipamentos, pProtocolo, pSubProtocolo) Then Exit Sub
             rpt.Subreports.Item("equipamentos").SetDataSource(rsEquipamentos)
 
             Dim strServico As String = Convert.ToString(rs.Fields("id_class_comercial").Value) & " - " & Convert.ToString(rs.Fields("descr_class_comercial").Value)
-            MostrarImpressaoReclamacao(rpt, classPrincipal.GetCabecalhoRelatorio("RECLAMAÇÃO", strServico, "Protocolo: " & pProtocolo & " - " & pSubProtocolo), _
-                                       "Reclamação - Protocolo " & pProtocolo, pForm, pModal)
+            MostrarImpressao(rpt, "RECLAMAÇÃO", strServico, "Protocolo: " & pProtocolo & " - " & pSubProtocolo, _
+                             "Reclamação - Protocolo " & pProtocolo, pForm, pModal)
         End Sub
 
         '// Reclamação de ouvidoria: o registro da ouvidoria com os dados do consumidor
@@ -82,13 +79,13 @@ Namespace Global.Relatorio.UI
             strSQL &= " FROM `ouvidoria` o LEFT JOIN `consumidor` c ON (c.`id` = o.`id_consumidor`)"
             strSQL &= " WHERE o.`id` = ?"
 
-            If Not ConsultarImpressaoReclamacao(strSQL, rs, pIdOuvidoria) Then Exit Sub
-            If Not CarregarImpressaoReclamacao(rpt, "ReclamacaoOuvidoria.rpt", rs) Then Exit Sub
+            If Not ConsultarImpressao(strSQL, rs, pIdOuvidoria) Then Exit Sub
+            If Not CarregarImpressao(rpt, "ReclamacaoOuvidoria.rpt", rs) Then Exit Sub
 
             Dim strServico As String = Convert.ToString(rs.Fields("id_classificacao_comercial").Value) & " - " & Convert.ToString(rs.Fields("descricao_classificacao_comercial").Value)
             Dim strProtocolo As String = Convert.ToString(rs.Fields("protocolo").Value) & " - " & Convert.ToString(rs.Fields("protocolo_sub").Value)
-            MostrarImpressaoReclamacao(rpt, classPrincipal.GetCabecalhoRelatorio("RECLAMAÇÃO DE OUVIDORIA", strServico, "Ouvidoria: " & pIdOuvidoria & " - Protocolo: " & strProtocolo), _
-                                       "Ouvidoria - " & pIdOuvidoria, pForm, pModal)
+            MostrarImpressao(rpt, "RECLAMAÇÃO DE OUVIDORIA", strServico, "Ouvidoria: " & pIdOuvidoria & " - Protocolo: " & strProtocolo, _
+                             "Ouvidoria - " & pIdOuvidoria, pForm, pModal)
         End Sub
 
         '// Conclusão do encaminhamento (laudo de dano elétrico): os laudos da OS com a comunicação da origem pTipoOrigem;
@@ -104,23 +101,22 @@ Namespace Global.Relatorio.UI
             strSQL &= " LEFT JOIN `comunicacao` cm ON (cm.`id` = (SELECT MAX(`id`) FROM `comunicacao` WHERE `id_origem` = l.`id` AND `tipo_origem` = ?))"
             strSQL &= " WHERE l.`protocolo` = ? AND l.`sub_protocolo` = ? ORDER BY l.`id`"
 
-            If Not ConsultarImpressaoReclamacao(strSQL, rs, pTipoOrigem, pProtocolo, pSubProtocolo) Then Exit Sub
-            If Not CarregarImpressaoReclamacao(rpt, "ConclusaoEncaminhamento.rpt", rs) Then Exit Sub
+            If Not ConsultarImpressao(strSQL, rs, pTipoOrigem, pProtocolo, pSubProtocolo) Then Exit Sub
+            If Not CarregarImpressao(rpt, "ConclusaoEncaminhamento.rpt", rs) Then Exit Sub
 
             strSQL = "SELECT `id_laudo`, `descricao_equipamento`, `marca`, `modelo`, `descricao_fornecedor`, `tipo_procedencia`, `valor_conserto`, `motivo_indeferimento`"
             strSQL &= " FROM `reclamacao_equipamento` WHERE `protocolo` = ? AND `sub_protocolo` = ? AND `id_laudo` > 0 ORDER BY `id_laudo`, `id`"
-            If Not ConsultarImpressaoReclamacao(strSQL, rsEquipamentos, pProtocolo, pSubProtocolo) Then Exit Sub
+            If Not ConsultarImpressao(strSQL, rsEquipamentos, pProtocolo, pSubProtocolo) Then Exit Sub
             rpt.Subreports.Item("equipamentos").SetDataSource(rsEquipamentos)
 
-            MostrarImpressaoReclamacao(rpt, classPrincipal.GetCabecalhoRelatorio("LAUDO DE DANO ELÉTRICO", "Protocolo: " & pProtocolo & " - " & pSubProtocolo, ""), _
-                                       "Laudo de Dano Elétrico - Protocolo " & pProtocolo, pForm, False)
+            MostrarImpressao(rpt, "LAUDO DE DANO ELÉTRICO", "Protocolo: " & pProtocolo & " - " & pSubProtocolo, "", _
+                             "Laudo de Dano Elétrico - Protocolo " & pProtocolo, pForm, False)
         End Sub
 
         '// Encaminhamento dos equipamentos para avaliação: os equipamentos da OS já encaminhados a uma assistência, com a OS,
         '// a unidade e a comunicação do encaminhamento
         Public Sub ImprimirEncaminhamentoAvaliacao(ByVal pForm As Form, ByVal pProtocolo As Object, ByVal pSubProtocolo As Object)
             Dim rs As ADODB.Recordset = Nothing
-            Dim rpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
             Dim strSQL As String
 
             strSQL = "SELECT e.`descricao_equipamento`, e.`marca`, e.`modelo`, e.`descricao`, e.`id_fornecedor`, e.`descricao_fornecedor`, e.`data_encaminhamento`,"
@@ -131,17 +127,14 @@ Namespace Global.Relatorio.UI
             strSQL &= " LEFT JOIN `comunicacao` cm ON (cm.`id` = (SELECT MAX(`id`) FROM `comunicacao` WHERE `protocolo` = os.`id` AND `protocolo_sub` = os.`id_sub` AND `tipo_origem` = 'ENCAMINHAMENTO_AVALIACAO'))"
             strSQL &= " WHERE e.`protocolo` = ? AND e.`sub_protocolo` = ? AND e.`id_fornecedor` > 0 ORDER BY e.`descricao_fornecedor`, e.`id`"
 
-            If Not ConsultarImpressaoReclamacao(strSQL, rs, pProtocolo, pSubProtocolo) Then Exit Sub
-            If Not CarregarImpressaoReclamacao(rpt, "EncaminhamentoAvaliacao.rpt", rs) Then Exit Sub
-
-            MostrarImpressaoReclamacao(rpt, classPrincipal.GetCabecalhoRelatorio("ENCAMINHAMENTO DE EQUIPAMENTOS PARA AVALIAÇÃO", "Protocolo: " & pProtocolo & " - " & pSubProtocolo, ""), _
-                                       "Encaminhamento para Avaliação - Protocolo " & pProtocolo, pForm, False)
+            If Not ConsultarImpressao(strSQL, rs, pProtocolo, pSubProtocolo) Then Exit Sub
+            MostrarImpressao(rs, "EncaminhamentoAvaliacao.rpt", "ENCAMINHAMENTO DE EQUIPAMENTOS PARA AVALIAÇÃO", "Protocolo: " & pProtocolo & " - " & pSubProtocolo, "", _
+                             "Encaminhamento para Avaliação - Protocolo " & pProtocolo, pForm, False)
         End Sub
 
         '// Análise de perturbação no período: as análises da OS com a unidade e a comunicação da origem pTipoOrigem
         Public Sub ImprimeAnalisePerturbacao(ByVal pForm As Form, ByVal pProtocolo As Object, ByVal pSubProtocolo As Object, ByVal pTipoOrigem As String)
             Dim rs As ADODB.Recordset = Nothing
-            Dim rpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
             Dim strSQL As String
 
             strSQL = "SELECT a.*, uc.`endereco`, uc.`numero`, uc.`complemento`, uc.`bairro`, uc.`cidade`, cm.`id` AS `id_comunicacao`, cm.`data` AS `data_comunicacao`"
@@ -149,11 +142,9 @@ Namespace Global.Relatorio.UI
             strSQL &= " LEFT JOIN `comunicacao` cm ON (cm.`id` = (SELECT MAX(`id`) FROM `comunicacao` WHERE `id_origem` = a.`id` AND `tipo_origem` = ?))"
             strSQL &= " WHERE a.`protocolo` = ? AND a.`sub_protocolo` = ? ORDER BY a.`id`"
 
-            If Not ConsultarImpressaoReclamacao(strSQL, rs, pTipoOrigem, pProtocolo, pSubProtocolo) Then Exit Sub
-            If Not CarregarImpressaoReclamacao(rpt, "AnalisePerturbacao.rpt", rs) Then Exit Sub
-
-            MostrarImpressaoReclamacao(rpt, classPrincipal.GetCabecalhoRelatorio("ANÁLISE DE PERTURBAÇÃO", "Protocolo: " & pProtocolo & " - " & pSubProtocolo, ""), _
-                                       "Análise de Perturbação - Protocolo " & pProtocolo, pForm, False)
+            If Not ConsultarImpressao(strSQL, rs, pTipoOrigem, pProtocolo, pSubProtocolo) Then Exit Sub
+            MostrarImpressao(rs, "AnalisePerturbacao.rpt", "ANÁLISE DE PERTURBAÇÃO", "Protocolo: " & pProtocolo & " - " & pSubProtocolo, "", _
+                             "Análise de Perturbação - Protocolo " & pProtocolo, pForm, False)
         End Sub
 
         '// A OS (protocolo e sub nos dois últimos marcadores) com a unidade de pTabelaUC cujo id vai no primeiro
@@ -164,47 +155,6 @@ Namespace Global.Relatorio.UI
             strSQL &= " WHERE os.`id` = ? AND os.`id_sub` = ?"
             Return strSQL
         End Function
-
-        '// Abre prs com pSql e os valores dos marcadores ?; na falha avisa como as telas ("Erro ao consultar!")
-        Private Function ConsultarImpressaoReclamacao(ByVal pSql As String, ByRef prs As ADODB.Recordset, ByVal ParamArray pValores() As Object) As Boolean
-            Try
-                prs = classMySQL.ExecutarComParametros(pSql, pValores)
-                Return True
-            Catch ex As Exception
-                classMySQL.TratarErro("modImpressao", pSql, ex, False, True)
-                MsgBox("Erro ao consultar!", MsgBoxStyle.Critical)
-                Return False
-            End Try
-        End Function
-
-        '// Sem linhas, avisa; senão carrega rel\pArquivo e liga a ele as linhas de prs
-        Private Function CarregarImpressaoReclamacao(ByVal pRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument, ByVal pArquivo As String, ByVal prs As ADODB.Recordset) As Boolean
-            If prs.RecordCount = 0 Then
-                MsgBox("Sem registros para imprimir!", MsgBoxStyle.Exclamation)
-                Return False
-            End If
-            Try
-                pRpt.Load(Global.MelreLia.My.Application.Info.DirectoryPath & "\rel\" & pArquivo)
-            Catch ex As Exception
-                MsgBox("Não foi possível localizar o arquivo `" & pArquivo & "`!", MsgBoxStyle.Critical)
-                Return False
-            End Try
-            pRpt.SetDataSource(prs)
-            Return True
-        End Function
-
-        Private Sub MostrarImpressaoReclamacao(ByVal pRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument, ByVal pCabecalho As DataTable, ByVal pTexto As String, ByVal pForm As Form, ByVal pModal As Boolean)
-            pRpt.Subreports.Item("cab_retrato.rpt").SetDataSource(pCabecalho)
-
-            Dim frmRel As New Apoio.UI.frmRelatorio
-            frmRel.Text = pTexto
-            frmRel.cryRpt = pRpt
-            If pModal Then
-                frmRel.ShowDialog(pForm)
-            Else
-                frmRel.Show(pForm)
-            End If
-        End Sub
 
     End Module
 

@@ -19,9 +19,9 @@ Namespace Global.Relatorio.UI
             strSQL &= " LEFT JOIN `laudo_tensao_padrao` p ON (p.`id` = d.`id_tipo_tensao`)"
             strSQL &= " WHERE l.`id` = ? ORDER BY d.`id`"
 
-            If Not ConsultarImpressaoContrato(strSQL, rs, Val(pCodigoLaudo)) Then Exit Sub
-            MostrarImpressaoContrato(rs, "LaudoTensaoFornecimento.rpt", "LAUDO DE TENSÃO DE FORNECIMENTO", "Protocolo: " & pProtocolo & " - " & pSubProtocolo, _
-                                     "Laudo de Tensão de Fornecimento N.º " & pCodigoLaudo, pForm, False, "pCodigoLaudo", pCodigoLaudo)
+            If Not ConsultarImpressao(strSQL, rs, Val(pCodigoLaudo)) Then Exit Sub
+            MostrarImpressao(rs, "LaudoTensaoFornecimento.rpt", "LAUDO DE TENSÃO DE FORNECIMENTO", "Protocolo: " & pProtocolo & " - " & pSubProtocolo, "", _
+                             "Laudo de Tensão de Fornecimento N.º " & pCodigoLaudo, pForm, False, "pCodigoLaudo", pCodigoLaudo)
         End Sub
 
         '// Comunicação de tensão de fornecimento da OS ao consumidor, no endereço da unidade pIdUC; pNumero = "codigo/ano"
@@ -33,9 +33,9 @@ Namespace Global.Relatorio.UI
             strSQL &= " FROM `comunicacao` c LEFT JOIN `uc` ON (uc.`id` = ?)"
             strSQL &= " WHERE c.`protocolo` = ? AND c.`protocolo_sub` = ?"
 
-            If Not ConsultarImpressaoContrato(strSQL, rs, pIdUC, pProtocolo, pSubProtocolo) Then Exit Sub
-            MostrarImpressaoContrato(rs, "ComunicacaoTensaoFornecimento.rpt", "COMUNICAÇÃO DE TENSÃO DE FORNECIMENTO", "N.º " & pNumero, _
-                                     "Comunicação de Tensão de Fornecimento N.º " & pNumero, pForm, False, "pNumero", pNumero)
+            If Not ConsultarImpressao(strSQL, rs, pIdUC, pProtocolo, pSubProtocolo) Then Exit Sub
+            MostrarImpressao(rs, "ComunicacaoTensaoFornecimento.rpt", "COMUNICAÇÃO DE TENSÃO DE FORNECIMENTO", "N.º " & pNumero, "", _
+                             "Comunicação de Tensão de Fornecimento N.º " & pNumero, pForm, False, "pNumero", pNumero)
         End Sub
 
         '// Ofício do retorno da aferição do medidor: a comunicação da OS com origem pTipoOrigem ("RETORNO_AFERICAO"), o
@@ -52,9 +52,9 @@ Namespace Global.Relatorio.UI
             strSQL &= " LEFT JOIN `" & classPrincipal.strBD_Medicao & "`.`medidor` med ON (med.`id` = IFNULL(a.`id_medidor_retirado`, uc.`id_medidor`))"
             strSQL &= " WHERE c.`protocolo` = ? AND c.`protocolo_sub` = ? AND c.`tipo_origem` = ?"
 
-            If Not ConsultarImpressaoContrato(strSQL, rs, pProtocolo, pSubProtocolo, pTipoOrigem) Then Exit Sub
-            MostrarImpressaoContrato(rs, "OficioAfericaoMedidor.rpt", "OFÍCIO DE AFERIÇÃO DE MEDIDOR", "Protocolo: " & pProtocolo & " - " & pSubProtocolo, _
-                                     "Ofício de Aferição de Medidor - Protocolo " & pProtocolo, pForm, False)
+            If Not ConsultarImpressao(strSQL, rs, pProtocolo, pSubProtocolo, pTipoOrigem) Then Exit Sub
+            MostrarImpressao(rs, "OficioAfericaoMedidor.rpt", "OFÍCIO DE AFERIÇÃO DE MEDIDOR", "Protocolo: " & pProtocolo & " - " & pSubProtocolo, "", _
+                             "Ofício de Aferição de Medidor - Protocolo " & pProtocolo, pForm, False)
         End Sub
 
         '// Contrato de fornecimento da unidade (pTabelaUC: "uc" ou "uc_nova_ligacao") com o titular, lido de
@@ -69,9 +69,9 @@ Namespace Global.Relatorio.UI
             strSQL &= " FROM `" & pTabelaUC.Replace("`", "") & "` u LEFT JOIN `" & pTabelaSolicitante.Replace("`", "") & "` s ON (s.`id` = u.`id_consumidor`)"
             strSQL &= " WHERE u.`id` = ?"
 
-            If Not ConsultarImpressaoContrato(strSQL, rs, pIdUC) Then Exit Sub
-            MostrarImpressaoContrato(rs, "ContratoNovaLigacao.rpt", "CONTRATO DE FORNECIMENTO DE ENERGIA ELÉTRICA", "Unidade Consumidora: " & pIdUC, _
-                                     "Contrato de Fornecimento - UC " & pIdUC, pForm, pModal)
+            If Not ConsultarImpressao(strSQL, rs, pIdUC) Then Exit Sub
+            MostrarImpressao(rs, "ContratoNovaLigacao.rpt", "CONTRATO DE FORNECIMENTO DE ENERGIA ELÉTRICA", "Unidade Consumidora: " & pIdUC, "", _
+                             "Contrato de Fornecimento - UC " & pIdUC, pForm, pModal)
         End Sub
 
         '// Autorização de débito em conta corrente da unidade (pTabelaUC: "uc" ou "uc_nova_ligacao"), no relatório que a
@@ -84,14 +84,14 @@ Namespace Global.Relatorio.UI
             strSQL &= " `id_banco`, `descricao_banco`, `agencia`, `conta_corrente`"
             strSQL &= " FROM `" & pTabelaUC.Replace("`", "") & "` WHERE `id` = ?"
 
-            If Not ConsultarImpressaoContrato(strSQL, rs, pIdUC) Then Exit Sub
+            If Not ConsultarImpressao(strSQL, rs, pIdUC) Then Exit Sub
             ImprimirAutorizacaoDebito(rs, CStr(classPrincipal.GetConfig("sistema.rpt.AutorizacaoDebitoCC", "", "", "")), "PEDIDO DE AUTORIZAÇÃO DE DÉBITO", pForm, pModal)
         End Sub
 
         '// Pedido de autorização (ou de cancelamento, pTitulo) de débito com as linhas de prs: a da unidade, ou a do
         '// convênio que frmConveniosTaxasDiversos monta em temp_convenios
         Public Sub ImprimirAutorizacaoDebito(ByVal prs As ADODB.Recordset, ByVal pArquivo As String, ByVal pTitulo As String, ByVal pForm As Form, ByVal pModal As Boolean)
-            MostrarImpressaoContrato(prs, pArquivo, pTitulo, "", "PEDIDO DE AUTORIZAÇÃO", pForm, pModal, "pNomeEmpresa", Global.MelreLia.modPrincipal.BuscarDadosEmpresa("razao_social"))
+            MostrarImpressao(prs, pArquivo, pTitulo, "", "", "PEDIDO DE AUTORIZAÇÃO", pForm, pModal, "pNomeEmpresa", Global.MelreLia.modPrincipal.BuscarDadosEmpresa("razao_social"))
         End Sub
 
         '// Autorização de transferência de titularidade da unidade: o titular atual e o anterior, o da auditoria da
@@ -107,9 +107,9 @@ Namespace Global.Relatorio.UI
             strSQL &= " LEFT JOIN `consumidor` ca ON (ca.`id` = a.`id_consumidor`)"
             strSQL &= " WHERE uc.`id` = ?"
 
-            If Not ConsultarImpressaoContrato(strSQL, rs, pProtocolo, pIdUC) Then Exit Sub
-            MostrarImpressaoContrato(rs, "AutorizacaoTransferencia.rpt", "AUTORIZAÇÃO DE TRANSFERÊNCIA DE TITULARIDADE", "Protocolo: " & pProtocolo, _
-                                     "Autorização de Transferência - Protocolo " & pProtocolo, pForm, False, "pProtocolo", pProtocolo)
+            If Not ConsultarImpressao(strSQL, rs, pProtocolo, pIdUC) Then Exit Sub
+            MostrarImpressao(rs, "AutorizacaoTransferencia.rpt", "AUTORIZAÇÃO DE TRANSFERÊNCIA DE TITULARIDADE", "Protocolo: " & pProtocolo, "", _
+                             "Autorização de Transferência - Protocolo " & pProtocolo, pForm, False, "pProtocolo", pProtocolo)
         End Sub
 
         '// Demonstrativo de alteração cadastral da transferência de titularidade: a unidade antes ("O") e depois ("U") da
@@ -122,54 +122,9 @@ Namespace Global.Relatorio.UI
             strSQL &= " FROM `uc_auditoria` a LEFT JOIN `consumidor` c ON (c.`id` = a.`id_consumidor`)"
             strSQL &= " WHERE a.`protocolo` = ? ORDER BY a.`id_auditoria`"
 
-            If Not ConsultarImpressaoContrato(strSQL, rs, pProtocolo) Then Exit Sub
-            MostrarImpressaoContrato(rs, "TransferenciaTitularidade.rpt", "DEMONSTRATIVO DE ALTERAÇÃO CADASTRAL", "Transferência de Titularidade - Protocolo: " & pProtocolo, _
-                                     "Demonstrativo de Alteração Cadastral - Protocolo " & pProtocolo, pForm, False, "pProtocolo", pProtocolo)
-        End Sub
-
-        '// Abre prs com pSql e os valores dos marcadores ?; na falha avisa como as telas ("Erro ao consultar!")
-        Private Function ConsultarImpressaoContrato(ByVal pSql As String, ByRef prs As ADODB.Recordset, ByVal ParamArray pValores() As Object) As Boolean
-            Try
-                prs = classMySQL.ExecutarComParametros(pSql, pValores)
-                Return True
-            Catch ex As Exception
-                classMySQL.TratarErro("modImpressao", pSql, ex, False, True)
-                MsgBox("Erro ao consultar!", MsgBoxStyle.Critical)
-                Return False
-            End Try
-        End Function
-
-        '// Sem linhas em prs, avisa; senão carrega rel\pArquivo com as linhas, o cabeçalho (cab_retrato.rpt) e os
-        '// parâmetros (nome, valor, nome, valor...) e o mostra em frmRelatorio
-        Private Sub MostrarImpressaoContrato(ByVal prs As ADODB.Recordset, ByVal pArquivo As String, ByVal pTitulo As String, ByVal pSubtitulo As String, ByVal pTexto As String, ByVal pForm As Form, ByVal pModal As Boolean, ByVal ParamArray pParametros() As Object)
-            Dim rpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-
-            If prs.RecordCount = 0 Then
-                MsgBox("Sem registros para imprimir!", MsgBoxStyle.Exclamation)
-                Exit Sub
-            End If
-            Try
-                rpt.Load(Global.MelreLia.My.Application.Info.DirectoryPath & "\rel\" & pArquivo)
-            Catch ex As Exception
-                MsgBox("Não foi possível localizar o arquivo `" & pArquivo & "`!", MsgBoxStyle.Critical)
-                Exit Sub
-            End Try
-
-            rpt.SetDataSource(prs)
-            '// o nome do sub-relatório do cabeçalho é o que cada arquivo .rpt traz embutido
-            rpt.Subreports.Item("cab_retrato.rpt").SetDataSource(classPrincipal.GetCabecalhoRelatorio(pTitulo, pSubtitulo, ""))
-            For i As Integer = 0 To pParametros.Length - 2 Step 2
-                rpt.SetParameterValue(CStr(pParametros(i)), pParametros(i + 1))
-            Next
-
-            Dim frmRel As New Apoio.UI.frmRelatorio
-            frmRel.Text = pTexto
-            frmRel.cryRpt = rpt
-            If pModal Then
-                frmRel.ShowDialog(pForm)
-            Else
-                frmRel.Show(pForm)
-            End If
+            If Not ConsultarImpressao(strSQL, rs, pProtocolo) Then Exit Sub
+            MostrarImpressao(rs, "TransferenciaTitularidade.rpt", "DEMONSTRATIVO DE ALTERAÇÃO CADASTRAL", "Transferência de Titularidade - Protocolo: " & pProtocolo, "", _
+                             "Demonstrativo de Alteração Cadastral - Protocolo " & pProtocolo, pForm, False, "pProtocolo", pProtocolo)
         End Sub
 
     End Module

@@ -13,132 +13,59 @@ Namespace Global.Relatorio.UI
         '// Termo de doação de materiais da ligação nova, no layout pArquivoRpt (configuração sistema.rpt.TermoDoacao): a OS
         '// e a unidade consumidora, lida de uc_nova_ligacao quando a OS marca a unidade como nova, senão de uc
         Public Sub ImprimirTermoDoacaoDeMateriais(ByVal pForm As Form, ByVal pProtocolo As String, ByVal pSubProtocolo As String, ByVal pIdUc As Double, ByVal pArquivoRpt As String)
-            Dim rs As New ADODB.Recordset
-            Dim cryRpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            Dim rs As ADODB.Recordset = Nothing
             Dim strTabela As String = "uc"
             Dim strSQL As String = ""
 
-            If ConsultarImpressaoDiversos("SELECT `uc_nova_ligacao` FROM `os` WHERE `id` = ? AND `id_sub` = ?", rs, pProtocolo, pSubProtocolo) Then
-                If rs.RecordCount > 0 AndAlso Not IsDBNull(rs.Fields("uc_nova_ligacao").Value) AndAlso CDbl(rs.Fields("uc_nova_ligacao").Value) <> 0 Then
-                    strTabela = "uc_nova_ligacao"
-                End If
-                rs.Close()
-            Else
-                MsgBox("Erro ao consultar!", MsgBoxStyle.Critical)
-                Exit Sub
+            If Not ConsultarImpressao("SELECT `uc_nova_ligacao` FROM `os` WHERE `id` = ? AND `id_sub` = ?", rs, pProtocolo, pSubProtocolo) Then Exit Sub
+            If rs.RecordCount > 0 AndAlso Not IsDBNull(rs.Fields("uc_nova_ligacao").Value) AndAlso CDbl(rs.Fields("uc_nova_ligacao").Value) <> 0 Then
+                strTabela = "uc_nova_ligacao"
             End If
 
             strSQL = "SELECT os.`id` AS protocolo, os.`id_sub` AS sub_protocolo, os.`data`, os.`solicitante`, u.* "
             strSQL &= "FROM `os` INNER JOIN `" & strTabela & "` u ON (u.`id` = ?) "
             strSQL &= "WHERE os.`id` = ? AND os.`id_sub` = ?"
-            If ConsultarImpressaoDiversos(strSQL, rs, pIdUc, pProtocolo, pSubProtocolo) Then
-                If rs.RecordCount > 0 Then
-                    Try
-                        cryRpt.Load(Global.MelreLia.My.Application.Info.DirectoryPath & "\rel\" & pArquivoRpt)
-                    Catch ex As Exception
-                        MsgBox("Não foi possível localizar o arquivo `" & pArquivoRpt & "`!", MsgBoxStyle.Critical)
-                        Exit Sub
-                    End Try
-
-                    cryRpt.SetDataSource(rs)
-                    cryRpt.Subreports.Item("cab_retrato.rpt").SetDataSource(GetCabecalhoRelatorio("TERMO DE DOAÇÃO DE MATERIAIS", "Protocolo: " & pProtocolo & "-" & pSubProtocolo, ""))
-
-                    Dim frm As New Apoio.UI.frmRelatorio
-                    frm.Text = "Termo de Doação de Materiais - Protocolo " & pProtocolo
-                    frm.cryRpt = cryRpt
-                    frm.Show(pForm)
-                Else
-                    MsgBox("Sem registros para imprimir!", MsgBoxStyle.Exclamation)
-                End If
-                rs.Close()
-            Else
-                MsgBox("Erro ao consultar!", MsgBoxStyle.Critical)
-            End If
+            If Not ConsultarImpressao(strSQL, rs, pIdUc, pProtocolo, pSubProtocolo) Then Exit Sub
+            MostrarImpressao(rs, pArquivoRpt, "TERMO DE DOAÇÃO DE MATERIAIS", "Protocolo: " & pProtocolo & "-" & pSubProtocolo, "", _
+                             "Termo de Doação de Materiais - Protocolo " & pProtocolo, pForm, False)
         End Sub
 
         '// Ficha de matrícula (cooperativa) do consumidor, ou do reclamante quando pReclamante; quem chama imprime uma vez
         '// por via, contando pVia para baixo. pImprimirProposta (cooperativa.fichamatricula.proposta) traz a proposta.
         Public Sub ImprimirFichaMatricula(ByVal pForm As Form, ByVal pId As Integer, ByVal pReclamante As Boolean, ByVal pVia As Integer, ByVal pModal As Boolean, ByVal pImprimirProposta As Boolean)
-            Dim rs As New ADODB.Recordset
+            Dim rs As ADODB.Recordset = Nothing
             Dim cryRpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
             Dim strSQL As String = "SELECT * FROM `" & IIf(pReclamante, "reclamante", "consumidor") & "` WHERE `id` = ?"
 
-            If ConsultarImpressaoDiversos(strSQL, rs, pId) Then
-                If rs.RecordCount > 0 Then
-                    Try
-                        cryRpt.Load(Global.MelreLia.My.Application.Info.DirectoryPath & "\rel\relFichaMatricula.rpt")
-                    Catch ex As Exception
-                        MsgBox("Não foi possível localizar o arquivo `relFichaMatricula.rpt`!", MsgBoxStyle.Critical)
-                        Exit Sub
-                    End Try
-
-                    cryRpt.Subreports.Item("cab_retrato.rpt").SetDataSource(GetCabecalhoRelatorio("FICHA DE MATRÍCULA", "Matrícula: " & rs.Fields("matricula").Value.ToString, ""))
-                    cryRpt.SetDataSource(rs)
-                    cryRpt.SetParameterValue("pVia", pVia)
-                    cryRpt.SetParameterValue("pProposta", pImprimirProposta)
-
-                    Dim frm As New Apoio.UI.frmRelatorio
-                    frm.Text = "Ficha de Matrícula - " & pVia & "ª via"
-                    frm.cryRpt = cryRpt
-                    If pModal Then
-                        frm.ShowDialog(pForm)
-                    Else
-                        frm.Show(pForm)
-                    End If
-                Else
-                    MsgBox("Sem registros para imprimir!", MsgBoxStyle.Exclamation)
-                End If
-                rs.Close()
-            Else
-                MsgBox("Erro ao consultar!", MsgBoxStyle.Critical)
-            End If
+            If Not ConsultarImpressao(strSQL, rs, pId) Then Exit Sub
+            If Not CarregarImpressao(cryRpt, "relFichaMatricula.rpt", rs) Then Exit Sub
+            MostrarImpressao(cryRpt, "FICHA DE MATRÍCULA", "Matrícula: " & rs.Fields("matricula").Value.ToString, "", _
+                             "Ficha de Matrícula - " & pVia & "ª via", pForm, pModal, "pVia", pVia, "pProposta", pImprimirProposta)
         End Sub
 
         '// Contrato do parcelamento de dívidas (30.12.09): o parcelamento com a unidade consumidora; as faturas parceladas
         '// e as parcelas vão para os sub-relatórios
         Public Sub ImprimirContratoParcelamento(ByVal pIdParcela As Double, ByVal pForm As Form, ByVal pModal As Boolean)
-            Dim rs As New ADODB.Recordset
-            Dim rsNF As New ADODB.Recordset
-            Dim rsParc As New ADODB.Recordset
+            Dim rs As ADODB.Recordset = Nothing
+            Dim rsNF As ADODB.Recordset = Nothing
+            Dim rsParc As ADODB.Recordset = Nothing
             Dim cryRpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
             Dim strSQL As String = ""
 
             strSQL = "SELECT p.*, uc.`cpf_cnpj`, uc.`endereco`, uc.`numero`, uc.`complemento`, uc.`bairro`, uc.`cidade` "
             strSQL &= "FROM `os_parcela` p LEFT JOIN `uc` ON (uc.`id` = p.`id_uc`) "
             strSQL &= "WHERE p.`id` = ?"
-            If ConsultarImpressaoDiversos(strSQL, rs, pIdParcela) Then
-                If rs.RecordCount > 0 Then
-                    Try
-                        cryRpt.Load(Global.MelreLia.My.Application.Info.DirectoryPath & "\rel\relParcelamentoContrato.rpt")
-                    Catch ex As Exception
-                        MsgBox("Não foi possível localizar o arquivo `relParcelamentoContrato.rpt`!", MsgBoxStyle.Critical)
-                        Exit Sub
-                    End Try
+            If Not ConsultarImpressao(strSQL, rs, pIdParcela) Then Exit Sub
+            If Not CarregarImpressao(cryRpt, "relParcelamentoContrato.rpt", rs) Then Exit Sub
 
-                    cryRpt.Subreports.Item("cab_retrato.rpt").SetDataSource(GetCabecalhoRelatorio("30.12.09 - Parcelamento de Dívidas", "Protocolo: " & rs.Fields("protocolo").Value.ToString & "-" & rs.Fields("sub_protocolo").Value.ToString, ""))
-                    If ConsultarImpressaoDiversos("SELECT * FROM `os_parcela_nf` WHERE `id_parcela` = ?", rsNF, pIdParcela) Then
-                        cryRpt.Subreports.Item("relParcelamentoContratoNF").SetDataSource(rsNF)
-                    End If
-                    If ConsultarImpressaoDiversos("SELECT `numero_parcela` AS parcela, `valor` FROM `os_parcela_det` WHERE `id_parcela` = ? ORDER BY `numero_parcela`", rsParc, pIdParcela) Then
-                        cryRpt.Subreports.Item("relParcelamentoContratoParc").SetDataSource(rsParc)
-                    End If
-                    cryRpt.SetDataSource(rs)
-
-                    Dim frm As New Apoio.UI.frmRelatorio
-                    frm.Text = "Contrato de Parcelamento de Dívidas"
-                    frm.cryRpt = cryRpt
-                    If pModal Then
-                        frm.ShowDialog(pForm)
-                    Else
-                        frm.Show(pForm)
-                    End If
-                Else
-                    MsgBox("Sem registros para imprimir!", MsgBoxStyle.Exclamation)
-                End If
-                rs.Close()
-            Else
-                MsgBox("Erro ao consultar!", MsgBoxStyle.Critical)
+            If ConsultarImpressao("SELECT * FROM `os_parcela_nf` WHERE `id_parcela` = ?", rsNF, pIdParcela) Then
+                cryRpt.Subreports.Item("relParcelamentoContratoNF").SetDataSource(rsNF)
             End If
+            If ConsultarImpressao("SELECT `numero_parcela` AS parcela, `valor` FROM `os_parcela_det` WHERE `id_parcela` = ? ORDER BY `numero_parcela`", rsParc, pIdParcela) Then
+                cryRpt.Subreports.Item("relParcelamentoContratoParc").SetDataSource(rsParc)
+            End If
+            MostrarImpressao(cryRpt, "30.12.09 - Parcelamento de Dívidas", "Protocolo: " & rs.Fields("protocolo").Value.ToString & "-" & rs.Fields("sub_protocolo").Value.ToString, "", _
+                             "Contrato de Parcelamento de Dívidas", pForm, pModal)
         End Sub
 
         ''' <summary>
@@ -224,8 +151,7 @@ Namespace Global.Relatorio.UI
         '// Registro de acompanhamento do serviço de troca de medidor (30.10), para a equipe preencher em campo: a OS, a
         '// unidade consumidora e o número do medidor instalado nela (banco de medição)
         Public Sub ImprimirRegistroDeAcompanhamentoDeServicoDeTrocaDeMedidor(ByVal pForm As Form, ByVal pIdUc As Double, ByVal pProtocolo As String, ByVal pSubProtocolo As String)
-            Dim rs As New ADODB.Recordset
-            Dim cryRpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            Dim rs As ADODB.Recordset = Nothing
             Dim strSQL As String = ""
 
             strSQL = "SELECT os.`id` AS protocolo, os.`id_sub` AS sub_protocolo, os.`data`, os.`solicitante`, os.`historico`, os.`descricao_motivo`, "
@@ -233,29 +159,9 @@ Namespace Global.Relatorio.UI
             strSQL &= "(SELECT m.`numero` FROM `" & strBD_Medicao & "`.`medidor` m WHERE m.`id` = uc.`id_medidor`) AS numero_medidor "
             strSQL &= "FROM `os` INNER JOIN `uc` ON (uc.`id` = ?) "
             strSQL &= "WHERE os.`id` = ? AND os.`id_sub` = ?"
-            If ConsultarImpressaoDiversos(strSQL, rs, pIdUc, pProtocolo, pSubProtocolo) Then
-                If rs.RecordCount > 0 Then
-                    Try
-                        cryRpt.Load(Global.MelreLia.My.Application.Info.DirectoryPath & "\rel\relAcompanhamentoTrocaMedidor.rpt")
-                    Catch ex As Exception
-                        MsgBox("Não foi possível localizar o arquivo `relAcompanhamentoTrocaMedidor.rpt`!", MsgBoxStyle.Critical)
-                        Exit Sub
-                    End Try
-
-                    cryRpt.SetDataSource(rs)
-                    cryRpt.Subreports.Item("cab_retrato.rpt").SetDataSource(GetCabecalhoRelatorio("REGISTRO DE ACOMPANHAMENTO DE SERVIÇO DE TROCA DE MEDIDOR", "Protocolo: " & pProtocolo & "-" & pSubProtocolo, ""))
-
-                    Dim frm As New Apoio.UI.frmRelatorio
-                    frm.Text = "Acompanhamento de Troca de Medidor - Protocolo " & pProtocolo
-                    frm.cryRpt = cryRpt
-                    frm.Show(pForm)
-                Else
-                    MsgBox("Sem registros para imprimir!", MsgBoxStyle.Exclamation)
-                End If
-                rs.Close()
-            Else
-                MsgBox("Erro ao consultar!", MsgBoxStyle.Critical)
-            End If
+            If Not ConsultarImpressao(strSQL, rs, pIdUc, pProtocolo, pSubProtocolo) Then Exit Sub
+            MostrarImpressao(rs, "relAcompanhamentoTrocaMedidor.rpt", "REGISTRO DE ACOMPANHAMENTO DE SERVIÇO DE TROCA DE MEDIDOR", "Protocolo: " & pProtocolo & "-" & pSubProtocolo, "", _
+                             "Acompanhamento de Troca de Medidor - Protocolo " & pProtocolo, pForm, False)
         End Sub
 
         '// Aviso de padronização em medição (30.13.05) da unidade consumidora, com o prazo de regularização em dias
@@ -384,17 +290,6 @@ Namespace Global.Relatorio.UI
                 End If
             End If
             Return Nothing
-        End Function
-
-        '// Abre prs com pSql e os valores dos marcadores ?; na falha mostra e grava o erro como Consultar
-        Private Function ConsultarImpressaoDiversos(ByVal pSql As String, ByRef prs As ADODB.Recordset, ByVal ParamArray pValores() As Object) As Boolean
-            Try
-                prs = classMySQL.ExecutarComParametros(pSql, pValores)
-                Return True
-            Catch ex As Exception
-                classMySQL.TratarErro("Consultar", pSql, ex, True, True)
-                Return False
-            End Try
         End Function
 
     End Module

@@ -14,10 +14,9 @@ Namespace Global.Relatorio.UI
             Dim strSQL As String
 
             strSQL = "SELECT ? AS `protocolo`, ? AS `sub_protocolo`, ? AS `servico`, ? AS `descricao`, ? AS `solicitante`, ? AS `cpf_cnpj`, ? AS `observacao`, ? AS `atendente`, NOW() AS `data_hora`"
-            If ConsultarImpressaoOS(strSQL, rs, pProtocolo, pSubProtocolo, pServico, pDescricao, pSolicitante, pCpfCnpj, pObservacao, classPrincipal.usuario.nome) Then
-                MostrarImpressaoOS(rs, "ProtocoloAtendimento.rpt", classPrincipal.GetCabecalhoRelatorio("PROTOCOLO DE ATENDIMENTO", pServico, "Protocolo: " & pProtocolo & " - " & pSubProtocolo), _
-                                   "Protocolo de Atendimento " & pProtocolo, pForm, pModal)
-            End If
+            If Not ConsultarImpressao(strSQL, rs, pProtocolo, pSubProtocolo, pServico, pDescricao, pSolicitante, pCpfCnpj, pObservacao, classPrincipal.usuario.nome) Then Exit Sub
+            MostrarImpressao(rs, "ProtocoloAtendimento.rpt", "PROTOCOLO DE ATENDIMENTO", pServico, "Protocolo: " & pProtocolo & " - " & pSubProtocolo, _
+                             "Protocolo de Atendimento " & pProtocolo, pForm, pModal)
         End Sub
 
         '// Ordem de serviço para a equipe de campo: a OS e a unidade consumidora pIdUC (pTabelaUC: "uc" ou
@@ -31,10 +30,9 @@ Namespace Global.Relatorio.UI
             strSQL &= " u.`complemento`, u.`bairro`, u.`cidade`, u.`uf`, u.`cep`, u.`zlc`, u.`rota`, u.`numero_medidor`, u.`latitude`, u.`longitude`"
             strSQL &= " FROM `os` LEFT JOIN `" & pTabelaUC & "` u ON (u.`id` = ?)"
             strSQL &= " WHERE os.`id` = ? AND os.`id_sub` = ?"
-            If ConsultarImpressaoOS(strSQL, rs, pIdUC, pProtocolo, pSubProtocolo) Then
-                MostrarImpressaoOS(rs, "OrdemServico.rpt", classPrincipal.GetCabecalhoRelatorio("ORDEM DE SERVIÇO", pServico, "Protocolo: " & pProtocolo & " - " & pSubProtocolo), _
-                                   "Ordem de Serviço - Protocolo " & pProtocolo, pForm, pModal, "pHistorico", pHistorico, "pServico", pServico)
-            End If
+            If Not ConsultarImpressao(strSQL, rs, pIdUC, pProtocolo, pSubProtocolo) Then Exit Sub
+            MostrarImpressao(rs, "OrdemServico.rpt", "ORDEM DE SERVIÇO", pServico, "Protocolo: " & pProtocolo & " - " & pSubProtocolo, _
+                             "Ordem de Serviço - Protocolo " & pProtocolo, pForm, pModal, "pHistorico", pHistorico, "pServico", pServico)
         End Sub
 
         '// Croqui da OS com os dados da unidade consumidora pIdUC (pTabelaUC: "uc" ou "uc_nova_ligacao")
@@ -67,10 +65,9 @@ Namespace Global.Relatorio.UI
             End If
             strSQL &= " LEFT JOIN `carga_det` d ON (d.`id` = c.`id`)"
             strSQL &= " WHERE os.`id` = ? AND os.`id_sub` = ? ORDER BY d.`descricao`"
-            If ConsultarImpressaoOS(strSQL, rs, pIdUC, pProtocolo, pSubProtocolo) Then
-                MostrarImpressaoOS(rs, "CargaInstalada.rpt", classPrincipal.GetCabecalhoRelatorio("LEVANTAMENTO DE CARGA INSTALADA", pServico, "Protocolo: " & pProtocolo & " - " & pSubProtocolo), _
-                                   "Carga Instalada - Protocolo " & pProtocolo, pForm, pModal, "pTitulo", pTitulo, "pServico", pServico)
-            End If
+            If Not ConsultarImpressao(strSQL, rs, pIdUC, pProtocolo, pSubProtocolo) Then Exit Sub
+            MostrarImpressao(rs, "CargaInstalada.rpt", "LEVANTAMENTO DE CARGA INSTALADA", pServico, "Protocolo: " & pProtocolo & " - " & pSubProtocolo, _
+                             "Carga Instalada - Protocolo " & pProtocolo, pForm, pModal, "pTitulo", pTitulo, "pServico", pServico)
         End Sub
 
         '// Histórico completo da OS (os_historico, do mais antigo ao mais novo, com o usuário de cada linha); pTipo diz
@@ -84,10 +81,9 @@ Namespace Global.Relatorio.UI
             strSQL &= " FROM `os` LEFT JOIN `os_historico` h ON (h.`id_atendimento` = os.`id` AND h.`id_sub` = os.`id_sub`)"
             strSQL &= " LEFT JOIN `selteza`.`usuarios` us ON (us.`id` = h.`id_usuario`)"
             strSQL &= " WHERE os.`id` = ? AND os.`id_sub` = ? ORDER BY h.`data`, h.`id`"
-            If ConsultarImpressaoOS(strSQL, rs, pProtocolo, pSubProtocolo) Then
-                MostrarImpressaoOS(rs, "HistoricoCompletoOS.rpt", classPrincipal.GetCabecalhoRelatorio(IIf(pTipo = "DANO_ELETRICO", "HISTÓRICO COMPLETO - DANO ELÉTRICO", "HISTÓRICO COMPLETO DA ORDEM DE SERVIÇO"), "", _
-                                   "Protocolo: " & pProtocolo & " - " & pSubProtocolo), "Histórico da OS - Protocolo " & pProtocolo, pForm, False)
-            End If
+            If Not ConsultarImpressao(strSQL, rs, pProtocolo, pSubProtocolo) Then Exit Sub
+            MostrarImpressao(rs, "HistoricoCompletoOS.rpt", IIf(pTipo = "DANO_ELETRICO", "HISTÓRICO COMPLETO - DANO ELÉTRICO", "HISTÓRICO COMPLETO DA ORDEM DE SERVIÇO"), "", _
+                             "Protocolo: " & pProtocolo & " - " & pSubProtocolo, "Histórico da OS - Protocolo " & pProtocolo, pForm, False)
         End Sub
 
         '// Croqui: uma linha de tmp_rel_croqui com as listas de marcação tiradas das tabelas da medição, junto à OS e à
@@ -135,7 +131,7 @@ Namespace Global.Relatorio.UI
             strSQL &= " FROM `tmp_rel_croqui` t CROSS JOIN `os` LEFT JOIN `" & pTabelaUC & "` u ON (u.`id` = ?)"
             strSQL &= " WHERE os.`id` = ? AND os.`id_sub` = ?"
 
-            If ConsultarImpressaoOS(strSQL, rs, pIdUC, pProtocolo, pSubProtocolo) Then
+            If ConsultarImpressao(strSQL, rs, pIdUC, pProtocolo, pSubProtocolo) Then
 
                 If rs.RecordCount > 0 Then
 
@@ -169,8 +165,9 @@ Namespace Global.Relatorio.UI
 
         End Sub
 
-        '// Abre prs com o resultado de pSql (marcadores ? preenchidos por pValores); na falha avisa e devolve False
-        Private Function ConsultarImpressaoOS(ByVal pSql As String, ByRef prs As ADODB.Recordset, ByVal ParamArray pValores() As Object) As Boolean
+        '// Abre prs com o resultado de pSql (marcadores ? preenchidos por pValores); na falha avisa como as telas ("Erro ao
+        '// consultar!") e devolve False
+        Private Function ConsultarImpressao(ByVal pSql As String, ByRef prs As ADODB.Recordset, ByVal ParamArray pValores() As Object) As Boolean
             Try
                 prs = classMySQL.ExecutarComParametros(pSql, pValores)
                 Return True
@@ -181,36 +178,45 @@ Namespace Global.Relatorio.UI
             End Try
         End Function
 
-        '// Sem linhas, avisa; senão carrega rel\pArquivo, liga a ele prs, o cabeçalho cab_retrato.rpt e os pares
-        '// nome/valor de pParametros, e mostra o relatório
-        Private Sub MostrarImpressaoOS(ByVal prs As ADODB.Recordset, ByVal pArquivo As String, ByVal pCabecalho As DataTable, ByVal pTexto As String, ByVal pForm As Form, ByVal pModal As Boolean, ByVal ParamArray pParametros() As Object)
-            Dim cryRpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-
+        '// Sem linhas em prs, avisa e devolve False; senão carrega rel\pArquivo e liga a ele as linhas de prs
+        Private Function CarregarImpressao(ByVal pRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument, ByVal pArquivo As String, ByVal prs As ADODB.Recordset) As Boolean
             If prs.RecordCount = 0 Then
                 MsgBox("Sem registros para imprimir!", MsgBoxStyle.Exclamation)
-                Exit Sub
+                Return False
             End If
             Try
-                cryRpt.Load(Global.MelreLia.My.Application.Info.DirectoryPath & "\rel\" & pArquivo)
+                pRpt.Load(Global.MelreLia.My.Application.Info.DirectoryPath & "\rel\" & pArquivo)
             Catch ex As Exception
                 MsgBox("Não foi possível localizar o arquivo `" & pArquivo & "`!", MsgBoxStyle.Critical)
-                Exit Sub
+                Return False
             End Try
+            pRpt.SetDataSource(prs)
+            Return True
+        End Function
 
-            cryRpt.SetDataSource(prs)
-            cryRpt.Subreports.Item("cab_retrato.rpt").SetDataSource(pCabecalho)
+        '// Liga a pRpt o cabeçalho cab_retrato.rpt (pTitulo, pSubtitulo, pComplemento) e os parâmetros (nome, valor, nome,
+        '// valor...) e o mostra em Apoio.UI.frmRelatorio com o título pTexto
+        Private Sub MostrarImpressao(ByVal pRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument, ByVal pTitulo As String, ByVal pSubtitulo As String, ByVal pComplemento As String, ByVal pTexto As String, ByVal pForm As Form, ByVal pModal As Boolean, ByVal ParamArray pParametros() As Object)
+            '// o nome do sub-relatório do cabeçalho é o que cada arquivo .rpt traz embutido
+            pRpt.Subreports.Item("cab_retrato.rpt").SetDataSource(classPrincipal.GetCabecalhoRelatorio(pTitulo, pSubtitulo, pComplemento))
             For i As Integer = 0 To pParametros.Length - 2 Step 2
-                cryRpt.SetParameterValue(pParametros(i), pParametros(i + 1))
+                pRpt.SetParameterValue(CStr(pParametros(i)), pParametros(i + 1))
             Next
 
             Dim frmRel As New Apoio.UI.frmRelatorio
             frmRel.Text = pTexto
-            frmRel.cryRpt = cryRpt
+            frmRel.cryRpt = pRpt
             If pModal Then
                 frmRel.ShowDialog(pForm)
             Else
                 frmRel.Show(pForm)
             End If
+        End Sub
+
+        '// O documento de uma consulta só: carrega rel\pArquivo com as linhas de prs e o mostra como acima
+        Private Sub MostrarImpressao(ByVal prs As ADODB.Recordset, ByVal pArquivo As String, ByVal pTitulo As String, ByVal pSubtitulo As String, ByVal pComplemento As String, ByVal pTexto As String, ByVal pForm As Form, ByVal pModal As Boolean, ByVal ParamArray pParametros() As Object)
+            Dim rpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            If CarregarImpressao(rpt, pArquivo, prs) Then MostrarImpressao(rpt, pTitulo, pSubtitulo, pComplemento, pTexto, pForm, pModal, pParametros)
         End Sub
 
     End Module

@@ -1,0 +1,103 @@
+Imports System.Globalization
+Imports Modulos
+
+''' <summary>
+''' O relatório do Anexo III da ANEEL (frmRelatorioAnexo3QualidadeAtendimento), aberto como o menu de frmPrincipal o
+''' abre (New() e Show com dono): a lista de cidades, o aviso dos ressarcimentos não enviados e o processamento do mês.
+''' </summary>
+<Collection("MelreLia")>
+Public Class Anexo3Testes
+
+    Private ReadOnly amb As Ambiente
+
+    Public Sub New(amb As Ambiente)
+        Me.amb = amb
+        amb.Integracao("fatwin")
+        Ambiente.Sql("DELETE FROM `os`; DELETE FROM `uc`; DELETE FROM `anexoiii`; DELETE FROM `anexoiii_os`; DELETE FROM `anexoiii_ressarcimento`", amb.Esquema)
+    End Sub
+
+    Private Function Abrir() As Form
+        amb.UsarEmpresa()
+        Return Tela.Mostrar(New frmRelatorioAnexo3QualidadeAtendimento())
+    End Function
+
+    Private Shared Function Texto(linha As Object, ParamArray colunas() As String) As String
+        Return String.Join("|", colunas.Select(Function(c) Convert.ToString(linha(c), CultureInfo.InvariantCulture)))
+    End Function
+
+    <Fact>
+    Public Sub ProcessaOMesDaCidadeEscolhidaEImprimeOsIndicadores()
+        Ambiente.Sql("INSERT INTO `uc` (`id`, `cidade`, `grupo`, `zlc`) VALUES (1, 'CIDADE B', 'B', '00101000001'), " &
+                     "(2, 'CIDADE A', 'B', '00101000002'), (3, 'CIDADE A', 'B', '00101000003'), (4, NULL, 'B', ''), (5, '', 'B', '');" &
+                     "DELETE FROM `classificacao_comercial` WHERE `id` = '30.07';" &
+                     "INSERT INTO `classificacao_comercial` (`id`, `descricao`, `anexoiii`, `prazo_urbano`, `prazo_rural`) VALUES ('30.07', 'AFERICAO', '1', 30, 30);" &
+                     "INSERT INTO `anexoiii` (`id_classificacao_comercial`, `id_modelo`, `ordem`, `descricao`, `artigo`, `padrao`, `tipo_padrao`, `prazo`) VALUES " &
+                     "('30.07', 414, 16, 'Aferição dos medidores', 'art. 137', '30 dias', 'DC', 30), ('30.07', 1, 11, 'Aferição', 'art. 137', '30 dias', 'DC', 30);" &
+                     "INSERT INTO `os` (`id`, `id_sub`, `id_class_comercial`, `descr_class_comercial`, `ti`, `nome`, `id_uc`, `uc_nova_ligacao`, `prazo`, `data`, `data_conclusao`, `data_cancelamento`) VALUES " &
+                     "(2024000601, 1, '30.07', 'AFERICAO', 'U', 'ANA', 2, 0, 30, '2024-03-01 08:00:00', '2024-03-11 08:00:00', NULL), " &
+                     "(2024000602, 1, '30.07', 'AFERICAO', 'U', 'BIA', 3, 0, 30, '2024-01-20 08:00:00', '2024-03-05 08:00:00', NULL), " &
+                     "(2024000603, 1, '30.07', 'AFERICAO', 'U', 'CAIO', 1, 0, 30, '2024-03-01 08:00:00', '2024-03-02 08:00:00', NULL), " &
+                     "(2024000604, 1, '30.07', 'AFERICAO', 'U', 'DANI', 2, 0, 30, '2024-03-01 08:00:00', '2024-03-20 08:00:00', '2024-03-21 08:00:00'), " &
+                     "(2024000605, 1, '30.07', 'AFERICAO', 'U', 'EVA', 3, 0, 30, '2024-03-01 08:00:00', '2024-04-02 08:00:00', NULL)", amb.Esquema)
+        Dim cidades As String() = Nothing
+        Dim grade As String() = Nothing
+        Dim relatorio As String() = Nothing
+        Dim osDaLinha As String() = Nothing
+        Dim tela As New Tela
+        tela.AoAbrir("frmRelatorioAnexo3OS", Sub(f)
+                                                  osDaLinha = CType(Tela.Campo(f, "dtgResultado"), DataGridView).Rows.Cast(Of DataGridViewRow) _
+                                                      .Select(Function(r) Convert.ToString(r.Cells("Nome").Value)).ToArray()
+                                                  f.Close()
+                                              End Sub)
+        tela.Executar(Sub()
+                          Dim rel = Abrir()
+                          Dim cmbCidade As ComboBox = Tela.Campo(rel, "cmbCidade")
+                          cidades = cmbCidade.Items.Cast(Of Object).Select(Function(i) CStr(i)).ToArray()
+                          Assert.Equal(0, cmbCidade.SelectedIndex)
+
+                          CType(Tela.Campo(rel, "dtpMesAno"), DateTimePicker).Value = New Date(2024, 3, 1)
+                          cmbCidade.SelectedIndex = Array.IndexOf(cidades, "CIDADE A")
+                          CType(Tela.Campo(rel, "tsbProcessar"), ToolStripItem).PerformClick()
+                          grade = CType(Tela.Campo(rel, "dwgResultado"), DataGridView).Rows.Cast(Of DataGridViewRow) _
+                              .Select(Function(r) Texto(r.Cells.Cast(Of DataGridViewCell).ToDictionary(Function(c) c.OwningColumn.Name, Function(c) c.Value), "descricao", "quantidade", "prazo_medio")).ToArray()
+
+                          ' O duplo clique na linha abre as OS dela (frmRelatorioAnexo3OS, modal), de todas as cidades.
+                          Dim dwg As DataGridView = Tela.Campo(rel, "dwgResultado")
+                          dwg.CurrentCell = dwg.Rows(0).Cells("descricao")
+                          dwg.Rows(0).Selected = True
+                          GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+                              .Invoke(dwg, {New DataGridViewCellEventArgs(1, 0)})
+
+                          CType(Tela.Campo(rel, "tsbImprimir"), ToolStripItem).PerformClick()
+                          Dim janela = CType(Tela.Aberto("frmRelatorio"), Apoio.UI.frmRelatorio)
+                          relatorio = {janela.cryRpt.Name}.Concat(janela.cryRpt.Data.Tables(0).Rows.Cast(Of DataRow) _
+                              .Select(Function(r) Texto(r, "artigo", "padrao", "quantidade", "prazo_medio"))).ToArray()
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal({"TODAS", "CIDADE A", "CIDADE B"}, cidades)
+        ' Da CIDADE A, concluídas em 03/2024 e não canceladas: 10 e 45 dias corridos.
+        Assert.Equal({"Aferição dos medidores|2|27.5"}, grade)
+        Assert.Equal({"ANA", "BIA", "CAIO"}, osDaLinha.OrderBy(Function(n) n).ToArray())
+        Assert.Equal({"RelQualidadeAtendimento.rpt", "art. 137|30 dias|2|27.5"}, relatorio)
+        Assert.Equal("202403|2024000601|10.0000|16|11" & vbLf & "202403|2024000602|45.0000|16|11" & vbLf & "202403|2024000603|1.0000|16|11",
+                     Ambiente.Sql("SELECT CONCAT_WS('|', `ano_mes`, `protocolo`, `pv`, `ordem_a`, `ordem_b`) FROM `anexoiii_os` ORDER BY `protocolo`", amb.Esquema))
+    End Sub
+
+    <Fact>
+    Public Sub AvisaAoAbrirEAoFecharOsMesesComRessarcimentosNaoEnviados()
+        Ambiente.Sql("INSERT INTO `anexoiii_ressarcimento` (`anomes`, `id_consumidor`, `id_uc`, `sequencia_os`, `valor`, `referencia`, `enviado`, `data_envio`) VALUES " &
+                     "(202403, 1, 1, 11, 10.5, '03/2024', 0, NULL), (202403, 2, 2, 12, 4.5, '03/2024', 0, NULL), " &
+                     "(202401, 3, 3, 13, 7, '01/2024', 0, NULL), (202402, 4, 4, 14, 99, '02/2024', 1, '2024-03-01 10:00:00')", amb.Esquema)
+        Dim tela As New Tela
+        tela.Executar(Sub() Abrir().Close())
+        Assert.Equal(2, tela.Mensagens.Count)
+        Dim aviso = tela.Mensagens(0)
+        Assert.Contains("01/2024: 1 ressarcimento(s)", aviso)
+        Assert.Contains("03/2024: 2 ressarcimento(s)", aviso)
+        Assert.True(aviso.IndexOf("01/2024") < aviso.IndexOf("03/2024"))
+        Assert.DoesNotContain("02/2024", aviso)
+        Assert.Contains("Clique em ressarcir", aviso)
+        Assert.Equal(aviso.Split({vbCrLf & vbCrLf}, StringSplitOptions.None)(0), tela.Mensagens(1))
+    End Sub
+
+End Class
