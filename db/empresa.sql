@@ -275,7 +275,7 @@ CREATE TABLE `carga_det` (
   `id_equipamento` bigint(20) DEFAULT NULL,
   `potencia_total` decimal(15,4) DEFAULT NULL,
   `potencia_unitario` decimal(15,4) DEFAULT NULL,
-  `quantidade` decimal(15,4) DEFAULT NULL,
+  `quantidade` int(11) DEFAULT NULL,
   KEY `idx_carga` (`id`)
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
@@ -1055,7 +1055,7 @@ CREATE TABLE `os` (
   `ti` varchar(255) DEFAULT NULL,
   `tipo_fase` varchar(255) DEFAULT NULL,
   `uc` varchar(255) DEFAULT NULL,
-  `uc_nova_ligacao` decimal(18,4) DEFAULT NULL,
+  `uc_nova_ligacao` decimal(18,4) DEFAULT 0,
   `unidade` varchar(255) DEFAULT NULL,
   `valor` decimal(15,4) DEFAULT NULL,
   `kw` decimal(15,4) DEFAULT NULL,
@@ -1263,7 +1263,7 @@ CREATE TABLE `ouvidoria` (
   `protocolo` bigint(20) DEFAULT NULL,
   `protocolo_nivel_um` tinyint(1) DEFAULT NULL,
   `protocolo_sub` bigint(20) DEFAULT NULL,
-  `quantidade_adiamento` decimal(15,4) DEFAULT NULL,
+  `quantidade_adiamento` decimal(15,4) DEFAULT 0,
   `relato` varchar(255) DEFAULT NULL,
   `status` varchar(255) DEFAULT NULL,
   `status_enc` varchar(255) DEFAULT NULL,
@@ -1370,7 +1370,7 @@ CREATE TABLE `reclamacao_equipamento` (
   `descricao_fornecedor` varchar(255) DEFAULT NULL,
   `descricao_motivo` text DEFAULT NULL,
   `id_equipamento` bigint(20) DEFAULT NULL,
-  `id_fornecedor` bigint(20) DEFAULT NULL,
+  `id_fornecedor` bigint(20) DEFAULT 0,
   `id_laudo` bigint(20) DEFAULT NULL,
   `id_usuario_encaminhamento` bigint(20) DEFAULT NULL,
   `id_usuario_entrega` bigint(20) DEFAULT NULL,
@@ -1382,7 +1382,7 @@ CREATE TABLE `reclamacao_equipamento` (
   `responsavel_entrega` varchar(255) DEFAULT NULL,
   `sub_protocolo` bigint(20) DEFAULT NULL,
   `tipo_procedencia` varchar(255) DEFAULT NULL,
-  `valor_conserto` decimal(15,4) DEFAULT NULL,
+  `valor_conserto` decimal(15,4) DEFAULT 0,
   PRIMARY KEY (`id`)
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
@@ -1837,9 +1837,9 @@ EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_reclamacao_equipamento` ', @estorno);
 CREATE TABLE `e_rel_medidores` SELECT * FROM `rel_medidores` LIMIT 0;
 EXECUTE IMMEDIATE CONCAT('ALTER TABLE `e_rel_medidores` ', @estorno);
 
--- The consumer search of frmAtendimentoComercial: one row per consumer unit (tipo_c 'U') and
--- one per consumer without a unit (tipo_c 'C', id_uc 0), laid out as
--- frmReclamacaoOuvidoriaAbreAtendimento builds the same list.
+-- The consumer search of frmAtendimentoComercial: one row per consumer unit (tipo_c 'U'), one
+-- per consumer without a unit (tipo_c 'C', id_uc 0) and one per claimant (tipo_c 'R', id_uc 0),
+-- laid out as frmReclamacaoOuvidoriaAbreAtendimento builds the same list.
 CREATE SQL SECURITY INVOKER VIEW `vwpesquisa_consumidores` AS
 SELECT NULL AS `img_situacao`,
        `c`.`id` AS `id_consumidor`,
@@ -1868,4 +1868,9 @@ SELECT NULL AS `img_situacao`,
        `c`.`matricula`,
        `u`.`data_ligacao`
   FROM `consumidor` `c`
-  LEFT JOIN `uc` `u` ON `u`.`id_consumidor` = `c`.`id`;
+  LEFT JOIN `uc` `u` ON `u`.`id_consumidor` = `c`.`id`
+UNION ALL
+SELECT NULL, `id`, `nome`, `cpf_cnpj`, `rg`, `data_nascimento`, 0, NULL, NULL, NULL, NULL, NULL,
+       `endereco`, `numero`, `cep`, `complemento`, `bairro`, `distrito`, `municipio`, `uf`, 'N', 'R',
+       NULL, NULL, `matricula`, NULL
+  FROM `reclamante`;

@@ -288,7 +288,7 @@ CREATE TABLE `concorte` (
   `mesano` varchar(255) DEFAULT NULL,
   `nome` varchar(255) DEFAULT NULL,
   `numnf` bigint(20) DEFAULT NULL,
-  `prazoreav` varchar(255) DEFAULT NULL,
+  `prazoreav` datetime DEFAULT NULL,
   `regnum` decimal(18,4) DEFAULT NULL,
   `sit` varchar(255) DEFAULT NULL,
   `unid_id` bigint(20) DEFAULT NULL,
@@ -620,7 +620,7 @@ CREATE TABLE `solserv` (
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
 CREATE TABLE `tarifa` (
-  `datanova` datetime DEFAULT NULL,
+  `datanova` varchar(255) DEFAULT NULL,
   `descri` varchar(255) DEFAULT NULL,
   `flgcasc` varchar(255) DEFAULT NULL,
   `limitkwh` decimal(15,4) DEFAULT NULL,
@@ -1577,13 +1577,13 @@ CREATE TABLE `colaborador` (
 CREATE TABLE `equipe` (
   `id` bigint(20) NOT NULL AUTO_INCREMENT,
   `descricao` text DEFAULT NULL,
-  `id_colaborador` bigint(20) DEFAULT NULL,
-  `nome` varchar(255) DEFAULT NULL,
   PRIMARY KEY (`id`)
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
 CREATE TABLE `equipe_det` (
-  `id_equipe` bigint(20) DEFAULT NULL
+  `id_equipe` bigint(20) DEFAULT NULL,
+  `id_colaborador` bigint(20) DEFAULT NULL,
+  `nome` varchar(255) DEFAULT NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
 CREATE TABLE `movto_veiculo` (

@@ -328,7 +328,7 @@ Public Class frmAtendimentoAltCarga
             '***************************************************
             salvo = True
             If classPrincipal.GetConfig("os.abertura.imprimirDocumentos", False) Then
-                If id_uc > 0 Then ImprimeOS(protocolo, id_uc, UCase("Alteração de Carga"), "30.08 - 30.08 - Alteração de Carga", Me, True, sub_protocolo, "uc")
+                If id_uc > 0 Then ImprimeOS(protocolo, id_uc, UCase("Alteração de Carga"), "30.08 - 30.08 - Alteração de Carga", Me, True, subProtocolo, "uc")
             End If
             '*************************************
 

@@ -117,7 +117,7 @@ Partial Public Class frmAtendimentoComercial
 
             sqlVistoria = "SELECT `id` "
             sqlVistoria &= "FROM `os` "
-            sqlVistoria &= "WHERE `id_class_comercial` = '" & p_Ds_Classificacao_Comercial & "' "
+            sqlVistoria &= "WHERE `id_class_comercial` = '" & p_Id_Classificacao_Comercial & "' "
             sqlVistoria &= "AND `data_conclusao` IS NULL "
             sqlVistoria &= "AND `data_cancelamento` IS NULL "
             ' For tipos 'C' and 'R' id_uc stays 0, so only orders with id_uc = 0 can match.

@@ -357,7 +357,7 @@ Public Class frmAtendimentoMedidor
             If chkData.Checked Then
                 sSql = "INSERT INTO `os_agenda` SET "
                 sSql = sSql & "`protocolo` = " & protocolo & ", "
-                sSql = sSql & "`sub_protocolo` = " & sub_protocolo & ", "
+                sSql = sSql & "`sub_protocolo` = " & subProtocolo & ", "
                 sSql = sSql & "`data_hora` = '" & Format(dtpDataAgendamento.Value, "yyyy-MM-dd HH:mm:ss") & "', "
                 sSql = sSql & "`tempo` = 0 "
                 Executar(sSql, True, True, 0)
@@ -425,7 +425,7 @@ Public Class frmAtendimentoMedidor
             If GetConfig("os.abertura.imprimirDocumentos", False, "", "") Then
                 If id_uc > 0 Then
 
-                    ImprimeOS(protocolo, id_uc, txtObs.Text, Text, Me, True, sub_protocolo, "uc")
+                    ImprimeOS(protocolo, id_uc, txtObs.Text, Text, Me, True, subProtocolo, "uc")
 
                     'buscar a impressão de croqui do cliente
                     Dim strSubImpressao As String = GetConfig("sistema.rpt.croqui.SubImpressao", "ImprimeCroquiOS", "", "")
@@ -433,15 +433,15 @@ Public Class frmAtendimentoMedidor
                     Select Case strSubImpressao
 
                         Case "ImprimeCroquiOSSelritra"
-                            ImprimeCroquiOSSelritra(protocolo, sub_protocolo, Me, False)
+                            ImprimeCroquiOSSelritra(protocolo, subProtocolo, Me, False)
 
                         Case Else
-                            ImprimeCroquiOS(protocolo, sub_protocolo, id_uc, Me, False, "uc")
+                            ImprimeCroquiOS(protocolo, subProtocolo, id_uc, Me, False, "uc")
 
                     End Select
 
                     If codigoClassificacaoComercial = "30.10" Then
-                        ImprimirRegistroDeAcompanhamentoDeServicoDeTrocaDeMedidor(Me, id_uc, protocolo, sub_protocolo)
+                        ImprimirRegistroDeAcompanhamentoDeServicoDeTrocaDeMedidor(Me, id_uc, protocolo, subProtocolo)
                     End If
 
 

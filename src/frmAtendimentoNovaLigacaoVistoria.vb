@@ -186,8 +186,8 @@ Public Class frmAtendimentoNovaLigacaoVistoria
 
                         ' With matricula 1234 the label reads "30.01.01 Vistoria - Matrícula:
                         ' 1234". The last argument is the table name matching nova_uc.
-                        ImprimeOS(protocolo, txtCodigoUC.Text, "VISTORIA PARA NOVA LIGAÇÃO", "30.01.01 Vistoria" & IIf(matricula > 0, " - Matrícula: " & matricula, ""), Me, True, intNumeroOS, IIf(nova_uc = True, "uc_nova_ligacao", "uc"))
-                        ImprimeReprovacaoVistoriaNovaLigacao(protocolo, txtCodigoUC.Text, "Formulário de Vistoria de Unidade Consumidora", "30.01.01 Vistoria", Me, True, intNumeroOS, IIf(nova_uc = True, "uc_nova_ligacao", "uc"))
+                        ImprimeOS(lvLigacaoNova.SelectedItems(0).SubItems(0).Text, txtCodigoUC.Text, "VISTORIA PARA NOVA LIGAÇÃO", "30.01.01 Vistoria" & IIf(matricula > 0, " - Matrícula: " & matricula, ""), Me, True, intNumeroOS, IIf(nova_uc = True, "uc_nova_ligacao", "uc"))
+                        ImprimeReprovacaoVistoriaNovaLigacao(lvLigacaoNova.SelectedItems(0).SubItems(0).Text, txtCodigoUC.Text, "Formulário de Vistoria de Unidade Consumidora", "30.01.01 Vistoria", Me, True, intNumeroOS, IIf(nova_uc = True, "uc_nova_ligacao", "uc"))
 
                         ' The protocol receipt prints only when the setting is exactly "S".
                         If GetConfig("atendimento.ImprimeProtocolo", Nothing, "", "") = "S" Then
@@ -237,7 +237,7 @@ Public Class frmAtendimentoNovaLigacaoVistoria
 
             If rs.RecordCount > 0 Then
 
-                txtCodigoUC.Text = id_uc
+                txtCodigoUC.Text = lvLigacaoNova.SelectedItems(0).SubItems(7).Text
                 txtNome.Text = rs.Fields("nome").Value.ToString()
                 txtEndereco.Text = rs.Fields("endereco").Value.ToString()
                 txtBairro.Text = rs.Fields("bairro").Value.ToString()

@@ -136,10 +136,10 @@ Public Class frmAtendimentoVistoria
                 ' passed to the constructor.
                 If MsgBox("Nova vistoria solicitada com sucesso!" & vbCrLf & vbCrLf & "Deseja imprimir?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     'Imprime a OS
-                    Relatorio.UI.modImpressao.ImprimeOS(protocolo, CInt(txtCodigoUC.Text), "VISTORIA PARA NOVA LIGAÇÃO", "30.01.01 Vistoria", Me, True, CStr(num_sub), IIf(nova_uc, "uc_nova_ligacao", "uc"))
+                    Relatorio.UI.modImpressao.ImprimeOS(lvOS.SelectedItems(0).SubItems(0).Text, CInt(txtCodigoUC.Text), "VISTORIA PARA NOVA LIGAÇÃO", "30.01.01 Vistoria", Me, True, CStr(num_sub), IIf(nova_uc, "uc_nova_ligacao", "uc"))
 
                     'Imprime a reprovação das vistorias perdidas (novas uc)
-                    Relatorio.UI.modImpressao.ImprimeReprovacaoVistoriaNovaLigacao(protocolo, CInt(txtCodigoUC.Text), "Formulário de Vistoria de Unidade Consumidora", "30.01.01 Vistoria", Me, True, CStr(num_sub), IIf(nova_uc, "uc_nova_ligacao", "uc"))
+                    Relatorio.UI.modImpressao.ImprimeReprovacaoVistoriaNovaLigacao(lvOS.SelectedItems(0).SubItems(0).Text, CInt(txtCodigoUC.Text), "Formulário de Vistoria de Unidade Consumidora", "30.01.01 Vistoria", Me, True, CStr(num_sub), IIf(nova_uc, "uc_nova_ligacao", "uc"))
                 End If
 
                 ' Protocol printing runs only when this setting is exactly "S".

@@ -295,7 +295,7 @@ Public Class frmCalculoRessarcimentoAtendimento
 
                             ' Image 0 is used while the overrun is under one unit of the deadline,
                             ' and image 1 otherwise.
-                            lvResultado.Items.Add(rc.Fields("id_uc").Value, IIf((Prazo - Gasto) > -1, 0, 1))
+                            lvResultado.Items.Add(rc.Fields("id_uc").Value.ToString, IIf((Prazo - Gasto) > -1, 0, 1))
                             lvResultado.Items(lvResultado.Items.Count - 1).SubItems.Add(rc.Fields("nome").Value.ToString)
                             lvResultado.Items(lvResultado.Items.Count - 1).SubItems.Add(rc.Fields("id").Value)
                             lvResultado.Items(lvResultado.Items.Count - 1).SubItems.Add(pClassComercial)

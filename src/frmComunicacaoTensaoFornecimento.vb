@@ -174,9 +174,12 @@ Public Class frmComunicacaoTensaoFornecimento
             sql = sql & " where id=" & txtCodigoComunicacao.Text
         End If
 
+        ' O número da comunicação nova é lido antes dos INSERTs da agenda e do histórico, que mudam LAST_INSERT_ID.
+        Dim idComunicacao As Long = 0
         If Executar(sql, True, True, 0) Then
 
             Salvar = True
+            idComunicacao = GetLastInsertID("comunicacao")
 
             'Cria uma agenda no OS_Agenda de acordo com as selecionadas na comunicacao.
             Executar("delete from os_agenda where protocolo=" & Protocolo & " and sub_protocolo=" & SubProtocolo, True, True, 0)
@@ -201,7 +204,7 @@ Public Class frmComunicacaoTensaoFornecimento
 
         MsgBox("Comunicação gravada com sucesso.", MsgBoxStyle.Information, "Salvo.")
         If txtCodigoComunicacao.Text.Length <= 0 Then
-            txtCodigoComunicacao.Text = Format(GetLastInsertID("comunicacao"), "00000")
+            txtCodigoComunicacao.Text = Format(idComunicacao, "00000")
             txtDataComunicacao.Text = Format(Data, "dd/MM/yyyy HH:mm:ss")
 
             GravarHistoricoOs("Inserido Comunicação de Tensão de Fornecimento N.º " & txtCodigoComunicacao.Text, CInt(txtCodigoUC.Text), 0, 0, CStr(Protocolo), CInt(SubProtocolo), "0")

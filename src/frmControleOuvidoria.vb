@@ -620,7 +620,8 @@ Public Class frmControleOuvidoria
         Dim strStatusSub As String
 
         dgr_Linha = dtgResultado.CurrentRow
-        If dgr_Linha Is Nothing Then Exit Sub
+        ' Sob o Mono, Columns.Clear (em Pesquisar) tira as colunas antes de desmarcar a linha atual.
+        If dgr_Linha Is Nothing OrElse Not dtgResultado.Columns.Contains("Estado") Then Exit Sub
         ' A NULL Estado or Setor becomes an empty string through ToString and is treated as PE,
         ' the same default PintaPrazos uses.
         strStatus = IIf(String.IsNullOrEmpty(dgr_Linha.Cells("Estado").Value.ToString), "PE", dgr_Linha.Cells("Estado").Value.ToString)

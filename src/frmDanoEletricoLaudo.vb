@@ -600,7 +600,8 @@ Public Class frmDanoEletricoLaudo
     ''' so it settles after one pass.
     ''' </summary>
     Private Sub dtgExtrato_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtgEquipamento.CellValueChanged
-        If dtgEquipamento.Rows.Count > 0 Then
+        ' Mono raises this event while Rows.Add fills the row, before the tipo cell has a value.
+        If dtgEquipamento.Rows.Count > 0 AndAlso dtgEquipamento.Item("tipo", e.RowIndex).Value IsNot Nothing Then
             If dtgEquipamento.Item(dtgEquipamento.Columns("tipo").Index, e.RowIndex).Value.ToString = "IMPROCEDENTE" Then
                 dtgEquipamento.Item(0, e.RowIndex).Value = pimgImprocedente
                 dtgEquipamento.Item("valor", e.RowIndex).ReadOnly = True

@@ -10,8 +10,8 @@ Public Class frmDesligamentoPedidoConclusao
                 Case "frmOrdemServico"
                     Call CallByName(Me.Owner, "Pesquisar", CallType.Method)
             End Select
+            Me.Owner.BringToFront()
         End If
-        Me.Owner.BringToFront()
         Me.Dispose()
     End Sub
     Private Sub LocalizarColaboradores()

@@ -23,8 +23,8 @@ Public Class frmOrdemServicoConclusaoSubstRamal
                 Case "frmOrdemServico"
                     CallByName(Me.Owner, "Pesquisar", CallType.Method)
             End Select
+            Me.Owner.BringToFront()
         End If
-        Me.Owner.BringToFront()
         Me.Dispose()
     End Sub
 

@@ -73,10 +73,13 @@ Public Class frmOrdemServicoTrocaSituacao
                 LocalizarConsumidorReclamante(id_reclamante, "R")
             End If
         Else
-            MsgBox("Não pode ser executado a " & descricao_classificacao_comercial & ", há outras O.S. abertas para esta unidade consumidora.", MsgBoxStyle.Exclamation, strTituloMensagem)
-            ' Set before Close so FormClosing lets this refusal close the form.
-            salvo = True
-            Me.Close()
+            ' Posted to run in ShowDialog's loop: closed during Load, the form would be disposed before that loop (Mono).
+            BeginInvoke(New MethodInvoker(Sub()
+                                              MsgBox("Não pode ser executado a " & descricao_classificacao_comercial & ", há outras O.S. abertas para esta unidade consumidora.", MsgBoxStyle.Exclamation, strTituloMensagem)
+                                              ' Set before Close so FormClosing lets this refusal close the form.
+                                              salvo = True
+                                              Me.Close()
+                                          End Sub))
         End If
     End Sub
 
@@ -309,7 +312,7 @@ Public Class frmOrdemServicoTrocaSituacao
             classMySQL.Executar(texto, True, True, 0)
 
             ' 3) Conclusão O.S.
-            ConcluirOS(protocolo, "Concluída", "Aprovada", 0)
+            ConcluirOS(protocolo, "Concluída", "Aprovada", sub_protocolo)
             GravarHistoricoOs("OS de " & descricao_classificacao_comercial & " concluída.", id_uc, id_consumidor, id_reclamante, protocolo, sub_protocolo, "0")
             texto = "insert into os_conclusao set "
             ' protocolo and sub_protocolo are concatenated unquoted, so they must be numeric text.

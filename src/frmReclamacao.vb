@@ -140,7 +140,7 @@ Public Class frmReclamacao
                     End If
             End Select
 
-            GravarHistoricoOs("RECLAMAÇÃO " & codigo_classificacao_comercial & " INCLUÍDA.", id_uc, id_consumidor, id_reclamante, protocolo, sub_protocolo, "0")
+            GravarHistoricoOs("RECLAMAÇÃO " & codigo_classificacao_comercial & " INCLUÍDA.", id_uc, id_consumidor, id_reclamante, protocolo, sub_os, "0")
 
             '' consultar a classificação comercial que possua aberturaOS vinculada
             If aberturaOS.Trim <> "" Then

@@ -48,6 +48,7 @@ Public Class frmReclamacaoOuvidoriaAdiamento
             tsbSalvar.Enabled = False
 
         End If
+        Pesquisar()
     End Sub
 
     Private Sub Pesquisar()

@@ -202,7 +202,7 @@ Public Class frmReclamacaoTensaoFornec
                     End If
             End Select
 
-            GravarHistoricoOs("RECLAMAÇÃO " & codigo_classificacao_comercial & " INCLUÍDA.", id_uc, id_consumidor, id_reclamante, protocolo, sub_protocolo, "0")
+            GravarHistoricoOs("RECLAMAÇÃO " & codigo_classificacao_comercial & " INCLUÍDA.", id_uc, id_consumidor, id_reclamante, protocolo, subProtocolo, "0")
 
             If MsgBox("Reclamação registrada com sucesso." & vbNewLine & vbNewLine & "Deseja imprimir?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Salvo") = MsgBoxResult.Yes Then
 

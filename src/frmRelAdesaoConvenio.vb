@@ -126,7 +126,7 @@ Public Class frmRelAdesaoConvenio
     strQueryA += "`convenio` AS `codigo_convenio`, "
     strQueryA += "`valor` AS `valor_convenio`, "
     strQueryA += "`dt_cadastro` AS `data_adesao_convenio` "
-    strQueryA += "FROM `fatwin`.`convenios` c "
+    strQueryA += "FROM `" & classPrincipal.strBD_FatWin & "`.`convenios` c "
     ' Combo items read "num - descri", so the first 10 characters are the agreement code. This
     ' assumes every code is 10 characters long, like the default 9030000010.
     strQueryA += "WHERE `convenio` = '" & Strings.Left(Me.cbConvenio.SelectedItem.ToString, 10) & "' "

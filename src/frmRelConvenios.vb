@@ -77,7 +77,7 @@ Public Class frmRelConvenios
                         If Not IsDBNull(rstDados.Fields("dt_removido").Value) Then
                             Comando &= " dt_removido           = '" & Format(rstDados.Fields("dt_removido").Value, "yyyy-MM-dd") & "', "
                         End If
-                        Comando &= " valor            = '" & TextoSQL(ValidarCampo(rstDados.Fields("valor"), "")) & "', "
+                        Comando &= " valor            = '" & SetDoubleMySql(ValidarCampo(rstDados.Fields("valor"), "")) & "', "
                         Comando &= " sit           = '" & TextoSQL(ValidarCampo(rstDados.Fields("sit"), "")) & "', "
                         Comando &= " convenio           = '" & TextoSQL(ValidarCampo(rstDados.Fields("convenio"), "")) & "', "
                         Comando &= " descri           = '" & TextoSQL(ValidarCampo(rstDados.Fields("descri"), "")) & "', "

@@ -125,8 +125,8 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
 
 
                             ' A null date becomes 1900-01-01 00:00:01 instead of an empty cell.
-                            exc_arq.Worksheets("Plan1").Cells(pintLinha, 12).Value = Format(IIf(IsDBNull(.Fields("data_inicial").Value), "1900-01-01 00:00:01", .Fields("data_inicial").Value), "dd/MM/yyyy HH:mm:ss")
-                            exc_arq.Worksheets("Plan1").Cells(pintLinha, 13).Value = Format(IIf(IsDBNull(.Fields("data_termino").Value), "1900-01-01 00:00:01", .Fields("data_termino").Value), "dd/MM/yyyy HH:mm:ss")
+                            exc_arq.Worksheets("Plan1").Cells(pintLinha, 12).Value = Format(CDate(IIf(IsDBNull(.Fields("data_inicial").Value), "1900-01-01 00:00:01", .Fields("data_inicial").Value)), "dd/MM/yyyy HH:mm:ss")
+                            exc_arq.Worksheets("Plan1").Cells(pintLinha, 13).Value = Format(CDate(IIf(IsDBNull(.Fields("data_termino").Value), "1900-01-01 00:00:01", .Fields("data_termino").Value)), "dd/MM/yyyy HH:mm:ss")
                             ' Columns 14 to 16 are always written as 0, whatever the record holds.
                             exc_arq.Worksheets("Plan1").Cells(pintLinha, 14).Value = 0
                             exc_arq.Worksheets("Plan1").Cells(pintLinha, 15).Value = 0

@@ -668,6 +668,9 @@ Public Class frmRelatorioControleAtendimentos
                                                                   lngQtdeUcBase, lsngPrazoMedioOs, lsngPrazoMedioCalculado, lsngPercIndDentroPrazo, lngQtdConcluidasDentroPrazoSomaVtc, lngQtdForaPrazo, lngQtdAbertos)
 
                                         lngQtdConcluidasDentroPrazoSoma = 0
+                                        lngQtdConcluidasDentroPrazoSomaTotal = 0
+                                        lngQtdConcluidasDentroPrazoSomaReq = 0
+                                        lsngPrazoMedioOs = 0
                                         lngQtdRecebidos = 0
                                         lsngPrazoMedioProcedenteTotGeral = 0
                                         lngDias = 0
@@ -781,6 +784,9 @@ Public Class frmRelatorioControleAtendimentos
                                                                   lngQtdeUcBase, lsngPrazoMedioOs, lsngPrazoMedioCalculado, lsngPercIndDentroPrazo, lngQtdConcluidasDentroPrazoSomaVtc, lngQtdForaPrazo, lngQtdAbertos)
 
                                         lngQtdConcluidasDentroPrazoSoma = 0
+                                        lngQtdConcluidasDentroPrazoSomaTotal = 0
+                                        lngQtdConcluidasDentroPrazoSomaReq = 0
+                                        lsngPrazoMedioOs = 0
                                         lngQtdRecebidos = 0
                                         lsngPrazoMedioProcedenteTotGeral = 0
                                         lngDias = 0

@@ -88,7 +88,8 @@ Public Class AtendimentoComercialTestes
 
     <Fact>
     Public Sub IniciaPesquisaMostraOConsumidorEAUnidadeEFinaliza()
-        Ambiente.Sql("DELETE FROM `consumidor` WHERE `id` IN (9850, 9851); DELETE FROM `uc` WHERE `id` = 9861;" &
+        Ambiente.Sql("DELETE FROM `consumidor` WHERE `id` IN (9850, 9851); DELETE FROM `uc` WHERE `id` = 9861; DELETE FROM `reclamante` WHERE `id` = 9852;" &
+                     "INSERT INTO `reclamante` (`id`, `nome`, `municipio`) VALUES (9852, 'JOSEFINA RECLAMANTE', 'CIDADE DOS TESTES');" &
                      "INSERT INTO `consumidor` (`id`, `nome`, `cpf_cnpj`, `tipo`, `endereco`, `numero`, `bairro`, `municipio`, `uf`) VALUES " &
                      "(9850, 'JOSEFINA ANTES', NULL, 'F', NULL, NULL, NULL, NULL, NULL), " &
                      "(9851, 'JOSEFINA DO TESTE', '111.444.777-35', 'F', 'RUA DAS FLORES', '10', 'CENTRO', 'CIDADE DOS TESTES', 'SP');" &
@@ -107,11 +108,12 @@ Public Class AtendimentoComercialTestes
                               Assert.True(Tela.Campo(frm, "GroupBox1").Enabled)
                               Assert.Equal("[TODAS AS COLUNAS]", Tela.Campo(frm, "cmbFiltrarPor").Text)
 
-                              ' A linha escolhida entre as achadas enche as duas abas.
+                              ' Acham-se os consumidores e o reclamante (tipo R); a linha escolhida enche as duas abas.
                               Tela.Campo(frm, "txtCriterios").Text = "JOSEFINA"
                               Tela.Campo(frm, "btPesquisar").PerformClick()
                               Dim grade As DataGridView = Tela.Campo(frm, "dtgResultado")
-                              Assert.Equal("Resultado da Pesquisa (2 registros encontrados)", Tela.Campo(frm, "GroupBox2").Text)
+                              Assert.Equal("Resultado da Pesquisa (3 registros encontrados)", Tela.Campo(frm, "GroupBox2").Text)
+                              Assert.Equal({"9852", "0", "R"}, {"id_consumidor", "id_uc", "tipo_c"}.Select(Function(c) CStr(grade.Rows(2).Cells(c).Value)).ToArray())
                               grade.CurrentCell = grade.Rows(1).Cells(1)
                               Assert.Equal("9851", Tela.Campo(frm, "txtCodigoConsumidor").Text)
                               Assert.Equal("JOSEFINA DO TESTE", Tela.Campo(frm, "txtNomeConsumidor").Text)
@@ -136,6 +138,44 @@ Public Class AtendimentoComercialTestes
         ' O início e o fim do protocolo, ambos marcados como atendimento telefônico (1).
         Assert.Equal("1" & vbTab & "I" & vbTab & "1" & vbLf & "2" & vbTab & "F" & vbTab & "1",
                      Ambiente.Sql("SELECT `sub_protocolo`, `evento`, `tipo_atendimento` FROM `atendimento_comercial` WHERE `protocolo` = " & protocolo & " ORDER BY `sub_protocolo`", amb.Esquema))
+    End Sub
+
+    <Fact>
+    Public Sub TrocaDeAparelhosComOSAbertaAbreAVistoria()
+        Ambiente.Sql("DELETE FROM `consumidor` WHERE `id` = 9853; DELETE FROM `uc` WHERE `id` = 9863; DELETE FROM `os` WHERE `id` = 2024120801;" &
+                     "DELETE FROM `classificacao_comercial` WHERE `id` = '30.12.08'; DELETE FROM `configuracoes` WHERE `nome` = 'atendimento.30.12.08.AbrirVistoria';" &
+                     "INSERT INTO `classificacao_comercial` (`id`, `descricao`, `consumidor`, `ligado`) VALUES ('30.12.08', 'TROCA DE APARELHOS', 1, 1);" &
+                     "INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('atendimento.30.12.08.AbrirVistoria', 'S');" &
+                     "INSERT INTO `consumidor` (`id`, `nome`) VALUES (9853, 'VALDEMAR VISTORIADO');" &
+                     "INSERT INTO `uc` (`id`, `id_consumidor`, `nome`, `situacao`, `regiao`) VALUES (9863, 9853, 'VALDEMAR VISTORIADO', 'L', 'U');" &
+                     "INSERT INTO `os` (`id`, `id_sub`, `data`, `id_consumidor`, `id_uc`, `id_class_comercial`, `status`) VALUES (2024120801, 1, NOW(), 9853, 9863, '30.12.08', 'Incluída')", amb.Esquema)
+        Dim vistoria As String = ""
+        Dim tela As New Tela
+        tela.AoAbrir("frmAtendimentoVistoria", Sub(f)
+                                                   vistoria = String.Join("|", CType(Tela.Campo(f, "lvOS"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "-" & i.SubItems(1).Text))
+                                                   Tela.Clicar(f, "btFechar")
+                                               End Sub)
+        tela.Executar(Sub()
+                          Dim frm = Abrir()
+                          Dim finalizar As ToolStripItem = Tela.Campo(frm, "btFinalizarAtendimento")
+                          Try
+                              CType(Tela.Campo(frm, "btIniciarAtendimento"), ToolStripItem).PerformClick()
+                              Tela.Campo(frm, "txtCriterios").Text = "VALDEMAR VISTORIADO"
+                              Tela.Campo(frm, "btPesquisar").PerformClick()
+                              Dim grade As DataGridView = Tela.Campo(frm, "dtgResultado")
+                              grade.CurrentCell = grade.Rows(0).Cells(1)
+                              Tela.Clicar(frm, "mnuSolicitacaoServicos301208")
+                              finalizar.PerformClick()
+                              frm.Close()
+                          Finally
+                              If finalizar.Enabled Then finalizar.PerformClick()
+                          End Try
+                      End Sub)
+        Ambiente.Sql("DELETE FROM `configuracoes` WHERE `nome` = 'atendimento.30.12.08.AbrirVistoria'; DELETE FROM `os` WHERE `id` = 2024120801", amb.Esquema)
+        ' O aviso da OS já aberta, e a vistoria (não a nova OS) aberta sobre ela.
+        Assert.StartsWith("Já existe(m) OS(s) do código 30.12.08 para este cliente:", Assert.Single(tela.Mensagens))
+        Assert.Equal("2024120801-1", vistoria)
+        Assert.Empty(tela.Dialogos)
     End Sub
 
 End Class

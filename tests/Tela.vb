@@ -113,6 +113,8 @@ Public Class Tela
             Return
         End If
         If Not f.Visible OrElse Not tratados.Add(f) Then Return
+        ' Escondido, o diálogo pode voltar (o de um FolderBrowserDialog a cada ShowDialog) e é respondido de novo.
+        AddHandler f.VisibleChanged, Sub() If Not f.Visible Then tratados.Remove(f)
         Dim campo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
         If campo IsNot Nothing AndAlso sim IsNot Nothing Then
             sim.Add(CStr(campo.GetValue(f)))

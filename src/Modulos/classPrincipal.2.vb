@@ -340,6 +340,7 @@ Namespace Global.Modulos
         ''' <summary>
         ''' Abre uma ordem de serviço no protocolo (`os`.`id`) com o próximo sub-protocolo e devolve esse número
         ''' (0 quando não abriu). O INSERT em `os` é o último desta rotina, para GetLastInsertID("os") dar a sequência.
+        ''' pKw em texto vem de SetDoubleMySql (ponto decimal).
         ''' </summary>
         Public Function AbrirOS(ByVal pProtocolo As Object, ByVal pIdConsumidor As Object, ByVal pCodigoClassificacao As String, ByVal pSolicitante As String, ByVal pHistorico As String, Optional ByVal pIdUc As Object = 0, Optional ByVal pTi As String = "", Optional ByVal pKw As Object = 0, Optional ByVal pTipoFase As String = "", Optional ByVal pIdMotivo As Object = 0, Optional ByVal pDescricaoMotivo As String = "", Optional ByVal pIdSubParent As Object = 0, Optional ByVal pUcNovaLigacao As Object = 0) As Integer
             Dim protocolo As Decimal = Numero(pProtocolo)
@@ -358,7 +359,7 @@ Namespace Global.Modulos
             strSQL &= "?, ?, ?, ?, ?, ?, ?, ?, 'Incluída', ?, NOW())"
             If ExecutarParametros("AbrirOS", strSQL, protocolo, subProtocolo, idConsumidor, IIf(idUc > 0, idUc, Nothing), pCodigoClassificacao, pCodigoClassificacao,
                                   idUc, idUc, idConsumidor, pSolicitante, pHistorico,
-                                  IIf(pTi = "", Nothing, pTi), Numero(pKw), pTipoFase, Numero(pIdMotivo), pDescricaoMotivo, Numero(pIdSubParent), Numero(pUcNovaLigacao),
+                                  IIf(pTi = "", Nothing, pTi), If(TypeOf pKw Is String, Decimal.Parse(CStr(pKw), Globalization.CultureInfo.InvariantCulture), Numero(pKw)), pTipoFase, Numero(pIdMotivo), pDescricaoMotivo, Numero(pIdSubParent), Numero(pUcNovaLigacao),
                                   Global.MelreLia.modPrincipal.Prazo_Atendimento(pCodigoClassificacao, pTi), usuario.id) Then
                 Return subProtocolo
             End If

@@ -81,11 +81,13 @@ Namespace Global.Modulos
         End Function
 
         ''' <summary>
-        ''' Valor de um campo (ADODB.Field ou o próprio valor); pPadrao quando nulo.
+        ''' Valor de um campo (ADODB.Field ou o próprio valor); pPadrao quando nulo. O padrão vazio ("") de um campo que não é
+        ''' texto é o vazio do tipo (Nothing: False, 0, data nula), como os chamadores o atribuem.
         ''' </summary>
         Public Function ValidarCampo(ByVal pCampo As Object, Optional ByVal pPadrao As Object = "") As Object
             Dim valor As Object = pCampo
             If TypeOf pCampo Is ADODB.Field Then valor = CType(pCampo, ADODB.Field).Value
+            If (valor Is Nothing OrElse IsDBNull(valor)) AndAlso "".Equals(pPadrao) AndAlso TypeOf pCampo Is ADODB.Field AndAlso CType(pCampo, ADODB.Field).Type <> ADODB.DataTypeEnum.adVarChar Then Return Nothing
             If valor Is Nothing OrElse IsDBNull(valor) Then Return pPadrao
             Return valor
         End Function

@@ -36,8 +36,15 @@ Namespace ADODB
     ' otherwise see System.Enum.Format in place of Strings.Format.
     Public NotInheritable Class DataTypeEnum
         Public Const adEmpty As Integer = 0
+        Public Const adDouble As Integer = 5
+        Public Const adBoolean As Integer = 11
+        Public Const adBigInt As Integer = 20
+        Public Const adNumeric As Integer = 131
+        Public Const adDBTimeStamp As Integer = 135
+        Public Const adVarChar As Integer = 200
         Public Const adLongVarChar As Integer = 201
         Public Const adLongVarWChar As Integer = 203
+        Public Const adLongVarBinary As Integer = 205
 
         Private Sub New()
         End Sub

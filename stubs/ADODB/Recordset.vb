@@ -18,6 +18,7 @@ Namespace ADODB
 
         Private ReadOnly _fields As New Fields(Me)
         Private _origens As Origem()
+        Private _tipos As Type()
         Private ReadOnly _linhas As New List(Of Object())
         Private ReadOnly _alterados As New HashSet(Of Integer)
         Private _posicao As Integer
@@ -121,6 +122,7 @@ Namespace ADODB
             _conexao = conexao
             Dim esquema = leitor.GetColumnSchema()
             ReDim _origens(leitor.FieldCount - 1)
+            ReDim _tipos(leitor.FieldCount - 1)
             Dim nomes As New List(Of String)
             For i = 0 To leitor.FieldCount - 1
                 nomes.Add(leitor.GetName(i))
@@ -128,6 +130,7 @@ Namespace ADODB
                 _origens(i).Tabela = If(esquema(i).BaseTableName, "")
                 _origens(i).Coluna = If(esquema(i).BaseColumnName, leitor.GetName(i))
                 _origens(i).Chave = esquema(i).IsKey.GetValueOrDefault()
+                _tipos(i) = leitor.GetFieldType(i)
             Next
             While leitor.Read()
                 Dim linha(leitor.FieldCount - 1) As Object
@@ -151,6 +154,19 @@ Namespace ADODB
         Friend Function LerValor(indice As Integer) As Object
             If EOF Then Throw New InvalidOperationException("Either BOF or EOF is True, or the current record has been deleted.")
             Return _linhas(_posicao)(indice)
+        End Function
+
+        ' The ADO type of a column, from the .NET type the server's column reads as.
+        Friend Function Tipo(indice As Integer) As Integer
+            Select Case Type.GetTypeCode(_tipos(indice))
+                Case TypeCode.String, TypeCode.Char : Return DataTypeEnum.adVarChar
+                Case TypeCode.DateTime : Return DataTypeEnum.adDBTimeStamp
+                Case TypeCode.Boolean : Return DataTypeEnum.adBoolean
+                Case TypeCode.Decimal : Return DataTypeEnum.adNumeric
+                Case TypeCode.Double, TypeCode.Single : Return DataTypeEnum.adDouble
+                Case TypeCode.Object : Return DataTypeEnum.adLongVarBinary
+                Case Else : Return DataTypeEnum.adBigInt
+            End Select
         End Function
 
         Friend Sub GravarValor(indice As Integer, valor As Object)
@@ -231,6 +247,13 @@ Namespace ADODB
         End Sub
 
         Public ReadOnly Property Name As String
+
+        ' DataTypeEnum of the column.
+        Public ReadOnly Property Type As Integer
+            Get
+                Return _recordset.Tipo(_indice)
+            End Get
+        End Property
 
         ' The value in the recordset's current row: DBNull for NULL.
         Public Property Value As Object

@@ -33,7 +33,7 @@ Namespace Global.Cadastro.UI
             protocolo = pProtocolo
 
             If EmAtendimento() Then
-                descricao_classificacao_comercial = Convert.ToString(LerValor("SELECT `descricao` FROM `classificacao_comercial` WHERE `id` = ?", codigo_classificacao_comercial))
+                descricao_classificacao_comercial = Convert.ToString(classPrincipal.LerValor(Me.Name, "SELECT `descricao` FROM `classificacao_comercial` WHERE `id` = ?", Nothing, codigo_classificacao_comercial))
                 Me.Text = codigo_classificacao_comercial & " - " & descricao_classificacao_comercial
 
                 'Inserir registro na tabela de controle do protocolo
@@ -196,11 +196,11 @@ Namespace Global.Cadastro.UI
                 Exit Sub
             End If
 
-            If id_consumidor > 0 AndAlso CInt(LerValor("SELECT COUNT(*) FROM `consumidor` WHERE `id` = ?", id_consumidor)) = 0 Then
+            If id_consumidor > 0 AndAlso CInt(classPrincipal.LerValor(Me.Name, "SELECT COUNT(*) FROM `consumidor` WHERE `id` = ?", Nothing, id_consumidor)) = 0 Then
                 MsgBox("O consumidor " & id_consumidor & " não foi encontrado!", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
-            If id_uc > 0 AndAlso CInt(LerValor("SELECT COUNT(*) FROM `uc` WHERE `id` = ?", id_uc)) = 0 Then
+            If id_uc > 0 AndAlso CInt(classPrincipal.LerValor(Me.Name, "SELECT COUNT(*) FROM `uc` WHERE `id` = ?", Nothing, id_uc)) = 0 Then
                 MsgBox("A unidade consumidora " & id_uc & " não foi encontrada!", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
@@ -270,7 +270,7 @@ Namespace Global.Cadastro.UI
 
         Private Sub Alterar()
             Dim strSQL As String = ""
-            Dim strAnterior As String = Convert.ToString(LerValor("SELECT CONCAT(IFNULL(`nome`, ''), ' / ', IFNULL(`cpf_cnpj`, '')) FROM `consumidor` WHERE `id` = ?", id_consumidor))
+            Dim strAnterior As String = Convert.ToString(classPrincipal.LerValor(Me.Name, "SELECT CONCAT(IFNULL(`nome`, ''), ' / ', IFNULL(`cpf_cnpj`, '')) FROM `consumidor` WHERE `id` = ?", Nothing, id_consumidor))
             Dim pf As Boolean = (cmbTipo.SelectedIndex = 0)
             Dim exibirAguarde As Apoio.UI.frmAguarde
 
@@ -340,19 +340,6 @@ Namespace Global.Cadastro.UI
             End If
         End Sub
 #End Region
-
-        '// primeiro valor da consulta (Nothing quando não há linha ou a consulta falha)
-        Private Function LerValor(ByVal pSql As String, ByVal ParamArray pValores() As Object) As Object
-            Dim retorno As Object = Nothing
-            Try
-                Dim rs As ADODB.Recordset = classMySQL.ExecutarComParametros(pSql, pValores)
-                If Not rs.EOF AndAlso Not IsDBNull(rs.Fields(0).Value) Then retorno = rs.Fields(0).Value
-                rs.Close()
-            Catch ex As Exception
-                classMySQL.TratarErro("frmCadastroConsumidor", pSql, ex, True, True)
-            End Try
-            Return retorno
-        End Function
 
     End Class
 

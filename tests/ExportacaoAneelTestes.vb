@@ -1,0 +1,183 @@
+Imports System.IO
+Imports Modulos
+
+''' <summary>
+''' As exportações em CSV dos relatórios da ANEEL (Anexo I de reclamações, Anexo III da qualidade do atendimento,
+''' indicadores gerenciais), abertos como o menu de frmPrincipal os abre (New() e Show com dono). Cada tela pergunta a
+''' pasta num FolderBrowserDialog já posto na pasta que ela lembra no registro e usa a que ele devolve, sem olhar a
+''' resposta: a Tela o cancela, e o arquivo vai para a pasta gravada no registro pelo teste.
+''' </summary>
+<Collection("MelreLia")>
+Public Class ExportacaoAneelTestes
+    Implements IDisposable
+
+    Private Const ChaveWeldavik As String = "HKEY_CURRENT_USER\Software\WELDAVIK"
+    Private ReadOnly amb As Ambiente
+    Private ReadOnly pasta As String = Path.Combine(Path.GetTempPath(), "aneel_t" & Process.GetCurrentProcess().Id)
+
+    Public Sub New(amb As Ambiente)
+        Me.amb = amb
+        If Directory.Exists(pasta) Then Directory.Delete(pasta, True)
+        Directory.CreateDirectory(pasta)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(pasta, True)
+    End Sub
+
+    ''' <summary>Cria uma subpasta e a deixa no valor do registro onde a tela lembra a pasta da exportação; devolve-a.</summary>
+    Private Function Lembrar(valor As String) As String
+        Dim destino = Path.Combine(pasta, valor)
+        Directory.CreateDirectory(destino)
+        Microsoft.Win32.Registry.SetValue(ChaveWeldavik, valor, destino)
+        Return destino
+    End Function
+
+    ''' <summary>O único arquivo da pasta: o nome e, em linhas separadas por LF, o texto (lido pela marca de ordem dos bytes).</summary>
+    Private Shared Function Lido(destino As String, ByRef bytes As Byte()) As String
+        Dim arquivo = Directory.GetFiles(destino).Single()
+        bytes = File.ReadAllBytes(arquivo)
+        Return Path.GetFileName(arquivo) & vbLf & Texto(arquivo)
+    End Function
+
+    Private Shared Function Texto(arquivo As String) As String
+        Return File.ReadAllText(arquivo).Replace(vbCrLf, vbLf)
+    End Function
+
+    <Fact>
+    Public Sub Anexo1ExportaAsReclamacoesDoMesEOIascResumidoDoPeriodo()
+        Ambiente.Sql("DELETE FROM `anexoi_os`; DELETE FROM `anexoi_total`; DELETE FROM `anexoi_manifestacoes_total`; DELETE FROM `iasc_tabela_1`;" &
+                     "DELETE FROM `configuracoes` WHERE `nome` = 'aneel.codigo_distribuidora';" &
+                     "INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('aneel.codigo_distribuidora', '00123');" &
+                     "UPDATE `empresa` SET `cod_cidade` = 3550308 WHERE `id_empresa` = 1;" &
+                     "INSERT INTO `anexoi_os` (`id`, `ano_mes`, `id_classificacao_comercial`, `ds_classificacao_comercial`, `id_classificacao_aneel`, `sequencia_os`, `protocolo`, `protocolo_sub`, " &
+                     "`data_inicial`, `data_termino`, `nome`, `zona`, `livro`, `conta`, `grupo`, `recebida`, `procedente`, `improcedente`, `prazo_procedente`) VALUES " &
+                     "(1, 202403, '20.01.01', 'TARIFA ALTA', '20.01', 11, 2024000701, 1, '2024-03-04 08:00:00', '2024-03-05 10:30:00', 'ANA', '001', '01', '000123', 'B', 1, 1, 0, 26.5), " &
+                     "(2, 202403, '20.02.01', 'FATURA', '20.02', 12, 2024000702, 2, '2024-03-10 09:00:00', '1900-01-01 00:00:00', 'BIA', '002', '02', '000456', 'A', 1, 0, 1, 0), " &
+                     "(1, 202402, '20.01.01', 'TARIFA ALTA', '20.01', 13, 2024000601, 1, '2024-02-04 08:00:00', '2024-02-05 08:00:00', 'CAIO', '003', '03', '000789', 'B', 1, 1, 0, 24);" &
+                     "INSERT INTO `anexoi_total` (`ano_mes`, `id_classificacao_comercial`, `recebida`, `procedente`, `improcedente`, `prazo_medio`, `quantidade_uc`) VALUES " &
+                     "(202403, '20.01', 2, 1, 1, 26.5, 1500), (202412, '20.01', 3, 2, 1, 12.5, 1400), (202412, '20.02', 9, 9, 0, 1, 1400), (202501, '20.01', 4, 4, 0, 7.25, 1400);" &
+                     "INSERT INTO `anexoi_manifestacoes_total` (`ano_mes`, `id_classificacao_comercial`, `recebida`, `encerrada`, `prazo_medio`) VALUES (202412, '10', 5, 5, 2);" &
+                     "INSERT INTO `iasc_tabela_1` (`id`, `anexo1`, `id_classificacao_comercial`) VALUES (1, '1', '20.01'), (2, '0', '20.02'), (3, '1', '10')", amb.Esquema)
+        Dim pastaCsv = Lembrar("CaminhoCsv")
+        Dim pastaIasc = Lembrar("CaminhoCsvIASC")
+        Dim tela As New Tela
+        Try
+            tela.Executar(Sub()
+                              amb.UsarEmpresa()
+                              classPrincipal.intIdEmpresa = 1
+                              Dim rel = Tela.Mostrar(New frmRelatorioAnexo1Reclamacao())
+                              CType(Tela.Campo(rel, "dtpMesAno"), DateTimePicker).Value = New Date(2024, 3, 1)
+                              ' Pesquisar traz os totais do mês, com a quantidade de consumidores que a exportação escreve.
+                              Tela.Clicar(rel, "tsbPesquisar")
+                              Tela.Clicar(rel, "tsbExportarCsv")
+
+                              CType(Tela.Campo(rel, "chk_IASC"), CheckBox).Checked = True
+                              CType(Tela.Campo(rel, "dtp_IASC_MesAno_Ini"), DateTimePicker).Value = New Date(2024, 12, 1)
+                              CType(Tela.Campo(rel, "dtp_IASC_MesAno_Fim"), DateTimePicker).Value = New Date(2025, 1, 1)
+                              Tela.Clicar(rel, "IASCResumidoToolStripMenuItem")
+                          End Sub)
+        Finally
+            Ambiente.Sql("UPDATE `empresa` SET `cod_cidade` = NULL WHERE `id_empresa` = 1", amb.Esquema)
+        End Try
+        Assert.Equal({"Arquivo CSV gerado com sucesso!"}, tela.Mensagens)
+        Assert.Equal(2, tela.Dialogos.Count)
+        Assert.All(tela.Dialogos, Sub(d) Assert.Contains("Informe o caminho de exportação", d))
+        ' A pasta devolvida pelo diálogo volta ao registro.
+        Assert.Equal(pastaCsv, Microsoft.Win32.Registry.GetValue(ChaveWeldavik, "CaminhoCsv", ""))
+
+        Dim bytes As Byte() = Nothing
+        Dim csv = Lido(pastaCsv, bytes)
+        ' Reescrito em UTF-16 com a marca de ordem dos bytes.
+        Assert.Equal({&HFF, &HFE}, bytes.Take(2).Select(Function(b) CInt(b)))
+        Assert.Matches("^Reclamacao_\d{14}\.csv\n", csv)
+        Assert.Equal("Número de Consumidores;1.500;01/03/2024;;;;;;;;;;;;" & vbLf &
+                     "Código;Descrição;Nome;Sequência;Protocolo;Zona;Livro;Conta;Grupo;Solicitação;Conclusão;Recebida;Procedente;Improcedente;Prazo" & vbLf &
+                     "20.01.01;TARIFA ALTA;ANA;11;2024000701;001;01;000123;B;04/03/2024 08:00:00;05/03/2024 10:30:00;1;1;0;26,50" & vbLf &
+                     "20.02.01;FATURA;BIA;12;2024000702;002;02;000456;A;10/03/2024 09:00:00;01/01/1900 00:00:00;1;0;1;0,00" & vbLf, csv.Substring(csv.IndexOf(vbLf) + 1))
+
+        Dim iasc = Lido(pastaIasc, bytes)
+        Assert.Equal({&HEF, &HBB, &HBF}, bytes.Take(3).Select(Function(b) CInt(b)))
+        ' Uma linha por tipologia a cada mês do período, que passa de 12/2024 a 01/2025; a tipologia sem anexo1 sai zerada.
+        Assert.Equal("IASC-ANEXOI_202412_202501.csv" & vbLf &
+                     "Código Empresa;Ano;Mes;Municipio;IBGE;Tipologia;QtdRcaRec;QtdRcaPcd;QtdRcaIpc;PzMedSolRcaPcd" & vbLf &
+                     "123;2024;12;CIDADE DOS TESTES;3550308;1;3;2;1;12,50" & vbLf &
+                     "123;2024;12;CIDADE DOS TESTES;3550308;2;0;0;0;0,00" & vbLf &
+                     "123;2024;12;CIDADE DOS TESTES;3550308;3;5;5;0;2,00" & vbLf &
+                     "123;2025;1;CIDADE DOS TESTES;3550308;1;4;4;0;7,25" & vbLf &
+                     "123;2025;1;CIDADE DOS TESTES;3550308;2;0;0;0;0,00" & vbLf &
+                     "123;2025;1;CIDADE DOS TESTES;3550308;3;0;0;0;0,00" & vbLf, iasc)
+    End Sub
+
+    <Fact>
+    Public Sub Anexo3ExportaAsOsDoMesNaOrdemDoModelo()
+        Ambiente.Sql("DELETE FROM `uc`; DELETE FROM `anexoiii`; DELETE FROM `anexoiii_os`; DELETE FROM `anexoiii_ressarcimento`;" &
+                     "INSERT INTO `uc` (`id`, `cidade`) VALUES (1, 'CIDADE A'), (2, 'CIDADE B');" &
+                     "INSERT INTO `anexoiii_os` (`ano_mes`, `id_classificacao_comercial`, `descricao`, `pp`, `ti`, `nome`, `id_uc`, `protocolo_sub`, `protocolo`, `zona`, `livro`, `conta`, `grupo`, " &
+                     "`data_inicial`, `data_termino`, `eusd`, `pv`, `valor`, `ordem_a`, `ordem_b`) VALUES " &
+                     "(202403, '30.07', 'AFERICAO', 30, 'U', 'ANA', 1, 1, 2024000601, '001', '01', '000123', 'B', '2024-03-01 08:00:00', '2024-03-11 08:00:00', 1234.5, 10, 0, 16, 11), " &
+                     "(202403, '30.10', 'TROCA DE MEDIDOR', 30, 'R', 'BIA', 2, 2, 2024000602, '002', '02', '000456', 'A', '2024-01-20 08:00:00', NULL, 730, 45, 200, 14, 12), " &
+                     "(202402, '30.07', 'AFERICAO', 30, 'U', 'CAIO', 1, 1, 2024000501, '003', '03', '000789', 'B', '2024-02-01 08:00:00', '2024-02-02 08:00:00', 1, 1, 0, 16, 11)", amb.Esquema)
+        Dim destino = Lembrar("CaminhoCsvQualidade")
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Dim rel = Tela.Mostrar(New frmRelatorioAnexo3QualidadeAtendimento())
+                          Dim mes As DateTimePicker = Tela.Campo(rel, "dtpMesAno")
+                          ' Um mês sem OS não abre o diálogo.
+                          mes.Value = New Date(2024, 5, 1)
+                          Tela.Clicar(rel, "tsbExportar")
+                          mes.Value = New Date(2024, 3, 1)
+                          CType(Tela.Campo(rel, "chkModAneel"), CheckBox).Checked = True
+                          Tela.Clicar(rel, "tsbExportar")
+                      End Sub)
+        Assert.Equal({"Sem dados para exportar, tente outros filtros, ou clique em processar!", "Arquivo CSV gerado com sucesso!"}, tela.Mensagens)
+        Assert.Contains("Informe o caminho de exportação", tela.Dialogos.Single())
+        Dim bytes As Byte() = Nothing
+        Dim csv = Lido(destino, bytes)
+        Assert.Equal({&HEF, &HBB, &HBF}, bytes.Take(3).Select(Function(b) CInt(b)))
+        Assert.Matches("^QualidadeAtendimento_\d{14}\.csv\n", csv)
+        ' No modelo da ANEEL, na ordem_b: a OS de ordem_a maior vem primeiro.
+        Assert.Equal("Código;Tipo;Prazo;Região;Nome;Cidade;Sequência;Protocolo;Zona;Livro;Conta;Grupo;Solicitação;Conclusão;Dia Rea;Pri Vis;Seg Vis;EUSD;PP;PV;((EUSD / 730) * (PV / PP)) * 100" & vbLf &
+                     "30.07;AFERICAO;30,00;U;ANA;CIDADE A;1;2024000601;001;01;000123;B;01/03/2024 08:00:00;11/03/2024 08:00:00;0;0;0;1.234,50;30,00;10,00;0,00" & vbLf &
+                     "30.10;TROCA DE MEDIDOR;30,00;R;BIA;CIDADE B;2;2024000602;002;02;000456;A;20/01/2024 08:00:00;01/01/1900 00:00:01;0;0;0;730,00;30,00;45,00;200,00" & vbLf, csv.Substring(csv.IndexOf(vbLf) + 1))
+    End Sub
+
+    <Fact>
+    Public Sub IndicadoresGerenciaisExportaIndgerETomadaDeSubsidio()
+        Ambiente.Sql("DELETE FROM `tdist`; DELETE FROM `indger`; DELETE FROM `indger_tom_sub`;" &
+                     "DELETE FROM `configuracoes` WHERE `nome` = 'bdgd.codigo_distribuidora';" &
+                     "INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('bdgd.codigo_distribuidora', '39');" &
+                     "INSERT INTO `tdist` (`COD_SIG_R`, `SIGLA`) VALUES (38, 'OUTRA'), (39, 'EXEMPLO');" &
+                     "INSERT INTO `indger` (`ano`, `cod_id`, `mes`) VALUES (2024, 39, 2), (2024, 39, 1), (2023, 40, 12);" &
+                     "INSERT INTO `indger_tom_sub` (`recl_001`, `recl_002`, `recl_003`, `recl_004`, `recl_005`, `recl_053`) VALUES " &
+                     "(39, '3550308', 2, 2024, 7, 1), (39, '3550308', 1, 2024, 3, NULL)", amb.Esquema)
+        Dim destino = Lembrar("CaminhoCsvQualidade")
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Dim frm = Tela.Mostrar(New frmGeraIndicadoresGerenciais())
+                          CType(Tela.Campo(frm, "dtpDataInicial"), DateTimePicker).Value = New Date(2024, 1, 1)
+                          CType(Tela.Campo(frm, "dtpDataFinal"), DateTimePicker).Value = New Date(2024, 3, 1)
+                          CType(Tela.Campo(frm, "Rbt_Indger"), RadioButton).Checked = True
+                          Tela.Clicar(frm, "tsbExportar")
+                          CType(Tela.Campo(frm, "Rbt_Tom_Sub"), RadioButton).Checked = True
+                          Tela.Clicar(frm, "tsbExportar")
+                      End Sub)
+        Assert.Equal(2, tela.Mensagens.Count)
+        Assert.All(tela.Mensagens, Sub(m) Assert.StartsWith("Dados exportados com  sucesso!", m))
+        Assert.Equal(2, tela.Dialogos.Count)
+        Dim arquivos = Directory.GetFiles(destino).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f).ToArray()
+        ' O Indger tem no nome a distribuidora escolhida (a da configuração) e o período.
+        Assert.Equal({"RECLAMA.csv", "ZENLATRO_INDGER_39202401_202403.txt"}, arquivos)
+        ' Sem cabeçalho, por distribuidora, ano e mês.
+        Assert.Equal("2024;39;1" & vbLf & "2024;39;2" & vbLf & "2023;40;12" & vbLf, Texto(Path.Combine(destino, arquivos(1))))
+        Dim reclama = Texto(Path.Combine(destino, arquivos(0))).Split(ControlChars.Lf)
+        ' Com os nomes dos campos na primeira linha, na ordem de recl_005.
+        Assert.Equal(4, reclama.Length)
+        Assert.Equal(String.Join(";", Enumerable.Range(1, 53).Select(Function(i) "recl_" & i.ToString("000"))), reclama(0))
+        Assert.Equal("39;3550308;1;2024;3" & New String(";"c, 48), reclama(1))
+        Assert.Equal("39;3550308;2;2024;7" & New String(";"c, 48) & "1", reclama(2))
+    End Sub
+
+End Class
