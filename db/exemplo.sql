@@ -14,7 +14,9 @@ INSERT INTO `fatd_exemplo`.`configuracoes` (`nome`, `valor`) VALUES
     ('integracao.bd.vida', 'vida'),
     ('integracao.bd.arquivamento_eletronico', 'arquivamento'),
     ('integracao.bd.contab', 'contab'),
-    ('integracao.bd.imob', 'imob');
+    ('integracao.bd.imob', 'imob'),
+    ('sistema.rpt.TermoDoacao', 'TermoDoacao_PRITAVEX.rpt'),
+    ('sistema.rpt.AutorizacaoDebitoCC', 'AutorizacaoDebito.rpt');
 
 INSERT INTO `selteza`.`usuarios` (`id`, `login`, `nome`, `administrador`, `perfil_menu`, `senha`)
 VALUES (1, 'atendente', 'ATENDENTE', 1, 0, '2E6?56?E6');

@@ -98,7 +98,7 @@ Partial Public Class frmAtendimentoNovaLigacao
 
         strSQL = "SELECT concat(`zona`,'.',`livro`,'.',`conta`) `Zona/Livro/Conta`,`numnf` `N.º NF`, `mesano` `Mês/Ano`, `valortot` `Valor Total (R$)` "
         strSQL += "FROM `" & classPrincipal.strBD_FatWin & "`.`nf` "
-        strSQL += "WHERE `cons_id` = " & id_consumidor & " "
+        strSQL += "WHERE `cons_id` = " & ConsReg_Fatwin & " "
         strSQL += "AND ((`flgst` = '' AND `datavenc` < '" & classPrincipal.BuscarDataAtual(2) & "') "
         strSQL += "OR (`flgst` IN ('R', 'J') AND `datapag` <> '0000-00-00')) "
 

@@ -3,7 +3,7 @@ Imports Modulos
 
 ''' <summary>
 ''' O relatório do Anexo III da ANEEL (frmRelatorioAnexo3QualidadeAtendimento), aberto como o menu de frmPrincipal o
-''' abre (New() e Show com dono): a lista de cidades, o aviso dos ressarcimentos não enviados e o processamento do mês.
+''' abre (New() e Show com dono): a lista de cidades, o aviso dos ressarcimentos não enviados, o processamento do mês e o envio dos ressarcimentos ao Fatwin.
 ''' </summary>
 <Collection("MelreLia")>
 Public Class Anexo3Testes
@@ -13,7 +13,7 @@ Public Class Anexo3Testes
     Public Sub New(amb As Ambiente)
         Me.amb = amb
         amb.Integracao("fatwin")
-        Ambiente.Sql("DELETE FROM `os`; DELETE FROM `uc`; DELETE FROM `anexoiii`; DELETE FROM `anexoiii_os`; DELETE FROM `anexoiii_ressarcimento`", amb.Esquema)
+        Ambiente.Sql("DELETE FROM `os`; DELETE FROM `uc`; DELETE FROM `anexoiii`; DELETE FROM `anexoiii_os`; DELETE FROM `anexoiii_ressarcimento`; DELETE FROM `convenios_taxas_diversos`", amb.Esquema)
     End Sub
 
     Private Function Abrir() As Form
@@ -98,6 +98,43 @@ Public Class Anexo3Testes
         Assert.DoesNotContain("02/2024", aviso)
         Assert.Contains("Clique em ressarcir", aviso)
         Assert.Equal(aviso.Split({vbCrLf & vbCrLf}, StringSplitOptions.None)(0), tela.Mensagens(1))
+    End Sub
+
+    <Fact>
+    Public Sub RessarcirLancaNoFatwinOsRessarcimentosDoMesEAvisaQuandoNaoHaOQueEnviar()
+        ' As a impressão ou o processamento do mês as gravam (o valor vem de CalcCM, sobre nf e tarifa do Fatwin).
+        Ambiente.Sql("INSERT INTO `anexoiii_ressarcimento` (`anomes`, `id_consumidor`, `id_uc`, `sequencia_os`, `cons_id`, `unid_id`, `zona`, `livro`, `conta`, `id_codigo`, `descricao`, `valor`, `referencia`, `id_class_comercial`, `enviado`) VALUES " &
+                     "(202403, 11, 21, 1, 31, 41, '001', '01', '000001', 9070000041, 'RESSARCIMENTO ANEXO III', 12.34, '03/2024', '30.07', 0), " &
+                     "(202403, 12, 22, 2, 32, 42, '001', '01', '000002', 9070000041, 'RESSARCIMENTO ANEXO III', 5.5, '03/2024', '30.07', 0)", amb.Esquema)
+        Ambiente.Sql("INSERT INTO `config` (`nomepar`, `valorpar`) VALUES ('MESANOFATURAMENTO', '03/2024')", amb.Banco("fatwin"))
+        Dim tela As New Tela
+        Dim usuario As Long
+        tela.Executar(Sub()
+                          Dim rel = Abrir()
+                          usuario = classPrincipal.usuario.id
+                          Dim dtpMesAno As DateTimePicker = Tela.Campo(rel, "dtpMesAno")
+                          Dim ressarcir As ToolStripItem = Tela.Campo(rel, "tsbRessarcir")
+                          ' O botão, desabilitado ao abrir, habilita-se quando a impressão ou o processamento grava um ressarcimento.
+                          ressarcir.Enabled = True
+                          dtpMesAno.Value = New Date(2024, 3, 1)
+                          ressarcir.PerformClick()
+                          ressarcir.PerformClick()
+                          dtpMesAno.Value = New Date(2024, 1, 1)
+                          ressarcir.PerformClick()
+                      End Sub)
+        ' A primeira é o aviso, ao abrir, dos ressarcimentos de 03/2024 não enviados.
+        Assert.Equal({"Gravado no faturamento com sucesso.",
+                      "Os ressarcimentos de 03/2024 já foram enviados para o faturamento!",
+                      "Não existe ressarcimento de 01/2024 para ser enviado para o faturamento! Favor verificar o relatório do anexo III."},
+                     tela.Mensagens.Skip(1))
+        ' O faturamento de 03/2024 cobra em abril.
+        Assert.Equal("001|01|000001|31|41|9070000041|12.3400|2024-04-01|2024-04-30|03/2024|Novo" & vbLf &
+                     "001|01|000002|32|42|9070000041|5.5000|2024-04-01|2024-04-30|03/2024|Novo",
+                     Ambiente.Sql("SELECT CONCAT_WS('|', `zona`, `livro`, `conta`, `cons_id`, `unid_id`, `convenio`, `valor`, `dt_ini`, `dt_fim`, `ref`, `sit`) FROM `convenios` ORDER BY `conta`", amb.Banco("fatwin")))
+        Assert.Equal("11|21|9070000041|RESSARCIMENTO ANEXO III|03/2024|12.3400|2024-04-01|2024-04-30|" & usuario & "|30.07" & vbLf &
+                     "12|22|9070000041|RESSARCIMENTO ANEXO III|03/2024|5.5000|2024-04-01|2024-04-30|" & usuario & "|30.07",
+                     amb.Valor("SELECT CONCAT_WS('|', `id_consumidor`, `id_uc`, `id_codigo`, `descricao`, `referencia`, `valor`, `data_inicio`, `data_termino`, `id_usuario`, `id_class_comercial`) FROM `convenios_taxas_diversos` ORDER BY `id_consumidor`"))
+        Assert.Equal("2", amb.Valor("SELECT COUNT(*) FROM `anexoiii_ressarcimento` WHERE `enviado` = 1 AND `data_envio` IS NOT NULL"))
     End Sub
 
 End Class

@@ -114,7 +114,7 @@ Public Class AtendimentoFaturaTestes
                                                  Tela.ResponderSim(cobrar)
                                                  Tela.Clicar(f, "btSegundaVia")
                                                  abertas.Items(0).Selected = True
-                                                 Tela.Clicar(f, "MenuCodigoBarras")
+                                                 Tela.Clicar(f, "btCodBarras")
                                                  Tela.Clicar(f, "btDemonstrativo")
                                                  relatorios.AddRange(Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Where(Function(r) r.Visible).Select(Function(r) r.cryRpt.Name & ": " & String.Join(",", r.cryRpt.Data.Tables(0).Rows.Cast(Of DataRow).Select(Function(l) l("numnf").ToString & " " & l("nomecons").ToString & " " & l("mesano").ToString))))
                                                  f.Close()

@@ -3,7 +3,7 @@ Imports Modulos
 ''' <summary>
 ''' frmAtendimentoNovaLigacao (30.01, pedido de ligação nova), aberta como frmAtendimentoComercial a abre
 ''' (ShowDialog com os sete argumentos: protocolo, UC, consumidor, reclamante, tipo da linha, UC nova, consumidor
-''' do FatWin), sobre a empresa dos testes e uma cópia própria do banco do FatWin (classe, nf).
+''' do FatWin), sobre a empresa dos testes e uma cópia própria do banco do FatWin (classe, nf); o pedido salvo pela mesa.
 ''' </summary>
 <Collection("MelreLia")>
 Public Class AtendimentoNovaLigacaoTestes
@@ -33,7 +33,10 @@ Public Class AtendimentoNovaLigacaoTestes
         Ambiente.Sql("DELETE FROM `nacionalidade` WHERE `id` = 9501; DELETE FROM `agrupamento` WHERE `id` IN (9501, 9502);" &
                      "DELETE FROM `banco` WHERE `id` IN (9501, 9502, 9503); DELETE FROM `conjunto` WHERE `id` = 9501;" &
                      "DELETE FROM `tensao` WHERE `id` IN (9501, 9502); DELETE FROM `dia_vencimento` WHERE `id` IN (9501, 9502);" &
-                     "DELETE FROM `tarifa_classe` WHERE `id` = 9501; DELETE FROM `logra_rua` WHERE `id` = 9501;" &
+                     "DELETE FROM `tarifa_classe` WHERE `id` = 9501; DELETE FROM `logra_rua` WHERE `id` = 9501; DELETE FROM `tensao` WHERE `id` = 9503; DELETE FROM `cnae` WHERE `id` = 9501;" &
+                     "DELETE FROM `configuracoes` WHERE `nome` IN ('atendimento.ImprimeProtocolo', 'os.abertura.imprimirDocumentos', 'sistema.rpt.TermoDoacao', 'sistema.rpt.AutorizacaoDebitoCC');" &
+                     "DELETE FROM `classificacao_comercial` WHERE `id` IN ('30.01', '30.01.01') AND `verificar_divida` IS NOT NULL; DELETE FROM `uc` WHERE `nome` = 'OUTRA UC T';" &
+                     "DELETE FROM `uc_nova_ligacao` WHERE `nome` IN ('OUTRA LIGACAO T', 'ROSA COOPERADA T', 'PEDRO SEM DADOS T');" &
                      "DELETE FROM `carga_det` WHERE `id` IN (SELECT `id` FROM `carga` WHERE `responsavel` = 'TESTE NOVA LIGACAO');" &
                      "DELETE FROM `carga` WHERE `responsavel` = 'TESTE NOVA LIGACAO'", amb.Esquema)
     End Sub
@@ -132,6 +135,12 @@ Public Class AtendimentoNovaLigacaoTestes
                              Assert.Equal("2", C(frm, "txtQtdeFaturasAberto").Text)
                              Assert.Equal(Format(150.75, "#,##0.00"), C(frm, "txtTotalFaturaAberto").Text)
                              Assert.True(C(frm, "btPesquisarDivida").Enabled)
+                             ' A pesquisa das dívidas lista as notas do mesmo consumidor do Fatwin.
+                             CType(C(frm, "btPesquisarDivida"), ToolStripButton).PerformClick()
+                             Dim dividas = Application.OpenForms.OfType(Of Apoio.UI.frmResultado).Single()
+                             Dim grade = CType(CType(C(dividas, "tabResultado"), TabControl).TabPages(0).Controls(0), DataGridView)
+                             Assert.Equal({"1001"}, grade.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("N.º NF").Value.ToString))
+                             dividas.Close()
 
                              Dim carga As ListView = C(frm, "lvCarga")
                              Assert.Equal({"00042", "00007"}, carga.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
@@ -227,6 +236,194 @@ Public Class AtendimentoNovaLigacaoTestes
                              Assert.False(C(frm, "btPesquisarDivida").Enabled)
                          End Sub, "2024000003", 0, 0, reclamante, "R", True, 0)
         Assert.Empty(tela.Mensagens)
+    End Sub
+
+    ''' <summary>Escolhe no combo da tela o item com este texto, como o usuário.</summary>
+    Private Shared Sub Escolher(frm As Form, nome As String, texto As String)
+        Dim combo As ComboBox = C(frm, nome)
+        combo.SelectedIndex = combo.FindStringExact(texto)
+        Assert.NotEqual(-1, combo.SelectedIndex)
+    End Sub
+
+    ''' <summary>Clica no botão de pesquisa da tela (endereço, CNAE), pesquisa o texto e escolhe a única linha achada.</summary>
+    Private Shared Sub PesquisarEEscolher(frm As Form, botao As String, texto As String)
+        Tela.Clicar(frm, botao)
+        Assert.Single(Tela.Pesquisar(texto, 0))
+        Tela.Escolher(0)
+    End Sub
+
+    Private Const DadosComuns As String = "INSERT INTO `tensao` (`id`, `tensao`) VALUES (9503, '220');" &
+        "INSERT INTO `cnae` (`id`, `codigo`, `controle`, `descricao`) VALUES (9501, '4711302', 'Usuario', 'COMERCIO VAREJISTA T')"
+
+    ''' <summary>
+    ''' Numa cooperativa que pede o local de votação, a mesa (frmAtendimentoComercial.6) recusa o 30.01 do consumidor com
+    ''' dívida no FatWin até o atendente confirmar, pede o local de votação que ele não tem e abre a tela; preenchida e
+    ''' salva, ela grava a unidade em ligação, o protocolo, a OS 30.01 com a sub-OS 30.01.01 de vistoria e a matrícula de
+    ''' sócio, e imprime os documentos; a conclusão da ligação nova acha a unidade e a vistoria.
+    ''' </summary>
+    <Fact>
+    Public Sub PedidoPelaMesaDaCooperativaPedeOLocalDeVotacaoEGravaAUnidadeEAsOS()
+        Ambiente.Sql("INSERT INTO `nf` (`cons_id`, `numnf`, `mesano`, `valortot`, `flgst`, `datavenc`) VALUES (7901, '3001', '01/2024', 100.5, '', '2024-02-10')", fatwin)
+        Dim consumidor = amb.Inserir("INSERT INTO `consumidor` (`nome`, `cpf_cnpj`, `tipo`, `rg`, `orgao_expedicao`, `estado_civil`, `id_nacionalidade`, `consreg_fatwin`, `data_cadastro`) " &
+                                     "VALUES ('ROSA COOPERADA T', '529.982.247-25', 'F', '7654321', 'SSP', 'Casado', 9501, 7901, CURDATE())")
+        InserirCarga("id_consumidor", consumidor)
+        amb.Valor(DadosComuns & ";DELETE FROM `classificacao_comercial` WHERE `id` IN ('30.01', '30.01.01');" &
+                  "INSERT INTO `classificacao_comercial` (`id`, `descricao`, `consumidor`, `verificar_divida`, `prazo_urbano`, `prazo_rural`) VALUES ('30.01', 'LIGACAO NOVA', 1, 1, 3, 7), ('30.01.01', 'VISTORIA', 1, 0, 2, 5);" &
+                  "INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('atendimento.ImprimeProtocolo', 'S'), ('os.abertura.imprimirDocumentos', 'S'), " &
+                  "('sistema.rpt.TermoDoacao', 'TermoDoacao_PRITAVEX.rpt'), ('sistema.rpt.AutorizacaoDebitoCC', 'AutorizacaoDebito.rpt')")
+        Dim tela As New Tela
+        Dim confirmacoes As New List(Of String)
+        Dim uc As String = ""
+        Dim termo As List(Of String) = Nothing
+        tela.AoAbrir("frmCadastroLocalVotacao", Sub(f)
+                                                    Tela.Campo(f, "cmbLocalVotacao").Text = "ESCOLA DA COOPERATIVA T"
+                                                    Tela.Clicar(f, "btSalvar")
+                                                End Sub)
+        tela.AoAbrir("frmAtendimentoNovaLigacao", Sub(f)
+                                                       Tela.Clicar(f, "rbDoacaoAceito")
+                                                       C(f, "txtZona").Text = "1"
+                                                       C(f, "txtLivro").Text = "5"
+                                                       C(f, "txtConta").Text = "777"
+                                                       Escolher(f, "cbDataVencimento", "10")
+                                                       CType(C(f, "TabControl1"), TabControl).SelectedTab = C(f, "TabPageUC")
+                                                       PesquisarEEscolher(f, "btPesqEnderecoUc", "RUA DAS FLORES T")
+                                                       C(f, "txtNumeroUc").Text = "55"
+                                                       ' A entrega no endereço da UC: a caixa, marcada ao abrir, é desmarcada e marcada de novo.
+                                                       CType(C(f, "chkUsarEnderecoUc"), CheckBox).Checked = False
+                                                       CType(C(f, "chkUsarEnderecoUc"), CheckBox).Checked = True
+                                                       PesquisarEEscolher(f, "btPesquisarCnae", "COMERCIO VAREJISTA")
+                                                       Escolher(f, "cbTensao", "220")
+                                                       ' Trifásico tem uma só fase de ligação, já escolhida.
+                                                       Escolher(f, "cbFase", "Trifásico")
+                                                       Escolher(f, "cmbConjunto", "CJT")
+                                                       C(f, "txtAgencia").Text = "0001"
+                                                       C(f, "txtContaCorrente").Text = "12345-6"
+                                                       Tela.Clicar(f, "btSalvar")
+                                                       ' O termo de doação abre sem ShowDialog.
+                                                       termo = Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio)().Where(Function(r) r.Visible).Select(Function(r) r.cryRpt.Name).ToList()
+                                                       uc = C(f, "txtCodigoUC").Text
+                                                       Assert.False(C(f, "btSalvar").Enabled)
+                                                       f.Close()
+                                                   End Sub)
+        classPrincipal.cooperativa = True
+        classPrincipal.cooperativa_localvotacao = True
+        Dim protocolo As String
+        Try
+            protocolo = AtendimentoServicosTestes.NaMesa(amb, tela, Sub(frm)
+                                                                        ' A pergunta da dívida respondida com o botão padrão (Não) recusa o serviço.
+                                                                        Tela.Clicar(frm, "mnuSolicitacaoServicos3001")
+                                                                        Tela.ResponderSim(confirmacoes)
+                                                                        Tela.Clicar(frm, "mnuSolicitacaoServicos3001")
+                                                                    End Sub, 0, "ROSA COOPERADA")
+        Finally
+            classPrincipal.cooperativa = False
+            classPrincipal.cooperativa_localvotacao = False
+        End Try
+        Dim divida = "O consumidor possui dívidas ativas!" & vbCrLf & vbCrLf & "Deseja, mesmo assim, executar o serviço selecionado?"
+        Assert.Equal({divida}, confirmacoes)
+        Assert.Equal({divida, "Local de votação gravado com sucesso!", "Ordem de Serviço registrada com sucesso!" & vbCrLf & vbCrLf & "Aguarde a impressão dos documentos."}, tela.Mensagens)
+        Assert.Equal("ESCOLA DA COOPERATIVA T|" & consumidor, amb.Valor("SELECT CONCAT_WS('|', `descricao_local_votacao`, `id_consumidor`) FROM `eleicao_local` WHERE `id_consumidor` = " & consumidor))
+        Assert.Equal(String.Join(vbTab, {CStr(consumidor), "00105000777", "9502", "BANCO PADRAO T (341)", "0001", "12345-6", "B", "101", "9501", "ROSA COOPERADA T", "529.982.247-25", "D", "F",
+                                         "9501", "RUA DAS FLORES T", "55", "9501", "RUA DAS FLORES T", "A", "ABCN", "T", "220", "R", "10", "A", "1", "1", "1", "9501", "4711302", "Casado", "9501", "SSP"}),
+                     amb.Valor("SELECT `id_consumidor`, `zlc`, `id_banco`, `descricao_banco`, `agencia`, `conta_corrente`, `grupo`, `id_classe`, `id_classe_tarifaria`, `nome`, `cpf_cnpj`, `situacao`, `tipo`, " &
+                               "`id_endereco`, `endereco`, `numero`, `id_endereco_entrega`, `endereco_entrega`, `tipo_ligacao`, `fase_ligacao`, `tipo_fase`, `tensao`, `regiao`, `dia_vencimento`, " &
+                               "`doacao_material`, `doacao_material_ramal`, `doacao_material_padrao`, `doacao_material_kit`, `id_agrupamento`, `codigo_cnae`, `estado_civil`, `id_nacionalidade`, `orgao_expedicao` " &
+                               "FROM `uc_nova_ligacao` WHERE `id` = '" & uc & "'"))
+        Assert.Equal(uc, amb.Valor("SELECT GROUP_CONCAT(DISTINCT `id_uc`) FROM `carga` WHERE `id_consumidor` = " & consumidor))
+        Assert.Equal(":I,30.01:I,30.01:F,30.01.01:I,30.01.01:F,:F", amb.Valor("SELECT GROUP_CONCAT(`codigo_classificacao_comercial`, ':', `evento` ORDER BY `sub_protocolo`) FROM `atendimento_comercial` WHERE `protocolo` = " & protocolo))
+        ' O consumidor virou sócio: a matrícula reservada e a OS marcada.
+        Assert.Equal(amb.Valor("SELECT MAX(`id`) FROM `matricula`"), amb.Valor("SELECT `matricula` FROM `consumidor` WHERE `id` = " & consumidor))
+        Dim os = amb.Valor("SELECT `id_sub`, `id_class_comercial`, `id_sub_parent`, `uc_nova_ligacao`, `id_consumidor`, `id_reclamante`, `id_uc`, `ti`, `prazo`, `consumidor_novo_socio`, `solicitante`, `status` " &
+                           "FROM `os` WHERE `id` = " & protocolo & " ORDER BY `id_sub`").Split(ControlChars.Lf)
+        Dim s = os(0).Split(ControlChars.Tab)(0)
+        Assert.Equal({String.Join(vbTab, {s, "30.01", "0", "1.0000", CStr(consumidor), "0", uc, "R", "7", "1.0000", "ROSA COOPERADA T", "Incluída"}),
+                      String.Join(vbTab, {CStr(CInt(s) + 2), "30.01.01", s, "1.0000", CStr(consumidor), "0", uc, "R", "5", "NULL", "ROSA COOPERADA T", "Incluída"})}, os)
+        ' A confirmação da dívida fica no histórico das OS do protocolo.
+        Assert.Equal("O usuário `" & classPrincipal.usuario.nome & "` permitiu a execução do serviço `30.01` para o consumidor de código " & consumidor & ", o qual possui uma dívida ativa de R$ " & Format(100.5, "Standard") & ".",
+                     amb.Valor("SELECT `historico` FROM `os_historico` WHERE `id_atendimento` = " & protocolo))
+        Assert.Equal({"TermoDoacao_PRITAVEX.rpt"}, termo)
+        Assert.Equal({"ProtocoloAtendimento.rpt", "OrdemServico.rpt", "croquiOS.rpt.rpt", "CargaInstalada.rpt", "OrdemServico.rpt", "ReprovacaoVistoriaNovaLigacao.rpt", "AutorizacaoDebito.rpt", "ContratoNovaLigacao.rpt"},
+                     tela.Relatorios.Select(Function(r) r.Name))
+
+        ' A conclusão da ligação nova (aberta da lista de OS) acha a unidade em ligação e a vistoria em aberto.
+        Dim conclusao As New Tela
+        conclusao.Executar(Sub()
+                               amb.UsarEmpresa()
+                               Dim frm = Tela.Mostrar(New frmOrdemServicoConclusaoNovaLigacao(protocolo, CInt(s)))
+                               Assert.Equal("001|05|000777|Trifásico|220", Tela.Texto(frm, "txtZona", "txtLivro", "txtConta", "cmbFase", "cmbTensao"))
+                               Assert.Single(CType(Tela.Campo(frm, "lvVistorias"), ListView).Items)
+                           End Sub)
+        Assert.Empty(conclusao.Mensagens)
+    End Sub
+
+    ''' <summary>
+    ''' O salvar recusa, um a um e na ordem em que o atendente os encontra, os campos que faltam e o Zona-Livro-Conta em uso;
+    ''' o lembrete da doação (ligação rural do grupo B) respondido com Sim volta à aba do consumidor. Nada é gravado.
+    ''' </summary>
+    <Fact>
+    Public Sub SalvarRecusaOQueFaltaEOZonaLivroContaEmUso()
+        Dim consumidor = amb.Inserir("INSERT INTO `consumidor` (`nome`, `cpf_cnpj`) VALUES ('PEDRO SEM DADOS T', '529.982.247-25')")
+        amb.Valor(DadosComuns & ";INSERT INTO `uc` (`nome`, `zlc`) VALUES ('OUTRA UC T', '00106000888'); INSERT INTO `uc_nova_ligacao` (`nome`, `zlc`) VALUES ('OUTRA LIGACAO T', '00106000889')")
+        Dim perguntas As New List(Of String)
+        Dim recusas = Abrir(Sub(f)
+                             Dim salvar = Sub() Tela.Clicar(f, "btSalvar")
+                             salvar()
+                             C(f, "txtZona").Text = "1"
+                             C(f, "txtLivro").Text = "6"
+                             C(f, "txtConta").Text = "888"
+                             Escolher(f, "cbRegiao", "Rural")
+                             Dim abas As TabControl = C(f, "TabControl1")
+                             abas.SelectedTab = C(f, "TabPageUC")
+                             Tela.ResponderSim(perguntas)
+                             salvar()
+                             Assert.Same(C(f, "TabPageConsumidor"), abas.SelectedTab)
+                             Tela.Clicar(f, "rbDoacaoNaoAceito")
+                             salvar()
+                             Escolher(f, "cmbEstadoCivil", "Solteiro")
+                             salvar()
+                             C(f, "txtRg").Text = "1234"
+                             salvar()
+                             C(f, "txtEmissorRG").Text = "SSP"
+                             salvar()
+                             Escolher(f, "cmbNacionalidade", "09501 - BRASILEIRA T")
+                             salvar()
+                             C(f, "txtConta").Text = "889"
+                             salvar()
+                             C(f, "txtConta").Text = "890"
+                             salvar()
+                             Escolher(f, "cbDataVencimento", "20")
+                             ' Sem endereço, o salvar abre a pesquisa de logradouros.
+                             salvar()
+                             Assert.Single(Tela.Pesquisar("RUA DAS FLORES T", 0))
+                             Tela.Escolher(0)
+                             salvar()
+                             PesquisarEEscolher(f, "btPesquisarCnae", "COMERCIO VAREJISTA")
+                             salvar()
+                             Escolher(f, "cbTensao", "220")
+                             salvar()
+                             Escolher(f, "cbFase", "Monofásico")
+                             salvar()
+                             Escolher(f, "cbFaseLigacao", "BN")
+                             ' A caixa marcada ao abrir copiou a entrega ainda vazia.
+                             salvar()
+                             CType(C(f, "chkUsarEnderecoUc"), CheckBox).Checked = False
+                             CType(C(f, "chkUsarEnderecoUc"), CheckBox).Checked = True
+                             salvar()
+                             ' A carga cadastrada volta pela rotina que frmLevantamentoCarga chama pelo nome.
+                             InserirCarga("id_consumidor", consumidor)
+                             CallByName(f, "AtualizaCarga", CallType.Method)
+                             Assert.Equal(2, CType(C(f, "lvCarga"), ListView).Items.Count)
+                         End Sub, "2024000004", 0, consumidor, 0, "C", True, 0)
+        Dim emUso = "O Zona-Livro-Conta informado já está em uso por outra UC"
+        Assert.Equal({"Atenção:" & vbCrLf & vbCrLf & "Essa ligação pode optar pela doação de materiais através da Res. 488/12." & vbCrLf & vbCrLf & "Deseja rever a opção?"}, perguntas)
+        Assert.Equal({"Preencha o(s) campo(s) a seguir:" & vbCrLf & vbCrLf & "- Zona" & vbCrLf & "- Livro" & vbCrLf & "- Conta" & vbCrLf,
+                      "Por favor, selecione o estado civil do consumidor!", "Por favor, informe o RG!", "Por favor, informe o órgão emissor do RG do consumidor!",
+                      "Por favor, selecione a nacionalidade do consumidor!",
+                      emUso & "." & vbCrLf & vbCrLf & "Verifique antes de continuar.", emUso & ", em processo de Nova Ligação." & vbCrLf & vbCrLf & "Verifique antes de continuar.",
+                      "Selecione o dia de vencimento da fatura!", "Selecione o endereço da unidade consumidora!", "Por favor, informe o CNAE!", "Selecione a tensão!",
+                      "Selecione o tipo de fase!", "Selecione a fase de ligação!", "Selecione o endereço de entrega de fatura!",
+                      "É necessário informar a carga instalada para solicitar uma nova ligação!"}, recusas.Mensagens)
+        Assert.Equal("0|0", amb.Valor("SELECT CONCAT_WS('|', (SELECT COUNT(*) FROM `uc_nova_ligacao` WHERE `id_consumidor` = " & consumidor & "), (SELECT COUNT(*) FROM `os` WHERE `id` = 2024000004))"))
     End Sub
 
 End Class

@@ -1,6 +1,6 @@
 Imports Modulos
 
-''' <summary>frmLogin e frmMySqlConfig, como o programa os abre ao iniciar.</summary>
+''' <summary>frmLogin e frmMySqlConfig, como o programa os abre ao iniciar (e a troca de usuário, de volta ao login).</summary>
 <Collection("MelreLia")>
 Public Class LoginTestes
 
@@ -45,6 +45,79 @@ Public Class LoginTestes
                           Assert.Null(Tela.Aberto("frmPrincipal"))
                       End Sub)
         Assert.Equal({"A senha digitada está incorreta!", "Por favor, digite o nome do usuário."}, tela.Mensagens)
+    End Sub
+
+    '// Os argumentos do processo, que Command() lê (o Mono os guarda no runtime, fora do código gerenciado).
+    <Runtime.InteropServices.DllImport("__Internal")>
+    Private Shared Function mono_runtime_set_main_args(argc As Integer, argv As String()) As Integer
+    End Function
+
+    <Fact>
+    Public Sub LoginESenhaNaLinhaDeComandoEntramSemDigitar()
+        Dim login = amb.NovoUsuario("segredo")
+        Dim argumentos = Environment.GetCommandLineArgs()
+        Dim tela As New Tela
+        tela.AoAbrir("frmSelecionarRegional", AddressOf amb.EscolherEmpresa)
+        Try
+            mono_runtime_set_main_args(3, {argumentos(0), "/u:" & login, "/s:segredo"})
+            tela.Executar(Sub()
+                              Tela.Padrao("frmLogin").Show()
+                              Assert.NotNull(Tela.Aberto("frmPrincipal"))
+                              Assert.Null(Tela.Aberto("frmLogin"))
+                              Assert.Equal(login, classPrincipal.usuario.login)
+                          End Sub)
+        Finally
+            mono_runtime_set_main_args(argumentos.Length, argumentos)
+        End Try
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal(login, Microsoft.Win32.Registry.GetValue(Ambiente.ChaveRegistro, "UltimoLoginUtilizado", ""))
+        Assert.NotEqual("NULL", Ambiente.Sql("SELECT IFNULL(`ultimo_acesso`, 'NULL') FROM `selteza`.`usuarios` WHERE `login` = '" & login & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub CliqueNoLogotipoFazDoLoginDigitadoOPadraoDaProximaEntrada()
+        Dim login = "padrao" & Process.GetCurrentProcess().Id
+        Dim proximo As String = Nothing
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          Dim frm = Tela.Padrao("frmLogin")
+                          frm.Show()
+                          Tela.Campo(frm, "txtUsuario").Text = login
+                          GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+                              .Invoke(Tela.Campo(frm, "PictureBox1"), {EventArgs.Empty})
+                          frm.Close()
+                          Dim novo = Tela.Padrao("frmLogin")
+                          Assert.NotSame(frm, novo)
+                          novo.Show()
+                          proximo = Tela.Campo(novo, "txtUsuario").Text
+                      End Sub)
+        Assert.Equal({"O usuário padrão foi alterado para `" & login & "`."}, tela.Mensagens)
+        Assert.Equal(login, proximo)
+    End Sub
+
+    <Fact>
+    Public Sub TrocarUsuarioFechaAJanelaPrincipalEVoltaAoLogin()
+        Dim primeiro = amb.NovoUsuario("segredo")
+        Dim segundo = amb.NovoUsuario("outra")
+        Dim tela As New Tela
+        tela.AoAbrir("frmSelecionarRegional", AddressOf amb.EscolherEmpresa)
+        tela.Executar(Sub()
+                          Dim frm = Tela.Padrao("frmLogin")
+                          frm.Show()
+                          Entrar(frm, primeiro, "segredo")
+                          Dim principal = Tela.Aberto("frmPrincipal")
+                          Tela.Clicar(principal, "MenuFerramentasTrocarUsuario")
+                          Assert.True(principal.IsDisposed OrElse Not principal.Visible)
+                          Dim login = Tela.Aberto("frmLogin")
+                          Assert.NotNull(login)
+                          ' O login reconecta pelo registro, sem banco escolhido, e propõe o último usuário.
+                          Assert.Equal("", classPrincipal.mySqlDataBase)
+                          Assert.Equal(primeiro, Tela.Campo(login, "txtUsuario").Text)
+                          Entrar(login, segundo, "outra")
+                          Assert.NotNull(Tela.Aberto("frmPrincipal"))
+                          Assert.Equal(segundo, classPrincipal.usuario.login)
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
     End Sub
 
     <Fact>
