@@ -82,7 +82,7 @@ Public Class frmEnvioEmail
 		If CaminhoArquivoAnexo IsNot Nothing Then
 			NovaMsg.Attachments.Clear()
 			' The stream is read when Send runs, so the caller must keep it open until then.
-			NovaMsg.Attachments.Add(New System.Net.Mail.Attachment(CaminhoArquivoAnexo, NomeAnexo, Nothing))
+			NovaMsg.Attachments.Add(New System.Net.Mail.Attachment(CaminhoArquivoAnexo, NomeAnexo, System.Net.Mime.MediaTypeNames.Application.Octet))
 		End If
 
 		NovaMsg.IsBodyHtml = True

@@ -5,7 +5,8 @@ Imports Modulos
 ''' da unidade (frmConveniosTaxasDiversos, aberto como o item 30.12.02 do atendimento comercial o abre) com a
 ''' autorização de débito; o registro do corte pelo reaviso (frmRegistraCorte, do menu Suspende Fornecimento) e a
 ''' consulta dos cortes; o ressarcimento por atraso no atendimento (frmCalculoRessarcimentoAtendimento, do menu
-''' Cálculo); e a requisição de material da OS (frmRequisicaoMaterial, aberta da lista de OS). A unidade 61302 (ZLC
+''' Cálculo); e a requisição de material da OS (frmRequisicaoMaterial, aberta da lista de OS), impressa e enviada por
+''' e-mail em PDF (frmEnvioEmail, a um servidor SMTP do próprio teste). A unidade 61302 (ZLC
 ''' 00102000034, unid_id 5130 no FatWin) é da consumidora 61301 (consreg 7130); cada teste tem um banco FatWin vazio.
 ''' </summary>
 <Collection("MelreLia")>
@@ -348,5 +349,121 @@ Public Class FatwinTestes
         Assert.Equal(saida(0) & "|61371|POSTE 9M|UN|12.5000|0.0000", Valor("SELECT `id_saida`, `id_material`, `descricao`, `unidade`, `quantidade_requisitada`, `quantidade_saida` FROM `saida_det`", almox))
         Assert.Equal("repRequisicao.rpt", rpt.Name)
     End Sub
+
+    <Fact>
+    Public Sub SolicitarEnviaARequisicaoEmPdfAosColaboradoresPeloServidorSmtpDaEmpresa()
+        Ambiente.Sql("INSERT INTO `setor` (`id`, `descricao`) VALUES (61451, 'OBRAS T614'); INSERT INTO `centro_custo` (`id`, `descricao`, `id_setor`) VALUES (9, 'REDES', 61451);" &
+                     "INSERT INTO `saida` (`id`, `protocolo`, `sub_protocolo`, `id_setor`, `id_centro_custo`, `beneficiado`, `ordem`, `subordem`, `data_requisicao`) VALUES " &
+                     "(6141, 2024613021, 1, 61451, 9, 'LUIZA', 4614, '03', NOW()), (6142, 2024613021, 1, 61451, 9, 'LUIZA', 4614, '03', NOW());" &
+                     "INSERT INTO `saida_det` (`id_saida`, `id_material`, `descricao`, `quantidade_requisitada`) VALUES (6141, 61471, 'CABO T614', 3)", amb.Integracao("almox"))
+        Ambiente.Sql("INSERT INTO `colaborador` (`id`, `nome`, `email`) VALUES (391, 'JOAO ELETRICISTA', 'joao@exemplo.com'), (392, 'MARIA ALMOXARIFE', 'maria@exemplo.com'), (393, 'SEM EMAIL', '')", amb.Integracao("veiculos"))
+        Dim smtp As New ServidorSmtp
+        amb.Inserir("DELETE FROM `configuracoes` WHERE `nome` LIKE 'email.%'; INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('email.ServidorSMTP', '127.0.0.1'), " &
+                    "('email.ServidorPorta', '" & smtp.Porta & "'), ('email.Endereco', 'requisicao@exemplo.com'), ('email.Senha', 'segredo'), ('email.enableSsl', 'N');" &
+                    "DELETE FROM `os` WHERE `id` = 2024613021; DELETE FROM `classificacao_comercial` WHERE `id` = '30.96'; INSERT INTO `classificacao_comercial` (`id`, `descricao`) VALUES ('30.96', 'EXTENSAO T613');" &
+                    "INSERT INTO `os` (`id`, `id_sub`, `data`, `id_class_comercial`, `descr_class_comercial`, `id_consumidor`, `id_uc`, `nome`, `solicitante`, `prazo`, `status`, `id_sub_parent`) VALUES " &
+                    "(2024613021, 1, '2024-06-10 09:00:00', '30.96', 'EXTENSAO T613', 61301, 61302, 'LUIZA T614', 'LUIZA', 5, 'Incluída', 0)")
+        classPrincipal.usuario.id = 7
+        classPrincipal.usuario.nome = "ATENDENTE T614"
+        Dim tela As New Tela
+        Dim abertos As New List(Of Boolean), colaboradores As String() = Nothing, mensagem As String = ""
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Dim lista = Tela.Mostrar(New frmOrdemServico)
+                          Tela.Campo(lista, "txtCriterios").Text = "T614"
+                          Tela.Clicar(lista, "btPesquisa")
+                          Dim grade As DataGridView = Tela.Campo(lista, "dtgResultado")
+                          grade.CurrentCell = grade.Rows.Cast(Of DataGridViewRow).Single(Function(r) CLng(r.Cells("Protocolo").Value) = 2024613021).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                          Tela.Clicar(lista, "tsbRequisitar")
+                          Dim req = CType(Tela.Aberto("frmRequisicaoMaterial"), frmRequisicaoMaterial)
+                          ' Sem requisição salva, e com uma sem material, Solicitar não abre o envio.
+                          Tela.Clicar(req, "btEmail")
+                          abertos.Add(Tela.Aberto("frmEnvioEmail") IsNot Nothing)
+                          req.LocalizarRequisicao(6142)
+                          Tela.Clicar(req, "btEmail")
+                          abertos.Add(Tela.Aberto("frmEnvioEmail") IsNot Nothing)
+                          req.LocalizarRequisicao(6141)
+                          Tela.Clicar(req, "btEmail")
+                          Dim envio = Tela.Aberto("frmEnvioEmail")
+                          Dim lv As ListView = Tela.Campo(envio, "lvColaborador")
+                          colaboradores = lv.Items.Cast(Of ListViewItem).Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))).ToArray()
+                          mensagem = Tela.Campo(envio, "txtMensagem").Text
+                          ' Sem destinatário marcado, não envia.
+                          Tela.Clicar(envio, "btEnviar")
+                          For Each i As ListViewItem In lv.Items : i.Checked = True : Next
+                          Tela.Clicar(envio, "btEnviar")
+                      End Sub)
+        Dim dados = smtp.Recebido()
+        Assert.Equal({False, False}, abertos)
+        Assert.Equal({"Sem registros para imprimir!", "Nenhum endereço foi selecionado para o envio."}, tela.Mensagens)
+        Assert.Equal({"00391|JOAO ELETRICISTA|joao@exemplo.com", "00392|MARIA ALMOXARIFE|maria@exemplo.com"}, colaboradores)
+        Dim corpo = "OS: 2024613021-1" & vbCrLf & vbCrLf & "Beneficiado: LUIZA" & vbCrLf & "ODI: 4614 - 03" & vbCrLf
+        Assert.Equal(corpo, mensagem)
+        ' O remetente e a senha da empresa, os colaboradores marcados; o assunto, o texto da tela e o PDF da requisição.
+        Assert.Equal(vbNullChar & "requisicao@exemplo.com" & vbNullChar & "segredo", Text.Encoding.ASCII.GetString(Convert.FromBase64String(smtp.Comandos(1).Substring(11))))
+        Assert.Equal({"MAIL FROM:<requisicao@exemplo.com>", "RCPT TO:<joao@exemplo.com>", "RCPT TO:<maria@exemplo.com>", "DATA", "QUIT"}, smtp.Comandos.Skip(2))
+        Dim assunto = Text.RegularExpressions.Regex.Match(dados, "Subject: =\?utf-8\?Q\?(.*)\?=").Groups(1).Value
+        Assert.Equal("LC [007-ATENDENTE T614] - Requisição de Materiais N.º 06141", Uri.UnescapeDataString(assunto.Replace("=", "%")))
+        Assert.Contains("To: joao@exemplo.com, maria@exemplo.com" & vbCrLf, dados)
+        Assert.Contains(vbCrLf & corpo, dados)
+        Dim anexo = Text.RegularExpressions.Regex.Match(dados, "filename=RM_06141_7\.pdf\r\n\r\n([A-Za-z0-9+/=\r\n]+)").Groups(1).Value
+        Dim pdf = Text.Encoding.GetEncoding("ISO-8859-1").GetString(Convert.FromBase64String(anexo))
+        Assert.StartsWith("%PDF", pdf)
+        Assert.Contains("CABO T614", pdf)
+    End Sub
+
+    '// Um servidor SMTP mínimo em 127.0.0.1 numa thread: aceita uma conexão, dá as respostas do protocolo e guarda os
+    '// comandos e o texto do DATA
+    Private Class ServidorSmtp
+        Private ReadOnly ouvinte As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Private ReadOnly thread As New Threading.Thread(AddressOf Atender) With {.IsBackground = True}
+        Public ReadOnly Comandos As New List(Of String)
+        Private dados As String = ""
+
+        Public Sub New()
+            ouvinte.Start()
+            thread.Start()
+        End Sub
+
+        Public ReadOnly Property Porta As Integer
+            Get
+                Return CType(ouvinte.LocalEndpoint, Net.IPEndPoint).Port
+            End Get
+        End Property
+
+        Public Function Recebido() As String
+            Assert.True(thread.Join(5000), "O SMTP não recebeu a mensagem.")
+            Return dados
+        End Function
+
+        Private Sub Atender()
+            Using cliente = ouvinte.AcceptTcpClient(), fluxo = cliente.GetStream(), leitor As New IO.StreamReader(fluxo),
+                  escritor As New IO.StreamWriter(fluxo) With {.AutoFlush = True, .NewLine = vbCrLf}
+                escritor.WriteLine("220 localhost")
+                Dim linha = leitor.ReadLine()
+                While linha IsNot Nothing
+                    Comandos.Add(linha)
+                    Select Case Left(linha, 4).ToUpper
+                        Case "EHLO" : escritor.WriteLine("250-localhost" & vbCrLf & "250 AUTH PLAIN")
+                        Case "AUTH" : escritor.WriteLine("235 OK")
+                        Case "DATA"
+                            escritor.WriteLine("354 OK")
+                            linha = leitor.ReadLine()
+                            While linha <> "."
+                                dados &= linha & vbCrLf
+                                linha = leitor.ReadLine()
+                            End While
+                            escritor.WriteLine("250 OK")
+                        Case "QUIT"
+                            escritor.WriteLine("221 OK")
+                            Exit While
+                        Case Else : escritor.WriteLine("250 OK")
+                    End Select
+                    linha = leitor.ReadLine()
+                End While
+            End Using
+            ouvinte.Stop()
+        End Sub
+    End Class
 
 End Class
