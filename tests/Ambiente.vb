@@ -150,14 +150,25 @@ Public Class Ambiente
     End Function
 
     ''' <summary>
-    ''' Cria de novo, vazio, o banco de integração dos testes com as tabelas do banco entregue e o dá ao programa, como
-    ''' a escolha da empresa dá (classPrincipal.strBD_*); devolve o nome.
+    ''' Cria de novo, vazio, o banco de integração dos testes com as tabelas e as rotinas do banco entregue e o dá ao
+    ''' programa, como a escolha da empresa dá (classPrincipal.strBD_*); devolve o nome.
     ''' </summary>
     Public Function Integracao(modelo As String) As String
         Dim nome = Banco(modelo)
         Dim tabelas = Sql("SELECT `table_name` FROM `information_schema`.`tables` WHERE `table_schema` = '" & modelo & "'").Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
         Sql("SET SESSION innodb_strict_mode = OFF; DROP DATABASE IF EXISTS `" & nome & "`; CREATE DATABASE `" & nome & "`;" &
             String.Concat(tabelas.Select(Function(t) "CREATE TABLE `" & nome & "`.`" & t & "` LIKE `" & modelo & "`.`" & t & "`;")))
+        If Sql("SELECT COUNT(*) FROM `information_schema`.`routines` WHERE `routine_schema` = '" & modelo & "'").Trim() <> "0" Then
+            Dim info As New ProcessStartInfo("mariadb-dump", "--no-defaults -h " & Host & " -P " & Porta & " -u " & Usuario &
+                                             " --no-data --no-create-info --routines --skip-triggers --skip-comments " & modelo) With {
+                .UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = New Text.UTF8Encoding(False)}
+            info.EnvironmentVariables("MYSQL_PWD") = Senha
+            Using p = Process.Start(info)
+                Dim rotinas = p.StandardOutput.ReadToEnd()
+                p.WaitForExit()
+                Sql(Text.RegularExpressions.Regex.Replace(rotinas, "DEFINER=`[^`]*`@`[^`]*`", ""), nome)
+            End Using
+        End If
         integracoes.Add(nome)
         Select Case modelo
             Case "fatwin" : classPrincipal.strBD_FatWin = nome

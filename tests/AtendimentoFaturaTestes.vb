@@ -19,7 +19,6 @@ Public Class AtendimentoFaturaTestes
     Public Sub New(amb As Ambiente)
         Me.amb = amb
         fatwin = amb.Integracao("fatwin")
-        CopiarFuncoes()
         ' Uma em aberto (janeiro) e uma paga (fevereiro), com os itens de consumo (lido, faturado, leituras).
         Ambiente.Sql("INSERT INTO `nf` (`cons_id`, `unid_id`, `grupo`, `zona`, `livro`, `conta`, `numnf`, `mesano`, `mesano_ref`, `anomes_fat`, `datavenc`, `valorliq`, `valortot`, `flgst`, `datapag`, `banident`, `dataleit`, `dias`, `itensserv`) VALUES " &
                      "(7801, 5802, 'B', '001', '03', '000456', 1001, '01/2024', 202401, 202401, '2024-02-10', 100.5, 100.5, '', NULL, NULL, '2024-01-05', '30', '030201008?150;030201009?140;0302990039?1500;0302990040?1350;'), " &
@@ -30,19 +29,6 @@ Public Class AtendimentoFaturaTestes
                      "INSERT INTO `consumidor` (`id`, `nome`, `cpf_cnpj`, `tipo`, `consreg_fatwin`) VALUES (8301, 'CARLOS FATURA T', '111.444.777-35', 'F', 7801);" &
                      "INSERT INTO `uc` (`id`, `id_consumidor`, `nome`, `endereco`, `cidade`, `zlc`, `grupo`, `situacao`, `regiao`, `tipo_fase`, `unid_id_fatwin`) VALUES " &
                      "(8302, 8301, 'CARLOS FATURA T', 'RUA DA FATURA', 'CIDADE DOS TESTES', '00103000456', 'B', 'L', 'U', 'M', 5802)", amb.Esquema)
-    End Sub
-
-    ''' <summary>As funções do banco do FatWin entregue (que as faturas impressas usam) na cópia dos testes, que só tem as tabelas.</summary>
-    Private Sub CopiarFuncoes()
-        Dim info As New ProcessStartInfo("mariadb-dump", "--no-defaults -h " & Ambiente.Host & " -P " & Ambiente.Porta & " -u " & Ambiente.Usuario &
-                                         " --no-data --no-create-info --routines --skip-triggers --skip-comments fatwin") With {
-            .UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = New Text.UTF8Encoding(False)}
-        info.EnvironmentVariables("MYSQL_PWD") = Ambiente.Senha
-        Using p = Process.Start(info)
-            Dim funcoes = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Ambiente.Sql(Text.RegularExpressions.Regex.Replace(funcoes, "DEFINER=`[^`]*`@`[^`]*`", ""), fatwin)
-        End Using
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

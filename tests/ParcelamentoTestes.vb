@@ -19,14 +19,6 @@ Public Class ParcelamentoTestes
     Public Sub New(amb As Ambiente)
         Me.amb = amb
         fatwin = amb.Integracao("fatwin")
-        ' As funções do FatWin que a impressão das faturas chama, como db/schema.sql as cria no banco entregue.
-        Dim pasta As New IO.DirectoryInfo(Ambiente.PastaPrograma())
-        While Not IO.File.Exists(IO.Path.Combine(pasta.FullName, "db", "schema.sql"))
-            pasta = pasta.Parent
-        End While
-        Dim schema = IO.File.ReadAllText(IO.Path.Combine(pasta.FullName, "db", "schema.sql"))
-        Dim inicio = schema.IndexOf("DELIMITER //", schema.IndexOf("USE `fatwin`;"))
-        Ambiente.Sql(schema.Substring(inicio, schema.IndexOf("DELIMITER ;", inicio) - inicio) & "DELIMITER ;", fatwin)
         ' As faturas da unidade: duas vencidas em aberto (a de 02/2024 reservada e já com uma parcela de outro
         ' parcelamento) e uma paga.
         Ambiente.Sql("INSERT INTO `unidade_consumidora` (`unid_id`, `cons_id`, `grupo`, `zona`, `livro`, `conta`) VALUES (5140, 7140, 'B', '001', '03', '000041');" &
