@@ -77,7 +77,7 @@ Public Class frmReclamacaoConclusao
 
                 Me.txtMotivo.Text = rs.Fields("descricao_motivo").Value.ToString
 
-                Me.id_laudo = classPrincipal.ValidarCampo(rs.Fields("id_laudo"), 0)
+                Me.id_laudo = classPrincipal.ValidarCampo(rs.Fields("id_laudo"), "")
 
                 If Not IsDBNull(rs.Fields("data_limite_retirada_equipamento").Value) Then
                     data_limite_retirada_equipamento = CDate(rs.Fields("data_limite_retirada_equipamento").Value)
