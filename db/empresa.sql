@@ -628,6 +628,7 @@ CREATE TABLE `indger_outros` (
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
 CREATE TABLE `indger_tom_sub` (
+  `ano_mes` int(11) NOT NULL DEFAULT 0 COMMENT 'Ano/Mês',
   `recl_001` int(11) NOT NULL DEFAULT 0 COMMENT 'Código da Distribuidora',
   `recl_002` char(7) NOT NULL DEFAULT '' COMMENT 'Código do Município',
   `recl_003` int(11) NOT NULL DEFAULT 0 COMMENT 'Mês',

@@ -487,7 +487,7 @@ CREATE TABLE `munic` (
   `cod` varchar(255) DEFAULT NULL,
   `ibge` varchar(255) DEFAULT NULL,
   `nome` varchar(255) DEFAULT NULL,
-  `zona` varchar(255) DEFAULT NULL
+  `zona` bigint(20) DEFAULT NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
 CREATE TABLE `nf` (

@@ -50,7 +50,7 @@ Public Class frmRelOSAtendimentoComercial
 
             Dim tela As New Apoio.UI.frmAguarde
             tela.Show(Me)
-            Relatorio.UI.modImpressao.AtendimentoProtocolo(frmPrincipal, protocolo, 0, codigo_classificacao_comercial, "", True, nome_uc, "", observacao)
+            Relatorio.UI.modImpressao.AtendimentoProtocolo(frmPrincipal, protocolo, sub_protocolo, codigo_classificacao_comercial, "", True, nome_uc, "", observacao)
             tela.Close()
         End If
     End Sub

@@ -679,6 +679,8 @@ Public Class frmRelatorioControleAtendimentos
                                         lngQtdAbertos = 0
                                     End If
                                 Loop
+                                'atualiza os percentuais da estatistica
+                                Call CalculaPercentualEstatistico()
                             End If
                             .Close()
                         End If

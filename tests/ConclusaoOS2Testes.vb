@@ -111,4 +111,29 @@ Public Class ConclusaoOS2Testes
         Assert.Equal({"CHUVEIRO 1", "GELADEIRA 2", "TELEVISOR 0"}, quantidades)
     End Sub
 
+    <Fact>
+    Public Sub LevantamentoNovoDeOutraUnidadeNaoFicaComADataDoVisto()
+        amb.Valor("DELETE FROM `carga` WHERE `id_uc` IN (12601, 12701); DELETE FROM `carga_equipamento`;" &
+                  "INSERT INTO `carga_equipamento` (`id`, `descricao`, `potencia`) VALUES (1, 'GELADEIRA', 250);" &
+                  "INSERT INTO `carga` (`id_uc`, `data`, `responsavel`) VALUES (12701, '2024-05-06', 'JOSE DO LEVANTAMENTO')")
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Dim frm = Tela.Mostrar(New frmLevantamentoCarga(0, "U", Nothing, Nothing), dono:=New Form With {.Name = "frmPrincipal"})
+                          Dim codigo As TextBox = Tela.Campo(frm, "txtCodUC")
+                          Dim enter = Sub(uc As String)
+                                          codigo.Text = uc
+                                          codigo.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(codigo, {New KeyEventArgs(Keys.Enter)})
+                                      End Sub
+                          ' Visto o levantamento da 12701, um novo para a 12601.
+                          enter("12701")
+                          Assert.Equal(#5/6/2024#, CType(Tela.Campo(frm, "txtData"), DateTimePicker).Value.Date)
+                          enter("12601")
+                          Tela.Campo(frm, "txtResponsavel").Text = "MARIA DO LEVANTAMENTO"
+                          Tela.Clicar(frm, "btSalvar")
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal(Date.Today.ToString("yyyy-MM-dd") & "|MARIA DO LEVANTAMENTO", Valor("SELECT `data`, `responsavel` FROM `carga` WHERE `id_uc` = 12601"))
+    End Sub
+
 End Class

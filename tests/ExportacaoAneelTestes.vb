@@ -150,8 +150,8 @@ Public Class ExportacaoAneelTestes
                      "INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('bdgd.codigo_distribuidora', '39');" &
                      "INSERT INTO `tdist` (`COD_SIG_R`, `SIGLA`) VALUES (38, 'OUTRA'), (39, 'EXEMPLO');" &
                      "INSERT INTO `indger` (`ano`, `cod_id`, `mes`) VALUES (2024, 39, 2), (2024, 39, 1), (2023, 40, 12);" &
-                     "INSERT INTO `indger_tom_sub` (`recl_001`, `recl_002`, `recl_003`, `recl_004`, `recl_005`, `recl_053`) VALUES " &
-                     "(39, '3550308', 2, 2024, 7, 1), (39, '3550308', 1, 2024, 3, NULL)", amb.Esquema)
+                     "INSERT INTO `indger_tom_sub` (`ano_mes`, `recl_001`, `recl_002`, `recl_003`, `recl_004`, `recl_005`, `recl_053`) VALUES " &
+                     "(202402, 39, '3550308', 2, 2024, 7, 1), (202401, 39, '3550308', 1, 2024, 3, NULL)", amb.Esquema)
         Dim destino = Lembrar("CaminhoCsvQualidade")
         Dim tela As New Tela
         tela.Executar(Sub()
@@ -175,9 +175,35 @@ Public Class ExportacaoAneelTestes
         Dim reclama = Texto(Path.Combine(destino, arquivos(0))).Split(ControlChars.Lf)
         ' Com os nomes dos campos na primeira linha, na ordem de recl_005.
         Assert.Equal(4, reclama.Length)
-        Assert.Equal(String.Join(";", Enumerable.Range(1, 53).Select(Function(i) "recl_" & i.ToString("000"))), reclama(0))
-        Assert.Equal("39;3550308;1;2024;3" & New String(";"c, 48), reclama(1))
-        Assert.Equal("39;3550308;2;2024;7" & New String(";"c, 48) & "1", reclama(2))
+        Assert.Equal("ano_mes;" & String.Join(";", Enumerable.Range(1, 53).Select(Function(i) "recl_" & i.ToString("000"))), reclama(0))
+        Assert.Equal("202401;39;3550308;1;2024;3" & New String(";"c, 48), reclama(1))
+        Assert.Equal("202402;39;3550308;2;2024;7" & New String(";"c, 48) & "1", reclama(2))
+    End Sub
+
+    <Fact>
+    Public Sub IndicadoresGerenciaisContaAsReclamacoesDoMunicipioComOCabecalhoEmCadaColuna()
+        Ambiente.Sql("INSERT INTO `munic` (`nome`, `ibge`, `zona`) VALUES ('CIDADE DOS TESTES', 3550308, 48)", amb.Integracao("fatwin"))
+        Ambiente.Sql("DELETE FROM `tdist`; DELETE FROM `uc` WHERE `id` = 14801; DELETE FROM `os` WHERE `id` = 2024148001; DELETE FROM `os_conclusao` WHERE `id` = 2024148001;" &
+                     "DELETE FROM `configuracoes` WHERE `nome` = 'bdgd.codigo_distribuidora';" &
+                     "INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('bdgd.codigo_distribuidora', '39');" &
+                     "INSERT INTO `tdist` (`COD_SIG_R`, `SIGLA`) VALUES (39, 'EXEMPLO');" &
+                     "INSERT INTO `uc` (`id`, `zlc`, `grupo`) VALUES (14801, '04801000001', 'B');" &
+                     "INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `id_class_comercial`, `data`, `data_conclusao`, `status`, `status_sub`) VALUES " &
+                     "(2024148001, 1, 14801, '20.01', '2024-03-04 08:00:00', '2024-03-05 14:30:00', 'Concluída', 'Aprovada');" &
+                     "INSERT INTO `os_conclusao` (`id`, `id_sub`, `procedente`) VALUES (2024148001, 1, 1)", amb.Esquema)
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Dim frm = Tela.Mostrar(New frmGeraIndicadoresGerenciais())
+                          CType(Tela.Campo(frm, "dtpDataInicial"), DateTimePicker).Value = New Date(2024, 3, 1)
+                          CType(Tela.Campo(frm, "dtpDataFinal"), DateTimePicker).Value = New Date(2024, 3, 1)
+                          CType(Tela.Campo(frm, "Rbt_Tom_Sub"), RadioButton).Checked = True
+                          Tela.Clicar(frm, "tsbProcessar")
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
+        ' Ano/mês, distribuidora, IBGE, mês e ano; a reclamação 20.01 recebida, encerrada e procedente.
+        Assert.Equal("202403" & vbTab & "39" & vbTab & "3550308" & vbTab & "3" & vbTab & "2024" & vbTab & "1" & vbTab & "1" & vbTab & "1",
+                     Ambiente.Sql("SELECT `ano_mes`, `recl_001`, `recl_002`, `recl_003`, `recl_004`, `recl_005`, `recl_006`, `recl_007` FROM `indger_tom_sub`", amb.Esquema))
     End Sub
 
 End Class

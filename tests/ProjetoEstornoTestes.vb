@@ -239,7 +239,7 @@ Public Class ProjetoEstornoTestes
         Dim rpt = Assert.Single(tela.Relatorios)
         Assert.Equal("ProtocoloAtendimento.rpt", rpt.Name)
         Dim r0 = rpt.Data.Tables(0).Rows(0)
-        Assert.Equal({"2024770301", "30.01", "JOANA PROJETO", "PEDIU LIGACAO NOVA"}, {"protocolo", "servico", "solicitante", "observacao"}.Select(Function(c) Convert.ToString(r0(c))))
+        Assert.Equal({"2024770301", "1", "30.01", "JOANA PROJETO", "PEDIU LIGACAO NOVA"}, {"protocolo", "sub_protocolo", "servico", "solicitante", "observacao"}.Select(Function(c) Convert.ToString(r0(c))))
     End Sub
 
     <Fact>

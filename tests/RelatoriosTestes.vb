@@ -295,7 +295,7 @@ Public Class RelatoriosTestes
                           Dim ler = Function(nome As String, colunas As String()) CType(Tela.Campo(rel, nome), DataGridView).Rows.Cast(Of DataGridViewRow) _
                                         .Select(Function(r) String.Join("|", colunas.Select(Function(c) Convert.ToString(r.Cells(c).Value)))).ToArray()
                           resultado = ler("dtgResultado", {"Código", "Descrição", "Recebidas", "Concluídas", "Procedente", "Improcedente", "Média"})
-                          estatistica = ler("dtgEstatistica", {"Código", "Total", "Dentro Prazo", "Fora Prazo", "Abertas"})
+                          estatistica = ler("dtgEstatistica", {"Código", "Total", "Dentro Prazo", "P.D.P.", "Fora Prazo", "P.F.P.", "Abertas"})
                           Dim grafico As DataVisualization.Charting.Chart = Tela.Campo(rel, "chtGrafico")
                           recebidas = grafico.Series.Single(Function(x) x.Name = "Recebidas").Points.Select(Function(p) p.YValues(0)).ToArray()
                           Tela.Clicar(rel, "tsbImprimir")
@@ -309,7 +309,8 @@ Public Class RelatoriosTestes
                       End Sub)
         Assert.Empty(tela.Mensagens)
         Assert.Equal({"10.01|PEDIDO DE INFORMACAO|1|1|0|0|1,50", "20.01.01|FATURA ALTA|2|2|1|1|30,50", "20.02|ATENDIMENTO|1|0|0|0|0,00", "30.01|LIGACAO NOVA|1|1|0|1|0,00"}, resultado)
-        Assert.Equal({"10.01|1|1|0|0", "20.01.01|3|1|1|1", "20.02|1|0|0|1", "30.01|1|1|0|0"}, estatistica)
+        ' Os percentuais sobre o total de todas as classificações (6).
+        Assert.Equal({"10.01|1|1|16,67|0|0,00|0", "20.01.01|3|1|16,67|1|16,67|1", "20.02|1|0|0,00|0|0,00|1", "30.01|1|1|16,67|0|0,00|0"}, estatistica)
         ' Uma coluna por família: 10, 20, 30, 40, 50, 60, 70 e 200.
         Assert.Equal({1.0, 3, 1, 0, 0, 0, 0, 0}, recebidas)
         Assert.Equal("relatorio_reclamacao_ouvidoria.rpt", rpt.Name)

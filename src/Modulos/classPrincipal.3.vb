@@ -29,7 +29,7 @@ Namespace Global.Modulos
 #Region "FORMULÁRIOS"
 
         ''' <summary>
-        ''' Limpa os campos do container e dos containers dentro dele: textos, combos (só a seleção), checkboxes e listas.
+        ''' Limpa os campos do container e dos containers dentro dele: textos, combos (só a seleção), checkboxes, datas (a de hoje) e listas.
         ''' </summary>
         Public Sub LimparForm(ByVal pContainer As Control)
             For Each ctl As Control In pContainer.Controls
@@ -41,6 +41,8 @@ Namespace Global.Modulos
                     If cmb.DropDownStyle <> ComboBoxStyle.DropDownList Then cmb.Text = ""
                 ElseIf TypeOf ctl Is CheckBox Then
                     CType(ctl, CheckBox).Checked = False
+                ElseIf TypeOf ctl Is DateTimePicker Then
+                    CType(ctl, DateTimePicker).Value = Now
                 ElseIf TypeOf ctl Is ListView Then
                     CType(ctl, ListView).Items.Clear()
                 ElseIf ctl.HasChildren AndAlso Not TypeOf ctl Is UpDownBase Then
