@@ -445,10 +445,9 @@ Partial Public Class frmTestes
                             xmlArquivoTexto &= StrDup(2, strTAB) & "</fator_multiplicacao>" & vbNewLine
 
                             xmlArquivoTexto &= StrDup(2, strTAB) & "<media_consumo>" & vbNewLine
-                            ' This percentage text is fixed. The media_menor and media_maior
-                            ' values below are computed from the configured PERCENTUALMEDIA
-                            ' instead.
-                            xmlArquivoTexto &= StrDup(3, strTAB) & "<percentual_media>40%</percentual_media>" & vbNewLine
+                            ' The configured PERCENTUALMEDIA, the one media_menor and media_maior
+                            ' below are computed with.
+                            xmlArquivoTexto &= StrDup(3, strTAB) & "<percentual_media>" & Format(int_perc_media * 100, "#0") & "%</percentual_media>" & vbNewLine
                             ' "#0" rounds to a whole number, so 119.6 is written as 120.
                             xmlArquivoTexto &= StrDup(3, strTAB) & "<media_mensal>" & Format(dl_media, "#0") & "</media_mensal>" & vbNewLine
                             xmlArquivoTexto &= StrDup(3, strTAB) & "<media_menor>" & Format(dl_media_menor, "#0") & "</media_menor>" & vbNewLine

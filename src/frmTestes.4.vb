@@ -59,4 +59,13 @@ Partial Public Class frmTestes
         ImprimirAutorizacaoTransferencia(20946, 20140805094206, Me)
 
     End Sub
+
+    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
+        ImprimeCargaInstalada("20130815163134", 4201, "ALTERAÇÃO DE CARGA INSTALADA", "30.08 - Alteração de Carga", Me, False, "1", "Consumidor", "uc")
+    End Sub
+
+    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
+        ' The layout is the company's own (sistema.rpt.TermoDoacao), as the new connection prints it.
+        ImprimirTermoDoacaoDeMateriais(Me, "20130815163134", "1", 4201, GetConfig("sistema.rpt.TermoDoacao", Nothing))
+    End Sub
 End Class

@@ -305,6 +305,96 @@ Partial Public Class frmTestes
     End Sub
 
     ''' <summary>
+    ''' Copies the address of each legacy consumer (consum) to the consumer that has its consreg.
+    ''' </summary>
+    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
+        Dim rs_Consumidores As New Recordset
+        Dim str_SQL As String = "SELECT consreg, end, numero, complement, bairro, distrito, cidade, uf, cep, quadra, lote "
+        str_SQL &= "FROM " & classPrincipal.strBD_FatWin & ".consum "
+        If classMySQL.Consultar(str_SQL, rs_Consumidores, True, True) Then
+            Me.ProgressBarEx1.Maximum = rs_Consumidores.RecordCount
+            Me.ProgressBarEx1.Value = 0
+            Me.ProgressBarEx1.Step = 1
+            Do While Not rs_Consumidores.EOF
+                With rs_Consumidores.Fields
+                    classPrincipal.ExecutarParametros("Button14_Click", "UPDATE consumidor SET endereco = ?, numero = ?, complemento = ?, bairro = ?, distrito = ?, municipio = ?, uf = ?, cep = ?, quadra = ?, lote = ? WHERE consreg_fatwin = ?", _
+                        .Item("end").Value, .Item("numero").Value, .Item("complement").Value, .Item("bairro").Value, .Item("distrito").Value, .Item("cidade").Value, .Item("uf").Value, .Item("cep").Value, .Item("quadra").Value, .Item("lote").Value, .Item("consreg").Value)
+                End With
+                ProgressBarEx1.PerformStep()
+                rs_Consumidores.MoveNext()
+                Application.DoEvents()
+            Loop
+            rs_Consumidores.Close()
+        End If
+        MsgBox("Concluído!", MsgBoxStyle.Information)
+    End Sub
+
+    ''' <summary>
+    ''' Brings the meter of each legacy group A unit (unida: its number and constants) into the meter
+    ''' table, once per number, and puts it in the unit imported from that unit.
+    ''' </summary>
+    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
+        Dim rs_Unidades As New Recordset
+        Dim lngIdMedidor As Long
+        Dim str_SQL As String = "SELECT unid_id, num, const_consumo, const_cons_p, const_cons_fp, const_demanda, const_demanda_fp, const_kvarh, const_kvarh_p, const_kvarh_fp "
+        str_SQL &= "FROM " & classPrincipal.strBD_FatWin & ".unida WHERE num <> '' "
+        If classMySQL.Consultar(str_SQL, rs_Unidades, True, True) Then
+            Me.ProgressBarEx2.Maximum = rs_Unidades.RecordCount
+            Me.ProgressBarEx2.Value = 0
+            Me.ProgressBarEx2.Step = 1
+            Do While Not rs_Unidades.EOF
+                With rs_Unidades.Fields
+                    lngIdMedidor = classPrincipal.LerValor("Button17_Click", "SELECT id FROM " & classPrincipal.strBD_Medicao & ".medidor WHERE numero = ?", 0, .Item("num").Value)
+                    If lngIdMedidor = 0 Then
+                        str_SQL = "INSERT INTO " & classPrincipal.strBD_Medicao & ".medidor SET numero = ?, const_kwh = ?, const_kwh_p = ?, const_kwh_fp = ?, const_kw = ?, "
+                        str_SQL &= "const_kw_fp = ?, const_kvarh = ?, const_kvarh_p = ?, const_kvarh_fp = ?, situacao = 'I', ativo = 1, id_usuario = ?, data_hora_usuario = LOCALTIME"
+                        If classPrincipal.ExecutarParametros("Button17_Click", str_SQL, .Item("num").Value, .Item("const_consumo").Value, .Item("const_cons_p").Value, .Item("const_cons_fp").Value, _
+                            .Item("const_demanda").Value, .Item("const_demanda_fp").Value, .Item("const_kvarh").Value, .Item("const_kvarh_p").Value, .Item("const_kvarh_fp").Value, classPrincipal.usuario.id) Then
+                            lngIdMedidor = classPrincipal.GetLastInsertID(classPrincipal.strBD_Medicao & ".medidor")
+                        End If
+                    End If
+                    If lngIdMedidor > 0 Then
+                        classPrincipal.ExecutarParametros("Button17_Click", "UPDATE uc SET id_medidor = ?, numero_medidor = ? WHERE unid_id_fatwin = ? AND grupo = 'A'", lngIdMedidor, .Item("num").Value, .Item("unid_id").Value)
+                    End If
+                End With
+                ProgressBarEx2.PerformStep()
+                rs_Unidades.MoveNext()
+                Application.DoEvents()
+            Loop
+            rs_Unidades.Close()
+        End If
+        MsgBox("Concluído!", MsgBoxStyle.Information)
+    End Sub
+
+    ''' <summary>
+    ''' Puts in each unit imported from a legacy group B unit (unidb) the delivery address of its
+    ''' codend_entrega, from the street converted from that code, with its number and complement.
+    ''' </summary>
+    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click
+        Dim rs_Unidades As New Recordset
+        Dim str_SQL As String = "SELECT u.unid_id, u.num_entrega, u.compl_entrega, r.id, r.descricao, r.descricao_bairro, r.descricao_distrito, r.descricao_municipio, r.descricao_uf, r.cep "
+        str_SQL &= "FROM " & classPrincipal.strBD_FatWin & ".unidb u INNER JOIN logra_rua r ON (r.id_fatwin = u.codend_entrega) "
+        If classMySQL.Consultar(str_SQL, rs_Unidades, True, True) Then
+            Me.ProgressBarEx3.Maximum = rs_Unidades.RecordCount
+            Me.ProgressBarEx3.Value = 0
+            Me.ProgressBarEx3.Step = 1
+            Do While Not rs_Unidades.EOF
+                With rs_Unidades.Fields
+                    str_SQL = "UPDATE uc SET id_endereco_entrega = ?, endereco_entrega = ?, bairro_entrega = ?, distrito_entrega = ?, cidade_entrega = ?, uf_entrega = ?, cep_entrega = ?, "
+                    str_SQL &= "numero_entrega = ?, complemento_entrega = ? WHERE unid_id_fatwin = ? AND grupo = 'B'"
+                    classPrincipal.ExecutarParametros("Button18_Click", str_SQL, .Item("id").Value, .Item("descricao").Value, .Item("descricao_bairro").Value, .Item("descricao_distrito").Value, _
+                        .Item("descricao_municipio").Value, .Item("descricao_uf").Value, .Item("cep").Value, .Item("num_entrega").Value, .Item("compl_entrega").Value, .Item("unid_id").Value)
+                End With
+                ProgressBarEx3.PerformStep()
+                rs_Unidades.MoveNext()
+                Application.DoEvents()
+            Loop
+            rs_Unidades.Close()
+        End If
+        MsgBox("Concluído!", MsgBoxStyle.Information)
+    End Sub
+
+    ''' <summary>
     ''' Shows the instalment completion report for instalment plan 3 only, together with its invoice
     ''' and instalment subreports.
     ''' </summary>

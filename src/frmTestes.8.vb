@@ -143,6 +143,10 @@ Partial Public Class frmTestes
         End Try
     End Function
 
+    Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
+        InserirTaxaSocio(4201, 20130815163134, 1)
+    End Sub
+
     Private Function InserirTaxaSocio(id_uc As Double, protocolo As Double, sub_protocolo As Integer) As Boolean
         Dim sSQL As String
         Dim vetorial_DataTerminoCobranca As Date
@@ -173,8 +177,6 @@ Partial Public Class frmTestes
         ' it the first of that month, and the parse follows the current culture's day/month order.
         dteReferencia = Convert.ToDateTime("01/" & strReferencia)
 
-        vetorial_DataTerminoCobranca = dteReferencia.AddMonths(1).AddDays(-1) 'fim do mes
-
         sSQL = ""
 
         'Tratamento para clientes PF X PJ (Taxa de associação)
@@ -187,10 +189,9 @@ Partial Public Class frmTestes
         End If
         dteReferencia = dteReferencia.AddMonths(1)
 
-        ' Both dates move one month forward, so each charge covers the month after the billing
-        ' month. For example, 03/2017 gives data_inicio 2017-04-01, and 2017-03-31 becomes
-        ' data_termino 2017-04-30.
-        vetorial_DataTerminoCobranca = vetorial_DataTerminoCobranca.AddMonths(1)
+        ' Each charge covers the month after the billing month, to its last day. For example,
+        ' 03/2017 gives 2017-04-01 to 2017-04-30, and 11/2024 gives 2024-12-01 to 2024-12-31.
+        vetorial_DataTerminoCobranca = dteReferencia.AddMonths(1).AddDays(-1) 'fim do mes
 
         strReferencia = Format(dteReferencia, "MM/yyyy")
         '--------------------------------------------------------
@@ -297,6 +298,27 @@ Partial Public Class frmTestes
                     classMySQL.dbConnection.Execute("INSERT INTO matricula (id,id_consumidor,ativo) VALUES (" & i & ",0,0);")
                 End If
             Next
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Writes matriculas_livres.csv, in the folder chosen, with the membership numbers of the
+    ''' matricula table that no consumer or claimant holds (0 is no number).
+    ''' </summary>
+    Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click
+        Dim sSQL As String = "SELECT m.id FROM matricula m WHERE m.id > 0 AND NOT EXISTS(SELECT * FROM consumidor c WHERE c.matricula = m.id) "
+        sSQL &= "AND NOT EXISTS(SELECT * FROM reclamante r WHERE r.matricula = m.id) ORDER BY m.id"
+        Dim strCsv As String = "Matrícula" & vbNewLine
+        Dim rst As New ADODB.Recordset
+        If sfd.ShowDialog() <> DialogResult.OK Then Exit Sub
+        If classMySQL.Consultar(sSQL, rst, True, True) Then
+            Do While Not rst.EOF
+                strCsv &= rst.Fields("id").Value & vbNewLine
+                rst.MoveNext()
+            Loop
+            rst.Close()
+            IO.File.WriteAllText(IO.Path.Combine(sfd.SelectedPath, "matriculas_livres.csv"), strCsv, System.Text.Encoding.UTF8)
+            MsgBox("Gerado arquivo matriculas_livres.csv em " & vbNewLine & sfd.SelectedPath, MsgBoxStyle.Information)
         End If
     End Sub
 

@@ -1,0 +1,175 @@
+Imports System.IO
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>
+''' A tela de testes (frmTestes, do menu Manutenção > Testes, aberta com dono): as impressões da ordem de teste
+''' (protocolo 20130815163134-1, unidade 4201), as importações e conversões do FatWin, a listagem das matrículas
+''' livres, a taxa de sócio e o caderno de leitura em XML. Os botões que o designer deixa desabilitados são
+''' habilitados pelo teste antes do clique.
+''' </summary>
+<Collection("MelreLia")>
+Public Class ManutencaoTestes
+    Implements IDisposable
+
+    Private ReadOnly amb As Ambiente
+    Private ReadOnly pasta As String = Path.Combine(Path.GetTempPath(), "manutencao_t" & Process.GetCurrentProcess().Id)
+
+    Public Sub New(amb As Ambiente)
+        Me.amb = amb
+        If Directory.Exists(pasta) Then Directory.Delete(pasta, True)
+        Directory.CreateDirectory(pasta)
+        Ambiente.Sql("DELETE FROM `os` WHERE `id` IN (20130815163134, 2016000001); DELETE FROM `uc` WHERE `id` IN (4201, 73011, 74011);" &
+                     "DELETE FROM `consumidor` WHERE `id` IN (4201, 42011, 42012); DELETE FROM `convenios_taxas_diversos` WHERE `id_uc` = 4201;" &
+                     "DELETE FROM `configuracoes` WHERE `nome` = 'sistema.rpt.TermoDoacao' OR `nome` LIKE 'cooperativa.CapitalSocial.%'", amb.Esquema)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ambiente.Sql("DELETE FROM `configuracoes` WHERE `nome` = 'sistema.rpt.TermoDoacao' OR `nome` LIKE 'cooperativa.CapitalSocial.%'", amb.Esquema)
+        Directory.Delete(pasta, True)
+    End Sub
+
+    '// Abre a tela com dono, como o menu a abre, faz o preparo, habilita o botão e clica nele
+    Private Function Clicar(botao As String, Optional preparar As Action(Of Form) = Nothing, Optional tela As Tela = Nothing) As Tela
+        tela = If(tela, New Tela)
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Dim frm = Tela.Mostrar(New frmTestes)
+                          If preparar IsNot Nothing Then preparar(frm)
+                          CType(Tela.Campo(frm, botao), Button).Enabled = True
+                          Tela.Clicar(frm, botao)
+                      End Sub)
+        Return tela
+    End Function
+
+    Private Shared Function Botoes(c As Control) As IEnumerable(Of Button)
+        Return c.Controls.OfType(Of Button).Concat(c.Controls.Cast(Of Control).SelectMany(Function(f) Botoes(f)))
+    End Function
+
+    Private Function Valor(sql As String, Optional banco As String = Nothing) As String
+        Return Ambiente.Sql(sql, If(banco, amb.Esquema)).Replace(ControlChars.Tab, "|")
+    End Function
+
+    <Fact>
+    Public Sub CargaInstaladaETermoDeDoacaoImprimemAOrdemDeTeste()
+        Ambiente.Sql("INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('sistema.rpt.TermoDoacao', 'TermoDoacao_PRITAVEX.rpt');" &
+                     "INSERT INTO `consumidor` (`id`, `nome`) VALUES (4201, 'MARIA DE TESTE');" &
+                     "INSERT INTO `uc` (`id`, `nome`, `id_consumidor`, `endereco`) VALUES (4201, 'MARIA DE TESTE', 4201, 'RUA DO TESTE');" &
+                     "INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `id_consumidor`, `solicitante`, `uc_nova_ligacao`) VALUES (20130815163134, 1, 4201, 4201, 'MARIA', 0)", amb.Esquema)
+        Dim relatorios As New List(Of ReportDocument)
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Dim frm = Tela.Mostrar(New frmTestes)
+                          For Each botao In {"Button12", "Button13"}
+                              CType(Tela.Campo(frm, botao), Button).Enabled = True
+                              Tela.Clicar(frm, botao)
+                          Next
+                          relatorios.AddRange(Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio)().Where(Function(f) f.Visible).Select(Function(f) f.cryRpt))
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal({"CargaInstalada.rpt", "TermoDoacao_PRITAVEX.rpt"}, relatorios.Select(Function(r) r.Name))
+        Assert.Equal("ALTERAÇÃO DE CARGA INSTALADA", relatorios(0).Parameters("pTitulo"))
+        For Each rpt In relatorios
+            Dim linha = rpt.Data.Tables(0).Rows.Cast(Of DataRow).First()
+            Assert.Equal("20130815163134|1|MARIA DE TESTE", String.Join("|", {"protocolo", "sub_protocolo", "nome"}.Select(Function(c) Convert.ToString(linha(c)))))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ImportarEnderecosCopiaOEnderecoDoConsumidorDoFatwin()
+        Ambiente.Sql("INSERT INTO `consum` (`consreg`, `end`, `numero`, `complement`, `bairro`, `distrito`, `cidade`, `uf`, `cep`, `quadra`, `lote`) VALUES " &
+                     "(7201, 'RUA DO FATWIN', '12', 'CASA 2', 'CENTRO F', 'SEDE F', 'CIDADE F', 'SC', '88000-001', 'Q1', 'L2')", amb.Integracao("fatwin"))
+        Ambiente.Sql("INSERT INTO `consumidor` (`id`, `nome`, `consreg_fatwin`, `endereco`) VALUES (42011, 'ANA DO FATWIN', 7201, 'RUA ANTIGA'), (42012, 'BIA SEM FATWIN', 7202, 'RUA DA BIA')", amb.Esquema)
+        Dim tela = Clicar("Button14")
+        Assert.Equal({"Concluído!"}, tela.Mensagens)
+        Assert.Equal("RUA DO FATWIN|12|CASA 2|CENTRO F|SEDE F|CIDADE F|SC|88000-001|Q1|L2" & vbLf & "RUA DA BIA|NULL|NULL|NULL|NULL|NULL|NULL|NULL|NULL|NULL",
+                     Valor("SELECT `endereco`, `numero`, `complemento`, `bairro`, `distrito`, `municipio`, `uf`, `cep`, `quadra`, `lote` FROM `consumidor` WHERE `id` IN (42011, 42012) ORDER BY `id`"))
+    End Sub
+
+    <Fact>
+    Public Sub MatriculasLivresVaoParaOCsvNaPastaEscolhida()
+        ' Como GetMatricula (ativo 1) e Arruma Matricula (ativo 0) gravam os números.
+        Ambiente.Sql("DELETE FROM `matricula`; DELETE FROM `consumidor` WHERE `id` = 99002; DELETE FROM `reclamante` WHERE `id` = 99004;" &
+                     "INSERT INTO `matricula` (`id`, `id_consumidor`, `ativo`) VALUES (990001, 0, 0), (990002, 0, 1), (990003, 0, 0), (990004, 0, 1), (990005, 0, 1);" &
+                     "INSERT INTO `consumidor` (`id`, `nome`, `matricula`) VALUES (99002, 'SOCIO CONSUMIDOR', 990002);" &
+                     "INSERT INTO `reclamante` (`id`, `nome`, `matricula`) VALUES (99004, 'SOCIO RECLAMANTE', 990004)", amb.Esquema)
+        Dim tela As New Tela
+        tela.AoAbrir("", Sub(f) Botoes(f).Single(Function(b) b.Text = "OK").PerformClick())
+        Clicar("Button15", Sub(frm) CType(Tela.Campo(frm, "sfd"), FolderBrowserDialog).SelectedPath = pasta, tela)
+        Assert.Equal({"Gerado arquivo matriculas_livres.csv em " & vbCrLf & pasta}, tela.Mensagens)
+        Assert.Equal({"Matrícula", "990001", "990003", "990005"}, File.ReadAllLines(Path.Combine(pasta, "matriculas_livres.csv")))
+    End Sub
+
+    '// A referência do faturamento no FatWin (11/2024), as taxas de capital social e a unidade 4201 de pessoa física
+    Private Sub TaxaDeSocio()
+        Ambiente.Sql("INSERT INTO `config` (`nomepar`, `valorpar`) VALUES ('MESANOFATURAMENTO', '11/2024');" &
+                     "INSERT INTO `codigos` (`num`, `descri`, `valor`) VALUES ('9030000001', 'CAPITAL DISTRIBUICAO', 0), ('9030000002', 'CAPITAL GERACAO', 0)", amb.Integracao("fatwin"))
+        Ambiente.Sql("INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('cooperativa.CapitalSocial.Distribuição.Fatwin.codigo', '9030000001'), " &
+                     "('cooperativa.CapitalSocial.Geração.Fatwin.codigo', '9030000002'), ('cooperativa.CapitalSocial.Distribuição.PF', '10'), " &
+                     "('cooperativa.CapitalSocial.Geração.PF', '5'), ('cooperativa.CapitalSocial.Distribuição.PJ', '20'), ('cooperativa.CapitalSocial.Geração.PJ', '8');" &
+                     "INSERT INTO `consumidor` (`id`, `nome`, `matricula`, `data_cadastro`) VALUES (4201, 'MARIA SOCIA', 4201, '2016-05-02');" &
+                     "INSERT INTO `uc` (`id`, `nome`, `id_consumidor`, `tipo`) VALUES (4201, 'MARIA SOCIA', 4201, 'F')", amb.Esquema)
+    End Sub
+
+    <Fact>
+    Public Sub TaxaDeSocioTesteLancaAsDuasTaxasDaUnidadeDeTeste()
+        TaxaDeSocio()
+        Clicar("Button16")
+        Assert.Equal("9030000001|CAPITAL DISTRIBUICAO|4201|12/2024|10.0000|30.01|20130815163134|1" & vbLf & "9030000002|CAPITAL GERACAO|4201|12/2024|5.0000|30.01|20130815163134|1",
+                     Valor("SELECT `id_codigo`, `descricao`, `id_consumidor`, `referencia`, `valor`, `id_class_comercial`, `protocolo`, `sub_protocolo` FROM `convenios_taxas_diversos` WHERE `id_uc` = 4201 ORDER BY `id`"))
+    End Sub
+
+    <Fact>
+    Public Sub CapitalSocialCobraOMesSeguinteAteOUltimoDia()
+        TaxaDeSocio()
+        Ambiente.Sql("INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `id_consumidor`, `data_conclusao`, `status`, `status_sub`, `id_class_comercial`) VALUES " &
+                     "(2016000001, 1, 4201, 4201, '2016-05-10 10:00:00', 'Concluída', 'Aprovada', '30.12.01')", amb.Esquema)
+        Clicar("btnInsereCapitalSocial")
+        ' Faturamento em 11/2024: a taxa cobre dezembro inteiro.
+        Assert.Equal("2016000001|2024-12-01|2024-12-31" & vbLf & "2016000001|2024-12-01|2024-12-31",
+                     Valor("SELECT `protocolo`, `data_inicio`, `data_termino` FROM `convenios_taxas_diversos` WHERE `id_uc` = 4201 ORDER BY `id`"))
+    End Sub
+
+    <Fact>
+    Public Sub ConverterMedidoresDoGrupoACadastraOMedidorENaUnidade()
+        Ambiente.Sql("INSERT INTO `unida` (`unid_id`, `num`, `const_consumo`, `const_cons_p`, `const_cons_fp`, `const_demanda`, `const_demanda_fp`, `const_kvarh`, `const_kvarh_p`, `const_kvarh_fp`) VALUES " &
+                     "(7301, 'GA-7301', 40, 41, 42, 80, 81, 60, 61, 62), (7302, '', 1, 1, 1, 1, 1, 1, 1, 1)", amb.Integracao("fatwin"))
+        Dim medicao = amb.Integracao("medicao")
+        Ambiente.Sql("INSERT INTO `uc` (`id`, `nome`, `grupo`, `unid_id_fatwin`) VALUES (73011, 'INDUSTRIA DO GRUPO A', 'A', '7301')", amb.Esquema)
+        Dim tela = Clicar("Button17")
+        Assert.Equal({"Concluído!"}, tela.Mensagens)
+        Dim medidor = Valor("SELECT `id`, `numero`, `const_kwh`, `const_kwh_p`, `const_kwh_fp`, `const_kw`, `const_kw_fp`, `const_kvarh`, `const_kvarh_p`, `const_kvarh_fp`, `situacao`, `ativo` FROM `medidor`", medicao)
+        Assert.Matches("^\d+\|GA-7301\|40\.0000\|41\.0000\|42\.0000\|80\.0000\|81\.0000\|60\.0000\|61\.0000\|62\.0000\|I\|1$", medidor)
+        Assert.Equal(medidor.Split("|"c)(0) & "|GA-7301", Valor("SELECT `id_medidor`, `numero_medidor` FROM `uc` WHERE `id` = 73011"))
+    End Sub
+
+    <Fact>
+    Public Sub ConverterEnderecoDeEntregaLevaALogradouroDoCodigoDeEntrega()
+        Ambiente.Sql("INSERT INTO `unidb` (`unid_id`, `codend_entrega`, `num_entrega`, `compl_entrega`) VALUES (7401, '123456789012345', 55, 'FUNDOS')", amb.Integracao("fatwin"))
+        ' Como Converter Logradouros grava a rua: id_fatwin é o código inteiro do FatWin.
+        Ambiente.Sql("DELETE FROM `logra_rua` WHERE `id` = 74001;" &
+                     "INSERT INTO `logra_rua` (`id`, `descricao`, `cep`, `descricao_bairro`, `descricao_distrito`, `descricao_municipio`, `descricao_uf`, `id_fatwin`) VALUES " &
+                     "(74001, 'RUA DA ENTREGA', '88000-100', 'BAIRRO E', 'DISTRITO E', 'CIDADE E', 'SC', 123456789012345);" &
+                     "INSERT INTO `uc` (`id`, `nome`, `grupo`, `unid_id_fatwin`, `endereco_entrega`) VALUES (74011, 'JOAO DA ENTREGA', 'B', '7401', 'RUA ANTIGA')", amb.Esquema)
+        Dim tela = Clicar("Button18")
+        Assert.Equal({"Concluído!"}, tela.Mensagens)
+        Assert.Equal("74001|RUA DA ENTREGA|BAIRRO E|DISTRITO E|CIDADE E|SC|88000-100|55|FUNDOS",
+                     Valor("SELECT `id_endereco_entrega`, `endereco_entrega`, `bairro_entrega`, `distrito_entrega`, `cidade_entrega`, `uf_entrega`, `cep_entrega`, `numero_entrega`, `complemento_entrega` FROM `uc` WHERE `id` = 74011"))
+    End Sub
+
+    <Fact>
+    Public Sub XmlAppLeituraLevaOPercentualDaMediaConfigurado()
+        Ambiente.Sql("INSERT INTO `config` (`nomepar`, `valorpar`) VALUES ('PERCENTUALMEDIA', '30')", amb.Integracao("fatwin"))
+        Ambiente.Sql("INSERT INTO `medidor` (`id`, `numero`) VALUES (75001, 'M-75001')", amb.Integracao("medicao"))
+        Ambiente.Sql("DELETE FROM `uc` WHERE `id` = 75011;" &
+                     "INSERT INTO `uc` (`id`, `nome`, `grupo`, `situacao`, `id_medidor`, `rota`, `sequencia`, `zlc`) VALUES (75011, 'LEITURA DE TESTE', 'B', 'L', 75001, 40, 1, '00101000123')", amb.Esquema)
+        ' A tela lembra a pasta no registro e a põe no diálogo, que a Tela cancela.
+        Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsvQualidade", pasta)
+        Dim tela = Clicar("btn_xml_app_leitura")
+        Assert.Equal({"Gerado arquivo TESTE_LEITURA_10_2020.XML com sucesso em " & vbCrLf & pasta}, tela.Mensagens)
+        Dim xml = File.ReadAllLines(Path.Combine(pasta, "TESTE_LEITURA_10_2020.XML")).Where(Function(l) l.Contains("<percentual_media>"))
+        Assert.NotEmpty(xml)
+        Assert.All(xml, Sub(l) Assert.Equal(vbTab & vbTab & vbTab & "<percentual_media>30%</percentual_media>", l))
+    End Sub
+
+End Class
