@@ -293,7 +293,7 @@ Partial Public Class frmConveniosTaxasDiversos
             vSql = ""
             rsUC = New ADODB.Recordset
             If integracao_fatwin = "S" Then
-                vSql = "UPDATE `" & classPrincipal.strBD_FatWin & "`.`convenios` SET `sit` = '" & "Removido" & "', `dt_removido` = CURRENT_DATE() "
+                vSql = "UPDATE `" & classPrincipal.strBD_FatWin & "`.`taxas` SET `sit` = '" & "Removido" & "', `dt_removido` = CURRENT_DATE() "
                 vSql &= "WHERE `id` = " & lvTaxas.SelectedItems(0).SubItems(0).Text & " "
             Else
                 vSql = "DELETE FROM `convenios_taxas_diversos` "

@@ -156,9 +156,9 @@ Partial Public Class frmOrdemServicoVisualizacao
         ' claimant option is selected; an unset key returns "" and prints nothing.
         If (GetConfig("atendimento.ImprimeProtocolo", Nothing, "", "") = "S" And rbReclamante.Checked = True) Then
             ' The requester's CPF/CNPJ is looked up by name, while the claimant's CPF/CNPJ and
-            ' address are looked up by the id in txtCodigoReclamante. The history part is added
-            ' only when txtHistorico is not empty.
-            AtendimentoProtocolo(Me, txtProtocolo.Text, txtSubProtocolo.Text, "Atendimento Comercial", "", True, txtSolicitante.Text, GetValorCampoTabela("cpf_cnpj", "consumidor", "nome = '" & SetStringMySql(txtSolicitante.Text, True) & "'", "", True), "Consumidor/Reclamante: " & txtNomeReclamante.Text & " - CPF/CNPJ: " & GetValorCampoTabela("cpf_cnpj", "consumidor", "id = '" & SetStringMySql(txtCodigoReclamante.Text, True) & "'", "", True) & " - Endereço: " & GetValorCampoTabela("CONCAT (IFNULL(endereco,''), ' - ', IFNULL(bairro,''), ' - ', IFNULL(numero,''), ' - ', IFNULL(cidade,'')) AS endereco ", "uc", "id = '" & SetStringMySql(txtCodigoReclamante.Text, True) & "'", "", True) & " - Motivo: " & txtMotivo.Text & IIf(txtHistorico.Text <> "", " - Histórico: " & txtHistorico.Text, "") & ".")
+            ' address are looked up in reclamante by the id in txtCodigoReclamante. The history
+            ' part is added only when txtHistorico is not empty.
+            AtendimentoProtocolo(Me, txtProtocolo.Text, txtSubProtocolo.Text, "Atendimento Comercial", "", True, txtSolicitante.Text, GetValorCampoTabela("cpf_cnpj", "consumidor", "nome = '" & SetStringMySql(txtSolicitante.Text, True) & "'", "", True), "Consumidor/Reclamante: " & txtNomeReclamante.Text & " - CPF/CNPJ: " & GetValorCampoTabela("cpf_cnpj", "reclamante", "id = '" & SetStringMySql(txtCodigoReclamante.Text, True) & "'", "", True) & " - Endereço: " & GetValorCampoTabela("CONCAT (IFNULL(endereco,''), ' - ', IFNULL(bairro,''), ' - ', IFNULL(numero,''), ' - ', IFNULL(municipio,'')) AS endereco ", "reclamante", "id = '" & SetStringMySql(txtCodigoReclamante.Text, True) & "'", "", True) & " - Motivo: " & txtMotivo.Text & IIf(txtHistorico.Text <> "", " - Histórico: " & txtHistorico.Text, "") & ".")
         End If
         frmAguarde.Close()
     End Sub

@@ -181,7 +181,7 @@ Public Class frmPesquisaTaxasFatwin
         sql = " SELECT * from fatwin.taxas "
         sql = sql & " WHERE cons_id = " & id_consumidor & " and unid_id = " & id_uc & ""
         sql = sql & " AND codigo = " & codigofatwin & " "
-        sql = sql & " And left(dt_ini,4) " & " = left(" & Format(data_conclusao, "yyyy-MM-dd") & ",5) "
+        sql = sql & " And left(dt_ini,4) " & " = left('" & Format(data_conclusao, "yyyy-MM-dd") & "',4) "
 
         If classMySQL.Consultar(sql, rs, True, True) Then
             If rs.RecordCount > 0 Then

@@ -204,6 +204,19 @@ Partial Public Class frmReclamacaoOuvidoria
                         ' Comunicação da ação
                         txtComunicacaoAcao.Text = IIf(IsDBNull(.Fields("acao").Value), "", .Fields("acao").Value)
 
+                        ' Consumidor
+                        txtIdConsumidor.Text = IIf(IsDBNull(.Fields("id_consumidor").Value), "", .Fields("id_consumidor").Value)
+                        txtNomeConsumidor.Text = IIf(IsDBNull(.Fields("nome_consumidor").Value), "", .Fields("nome_consumidor").Value)
+
+                        ' Classificação comercial
+                        txtOSIdClassComercial.Text = IIf(IsDBNull(.Fields("id_classificacao_comercial").Value), "", .Fields("id_classificacao_comercial").Value)
+                        txtOSDescricaoClassComercial.Text = IIf(IsDBNull(.Fields("descricao_classificacao_comercial").Value), "", .Fields("descricao_classificacao_comercial").Value)
+                        cmbClassificacaoComercial.SelectedIndex = cmbClassificacaoComercial.FindString(txtOSIdClassComercial.Text & " - ")
+
+                        ' Datas de inclusão e prazo
+                        If Not IsDBNull(.Fields("data_inclusao").Value) Then dtpInclusao.Value = .Fields("data_inclusao").Value
+                        If Not IsDBNull(.Fields("data_prazo").Value) Then dtpPrazo.Value = .Fields("data_prazo").Value
+
                     End If
                     .Close()
                 End If

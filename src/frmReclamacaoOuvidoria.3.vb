@@ -260,9 +260,9 @@ Partial Public Class frmReclamacaoOuvidoria
                 If Me.dtpPrazo.Value > dteAno15Dias Then
                     MsgBox("A data do prazo de " & Format(dtpPrazo.Value, "dd/MM/yyyy HH:mm:ss") & " não pode ser superior a 15 dias!", MsgBoxStyle.Information, strTituloMensagem)
                 Else
-                    ' The same server time is used for data_inclusao and the opening movement, so
-                    ' the two match.
-                    Me.Salvar(dteDataUsuarioAtual)
+                    ' A new case takes the server time; an edit keeps its inclusion date. The same
+                    ' value is used for data_inclusao and the opening movement, so the two match.
+                    Me.Salvar(IIf(iblnNovo, dteDataUsuarioAtual, dtpInclusao.Value))
                 End If
             End If
         Catch ex As Exception

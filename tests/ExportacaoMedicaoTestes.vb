@@ -112,4 +112,35 @@ Public Class ExportacaoMedicaoTestes
         Assert.Equal("30.07|AFERIÇÃO DE MEDIDOR|M|9040000021|AFERIÇÃO DE MEDIDOR|45,5|03/2024|123|45|123456|JOSÉ DA SILVA|" & uc & "|15/03/2024|1001", linha(1))
     End Sub
 
+    <Fact>
+    Public Sub PesquisaDeTaxasFatwinDeixaDeForaATaxaJaCobradaNoFatwin()
+        Dim consumidor = amb.Inserir("INSERT INTO `consumidor` (`nome`, `consreg_fatwin`) VALUES ('MARIA COBRADA', 779)")
+        Dim uc = amb.Inserir("INSERT INTO `uc` (`id_consumidor`, `tipo_fase`, `grupo`, `unid_id_fatwin`, `zlc`, `nome`) VALUES " &
+                             "(" & consumidor & ", 'M', 'B', '889', '12345123457', 'MARIA COBRADA')")
+        amb.Valor("INSERT INTO `os` (`id`, `id_class_comercial`, `descr_class_comercial`, `data_conclusao`, `status_sub`, `id_consumidor`, `id_uc`) VALUES " &
+                  "(1003, '30.07', 'AFERIÇÃO DE MEDIDOR', '2024-03-15 10:30:00', 'Aprovada', " & consumidor & ", " & uc & "), " &
+                  "(1004, '20.06', 'NÍVEL DE TENSÃO', '2024-03-18 10:30:00', 'Aprovada', " & consumidor & ", " & uc & ")")
+        ' A taxa da aferição já lançada no Fatwin (como frmConveniosTaxasDiversos a grava); a da tensão, não.
+        Ambiente.Sql("INSERT INTO `fatwin`.`codigos` (`num`, `descri`, `valor`) VALUES ('9040000021', 'AFERICAO', 45.5), ('9040000031', 'TENSAO', 30);" &
+                     "INSERT INTO `fatwin`.`taxas` (`zona`, `livro`, `conta`, `cons_id`, `unid_id`, `codigo`, `valor`, `dt_ini`, `dt_fim`, `ref`, `sit`) VALUES " &
+                     "('123', '45', '123457', 779, 889, '9040000021', 45.5, '2024-03-01', '2024-03-31', '03/2024', 'Novo')")
+        Dim tela As New Tela
+        Dim linhas As String() = Nothing
+        Try
+            tela.Executar(Sub()
+                              amb.UsarEmpresa()
+                              Dim pesquisa = Tela.Mostrar(New frmPesquisaTaxasFatwin)
+                              CType(Tela.Campo(pesquisa, "dtpDataInicial"), DateTimePicker).Value = #3/1/2024#
+                              CType(Tela.Campo(pesquisa, "dtpDataFinal"), DateTimePicker).Value = #3/31/2024#
+                              Tela.Clicar(pesquisa, "btPesquisa")
+                              linhas = CType(Tela.Campo(pesquisa, "lvDevTaxas"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "|" & i.SubItems(13).Text).ToArray()
+                          End Sub)
+        Finally
+            Ambiente.Sql("DELETE FROM `fatwin`.`codigos` WHERE `num` IN ('9040000021', '9040000031') AND `descri` IN ('AFERICAO', 'TENSAO');" &
+                         "DELETE FROM `fatwin`.`taxas` WHERE `cons_id` = 779 AND `unid_id` = 889")
+        End Try
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal({"20.06|1004"}, linhas)
+    End Sub
+
 End Class

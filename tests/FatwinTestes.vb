@@ -15,7 +15,7 @@ Public Class FatwinTestes
 
     Private ReadOnly amb As Ambiente
     Private ReadOnly fatwin As String
-    Private Const Protocolos As String = "2024613001, 2024613002, 2024613003"
+    Private Const Protocolos As String = "2024613001, 2024613002, 2024613003, 2024613004"
     Private Const Codigos As String = "9030006131, 9040006131, 9080006131, 9070006131, 9070000041"
 
     Public Sub New(amb As Ambiente)
@@ -128,6 +128,34 @@ Public Class FatwinTestes
         Assert.Equal("001|02|000034|7130|5130|9040006131|25.5000|Novo", Valor("SELECT `zona`, `livro`, `conta`, `cons_id`, `unid_id`, `codigo`, `valor`, `sit` FROM `taxas`", fatwin))
         Assert.Equal("0", Valor("SELECT COUNT(*) FROM `convenios_taxas_diversos` WHERE `id_uc` = 61302"))
         Assert.Equal("30.12.02 I", amb.Eventos("2024613001"))
+    End Sub
+
+    <Fact>
+    Public Sub ExcluirTaxaNoFatwinRemoveATaxaENaoOConvenioDeMesmoId()
+        amb.Valor("INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('bd.utilizar.fatwin', 'S')")
+        Dim tela As New Tela
+        Dim taxas As Integer = -1
+        tela.AoAbrir("frmConveniosTaxasDiversos", Sub(f)
+                                                      Escolher(f, "cmbConvenios", "9030006131")
+                                                      Tela.Campo(f, "txtValorConvenio").Text = "35,90"
+                                                      Tela.Clicar(f, "btSalvarConvenio")
+                                                      CType(Tela.Campo(f, "tabPrincipal"), TabControl).SelectedIndex = 1
+                                                      Escolher(f, "cmbTaxas", "9040006131")
+                                                      Tela.Clicar(f, "btSalvarTaxa")
+                                                      SelecionarUnica(f, "lvTaxas")
+                                                      Tela.Clicar(f, "btExcluirTaxa")
+                                                      taxas = CType(Tela.Campo(f, "lvTaxas"), ListView).Items.Count
+                                                      Tela.Clicar(f, "btFechar")
+                                                  End Sub)
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Tela.Mostrar(New frmConveniosTaxasDiversos("2024613004", "30.12.02", "61301", "61302"), True)
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal(0, taxas)
+        ' A taxa e o convênio têm o mesmo id (1): só a taxa sai.
+        Assert.Equal("1|9040006131|Removido|" & Date.Today.ToString("yyyy-MM-dd"), Valor("SELECT `id`, `codigo`, `sit`, `dt_removido` FROM `taxas`", fatwin))
+        Assert.Equal("1|9030006131|Novo", Valor("SELECT `id`, `convenio`, `sit` FROM `convenios`", fatwin))
     End Sub
 
     <Fact>

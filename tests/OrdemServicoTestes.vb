@@ -262,6 +262,25 @@ Public Class OrdemServicoTestes
     End Sub
 
     <Fact>
+    Public Sub ReimpressaoDaSolicitacaoDoReclamanteImprimeOProtocoloComCpfEEnderecoDele()
+        amb.Valor("INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('atendimento.ImprimeProtocolo', 'S');" &
+                  "UPDATE `classificacao_comercial` SET `imprimir_servico` = 1 WHERE `id` = '20.08';" &
+                  "UPDATE `reclamante` SET `endereco` = 'RUA DO RECLAMANTE', `bairro` = 'VILA', `numero` = '20', `municipio` = 'CIDADE DOS TESTES' WHERE `id` = 10603")
+        Dim tela As New Tela
+        tela.AoAbrir("frmOrdemServicoVisualizacao", Sub(f)
+                                                        Tela.Clicar(f, "btImpSolicitacao")
+                                                        f.Close()
+                                                    End Sub)
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Tela.Mostrar(New frmOrdemServicoVisualizacao(2024106002, 1), True)
+                      End Sub)
+        Dim protocolo = tela.Relatorios.Single(Function(r) r.Name = "ProtocoloAtendimento.rpt")
+        Assert.StartsWith("Consumidor/Reclamante: BETO T106 - CPF/CNPJ: 555.666.777-88 - Endereço: RUA DO RECLAMANTE - VILA - 20 - CIDADE DOS TESTES - Motivo: ",
+                          Convert.ToString(protocolo.Data.Tables(0).Rows(0)("observacao")))
+    End Sub
+
+    <Fact>
     Public Sub ListaImprimeOTOIEMostraAArvoreDasOSDaUnidade()
         Dim tela As New Tela
         Dim toi As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing

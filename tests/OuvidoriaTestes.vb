@@ -221,6 +221,30 @@ Public Class OuvidoriaTestes
     End Sub
 
     <Fact>
+    Public Sub CasoSemProtocoloComTratativaReabertoDoPainelGravaComOConsumidorEAClassificacao()
+        Caso(16, "PE", "ND", 2)
+        Dim inclusao = Linha("ouvidoria", "`data_inclusao`", "`id` = 16")
+        Usuario(501, "OUVIDOR", perfilOuvidoria)
+        Dim tela As New Tela
+        Dim lido As String = ""
+        tela.Executar(Sub()
+                          Dim painel = AbrirPainel(16)
+                          Dim grade As DataGridView = Tela.Campo(painel, "dtgResultado")
+                          GetType(DataGridView).GetMethod("OnCellContentDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grade, {New DataGridViewCellEventArgs(3, 0)})
+                          Dim frm = Tela.Aberto("frmReclamacaoOuvidoria")
+                          lido = Tela.Texto(frm, "txtIdConsumidor", "txtOSIdClassComercial", "cmbClassificacaoComercial") & "|" & CType(Tela.Campo(frm, "dtpPrazo"), DateTimePicker).Value.Date
+                          Tela.Campo(frm, "txtReclamacao").Text = "CONTA REVISTA"
+                          Tela.Clicar(frm, "tsbSalvar")
+                          Assert.True(frm.IsDisposed)
+                      End Sub)
+        Assert.Equal("9201|20.04|20.04 - ATENDIMENTO|" & Date.Today.AddDays(10), lido)
+        Assert.Equal({"O registro da Ouvidoria foi gravado com sucesso!"}, tela.Mensagens)
+        Assert.Equal("9201" & vbTab & "BEATRIZ OUVIDA" & vbTab & "20.04" & vbTab & "ATENDIMENTO" & vbTab & inclusao & vbTab & "CONTA REVISTA" & vbTab & "2" & vbTab & "1",
+                     Linha("ouvidoria", "`id_consumidor`, `nome_consumidor`, `id_classificacao_comercial`, `descricao_classificacao_comercial`, `data_inclusao`, `relato`, `protocolo_nivel_um`, " &
+                           "DATE(`data_prazo`) = CURDATE() + INTERVAL 10 DAY", "`id` = 16"))
+    End Sub
+
+    <Fact>
     Public Sub SetorVeSoOQueLheFoiEncaminhadoEGravaAAnalise()
         Caso(4, "EN", "PE", 1, 502)
         Caso(5, "PE", "ND", 1)
