@@ -588,7 +588,7 @@ Partial Class frmOrdemServicoParcelamento
         Me.MaximizeBox = False
         Me.Name = "frmOrdemServicoParcelamento"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "30.11.09 - Ordem de Serviço: Parcelamento de Dívidas"
+        Me.Text = "30.12.09 - Ordem de Serviço: Parcelamento de Dívidas"
         Me.GroupBox2.ResumeLayout(False)
         Me.GroupBox1.ResumeLayout(False)
         Me.GroupBox1.PerformLayout()

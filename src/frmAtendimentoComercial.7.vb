@@ -85,9 +85,9 @@ Partial Public Class frmAtendimentoComercial
             End If
 
             If existisOS Then
-                ' A situation starting with "D" passes False for the seventh argument. A telephone
-                ' attendance passes 1, any other passes 2.
-                Dim frmVist As New frmAtendimentoVistoria(txtProtocolo.Text, idTipoUC, idConsumidor, idResidencial, Strings.Left(txtSitucaoUc.Text, 1), dtgResultado.SelectedRows(0).Cells("tipo_c").Value, IIf(Strings.Left(txtSitucaoUc.Text, 1) = "D", False, True), IIf(rbTipoTelefonico.Checked, 1, 2), "30.08", "Alteração de Carga")
+                ' The unit is an existing one (uc), not a new connection. A telephone attendance
+                ' passes 1, any other passes 2.
+                Dim frmVist As New frmAtendimentoVistoria(txtProtocolo.Text, idTipoUC, idConsumidor, idResidencial, Strings.Left(txtSitucaoUc.Text, 1), dtgResultado.SelectedRows(0).Cells("tipo_c").Value, False, IIf(rbTipoTelefonico.Checked, 1, 2), "30.08", "Alteração de Carga")
                 frmVist.ShowDialog(Me)
             Else
                 ' In a cooperative that records voting places, a consumer with no eleicao_local

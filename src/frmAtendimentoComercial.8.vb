@@ -134,15 +134,15 @@ Partial Public Class frmAtendimentoComercial
             ' concluded nor cancelled.
             If existeVistoria Then
                 AbrirDepois = False
-                ' Situation 'D' sends False for the connected flag; a telephone call sends 1, any
-                ' other call type sends 2.
+                ' The unit is an existing one (uc), not a new connection; a telephone call sends 1,
+                ' any other call type sends 2.
                 frm = New frmAtendimentoVistoria(txtProtocolo.Text, _
                                                      id_uc, _
                                                      id_consumidor, _
                                                      id_reclamante, _
                                                      Microsoft.VisualBasic.Left(txtSitucaoUc.Text, 1), _
                                                      dtgResultado.SelectedRows(0).Cells("tipo_c").Value, _
-                                                     IIf(Microsoft.VisualBasic.Left(txtSitucaoUc.Text, 1) = "D", False, True), _
+                                                     False, _
                                                      IIf((rbTipoTelefonico.Checked), 1, 2), p_Id_Classificacao_Comercial, p_Ds_Classificacao_Comercial)
                 frm.ShowDialog(Me)
             Else

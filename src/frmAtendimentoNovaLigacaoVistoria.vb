@@ -193,7 +193,7 @@ Public Class frmAtendimentoNovaLigacaoVistoria
                         If GetConfig("atendimento.ImprimeProtocolo", Nothing, "", "") = "S" Then
                             ' The CPF/CNPJ is read from uc_nova_ligacao using the row's id_uc
                             ' (column 7).
-                            AtendimentoProtocolo(Me, protocolo, intNumeroOS, "30.01.01", "VISTORIA PARA NOVA LIGAÇÃO", True, txtNome.Text, GetValorCampoTabela("cpf_cnpj", "uc_nova_ligacao", "`id` = " & lvLigacaoNova.SelectedItems(0).SubItems(7).Text, "", True), "Endereço: " & txtEndereco.Text & " - " & txtBairro.Text & " - " & txtCidade.Text & ".")
+                            AtendimentoProtocolo(Me, lvLigacaoNova.SelectedItems(0).SubItems(0).Text, intNumeroOS, "30.01.01", "VISTORIA PARA NOVA LIGAÇÃO", True, txtNome.Text, GetValorCampoTabela("cpf_cnpj", "uc_nova_ligacao", "`id` = " & lvLigacaoNova.SelectedItems(0).SubItems(7).Text, "", True), "Endereço: " & txtEndereco.Text & " - " & txtBairro.Text & " - " & txtCidade.Text & ".")
                         End If
                         Me.Enabled = True
                         frmAguarde.Close()

@@ -146,9 +146,8 @@ Public Class frmAtendimentoVistoria
                 If classPrincipal.GetConfig("atendimento.ImprimeProtocolo", Nothing, "") = "S" Then
                     Dim Aguarde As New Apoio.UI.frmAguarde
                     Aguarde.Show(Me)
-                    ' Name and CPF/CNPJ are looked up in consumidor by the code shown in
-                    ' txtCodigoUC.
-                    Relatorio.UI.modImpressao.AtendimentoProtocolo(Me, protocolo, CStr(num_sub), "30.01.01", "VISTORIA PARA NOVA LIGAÇÃO", True, CStr(classPrincipal.GetValorCampoTabela("nome", "consumidor", "id = " & txtCodigoUC.Text, "", True)), CStr(classPrincipal.GetValorCampoTabela("cpf_cnpj", "consumidor", "id = " & txtCodigoUC.Text, "", True)), "")
+                    ' Name and CPF/CNPJ are looked up in consumidor by the requester's code.
+                    Relatorio.UI.modImpressao.AtendimentoProtocolo(Me, lvOS.SelectedItems(0).SubItems(0).Text, CStr(num_sub), "30.01.01", "VISTORIA PARA NOVA LIGAÇÃO", True, CStr(classPrincipal.GetValorCampoTabela("nome", "consumidor", "id = " & id_consumidor, "", True)), CStr(classPrincipal.GetValorCampoTabela("cpf_cnpj", "consumidor", "id = " & id_consumidor, "", True)), "")
                     Aguarde.Close()
                 End If
 

@@ -186,7 +186,7 @@ Public Class frmReclamacao
         End If
 
         Sql &= "id_class_comercial='" & pCodigo_atendimento_comercial & "',"
-        Sql &= "descr_class_comercial=(select descricao from classificacao_comercial where classificacao_comercial.id=" & pCodigo_atendimento_comercial & "),"
+        Sql &= "descr_class_comercial=(select descricao from classificacao_comercial where classificacao_comercial.id='" & pCodigo_atendimento_comercial & "'),"
         Sql &= "ti=" & IIf(tipo_instalacao.Length > 0, "'" & tipo_instalacao & "'", "NULL") & ","
         Sql &= "mediacao='" & SetStringMySql(txtMediacao.Text, True) & "',"
         Sql &= "prazo=" & SetDoubleMySql(prazo) & ","

@@ -120,7 +120,7 @@ Public Class frmReclamacaoSuspensaoIndevida
     End Sub
 
     Private Sub frmReclamacaoSuspensaoIndevida_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-
+        cmbMotivo.Items.AddRange(New String() {"001 - FATURA PAGA", "002 - REAVISO NÃO ENTREGUE", "003 - CORTE ANTES DO PRAZO DO REAVISO"})
     End Sub
 
     Private Sub btCancelar_Click(sender As System.Object, e As System.EventArgs) Handles btCancelar.Click

@@ -94,7 +94,7 @@ Partial Public Class frmTransfLigacao
         'INCLUI NOVO CONSUMIDOR
         sql = "UPDATE `uc` SET"
         sql &= "`id_classe`                           = " & Strings.Left(cmbClasse.SelectedItem.ToString(), 4) & ", "
-        sql &= "`descricao_classe`                    = '" & SetStringMySql(Mid(cmbClasse.SelectedItem.ToString(), 9), False) & "', "
+        sql &= "`descricao_classe`                    = '" & SetStringMySql(Mid(cmbClasse.SelectedItem.ToString(), 8), False) & "', "
         If Strings.Right(cmbGrupo.Text, 1) = "B" Then
             sql &= "`id_classe_tarifaria`                 = " & codigoClasseTarifaria & ", "
             sql &= "`descricao_classe_tar`                = '" & SetStringMySql(Mid(txtClasseTarifaria.Text, 9), False) & "', "

@@ -80,8 +80,8 @@ Partial Public Class frmTransfLigacao
         ' summed value.
         strSQL = "SELECT sum(`valortot`) as total, count(*) as qtde, unid_id "
         strSQL &= "FROM `" & strBD_FatWin & "`.`nf` "
-        ' Val turns blank or non-numeric text into 0, so an empty holder code looks up cons_id 0.
-        strSQL &= "WHERE `cons_id` = " & CLng(Val(txtCodConsAtual.Text)) & " "
+        ' The holder's Fatwin code (consreg_fatwin); a holder without one looks up cons_id 0.
+        strSQL &= "WHERE `cons_id` = " & CLng(GetValorCampoTabela("`consreg_fatwin`", "`consumidor`", "`id` = " & CLng(Val(txtCodConsAtual.Text)), 0, True)) & " "
         ' A bill counts as debt if it has no status and its due date is before today, or if its
         ' status is R or J and it has a payment date set.
         strSQL &= "AND ((`flgst` = '' AND `datavenc` < '" & BuscarDataAtual(2) & "') "
@@ -217,7 +217,7 @@ Partial Public Class frmTransfLigacao
             ' The filter must match the one in LocalizarUCsComDivida so the bills shown agree with
             ' the debt totals.
             strSQL = "select CONCAT(zona,'.',livro,'.',conta) `ZLC`, mesano `Mês/Ano`,datavenc `Data Vencto`, valortot `Valor Total (R$)`, numnf `N.º NF` from " & strBD_FatWin & ".nf "
-            strSQL &= "WHERE `cons_id` = " & CLng(Val(txtCodConsAtual.Text)) & " "
+            strSQL &= "WHERE `cons_id` = " & CLng(GetValorCampoTabela("`consreg_fatwin`", "`consumidor`", "`id` = " & CLng(Val(txtCodConsAtual.Text)), 0, True)) & " "
             strSQL &= "AND ((`flgst` = '' AND `datavenc` < '" & BuscarDataAtual(2) & "') "
             strSQL &= "OR (`flgst` IN ('R', 'J') AND `datapag` <> '0000-00-00')) "
             Resultado = New frmResultado("Informações de Faturas", New String() {"Faturas em Aberto"}, New String() {strSQL}, 800, 600, FormWindowState.Normal)

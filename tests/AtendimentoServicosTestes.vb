@@ -224,7 +224,7 @@ Public Class AtendimentoServicosTestes
                                      End Sub)
         Assert.Equal({"Selecione o Motivo!"}, tela.Mensagens)
         Assert.Equal(3, confirmacoes.Count)
-        Assert.Equal({"30.06 - Verificação de Leitura de Medidor: 821 - LEITURA ALTA", "30.07 - Aferição de Medidor: 822 - MEDIDOR ADIANTADO", "30.08 - Troca de Medidor: 823 - MEDIDOR QUEIMADO"}, motivos)
+        Assert.Equal({"30.06 - Verificação de Leitura de Medidor: 821 - LEITURA ALTA", "30.07 - Aferição de Medidor: 822 - MEDIDOR ADIANTADO", "30.10 - Troca de Medidor: 823 - MEDIDOR QUEIMADO"}, motivos)
         Assert.Equal({":I", "30.06:I", "30.06:F", "30.07:I", "30.07:F", "30.10:I", "30.10:F", ":F"}, Eventos(protocolo))
         Assert.Equal("30.06" & vbTab & "8202" & vbTab & "CONTA ALTA" & vbTab & "821" & vbTab & "LEITURA ALTA" & vbTab & "Monofásico" & vbTab & agenda.ToString("yyyy-MM-dd HH:mm:ss") & vbLf &
                      "30.07" & vbTab & "8202" & vbTab & "CONTA ALTA" & vbTab & "822" & vbTab & "MEDIDOR ADIANTADO" & vbTab & "Monofásico" & vbTab & "NULL" & vbLf &
@@ -282,12 +282,17 @@ Public Class AtendimentoServicosTestes
         Return protocolo
     End Function
 
-    Private Sub PedirVistoria(f As Form, lista As String, protocolo As String, confirmacoes As List(Of String))
+    Private Sub PedirVistoria(f As Form, lista As String, protocolo As String, confirmacoes As List(Of String), Optional imprimir As Boolean = False)
         Dim os As ListView = Tela.Campo(f, lista)
         os.Items.Cast(Of ListViewItem).First(Function(i) i.Text = protocolo).Selected = True
         Assert.True(Tela.Campo(f, "btNovaVistoria").Enabled)
         Tela.ResponderSim(confirmacoes)
+        ' Com imprimir, confirmada a vistoria, a pergunta de imprimir também recebe Sim.
+        Dim n = confirmacoes.Count + 1
+        Dim responder As EventHandler = Sub(s, e) If imprimir AndAlso confirmacoes.Count = n Then Tela.ResponderSim(confirmacoes)
+        AddHandler Application.Idle, responder
         Tela.Clicar(f, "btNovaVistoria")
+        RemoveHandler Application.Idle, responder
         Assert.False(Tela.Campo(f, "btNovaVistoria").Enabled)
         Assert.Equal(2, CType(Tela.Campo(f, "lvVistoria"), ListView).Items.Count)
         f.Close()
@@ -295,11 +300,11 @@ Public Class AtendimentoServicosTestes
 
     <Fact>
     Public Sub AlteracaoDeCargaComVistoriaPendentePedeNovaVistoriaNoProtocoloDoPedido()
-        amb.Valor("INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('atendimento.30.08.AbrirVistoria', 'S')")
+        amb.Valor("INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('atendimento.30.08.AbrirVistoria', 'S'), ('atendimento.ImprimeProtocolo', 'S')")
         Dim pedido = Pendente("20240304050607", "30.08")
         Dim tela As New Tela
         Dim confirmacoes As New List(Of String)
-        tela.AoAbrir("frmAtendimentoVistoria", Sub(f) PedirVistoria(f, "lvOS", pedido, confirmacoes))
+        tela.AoAbrir("frmAtendimentoVistoria", Sub(f) PedirVistoria(f, "lvOS", pedido, confirmacoes, True))
         Dim protocolo = NaMesa(tela, Sub(frm)
                                          ' A OS de 30.08 aberta: confirma abrir outra.
                                          Tela.ResponderSim(confirmacoes)
@@ -307,7 +312,14 @@ Public Class AtendimentoServicosTestes
                                      End Sub, 8205)
         Assert.StartsWith("Já existe(m) OS(s) do código 30.08 para este cliente:", confirmacoes(0))
         Assert.Equal("Tem certeza de que deseja abrir uma ordem de serviço de vistoria de unidade consumidora para a Alteração de Carga selecionada?", confirmacoes(1))
-        Assert.Equal({"Nova vistoria solicitada com sucesso!" & vbCrLf & vbCrLf & "Deseja imprimir?"}, tela.Mensagens)
+        Assert.Equal("Nova vistoria solicitada com sucesso!" & vbCrLf & vbCrLf & "Deseja imprimir?", confirmacoes(2))
+        Assert.Empty(tela.Mensagens)
+        ' A OS e o formulário da vistoria nova com a unidade ligada (uc); o protocolo, o do pedido, com a titular.
+        Dim s = amb.Valor("SELECT MAX(`id_sub`) FROM `os` WHERE `id` = " & pedido)
+        Dim ler = Function(i As Integer, colunas As String()) String.Join(" ", colunas.Select(Function(c) Convert.ToString(tela.Relatorios(i).Data.Tables(0).Rows(0)(c))))
+        Assert.Equal({"OrdemServico.rpt", "ReprovacaoVistoriaNovaLigacao.rpt", "ProtocoloAtendimento.rpt"}, tela.Relatorios.Select(Function(r) r.Name))
+        Assert.Equal({s & " ANTONIA TERCEIRA UC T", s & " ANTONIA TERCEIRA UC T"}, {ler(0, {"sub_protocolo", "nome"}), ler(1, {"id_sub", "nome"})})
+        Assert.Equal(pedido & " " & s & " ANTONIA SERVICOS T 111.444.777-35", ler(2, {"protocolo", "sub_protocolo", "solicitante", "cpf_cnpj"}))
         Assert.Equal({":I", ":F"}, Eventos(protocolo))
         ' O fim do pedido passa para depois da vistoria.
         Assert.Equal({":I", "30.08:I", "30.08:F", "30.01.01:I", "30.01.01:F", ":F"}, Eventos(pedido))
@@ -318,6 +330,7 @@ Public Class AtendimentoServicosTestes
     <Fact>
     Public Sub LigacaoNovaPendentePedeNovaVistoriaEImprimeAOS()
         ' O consumidor sem unidade, com a ligação nova pedida (uc_nova_ligacao).
+        amb.Valor("INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('atendimento.ImprimeProtocolo', 'S')")
         Dim pedido = Pendente("20240304050608", "30.01", 8208, 8209, 1)
         Dim tela As New Tela
         Dim confirmacoes As New List(Of String)
@@ -330,9 +343,10 @@ Public Class AtendimentoServicosTestes
                                      End Sub, 0, "BENEDITO LIGACAO NOVA")
         Assert.Equal("Tem certeza de que deseja abrir uma ordem de serviço de vistoria de unidade consumidora para a ligação nova selecionada?", confirmacoes(1))
         Assert.Equal({"Nova vistoria solicitada com sucesso!"}, tela.Mensagens)
-        ' A OS impressa é a vistoria nova, no protocolo do pedido.
-        Assert.Equal({"OrdemServico.rpt", "ReprovacaoVistoriaNovaLigacao.rpt"}, tela.Relatorios.Select(Function(r) r.Name))
+        ' A OS impressa é a vistoria nova, no protocolo do pedido, e o protocolo de atendimento também.
+        Assert.Equal({"OrdemServico.rpt", "ReprovacaoVistoriaNovaLigacao.rpt", "ProtocoloAtendimento.rpt"}, tela.Relatorios.Select(Function(r) r.Name))
         Assert.Equal({pedido & "|30.01.01|BENEDITO LIGACAO NOVA T"}, tela.Relatorios(0).Data.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) r("protocolo").ToString & "|" & r("id_class_comercial").ToString & "|" & r("nome").ToString))
+        Assert.Equal(pedido, tela.Relatorios(2).Data.Tables(0).Rows(0)("protocolo").ToString)
         Assert.Equal({":I", ":F"}, Eventos(protocolo))
         Assert.Equal({":I", "30.01:I", "30.01:F", "30.01.01:I", "30.01.01:F", ":F"}, Eventos(pedido))
         Assert.Equal("30.01.01" & vbTab & "1" & vbTab & "1.0000" & vbTab & "8209" & vbTab & "VISTORIA PARA NOVA LIGAÇÃO",
@@ -491,8 +505,10 @@ Public Class AtendimentoServicosTestes
 
     <Fact>
     Public Sub TransferenciaDeTitularidadePassaAUnidadeAoNovoConsumidorEConcluiAOS()
-        Ambiente.Sql("INSERT INTO `classe` (`codigo`, `descricao`) VALUES ('101', 'RESIDENCIAL T')", fatwin)
-        amb.Valor("DELETE FROM `conjunto` WHERE `id` = 8230; INSERT INTO `conjunto` (`id`, `codigo`) VALUES (8230, 'CJT8230');" &
+        ' A titular deve no FatWin (consreg_fatwin 7201) uma fatura da unidade.
+        Ambiente.Sql("INSERT INTO `classe` (`codigo`, `descricao`) VALUES ('101', 'RESIDENCIAL T');" &
+                     "INSERT INTO `nf` (`numnf`, `mesano`, `datavenc`, `valortot`, `flgst`, `zona`, `livro`, `conta`, `unid_id`, `cons_id`) VALUES (8234, '01/2024', '2024-02-10', 80, '', '001', '02', '000327', 5807, 7201)", fatwin)
+        amb.Valor("UPDATE `consumidor` SET `consreg_fatwin` = 7201 WHERE `id` = 8201; DELETE FROM `conjunto` WHERE `id` = 8230; INSERT INTO `conjunto` (`id`, `codigo`) VALUES (8230, 'CJT8230');" &
                   "DELETE FROM `dia_vencimento` WHERE `id` = 8231; INSERT INTO `dia_vencimento` (`id`, `dia`) VALUES (8231, 25);" &
                   "DELETE FROM `tarifa_classe` WHERE `id` = 8232; INSERT INTO `tarifa_classe` (`id`, `codigo_sub_classe`, `descricao_sub_classe`, `id_classe`) VALUES (8232, 'B1', 'RESIDENCIAL T', 101);" &
                   "DELETE FROM `classificacao_comercial` WHERE `id` = '30.12.01';" &
@@ -505,7 +521,8 @@ Public Class AtendimentoServicosTestes
         Dim tela As New Tela
         Dim lidos As String = ""
         tela.AoAbrir("frmTransfLigacao", Sub(f)
-                                             lidos = Tela.Texto(f, "txtCodConsAtual", "txtNomeConsAtual", "cmbGrupo", "cmbConjunto")
+                                             lidos = Tela.Texto(f, "txtCodConsAtual", "txtNomeConsAtual", "cmbGrupo", "cmbConjunto", "txtValorDivida") & "|" &
+                                                     String.Join(",", CType(Tela.Campo(f, "lvDivida"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
                                              ' O código do novo titular, confirmado com Enter.
                                              Tela.Campo(f, "txtCodConsNovo").Text = "8233"
                                              CallByName(f, "LocalizarConsumidor", CallType.Method, 8233)
@@ -517,9 +534,10 @@ Public Class AtendimentoServicosTestes
                                              f.Close()
                                          End Sub)
         Dim protocolo = NaMesa(tela, Sub(frm) Tela.Clicar(frm, "mnuSolicitacaoServicos301201"), 8207)
-        Assert.Equal("8201|ANTONIA QUINTA UC T|Grupo B|CJT8230", lidos)
+        Assert.Equal("8201|ANTONIA QUINTA UC T|Grupo B|CJT8230|80,00|8207", lidos)
         Assert.Equal({"Transferência de titularidade concluída." & vbCrLf & vbCrLf & "Imprimir Demonstrativo de Alteração Cadastral?", "Deseja Imprimir o Contrato de Fornecimento?"}, tela.Mensagens)
-        Assert.Equal("8233" & vbTab & "ELISA NOVA TITULAR T" & vbTab & "101" & vbTab & "8232" & vbTab & "25", amb.Valor("SELECT `id_consumidor`, `nome`, `id_classe`, `id_classe_tarifaria`, `dia_vencimento` FROM `uc` WHERE `id` = 8207"))
+        Assert.Equal("8233" & vbTab & "ELISA NOVA TITULAR T" & vbTab & "101" & vbTab & "RESIDENCIAL T" & vbTab & "8232" & vbTab & "25",
+                     amb.Valor("SELECT `id_consumidor`, `nome`, `id_classe`, `descricao_classe`, `id_classe_tarifaria`, `dia_vencimento` FROM `uc` WHERE `id` = 8207"))
         Assert.Equal("30.12.01" & vbTab & "8201" & vbTab & "8207" & vbTab & "TRANSFERÊNCIA DE UNIDADE CONSUMIDORA" & vbTab & "Concluída",
                      Os(protocolo, "`id_class_comercial`, `id_consumidor`, `id_uc`, `historico`, `status`"))
         Assert.StartsWith("{" & protocolo & "- 2} 30.12.01-TRANSFERENCIA DE TITULARIDADE: INCLUÍDA", Historico(protocolo)(0))

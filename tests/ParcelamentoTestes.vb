@@ -80,7 +80,7 @@ Public Class ParcelamentoTestes
         tela.AoAbrir("frmOrdemServicoParcelamento", Sub(f)
                                                         abertas = Linhas(f, "lvAberto", 0, 1, 2, 3, 4, 5)
                                                         avisos = CType(Tela.Campo(f, "lbMensagem"), ListBox).Items.Cast(Of Object).Select(Function(o) o.ToString).ToArray()
-                                                        totais = Tela.Texto(f, "lblTotalAberto", "lblTotalParcelar", "txtSolicitante")
+                                                        totais = f.Text & "|" & Tela.Texto(f, "lblTotalAberto", "lblTotalParcelar", "txtSolicitante")
                                                         ' Entrada maior que a dívida: fica a dívida toda de entrada e nenhuma parcela.
                                                         Digitar(f, "txtValorEntrada", "200")
                                                         parcelas.Add(Linhas(f, "lvParcela", 0, 1))
@@ -106,7 +106,7 @@ Public Class ParcelamentoTestes
                       End Sub)
         Assert.Equal({"8802|02/2024|10/03/2024|50,00|61402|001.03.000041", "8801|01/2024|10/02/2024|100,00|61402|001.03.000041"}, abertas)
         Assert.StartsWith("A NF 8802 de 02/2024 possui parcelamento no código 9050000009. Conf. Res. ANEEL 414/10 Art.118", Assert.Single(avisos))
-        Assert.Equal("150,00|150,00|LUIZ T614", totais)
+        Assert.Equal("30.12.09 - Ordem de Serviço: Parcelamento de Dívidas|150,00|150,00|LUIZ T614", totais)
         Assert.Empty(parcelas(0))
         Assert.Equal({"1|40,00", "2|40,00", "3|40,00"}, parcelas(1))
         Assert.Equal({"1|23,34", "2|23,33", "3|23,33"}, parcelas(2))

@@ -18,7 +18,7 @@ Public Class ReclamacaoTestes
         Ambiente.Sql("INSERT INTO `colaborador` (`id`, `nome`) VALUES (7, 'TECNICO SETE')", amb.Integracao("veiculos"))
         amb.Valor("DELETE FROM `classificacao_comercial` WHERE `id` IN ('20.03', '20.04', '20.06', '20.11', '30.02.02', '30.06', '30.12.11', '200.01');" &
                   "INSERT INTO `classificacao_comercial` (`id`, `descricao`, `prazo_urbano`, `prazo_rural`, `abre_os_vinculada`) VALUES " &
-                  "('20.03', 'SUSPENSAO INDEVIDA', 1, 2, NULL), ('20.04', 'ATENDIMENTO', 5, 10, '30.06'), ('20.06', 'NIVEL DE TENSAO', 10, 20, NULL), " &
+                  "('20.03', 'SUSPENSAO INDEVIDA', 1, 2, NULL), ('20.04', 'ATENDIMENTO', 5, 10, '30.12.11'), ('20.06', 'NIVEL DE TENSAO', 10, 20, NULL), " &
                   "('20.11', 'VARIACAO DE CONSUMO', 15, 30, NULL), ('30.02.02', 'RELIGACAO DE URGENCIA', 1, 1, NULL), ('30.06', 'VERIFICACAO DE LEITURA', 3, 6, NULL), " &
                   "('30.12.11', 'CORRECAO DE TENSAO', 30, 60, NULL), ('200.01', 'FALTA DE ENERGIA', 0, 0, NULL);" &
                   "DELETE FROM `consumidor` WHERE `id` = 9101; DELETE FROM `reclamante` WHERE `id` = 9103; DELETE FROM `uc` WHERE `id` = 9102;" &
@@ -56,14 +56,15 @@ Public Class ReclamacaoTestes
                                       End Sub)
         tela.Executar(Sub()
                           amb.UsarEmpresa()
-                          ' Como mnuReclamacao20_Click (frmAtendimentoComercial.6) sobre a unidade da grade.
+                          ' Como mnuReclamacao20_Click (frmAtendimentoComercial.6) sobre a unidade da grade; a OS vinculada
+                          ' (30.12.11) tem código de três partes.
                           Tela.Mostrar(New frmReclamacao("2024090101", Left("20.04 - ATENDIMENTO", 5), 9101, 9102, 0, "U", "U"), True)
                       End Sub)
         Assert.Empty(tela.Mensagens)
         Assert.Equal({"Reclamação registrada com sucesso." & vbCrLf & vbCrLf & "Deseja imprimir?"}, perguntas)
         Assert.Equal({"Reclamacao.rpt"}, tela.Relatorios.Select(Function(r) r.Name))
         Assert.Equal("3" & vbTab & "20.04" & vbTab & "ATENDIMENTO" & vbTab & "ANA RECLAMA" & vbTab & "ATENDENTE NAO RESOLVEU" & vbTab & "RETORNO DA GERENCIA" & vbTab & "5" & vbTab & "E-MAIL" & vbTab & "Telefone" & vbLf &
-                     "4" & vbTab & "30.06" & vbTab & "VERIFICACAO DE LEITURA" & vbTab & "ANA RECLAMA" & vbTab & "ATENDENTE NAO RESOLVEU" & vbTab & "RETORNO DA GERENCIA" & vbTab & "3" & vbTab & "E-MAIL" & vbTab & "NULL",
+                     "4" & vbTab & "30.12.11" & vbTab & "CORRECAO DE TENSAO" & vbTab & "ANA RECLAMA" & vbTab & "ATENDENTE NAO RESOLVEU" & vbTab & "RETORNO DA GERENCIA" & vbTab & "30" & vbTab & "E-MAIL" & vbTab & "NULL",
                      amb.Valor("SELECT `id_sub`, `id_class_comercial`, `descr_class_comercial`, `solicitante`, `historico`, `mediacao`, `prazo`, `forma_contato`, `forma_abertura` FROM `os` WHERE `id` = 2024090101 ORDER BY `id_sub`"))
         Assert.Equal({"3 RECLAMAÇÃO 20.04 INCLUÍDA."}, Historico(2024090101))
         Assert.Equal("10.07 F,20.04 I,20.04 F", amb.Eventos("2024090101"))
@@ -117,9 +118,27 @@ Public Class ReclamacaoTestes
         ' A mais nova primeiro; paga 5 dias depois do prazo do reaviso.
         Assert.Equal("502 02/2024", reavisos(0).Substring(0, 11))
         Assert.Equal({"501 01/2024 5", "1|90,25|ANA RECLAMA"}, reavisos.Skip(1))
-        ' O motivo é exigido, mas nada preenche a lista dos motivos (ver o relatório do teste).
+        ' O motivo é exigido.
         Assert.Equal({"Preencha o(s) campo(s) a seguir:" & vbCrLf & vbCrLf & "- Motivo da Solicitacao" & vbCrLf}, tela.Mensagens)
         Assert.Equal("0", amb.Valor("SELECT COUNT(*) FROM `os` WHERE `id` = 2024090103"))
+    End Sub
+
+    <Fact>
+    Public Sub SuspensaoIndevidaGravaOMotivoEscolhidoEAReligacaoDeUrgencia()
+        Dim tela As New Tela
+        tela.AoAbrir("frmReclamacaoSuspensaoIndevida", Sub(f)
+                                                           CType(Tela.Campo(f, "cmbMotivo"), ComboBox).SelectedIndex = 0
+                                                           Tela.Campo(f, "txtObs").Text = "CORTADA COM A FATURA PAGA"
+                                                           Tela.Clicar(f, "btSalvar")
+                                                       End Sub)
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          ' Como mnuReclamacao20_Click (frmAtendimentoComercial.6), item 20.03.
+                          Tela.Mostrar(New frmReclamacaoSuspensaoIndevida("2024090111", "20.03", 9101, 9102, 0, "U", "U"), True)
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal("20.03" & vbTab & "1" & vbTab & "FATURA PAGA" & vbLf & "30.02.02" & vbTab & "NULL" & vbTab & "NULL",
+                     amb.Valor("SELECT `id_class_comercial`, `id_motivo`, `descricao_motivo` FROM `os` WHERE `id` = 2024090111 ORDER BY `sequencia_os`"))
     End Sub
 
     <Fact>
