@@ -130,7 +130,7 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
                         tsql = "UPDATE `os` SET " &
                             "  `data_conclusao` = '" & Format(dtpConclusao.Value, "yyyy-MM-dd HH:mm:ss") & "'" &
                             ", `status` = 'Concluída'" &
-                            ", `status_sub` = ' " & IIf(Aprovada, "Aprovada", "Reprovada") & "'" &
+                            ", `status_sub` = '" & IIf(Aprovada, "Aprovada", "Reprovada") & "'" &
                             IIf(Not Aprovada, ", `data_reprovacao` = '" & Format(dtpConclusao.Value, "yyyy-MM-dd HH:mm:ss") & "'", "") &
                             " WHERE `id` = " & protocolo & " " &
                             "   AND `id_sub` = " & sub_protocolo & " "

@@ -245,7 +245,8 @@ Public Class frmOrdemServicoConclusaoReligProgramada
             End If
 
             If chkRetiradaRamal.Checked = True Then
-                str_sql &= "id_ramal_anterior=" & classPrincipal.SetDoubleMySql(CDbl(txtCodigoRamal.Text)) & ","
+                str_sql &= "id_ramal=" & classPrincipal.SetDoubleMySql(CDbl(txtCodigoRamal.Text)) & ","
+                str_sql &= "id_ramal_anterior=" & CLng(classPrincipal.LerValor(Me.Name, "SELECT `id_ramal` FROM `uc` WHERE `id` = ?", 0, id_uc)) & ","
             End If
 
             str_sql = str_sql & "justificativa = '" & classPrincipal.SetStringMySql(txtJustificativa.Text, True) & "', "

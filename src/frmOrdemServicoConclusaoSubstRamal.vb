@@ -213,7 +213,7 @@ Public Class frmOrdemServicoConclusaoSubstRamal
                 strSQL &= "id_ramal_anterior=" & idRamalAnterior & ","
             End If
             strSQL &= "`historico`='" & classPrincipal.SetStringMySql(Me.txtOBS.Text, False) & "',"
-            strSQL &= "`justificativa`='" & classPrincipal.SetStringMySql(Me.txtOBS.Text, True) & "',"
+            strSQL &= "`justificativa`='" & classPrincipal.SetStringMySql(Me.txtJustificativa.Text, True) & "',"
             strSQL &= "`procedente`=" & IIf(aprovada, 1, 0) & ","
             If Me.txtLacreCaixa.Text.Length > 0 Then
                 strSQL &= "medidor_lacre_caixa='" & classPrincipal.SetStringMySql(Me.txtLacreCaixa.Text, False) & "',"

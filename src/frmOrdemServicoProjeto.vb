@@ -136,7 +136,7 @@ Public Class frmOrdemServicoProjeto
         Dim dataAtual As Date = GetDataHoraMySQL()
         ' Finds the open inspection sub-order ('30.01.01') hanging under this sub-order. It must
         ' not be concluded, cancelled or rejected. The value is 0 when no such sub-order is open,
-        ' and the rejection steps below use it as the sub-order number either way.
+        ' and then the rejection steps below are skipped.
         Dim SubUlt As Integer = CInt(GetValorCampoTabela("`id_sub`", "`os`", "`id` = " & os_id & " AND `id_sub_parent` = " & os_id_sub & " AND `id_class_comercial` = '30.01.01' AND `data_conclusao` IS NULL AND `data_cancelamento` IS NULL AND `data_reprovacao` IS NULL", 0))
         Dim intUCNovaLigacao As Integer = GetValorCampoTabela("`uc_nova_ligacao`", "`os`", "`id` = " & os_id & " AND `id_sub` = " & os_id_sub, 0)
         Try
@@ -182,7 +182,7 @@ Public Class frmOrdemServicoProjeto
                     If Executar(sql, True, True) Then
 
                         sql = "update os set status='Em Projeto',data_projeto='" & Format(dataAtual, "yyyy-MM-dd HH:mm:ss") & "' where id=" & os_id & " and id_sub=" & os_id_sub
-                        If Executar(sql, True, True) Then
+                        If Executar(sql, True, True) AndAlso SubUlt > 0 Then
 
                             '--- Verificar necessidade de inprovação 
                             sql = "INSERT INTO `os_reprovacao_motivo` SET "

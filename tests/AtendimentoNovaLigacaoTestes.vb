@@ -336,7 +336,7 @@ Public Class AtendimentoNovaLigacaoTestes
         Dim os = amb.Valor("SELECT `id_sub`, `id_class_comercial`, `id_sub_parent`, `uc_nova_ligacao`, `id_consumidor`, `id_reclamante`, `id_uc`, `ti`, `prazo`, `consumidor_novo_socio`, `solicitante`, `status` " &
                            "FROM `os` WHERE `id` = " & protocolo & " ORDER BY `id_sub`").Split(ControlChars.Lf)
         Dim s = os(0).Split(ControlChars.Tab)(0)
-        Assert.Equal({String.Join(vbTab, {s, "30.01", "0", "1.0000", CStr(consumidor), "0", uc, "R", "7", "1.0000", "ROSA COOPERADA T", "Incluída"}),
+        Assert.Equal({String.Join(vbTab, {s, "30.01", "NULL", "1.0000", CStr(consumidor), "0", uc, "R", "7", "1.0000", "ROSA COOPERADA T", "Incluída"}),
                       String.Join(vbTab, {CStr(CInt(s) + 2), "30.01.01", s, "1.0000", CStr(consumidor), "0", uc, "R", "5", "NULL", "ROSA COOPERADA T", "Incluída"})}, os)
         ' A confirmação da dívida fica no histórico das OS do protocolo.
         Assert.Equal("O usuário `" & classPrincipal.usuario.nome & "` permitiu a execução do serviço `30.01` para o consumidor de código " & consumidor & ", o qual possui uma dívida ativa de R$ " & Format(100.5, "Standard") & ".",

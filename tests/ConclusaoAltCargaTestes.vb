@@ -98,6 +98,20 @@ Public Class ConclusaoAltCargaTestes
     End Sub
 
     <Fact>
+    Public Sub AlteracaoDeCargaSemTrocaDeMedidorFicaAprovada()
+        Valor("INSERT INTO `os` (`id`, `id_sub`, `data`, `id_uc`, `id_class_comercial`, `status`, `status_sub`, `data_conclusao`, `id_sub_parent`) VALUES " &
+              "(2024088002, 2, '2024-05-05 09:30:00', 8801, '30.01.01', 'Concluída', 'Aprovada', '2024-05-03 10:00:00', 1)")
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          Dim frm = Abrir(2024088002)
+                          Preencher(frm, "Monofásico", "001 - 127/220", False)
+                          Tela.Campo(frm, "btConcluir").PerformClick()
+                      End Sub)
+        Assert.Equal({"Ordem de serviço concluída com sucesso!"}, tela.Mensagens)
+        Assert.Equal("1", Valor("SELECT COUNT(*) FROM `os` WHERE `id` = 2024088002 AND `id_sub` = 1 AND `status` = 'Concluída' AND `status_sub` = 'Aprovada'"))
+    End Sub
+
+    <Fact>
     Public Sub RecusaFasesQueNaoCabemNoMedidorEVistoriaFaltandoOuAberta()
         Dim tela As New Tela
         tela.Executar(Sub()

@@ -445,6 +445,25 @@ Public Class ConclusaoOSTestes
         Assert.Equal({"ORDEM DE SERVIÇO CONCLUÍDA C/ APROVAÇÃO", "RAMAL DANIFICADO"}, Historico(2024117001))
     End Sub
 
+    <Fact>
+    Public Sub SubstituicaoDeRamalReprovadaGuardaAJustificativa()
+        NovaOS(2024117002, 1, "30.12.05")
+        Dim tela As New Tela
+        Dim perguntas As New List(Of String)
+        tela.Executar(Sub()
+                          Dim frm = Abrir(Function() New frmOrdemServicoConclusaoSubstRamal(2024117002, 1))
+                          Data(frm, "dtpConclusao", #5/6/2024 10:00:00 AM#)
+                          Tela.Campo(frm, "txtOBS").Text = "CASA FECHADA"
+                          Tela.Campo(frm, "txtJustificativa").Text = "CLIENTE AUSENTE"
+                          Tela.ResponderSim(perguntas)
+                          Tela.Clicar(frm, "btReprovar")
+                          Assert.True(frm.IsDisposed)
+                      End Sub)
+        Assert.Equal({"Deseja concluir com Reprovação?"}, perguntas)
+        Assert.Equal("Concluída|Reprovada", Os(2024117002, 1))
+        Assert.Equal("CASA FECHADA|CLIENTE AUSENTE|0", Valor("SELECT `historico`, `justificativa`, `procedente` FROM `os_conclusao` WHERE `id` = 2024117002"))
+    End Sub
+
     ' ---- 118: frmOrdemServicoConclusaoDesligProgramado ----
 
     <Fact>
@@ -508,7 +527,7 @@ Public Class ConclusaoOSTestes
         Assert.Equal({"Por favor, selecione o medidor instalado!", "Por favor, informe o ramal instalado!"}, tela.Mensagens.Take(2))
         Assert.StartsWith("Existe uma ordem de serviço de Troca de Local de Padrão em aberto para o protocolo de atendimento 2024119001!", tela.Mensagens(2))
         Assert.Equal("Concluída|Aprovada", Os(2024119001, 2))
-        Assert.Equal("10712|MED-10712|8.0000|10722", Valor("SELECT `id_medidor`, `medidor_numero`, `medidor_leitura_kwh`, `id_ramal_anterior` FROM `os_conclusao` WHERE `id` = 2024119001"))
+        Assert.Equal("10712|MED-10712|8.0000|10722|0", Valor("SELECT `id_medidor`, `medidor_numero`, `medidor_leitura_kwh`, `id_ramal`, `id_ramal_anterior` FROM `os_conclusao` WHERE `id` = 2024119001"))
         Assert.Equal("L|10712|MED-10712|10722", Valor("SELECT `situacao`, `id_medidor`, `numero_medidor`, `id_ramal` FROM `uc` WHERE `id` = 10701"))
         Assert.Equal("I|8.0000", Valor("SELECT `situacao`, `ultima_leitura_kwh` FROM `medidor` WHERE `id` = 10712", medicao))
         Assert.Equal("I|2024-05-06 10:00:00", Valor("SELECT `situacao`, `data_servico` FROM `ramal` WHERE `id` = 10722", medicao))

@@ -361,6 +361,25 @@ Public Class OrdemServicoTestes
     End Sub
 
     <Fact>
+    Public Sub EnviarParaProjetoSemVistoriaAbertaNaoReprovaASubOSZero()
+        Dim tela As New Tela
+        tela.AoAbrir("frmOrdemServicoProjeto", Sub(f)
+                                                   Tela.Campo(f, "txtDescricaoMotivo").Text = "POSTE NOVO"
+                                                   Tela.Clicar(f, "btSalvar")
+                                               End Sub)
+        tela.Executar(Sub()
+                          Dim lista = AbrirLista()
+                          Selecionar(lista, 2024106001)
+                          Tela.Clicar(lista, "EnviarToolStripMenuItem")
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal("Em Projeto", Valor("SELECT `status` FROM `os` WHERE `id` = 2024106001"))
+        Assert.Equal("0|0|0", Valor("SELECT (SELECT COUNT(*) FROM `os_reprovacao` WHERE `protocolo` = 2024106001 AND `sub_protocolo` = 0), " &
+                                    "(SELECT COUNT(*) FROM `os_reprovacao_motivo` WHERE `protocolo` = 2024106001 AND `sub_protocolo` = 0), (SELECT COUNT(*) FROM `os_conclusao` WHERE `id` = 2024106001)"))
+        Assert.Equal({"OS ENVIADA PARA PROJETO", "ENVIADO PARA PROJETO"}, Valor("SELECT `historico` FROM `os_historico` WHERE `id_atendimento` = 2024106001 ORDER BY `id`").Split(ControlChars.Lf))
+    End Sub
+
+    <Fact>
     Public Sub LiberaParaOperacaoUmaVez()
         classPrincipal.usuario.nome = "ATENDENTE T106"
         Dim tela As New Tela

@@ -194,6 +194,27 @@ Public Class ProjetoEstornoTestes
     End Sub
 
     <Fact>
+    Public Sub EstornoAchaAOSQueOProgramaAbriuSemOSPrincipal()
+        Dim tela As New Tela
+        Dim campos As String() = Nothing, subOrdens As Integer = -1
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          ' Aberta e concluída pelas rotinas do programa.
+                          Dim s = Modulos.classPrincipal.AbrirOS(2024770501, 7701, "30.12.04", "JOANA", "RETIRAR O RAMAL", 7702, "U")
+                          Modulos.classPrincipal.ConcluirOS(2024770501, "Concluída", "Aprovada", s)
+                          Dim frm = AbrirEstorno("2024770501")
+                          campos = {"txtProtocoloSub", "txtIdClassComercial", "txtStatus", "txtStatusSub", "txtIdUc"}.Select(Function(n) Tela.Texto(frm, n)).ToArray()
+                          subOrdens = CType(Tela.Campo(frm, "dwgOrdensServicos"), DataGridView).RowCount
+                          Tela.Clicar(frm, "tsbEstornar")
+                          frm.Close()
+                      End Sub)
+        Assert.Equal({"1", "30.12.04", "Concluída", "Aprovada", "7702"}, campos)
+        Assert.Equal(0, subOrdens)
+        Assert.Equal({"Ordem de serviço estornada com sucesso!"}, tela.Mensagens)
+        Assert.Equal("Incluída" & vbTab & "NULL", amb.Valor("SELECT `status`, `status_sub` FROM `os` WHERE `id` = 2024770501"))
+    End Sub
+
+    <Fact>
     Public Sub ExclusaoApagaASubOSMaisNovaMasNaoAUltimaSubOS()
         Dim tela As New Tela
         Dim subOrdens As String() = Nothing

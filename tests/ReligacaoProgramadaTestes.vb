@@ -70,11 +70,33 @@ Public Class ReligacaoProgramadaTestes
         Assert.Equal({"Deseja salvar os dados?"}, confirmacoes)
         Assert.Equal({"ProtocoloAtendimento.rpt", "OrdemServico.rpt"}, tela.Relatorios.Select(Function(r) r.Name))
         Assert.Equal("30.12.07 I,30.12.07 F", amb.Eventos("2024090101"))
-        Assert.Equal("30.12.07" & vbTab & "RELIGAÇÃO PROGRAMADA" & vbTab & "7401" & vbTab & "7402" & vbTab & "MARIA PADRAO" & vbTab & "OBRA CONCLUIDA" & vbTab & "Incluída" & vbTab & "0",
+        Assert.Equal("30.12.07" & vbTab & "RELIGAÇÃO PROGRAMADA" & vbTab & "7401" & vbTab & "7402" & vbTab & "MARIA PADRAO" & vbTab & "OBRA CONCLUIDA" & vbTab & "Incluída" & vbTab & "NULL",
                      amb.Valor("SELECT `id_class_comercial`, `descr_class_comercial`, `id_consumidor`, `id_uc`, `solicitante`, `historico`, `status`, `id_sub_parent` FROM `os` WHERE `id` = 2024090101"))
         Dim s = amb.Valor("SELECT `id_sub` FROM `os` WHERE `id` = 2024090101")
         Assert.Equal({"{2024090101-" & s & "} 30.12.07-RELIGAÇÃO PROGRAMADA: INCLUÍDA", "{2024090101-" & s & "} 30.12.07-RELIGAÇÃO PROGRAMADA: OBRA CONCLUIDA"},
                      amb.Valor("SELECT `historico` FROM `os_historico` WHERE `id_atendimento` = 2024090101 AND `id_uc` = 7402 AND `id_consumidor` = 7401 ORDER BY `id`").Split(ControlChars.Lf))
+    End Sub
+
+    <Fact>
+    Public Sub ConclusaoDaReligacaoProgramadaGuardaORamalNovoEOAnterior()
+        Ambiente.Sql("INSERT INTO `ramal` (`id`, `id_almox`, `descricao_almox`, `fase_a`, `fase_b`, `fase_c`, `fase_n`, `tipo_ligacao`, `ativo`, `situacao`) VALUES " &
+                     "(7406, 1, 'RAMAL 2X10', 1, 0, 0, 1, 'A', 1, 'D'), (7407, 1, 'RAMAL 2X10', 1, 0, 0, 1, 'A', 1, 'V')", amb.Banco("medicao"))
+        amb.Valor("UPDATE `uc` SET `situacao` = 'D', `id_ramal` = 7406 WHERE `id` = 7404")
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          ' Aberta pela rotina do programa, e a conclusão como a lista de OS a abre.
+                          Dim s = classPrincipal.AbrirOS(2024090106, 7401, "30.12.07", "MARIA", "OBRA CONCLUIDA", 7404, "U")
+                          Dim frm = Tela.Mostrar(New frmOrdemServicoConclusaoReligProgramada(2024090106, s))
+                          ' O ramal trocado na religação, como a pesquisa o devolve.
+                          CType(Tela.Campo(frm, "chkRetiradaRamal"), CheckBox).Checked = True
+                          frm.GetType().GetMethod("LocalizarRamal").Invoke(frm, {7407})
+                          Tela.Clicar(frm, "btConcluir")
+                          Assert.True(frm.IsDisposed)
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal("7407" & vbTab & "7406", amb.Valor("SELECT `id_ramal`, `id_ramal_anterior` FROM `os_conclusao` WHERE `id` = 2024090106"))
+        Assert.Equal("L" & vbTab & "7407", amb.Valor("SELECT `situacao`, `id_ramal` FROM `uc` WHERE `id` = 7404"))
     End Sub
 
     <Fact>
@@ -142,7 +164,7 @@ Public Class ReligacaoProgramadaTestes
                       "2024090103-" & subs(1) & " : DESLIGAMENTO PROGRAMADO" & vbLf & "2024090103-" & subs(2) & " : VISTORIA" & vbLf & vbLf &
                       "É necessário encerrá-las antes de concluir a ordem de serviço de Troca de Local de Padrão."}, tela.Mensagens.Select(Function(m) m.Replace(vbCr, "")))
         Assert.Equal("30.12.08 I,30.12.08 F,30.12.06 I,30.12.06 F,30.01.01 I,30.01.01 F", amb.Eventos("2024090103"))
-        Assert.Equal({"30.12.08" & vbTab & "0" & vbTab & "Bifásico" & vbTab & "NULL" & vbTab & "Incluída",
+        Assert.Equal({"30.12.08" & vbTab & "NULL" & vbTab & "Bifásico" & vbTab & "NULL" & vbTab & "Incluída",
                       "30.12.06" & vbTab & subs(0) & vbTab & "Bifásico" & vbTab & religacao.ToString("yyyy-MM-dd HH:mm:ss") & vbTab & "Incluída",
                       "30.01.01" & vbTab & subs(0) & vbTab & "Bifásico" & vbTab & "NULL" & vbTab & "Incluída"},
                      amb.Valor("SELECT `id_class_comercial`, `id_sub_parent`, `tipo_fase`, `data_prevista_religamento`, `status` FROM `os` WHERE `id` = 2024090103 AND `id_uc` = 7404 ORDER BY `id_sub`").Split(ControlChars.Lf))
