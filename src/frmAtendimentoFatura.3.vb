@@ -209,6 +209,51 @@ Partial Public Class frmAtendimentoFatura
     End Sub
 
     ''' <summary>
+    ''' Chamar a impressao da fatura em report da aba "Reserva/Júdice"
+    ''' </summary>
+    Private Sub MenuReservaJudice_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuReservaJudice.Click
+        Try
+            If lvFaturasReserva.SelectedItems.Count > 0 Then
+                ' pergunta o solicitante e defini se dá cobrança ou não
+                If Me.txtSolicitante.Text.Length <= 0 Then
+                    MsgBox("Para segunda via com cobrança, é necessário informar o solicitante.", MsgBoxStyle.Exclamation, "Atenção")
+                    Me.txtSolicitante.Focus()
+                    Exit Sub
+                End If
+
+                Dim complemento As String = ""
+                Dim Aguarde As New frmAguarde
+                Dim zzFat As String = lvFaturasReserva.SelectedItems(0).SubItems(colReservaFatura.Index).Text
+                Dim zzMesAno As String = lvFaturasReserva.SelectedItems(0).SubItems(colReservaMesAno.Index).Text
+                Dim zzMesAnoFat As String = lvFaturasReserva.SelectedItems(0).SubItems(colReservaMesAnoFat.Index).Text
+                Dim zzGrupo As String = lvFaturasReserva.SelectedItems(0).SubItems(colReservaGrupo.Index).Text
+
+                Aguarde.Show(Me)
+
+                If Utilizar_fatwin = "S" Then
+                    InserirRegistro(protocolo, "30.05", "I")
+                    InserirRegistro(protocolo, "30.05", "F")
+
+                    subProtocolo = AbrirOS(protocolo, id_consumidor, "30.05", Me.txtSolicitante.Text, _
+                                                  complemento, id_uc, ti)
+                    Call GravarHistoricoOs(complemento, id_uc, id_consumidor, 0, protocolo, subProtocolo, "0")
+                    Call ConcluirOS(protocolo, "Concluída", "Aprovada", subProtocolo)
+                End If
+
+                If banco_dados_faturamento <> "" And banco_dados_faturamento <> "fatwin" Then
+                Else
+                    ImprimirFaturas(1, zzFat.Replace(".", ""), zzMesAno, zzGrupo, Me, False, , zzMesAnoFat)
+                End If
+                Aguarde.Close()
+            Else
+                MsgBox("Por favor, selecione uma fatura para emitir a segunda via", MsgBoxStyle.Exclamation, "Mensagem do Sistema")
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, strTituloMensagem)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Mandar imprimir as faturas com codigo de barras
     ''' </summary>
     Private Sub SegundaViaToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuCodigoBarras.Click, btCodBarras.Click

@@ -306,6 +306,10 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
         grpRamal.Enabled = chkRetiradaRamal.Checked
     End Sub
 
+    Private Sub chkTrocaMedidor_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkTrocaMedidor.CheckedChanged
+        grpMedidor.Enabled = chkTrocaMedidor.Checked
+    End Sub
+
     ''' <summary>
     ''' Loads active ramal pIdRamal into the ramal group, with the units that share it, as the other
     ''' conclusion forms do. Called by the ramal search, by frmCadastroRamal and on load with the

@@ -160,4 +160,116 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
 
     End Sub
 
+    ''' <summary>
+    ''' The lines of the ANEEL model (id_modelo 1) with their totals over the orders of month pAnoMes (yyyyMM) in
+    ''' anexoiii_os, counted as TotalizaGrade counts them for the grid but over every city. Lines without orders come
+    ''' with zeros.
+    ''' </summary>
+    Private Function TotaisAneel(ByVal pAnoMes As Long) As Recordset
+        Return ExecutarComParametros("SELECT `a`.`ordem`, COUNT(`o`.`id`) `qtde`, IFNULL(ROUND(SUM(`o`.`pv`) / COUNT(`o`.`id`), 2), 0) `prazo_medio`," & _
+                                     " IFNULL(SUM(IF(`o`.`valor` > 0, 1, 0)), 0) `qtde_maior`, IFNULL(SUM(`o`.`valor`), 0) `valor`" & _
+                                     " FROM (SELECT DISTINCT `ordem` FROM `anexoiii` WHERE `id_modelo` = 1) `a`" & _
+                                     " LEFT JOIN `anexoiii_os` `o` ON `o`.`ordem_b` = `a`.`ordem` AND `o`.`ano_mes` = ?" & _
+                                     " GROUP BY `a`.`ordem` ORDER BY `a`.`ordem`", pAnoMes)
+    End Function
+
+    ''' <summary>
+    ''' Writes the month's ANEEL XML of Annex III, named as Annex I's (APLSCR, the five-digit agent code, _QAC_,
+    ''' MMyyyy, _S and the sequence padded to 3), with one Indicador per line of the ANEEL model and alteracao S when
+    ''' chkXmlAlteracao is ticked, into the folder chosen, and marks the month xml_gerado = 1, so that it can no
+    ''' longer be processed.
+    ''' </summary>
+    Private Sub GeraXml()
+        Dim strCodigoDistribuidora As String = Strings.Right("00000" & GetConfig("aneel.codigo_distribuidora", "00000"), 5)
+        Dim strArquivo As String = "APLSCR" & strCodigoDistribuidora & "_QAC_" & Format(dtpMesAno.Value, "MMyyyy") & "_S" & Strings.Right("000" & txtSequencia.Text, 3) & ".XML"
+        Dim mCaminho As Object = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsvQualidade", "")
+        Dim lngAnoMes As Long = Format(dtpMesAno.Value, "yyyyMM")
+        Dim strConteudo As String
+        Dim rst As Recordset
+
+        Try
+            strConteudo = "<?xml version=""1.0"" encoding=""utf-8"" standalone=""yes""?>" & vbNewLine & "<servicoSCR>" & vbNewLine
+            strConteudo &= vbTab & "<referencia>" & vbNewLine
+            strConteudo &= StrDup(2, vbTab) & "<agente>" & strCodigoDistribuidora & "</agente>" & vbNewLine
+            strConteudo &= StrDup(2, vbTab) & "<mes_referencia>" & Format(dtpMesAno.Value.Month, "00") & "</mes_referencia>" & vbNewLine
+            strConteudo &= StrDup(2, vbTab) & "<ano_referencia>" & Format(dtpMesAno.Value.Year, "0000") & "</ano_referencia>" & vbNewLine
+            strConteudo &= StrDup(2, vbTab) & "<alteracao>" & IIf(chkXmlAlteracao.Checked, "S", "N") & "</alteracao>" & vbNewLine
+            strConteudo &= vbTab & "</referencia>" & vbNewLine
+            strConteudo &= vbTab & "<Qualidade_Atendimento_Comercial>" & vbNewLine
+            rst = TotaisAneel(lngAnoMes)
+            Do While Not rst.EOF
+                strConteudo &= StrDup(2, vbTab) & "<Indicador>" & vbNewLine
+                strConteudo &= StrDup(3, vbTab) & "<Item>" & rst.Fields("ordem").Value & "</Item>" & vbNewLine
+                strConteudo &= StrDup(3, vbTab) & "<Quantidade>" & CLng(rst.Fields("qtde").Value) & "</Quantidade>" & vbNewLine
+                strConteudo &= StrDup(3, vbTab) & "<Prazo_medio>" & Format(rst.Fields("prazo_medio").Value, "#,##0.00") & "</Prazo_medio>" & vbNewLine
+                strConteudo &= StrDup(3, vbTab) & "<Quantidade_fora_prazo>" & CLng(rst.Fields("qtde_maior").Value) & "</Quantidade_fora_prazo>" & vbNewLine
+                strConteudo &= StrDup(3, vbTab) & "<Valor_compensacao>" & Format(rst.Fields("valor").Value, "#,##0.00") & "</Valor_compensacao>" & vbNewLine
+                strConteudo &= StrDup(2, vbTab) & "</Indicador>" & vbNewLine
+                rst.MoveNext()
+            Loop
+            rst.Close()
+            strConteudo &= vbTab & "</Qualidade_Atendimento_Comercial>" & vbNewLine & "</servicoSCR>" & vbNewLine
+
+            If mCaminho <> "" Then sfd.SelectedPath = mCaminho
+            sfd.ShowDialog()
+            pCaminhoCsv = sfd.SelectedPath
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsvQualidade", pCaminhoCsv)
+            File.WriteAllText(pCaminhoCsv & "\" & strArquivo, strConteudo, Encoding.UTF8)
+
+            ExecutarComParametros("UPDATE `anexoiii_os` SET `xml_gerado` = 1 WHERE `ano_mes` = ?", lngAnoMes)
+            MsgBox("Gerado arquivo " & strArquivo & " com sucesso em " & vbNewLine & pCaminhoCsv, MsgBoxStyle.Information, strTituloMensagem)
+        Catch ex As Exception
+            MessageBox.Show("Erro: " & ex.Message, strTituloMensagem, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Writes the IASC CSV of Annex III: for each month of the IASC range (chk_IASC checked) or for the chosen month,
+    ''' one row per line of the ANEEL model with its totals, as in the XML; the company code and city as in Annex I's.
+    ''' </summary>
+    Private Sub GeraIasc()
+        Dim dteMes As Date = IIf(chk_IASC.Checked, dtp_IASC_MesAno_Ini.Value, dtpMesAno.Value)
+        Dim dteFim As Date = IIf(chk_IASC.Checked, dtp_IASC_MesAno_Fim.Value, dtpMesAno.Value)
+        Dim strCodigoEmpresa As String = CStr(GetConfig("aneel.codigo_distribuidora", "0000"))
+        Dim strMunicipio As String = LerValor("GeraIasc", "SELECT UPPER(`cidade`) FROM `empresa` WHERE `id_empresa` = ?", "", intIdEmpresa).ToString
+        Dim strIbge As String = LerValor("GeraIasc", "SELECT `cod_cidade` FROM `empresa` WHERE `id_empresa` = ?", "", intIdEmpresa).ToString
+        Dim mCaminho As Object = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsvIASC", "")
+        Dim arrCabecalho() As String = {"Código Empresa", "Ano", "Mes", "Municipio", "IBGE", "Indicador", "QtdSrv", "PzMedSrv", "QtdSrvFpz", "VlrCmp"}
+        Dim rst As Recordset
+
+        If IsNumeric(strCodigoEmpresa) Then strCodigoEmpresa = Convert.ToInt64(strCodigoEmpresa).ToString
+        exc_arq = New ExcelFile
+        exc_arq.Worksheets.Add("Plan1")
+        For i As Integer = 0 To arrCabecalho.Length - 1
+            exc_arq.Worksheets("Plan1").Cells(0, i).Value = arrCabecalho(i)
+        Next
+        pintLinha = 1
+
+        pNomeArquivo = "IASC-ANEXOIII_" & Format(dteMes, "yyyyMM") & "_" & Format(dteFim, "yyyyMM") & ".csv"
+        If mCaminho <> "" Then sfd.SelectedPath = mCaminho
+        sfd.ShowDialog()
+        pCaminhoCsv = sfd.SelectedPath
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsvIASC", pCaminhoCsv)
+
+        dteMes = DateSerial(dteMes.Year, dteMes.Month, 1)
+        Do While Format(dteMes, "yyyyMM") <= Format(dteFim, "yyyyMM")
+            rst = TotaisAneel(Format(dteMes, "yyyyMM"))
+            Do While Not rst.EOF
+                Dim arrValores() As Object = {strCodigoEmpresa, dteMes.Year, dteMes.Month, strMunicipio, strIbge, rst.Fields("ordem").Value, CLng(rst.Fields("qtde").Value),
+                                              Format(rst.Fields("prazo_medio").Value, "#,##0.00"), CLng(rst.Fields("qtde_maior").Value), Format(rst.Fields("valor").Value, "#,##0.00")}
+                For i As Integer = 0 To arrValores.Length - 1
+                    exc_arq.Worksheets("Plan1").Cells(pintLinha, i).Value = arrValores(i)
+                Next
+                pintLinha += 1
+                rst.MoveNext()
+            Loop
+            rst.Close()
+            dteMes = dteMes.AddMonths(1)
+        Loop
+
+        exc_arq.SaveCsv(pCaminhoCsv & "\" & pNomeArquivo, CsvType.SemicolonDelimited)
+        File.WriteAllText(pCaminhoCsv & "\" & pNomeArquivo, File.ReadAllText(pCaminhoCsv & "\" & pNomeArquivo), Encoding.UTF8)
+        MsgBox("Arquivo CSV gerado com sucesso!", MsgBoxStyle.Information, pstrSistema)
+    End Sub
+
 End Class

@@ -402,6 +402,43 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
     End Sub
 
     ''' <summary>
+    ''' Loads the month already processed (anexoiii_os, over the lines of anexoiii) into the grid without processing it
+    ''' again; the way to see a month whose XML is generated, and to send its compensations (Ressarcir).
+    ''' </summary>
+    Private Sub tsbPesquisar_Click(sender As Object, e As EventArgs) Handles tsbPesquisar.Click
+        Dim frmA As New Apoio.UI.frmAguarde
+        frmA.Show(Me)
+        Call TotalizaGrade()
+        Call CarregaDataGridView(IIf(chkModAneel.Checked, 1, 414))
+        tsbRessarcir.Enabled = True
+        frmA.Close()
+    End Sub
+
+    Private Sub tsbExportarXml_Click(sender As Object, e As EventArgs) Handles tsbExportarXml.Click
+        ' Only the month's first XML asks, No being the default answer; after it the month can no longer be processed.
+        If classPrincipal.LerValor("tsbExportarXml_Click", "SELECT COUNT(*) FROM `anexoiii_os` WHERE `ano_mes` = ? AND `xml_gerado` = 1", 0, CLng(Format(dtpMesAno.Value, "yyyyMM"))) = 0 Then
+            If MessageBox.Show("Você está preste a gerar o arquivo XML." & vbNewLine & vbNewLine & _
+                               "Uma vez feito isso, não será mais possível processar." & vbNewLine & vbNewLine & _
+                               "Será permitido apenas pesquisar para consulta." & vbNewLine & vbNewLine & _
+                               "Deseja realmente gerar o arquivo agora?", classPrincipal.strTituloMensagem, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
+                GeraXml()
+            End If
+        Else
+            GeraXml()
+        End If
+    End Sub
+
+    Private Sub btIasc_Click(sender As Object, e As EventArgs) Handles btIasc.Click
+        GeraIasc()
+    End Sub
+
+    Private Sub chk_IASC_CheckedChanged(sender As Object, e As EventArgs) Handles chk_IASC.CheckedChanged
+        ' Checked, the IASC export takes the range of these pickers instead of the month.
+        dtp_IASC_MesAno_Ini.Enabled = chk_IASC.Checked
+        dtp_IASC_MesAno_Fim.Enabled = chk_IASC.Checked
+    End Sub
+
+    ''' <summary>
     ''' Tipo 0 resets the bar to 0 with Registros as the maximum. Any other Tipo advances by one and
     ''' stops at the maximum.
     ''' </summary>

@@ -3,7 +3,8 @@ Imports Modulos
 
 ''' <summary>
 ''' O relatório do Anexo III da ANEEL (frmRelatorioAnexo3QualidadeAtendimento), aberto como o menu de frmPrincipal o
-''' abre (New() e Show com dono): a lista de cidades, o aviso dos ressarcimentos não enviados, o processamento do mês e o envio dos ressarcimentos ao Fatwin.
+''' abre (New() e Show com dono): a lista de cidades, o aviso dos ressarcimentos não enviados, o processamento do mês, a
+''' pesquisa do mês já processado e o envio dos ressarcimentos ao Fatwin.
 ''' </summary>
 <Collection("MelreLia")>
 Public Class Anexo3Testes
@@ -135,6 +136,34 @@ Public Class Anexo3Testes
                      "12|22|9070000041|RESSARCIMENTO ANEXO III|03/2024|5.5000|2024-04-01|2024-04-30|" & usuario & "|30.07",
                      amb.Valor("SELECT CONCAT_WS('|', `id_consumidor`, `id_uc`, `id_codigo`, `descricao`, `referencia`, `valor`, `data_inicio`, `data_termino`, `id_usuario`, `id_class_comercial`) FROM `convenios_taxas_diversos` ORDER BY `id_consumidor`"))
         Assert.Equal("2", amb.Valor("SELECT COUNT(*) FROM `anexoiii_ressarcimento` WHERE `enviado` = 1 AND `data_envio` IS NOT NULL"))
+    End Sub
+
+    <Fact>
+    Public Sub PesquisarCarregaOMesJaProcessadoSemProcessarDeNovo()
+        ' Março processado, com o XML gerado: as OS que o processamento gravou, sem OS de onde processá-las de novo.
+        Ambiente.Sql("INSERT INTO `anexoiii` (`id_classificacao_comercial`, `id_modelo`, `ordem`, `descricao`, `artigo`, `padrao`, `tipo_padrao`, `prazo`) VALUES " &
+                     "('30.07', 414, 16, 'Aferição dos medidores', 'art. 137', '30 dias', 'DC', 30), ('30.07', 1, 11, 'Aferição', 'art. 137', '30 dias', 'DC', 30);" &
+                     "INSERT INTO `anexoiii_os` (`ano_mes`, `id_classificacao_comercial`, `protocolo`, `pp`, `pv`, `valor`, `ordem_a`, `ordem_b`, `xml_gerado`) VALUES " &
+                     "(202403, '30.07', 2024000601, 30, 10, 0, 16, 11, 1), (202403, '30.07', 2024000602, 30, 45, 12.5, 16, 11, 1), (202402, '30.07', 2024000501, 30, 1, 0, 16, 11, 1)", amb.Esquema)
+        Dim grades As New List(Of String)
+        Dim ressarcir As Boolean
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          Dim rel = Abrir()
+                          Dim dwg As DataGridView = Tela.Campo(rel, "dwgResultado")
+                          CType(Tela.Campo(rel, "dtpMesAno"), DateTimePicker).Value = New Date(2024, 3, 1)
+                          Tela.Clicar(rel, "tsbPesquisar")
+                          grades.Add(Texto(dwg.Rows(0).Cells.Cast(Of DataGridViewCell).ToDictionary(Function(c) c.OwningColumn.Name, Function(c) c.Value), "descricao", "quantidade", "prazo_medio", "quantidade_maior", "valor"))
+                          ' O modelo da ANEEL já vem totalizado.
+                          CType(Tela.Campo(rel, "chkModAneel"), CheckBox).Checked = True
+                          grades.Add(Texto(dwg.Rows(0).Cells.Cast(Of DataGridViewCell).ToDictionary(Function(c) c.OwningColumn.Name, Function(c) c.Value), "descricao", "quantidade", "prazo_medio", "quantidade_maior", "valor"))
+                          ressarcir = CType(Tela.Campo(rel, "tsbRessarcir"), ToolStripItem).Enabled
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal({"Aferição dos medidores|2|27.5|1|12.5", "Aferição|2|27.5|1|12.5"}, grades)
+        ' Os ressarcimentos do mês pesquisado podem ser enviados, como pede o aviso ao abrir.
+        Assert.True(ressarcir)
+        Assert.Equal("2|1", Ambiente.Sql("SELECT CONCAT_WS('|', COUNT(*), MIN(`xml_gerado`)) FROM `anexoiii_os` WHERE `ano_mes` = 202403", amb.Esquema))
     End Sub
 
 End Class

@@ -3,9 +3,10 @@ Imports Modulos
 
 ''' <summary>
 ''' As faturas na mesa de atendimento (frmAtendimentoComercial): a informação 10.07 (faturas em aberto e pagas e o
-''' gráfico de consumo) e a segunda via 30.05 (com a taxa cobrada, o código de barras e o demonstrativo), abertas pelo
-''' atendente na linha da unidade, como em AtendimentoServicosTestes. A unidade 8302 (ZLC 00103000456, unid_id 5802 no
-''' FatWin) é do consumidor 8301 (consreg 7801); as faturas ficam numa cópia própria do banco do FatWin.
+''' gráfico de consumo) e a segunda via 30.05 (com a taxa cobrada, o código de barras e o demonstrativo; a da aba
+''' Reserva/Júdice), abertas pelo atendente na linha da unidade, como em AtendimentoServicosTestes. A unidade 8302 (ZLC
+''' 00103000456, unid_id 5802 no FatWin) é do consumidor 8301 (consreg 7801); as faturas ficam numa cópia própria do banco
+''' do FatWin.
 ''' </summary>
 <Collection("MelreLia")>
 Public Class AtendimentoFaturaTestes
@@ -116,6 +117,36 @@ Public Class AtendimentoFaturaTestes
         Assert.Equal("001" & vbTab & "03" & vbTab & "000456" & vbTab & "7801" & vbTab & "5802" & vbTab & "9040000061" & vbTab & "3.50" & vbTab & "01/2024",
                      Ambiente.Sql("SELECT `zona`, `livro`, `conta`, `cons_id`, `unid_id`, `codigo`, FORMAT(`valor`, 2), `ref` FROM `taxas`", fatwin))
         Assert.StartsWith("GERADA E COBRADA 2ª VIA DA FATURA 1001 - 01/2024 EM ", amb.Valor("SELECT `historico` FROM `uc` WHERE `id` = 8302"))
+    End Sub
+
+    <Fact>
+    Public Sub SegundaViaDaReservaJudiceAbreAOSConcluidaEImprimeAFaturaEscolhida()
+        ' Com o FatWin, na empresa que habilita a segunda via da aba Reserva/Júdice; a fatura de dezembro está em reserva. O
+        ' histórico da fatura é o que a rotina do FatWin (vazia aqui) montaria.
+        amb.Valor("INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('bd.utilizar.fatwin', 'S');" &
+                  "UPDATE `configuracoes` SET `valor` = '' WHERE `nome` = 'integracao.bd.fatwin'; UPDATE `uc` SET `conjuge_fatura` = '0' WHERE `id` = 8302")
+        Ambiente.Sql("INSERT INTO `config` (`nomepar`, `valorpar`) VALUES ('EMPRESA_SIGLA', 'SELRITRA');" &
+                     "INSERT INTO `unidb` (`unid_id`, `zona`, `livro`, `conta`, `nome`, `end`) VALUES (5802, '001', '03', '000456', 'CARLOS FATURA T', 'RUA DA FATURA');" &
+                     "INSERT INTO `consum` (`consreg`, `nome`) VALUES (7801, 'CARLOS FATURA T');" &
+                     "INSERT INTO `classe` (`codigo`, `descricao`) VALUES ('101', 'RESIDENCIAL T');" &
+                     "INSERT INTO `temp_hist_fatura_b` (`zona`, `livro`, `conta`) VALUES ('001', '03', '000456');" &
+                     "INSERT INTO `nf` (`cons_id`, `unid_id`, `grupo`, `zona`, `livro`, `conta`, `numnf`, `mesano`, `mesano_ref`, `anomes_fat`, `datavenc`, `valorliq`, `valortot`, `flgst`, `dataleit`, `dias`, `itensserv`, `codclas`) VALUES " &
+                     "(7801, 5802, 'B', '001', '03', '000456', 1000, '12/2023', 202312, 202312, '2024-01-10', 55, 55, 'R', '2023-12-05', '30', '', '101')", fatwin)
+        Dim tela As New Tela
+        Dim relatorios As New List(Of String)
+        tela.AoAbrir("frmAtendimentoFatura", Sub(f)
+                                                 Dim abas As TabControl = Tela.Campo(f, "TabFaturas")
+                                                 abas.SelectedTab = Tela.Campo(f, "tabReservaJudice")
+                                                 CType(Tela.Campo(f, "lvFaturasReserva"), ListView).Items(0).Selected = True
+                                                 Tela.Clicar(f, "btSegundaVia")
+                                                 relatorios.AddRange(Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Where(Function(r) r.Visible).Select(Function(r) r.cryRpt.Name & ": " & String.Join(",", r.cryRpt.Data.Tables(0).Rows.Cast(Of DataRow).Select(Function(l) l("numnf").ToString & " " & l("nomecons").ToString & " " & l("mesano").ToString))))
+                                                 f.Close()
+                                             End Sub)
+        Dim protocolo = NaMesa(tela, Sub(frm) Tela.Clicar(frm, "mnuSolicitacaoServicos3005"))
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal({"FaturaSelritraGrupoBvelha.rpt: 1000 CARLOS FATURA T 12/2023"}, relatorios)
+        Assert.Equal("30.05" & vbTab & "8302" & vbTab & "CARLOS FATURA T" & vbTab & "Concluída" & vbTab & "Aprovada",
+                     amb.Valor("SELECT `id_class_comercial`, `id_uc`, `solicitante`, `status`, `status_sub` FROM `os` WHERE `id` = " & protocolo))
     End Sub
 
 End Class

@@ -126,4 +126,20 @@ Public Class ConclusaoAltCargaTestes
         Assert.Equal("8811", Valor("SELECT `id_medidor` FROM `uc` WHERE `id` = 8801"))
     End Sub
 
+    <Fact>
+    Public Sub MedidorTrocadoHabilitaSoEntaoOsDadosDoNovoMedidor()
+        Dim habilitado As New List(Of Boolean)
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          Dim frm = Abrir(2024088002)
+                          Dim troca As CheckBox = Tela.Campo(frm, "chkTrocaMedidor")
+                          Dim grupo As GroupBox = Tela.Campo(frm, "grpMedidor")
+                          troca.Checked = False
+                          habilitado.Add(grupo.Enabled)
+                          troca.Checked = True
+                          habilitado.Add(grupo.Enabled)
+                      End Sub)
+        Assert.Equal({False, True}, habilitado)
+    End Sub
+
 End Class

@@ -2,7 +2,7 @@ Imports System.IO
 Imports Modulos
 
 ''' <summary>
-''' As exportações em CSV dos relatórios da ANEEL (Anexo I de reclamações, Anexo III da qualidade do atendimento,
+''' As exportações em CSV e XML dos relatórios da ANEEL (Anexo I de reclamações, Anexo III da qualidade do atendimento,
 ''' indicadores gerenciais), abertos como o menu de frmPrincipal os abre (New() e Show com dono). Cada tela pergunta a
 ''' pasta num FolderBrowserDialog já posto na pasta que ela lembra no registro e usa a que ele devolve, sem olhar a
 ''' resposta: a Tela o cancela, e o arquivo vai para a pasta gravada no registro pelo teste.
@@ -178,6 +178,92 @@ Public Class ExportacaoAneelTestes
         Assert.Equal(String.Join(";", Enumerable.Range(1, 53).Select(Function(i) "recl_" & i.ToString("000"))), reclama(0))
         Assert.Equal("39;3550308;1;2024;3" & New String(";"c, 48), reclama(1))
         Assert.Equal("39;3550308;2;2024;7" & New String(";"c, 48) & "1", reclama(2))
+    End Sub
+
+    ''' <summary>As linhas 1 e 11 do modelo da ANEEL (e a 16 do outro) e as OS que o processamento gravou em 12/2024 e 01/2025.</summary>
+    Private Sub Anexo3Processado()
+        Ambiente.Sql("DELETE FROM `uc`; DELETE FROM `anexoiii`; DELETE FROM `anexoiii_os`; DELETE FROM `anexoiii_ressarcimento`;" &
+                     "DELETE FROM `configuracoes` WHERE `nome` = 'aneel.codigo_distribuidora';" &
+                     "INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('aneel.codigo_distribuidora', '00123');" &
+                     "INSERT INTO `anexoiii` (`id_classificacao_comercial`, `id_modelo`, `ordem`, `descricao`) VALUES " &
+                     "('', 1, 1, 'Análise de Projeto'), ('30.07', 1, 11, 'Aferição'), ('30.07', 414, 16, 'Aferição dos medidores');" &
+                     "INSERT INTO `anexoiii_os` (`ano_mes`, `id_classificacao_comercial`, `protocolo`, `pv`, `valor`, `ordem_a`, `ordem_b`) VALUES " &
+                     "(202412, '30.07', 2024000601, 10, 0, 16, 11), (202412, '30.07', 2024000602, 45, 12.5, 16, 11), (202501, '30.07', 2025000101, 3, 0, 16, 11)", amb.Esquema)
+    End Sub
+
+    <Fact>
+    Public Sub Anexo3GeraOXmlDoMesPerguntandoSoNoPrimeiroEDepoisNaoProcessaMais()
+        Anexo3Processado()
+        Dim destino = Lembrar("CaminhoCsvQualidade")
+        Dim perguntas As New List(Of String)
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Dim rel = Tela.Mostrar(New frmRelatorioAnexo3QualidadeAtendimento())
+                          CType(Tela.Campo(rel, "dtpMesAno"), DateTimePicker).Value = New Date(2024, 12, 1)
+                          Tela.Campo(rel, "txtSequencia").Text = "2"
+                          CType(Tela.Campo(rel, "chkXmlAlteracao"), CheckBox).Checked = True
+                          Tela.ResponderSim(perguntas)
+                          Tela.Clicar(rel, "tsbExportarXml")
+                          ' Gerado o do mês, o seguinte não pergunta, e o mês não se processa mais.
+                          Tela.Clicar(rel, "tsbExportarXml")
+                          Tela.Clicar(rel, "tsbProcessar")
+                      End Sub)
+        Assert.Equal(1, perguntas.Count)
+        Assert.StartsWith("Você está preste a gerar o arquivo XML.", perguntas(0))
+        Assert.Equal(3, tela.Mensagens.Count)
+        Assert.Equal({"Gerado arquivo APLSCR00123_QAC_122024_S002.XML com sucesso em " & vbNewLine & destino}, tela.Mensagens.Take(2).Distinct())
+        Assert.StartsWith("O Mês/Ano: 12/2024 já foi gerado o arquivo XML.", tela.Mensagens(2))
+        Dim bytes As Byte() = Nothing
+        Dim xml = Lido(destino, bytes)
+        Assert.Equal({&HEF, &HBB, &HBF}, bytes.Take(3).Select(Function(b) CInt(b)))
+        Assert.Equal("APLSCR00123_QAC_122024_S002.XML" & vbLf & "<?xml version=""1.0"" encoding=""utf-8"" standalone=""yes""?>" & vbLf & "<servicoSCR>" & vbLf &
+                     vbTab & "<referencia>" & vbLf & vbTab & vbTab & "<agente>00123</agente>" & vbLf & vbTab & vbTab & "<mes_referencia>12</mes_referencia>" & vbLf &
+                     vbTab & vbTab & "<ano_referencia>2024</ano_referencia>" & vbLf & vbTab & vbTab & "<alteracao>S</alteracao>" & vbLf & vbTab & "</referencia>" & vbLf & vbTab,
+                     xml.Substring(0, xml.IndexOf("<Qualidade_Atendimento_Comercial>")))
+        ' Uma linha por item do modelo da ANEEL: quantidade, prazo médio, quantidade fora do prazo e compensação.
+        Assert.Equal("<Qualidade_Atendimento_Comercial>" &
+                     "<Indicador><Item>1</Item><Quantidade>0</Quantidade><Prazo_medio>0,00</Prazo_medio><Quantidade_fora_prazo>0</Quantidade_fora_prazo><Valor_compensacao>0,00</Valor_compensacao></Indicador>" &
+                     "<Indicador><Item>11</Item><Quantidade>2</Quantidade><Prazo_medio>27,50</Prazo_medio><Quantidade_fora_prazo>1</Quantidade_fora_prazo><Valor_compensacao>12,50</Valor_compensacao></Indicador>" &
+                     "</Qualidade_Atendimento_Comercial></servicoSCR>",
+                     xml.Substring(xml.IndexOf("<Qualidade_Atendimento_Comercial>")).Replace(vbTab, "").Replace(vbLf, ""))
+        Assert.Equal("202412|1" & vbLf & "202501|", Ambiente.Sql("SELECT DISTINCT CONCAT_WS('|', `ano_mes`, IFNULL(`xml_gerado`, '')) FROM `anexoiii_os` ORDER BY 1", amb.Esquema))
+    End Sub
+
+    <Fact>
+    Public Sub Anexo3ExportaOIascDoPeriodoMarcado()
+        Anexo3Processado()
+        Ambiente.Sql("UPDATE `empresa` SET `cod_cidade` = 3550308 WHERE `id_empresa` = 1", amb.Esquema)
+        Dim destino = Lembrar("CaminhoCsvIASC")
+        Dim habilitados As New List(Of Boolean)
+        Dim tela As New Tela
+        Try
+            tela.Executar(Sub()
+                              amb.UsarEmpresa()
+                              classPrincipal.intIdEmpresa = 1
+                              Dim rel = Tela.Mostrar(New frmRelatorioAnexo3QualidadeAtendimento())
+                              Dim ini As DateTimePicker = Tela.Campo(rel, "dtp_IASC_MesAno_Ini")
+                              Dim fim As DateTimePicker = Tela.Campo(rel, "dtp_IASC_MesAno_Fim")
+                              habilitados.AddRange({ini.Enabled, fim.Enabled})
+                              ' Marcado, o período das datas vale no lugar do mês.
+                              CType(Tela.Campo(rel, "chk_IASC"), CheckBox).Checked = True
+                              habilitados.AddRange({ini.Enabled, fim.Enabled})
+                              ini.Value = New Date(2024, 12, 1)
+                              fim.Value = New Date(2025, 1, 1)
+                              Tela.Clicar(rel, "btIasc")
+                          End Sub)
+        Finally
+            Ambiente.Sql("UPDATE `empresa` SET `cod_cidade` = NULL WHERE `id_empresa` = 1", amb.Esquema)
+        End Try
+        Assert.Equal({False, False, True, True}, habilitados)
+        Assert.Equal({"Arquivo CSV gerado com sucesso!"}, tela.Mensagens)
+        Dim bytes As Byte() = Nothing
+        Assert.Equal("IASC-ANEXOIII_202412_202501.csv" & vbLf &
+                     "Código Empresa;Ano;Mes;Municipio;IBGE;Indicador;QtdSrv;PzMedSrv;QtdSrvFpz;VlrCmp" & vbLf &
+                     "123;2024;12;CIDADE DOS TESTES;3550308;1;0;0,00;0;0,00" & vbLf &
+                     "123;2024;12;CIDADE DOS TESTES;3550308;11;2;27,50;1;12,50" & vbLf &
+                     "123;2025;1;CIDADE DOS TESTES;3550308;1;0;0,00;0;0,00" & vbLf &
+                     "123;2025;1;CIDADE DOS TESTES;3550308;11;1;3,00;0;0,00" & vbLf, Lido(destino, bytes))
     End Sub
 
 End Class
