@@ -231,6 +231,12 @@ CREATE TABLE `anexoi_xml` (
   KEY `idx_id_classificacao_comercial` (`id_classificacao_comercial`)
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1 ROW_FORMAT=COMPACT;
 
+-- The XML tags of the Annex I complaint classes (frmRelatorioAnexo1Reclamacao.z_Cria_Tabela_Anexo1_os).
+INSERT INTO `anexoi_xml` (`id`, `id_sigla`, `id_classificacao_comercial`) VALUES
+ ( 1,'Tarifas'                    , '20.01'), ( 2,'Faturas'                    , '20.02'), ( 3,'Suspensao_indevida'         , '20.03'), ( 4,'Atendimento'                , '20.04'), ( 5,'Prazos'                     , '20.05'), ( 6,'Tensao_de_fornecimento'     , '20.06'),
+ ( 7,'Problemas_instalacao'       , '20.07'), ( 8,'Danos_eletricos'            , '20.08'), ( 9,'Indisponibilidade_agencia'  , '20.09'), (10,'Alteracao_Cadastral'        , '20.10'), (11,'Variacao_de_consumo'        , '20.11'), (12,'Erro_de_leitura'            , '20.12'),
+ (13,'Entrega_de_contas'          , '20.13'), (14,'Custo_de_disponibilidade'   , '20.14'), (15,'Cobranca_por_irregularidade', '20.15'), (16,'Cobranca_indevida'          , '20.16'), (17,'Outros'                     , '20.17'), (18,'Reclamacao_de_interrupcao'  ,'200.01');
+
 CREATE TABLE `atendimento_comercial` (
   `id` bigint(20) NOT NULL AUTO_INCREMENT,
   `codigo_classificacao_comercial` varchar(10) DEFAULT NULL,
@@ -306,7 +312,7 @@ CREATE TABLE `classificacao_comercial` (
   `descricao` text DEFAULT NULL,
   `desligado` tinyint(1) DEFAULT NULL,
   `flg_empresa` tinyint(1) DEFAULT NULL,
-  `id_fatwin` bigint(20) DEFAULT NULL,
+  `id_fatwin` varchar(255) DEFAULT NULL,
   `imprimir_croqui` varchar(255) DEFAULT NULL,
   `imprimir_reclamacao` varchar(255) DEFAULT NULL,
   `imprimir_servico` varchar(255) DEFAULT NULL,
@@ -1654,10 +1660,10 @@ CREATE TABLE `uc` (
   `cep_entrega` varchar(255) DEFAULT NULL,
   `cidade` varchar(255) DEFAULT NULL,
   `cidade_entrega` varchar(255) DEFAULT NULL,
-  `codigo_cnae` bigint(20) DEFAULT NULL,
+  `codigo_cnae` varchar(255) DEFAULT NULL,
   `complemento` varchar(255) DEFAULT NULL,
   `complemento_entrega` varchar(255) DEFAULT NULL,
-  `conjuge_fatura` varchar(255) DEFAULT NULL,
+  `conjuge_fatura` varchar(255) DEFAULT '0',
   `conjunto` varchar(255) DEFAULT NULL,
   `conta_corrente` varchar(255) DEFAULT NULL,
   `cpf_cnpj` varchar(255) DEFAULT NULL,

@@ -410,7 +410,7 @@ CREATE TABLE `declaracao_debito_faturas` (
   `cons_id` bigint(20) DEFAULT NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
-CREATE TABLE `desconto_provisorio` (
+CREATE TABLE `descontoprovisorio` (
   `cons_id` bigint(20) DEFAULT NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
@@ -447,7 +447,7 @@ CREATE TABLE `leitura` (
   `id_consumidor` bigint(20) DEFAULT NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
-CREATE TABLE `leit_mensal` (
+CREATE TABLE `leitmensal` (
   `cons_id` bigint(20) DEFAULT NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
@@ -479,7 +479,7 @@ CREATE TABLE `medidores_unidade_consumidora` (
   `situacao` varchar(255) DEFAULT NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
-CREATE TABLE `multa_juros` (
+CREATE TABLE `multajuros` (
   `cons_id` bigint(20) DEFAULT NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
@@ -494,7 +494,7 @@ CREATE TABLE `nf` (
   `agencia` varchar(255) DEFAULT NULL,
   `agrupa_rota` varchar(255) DEFAULT NULL,
   `anomes_fat` bigint(20) DEFAULT NULL,
-  `banarrec` decimal(18,4) DEFAULT NULL,
+  `banarrec` varchar(255) DEFAULT NULL,
   `banco_fatur` varchar(255) DEFAULT NULL,
   `banident` varchar(255) DEFAULT NULL,
   `caderno` varchar(255) DEFAULT NULL,
@@ -550,7 +550,7 @@ CREATE TABLE `nf` (
   `zona` varchar(255) DEFAULT NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
-CREATE TABLE `nf_transicao` (
+CREATE TABLE `nftransicao` (
   `cons_id` bigint(20) DEFAULT NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
@@ -577,7 +577,7 @@ CREATE TABLE `parcelamento` (
   `zona` varchar(255) DEFAULT NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
-CREATE TABLE `preco_medio_livre` (
+CREATE TABLE `precomediolivre` (
   `cons_id` bigint(20) DEFAULT NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
@@ -978,7 +978,12 @@ CREATE TABLE `temp_fatura_a` (
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
 CREATE TABLE `temp_hist_fatura_a` (
-  `numnf` bigint(20) DEFAULT NULL
+  `numnf` bigint(20) DEFAULT NULL,
+  `mesano` varchar(255) DEFAULT NULL,
+  `consumo` decimal(15,4) DEFAULT NULL,
+  `valor` decimal(15,4) DEFAULT NULL,
+  `datavenc` datetime DEFAULT NULL,
+  `datapag` date DEFAULT NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
 CREATE TABLE `temp_hist_fatura_b` (
@@ -1023,18 +1028,18 @@ CREATE TABLE `temp_hist_fatura_b` (
   `mesano7` varchar(255) DEFAULT NULL,
   `mesano8` varchar(255) DEFAULT NULL,
   `mesano9` varchar(255) DEFAULT NULL,
-  `pconsp10` varchar(255) DEFAULT NULL,
-  `pconsp11` varchar(255) DEFAULT NULL,
-  `pconsp12` varchar(255) DEFAULT NULL,
-  `pconsp13` varchar(255) DEFAULT NULL,
-  `pconsp2` varchar(255) DEFAULT NULL,
-  `pconsp3` varchar(255) DEFAULT NULL,
-  `pconsp4` varchar(255) DEFAULT NULL,
-  `pconsp5` varchar(255) DEFAULT NULL,
-  `pconsp6` varchar(255) DEFAULT NULL,
-  `pconsp7` varchar(255) DEFAULT NULL,
-  `pconsp8` varchar(255) DEFAULT NULL,
-  `pconsp9` varchar(255) DEFAULT NULL,
+  `pconsp10` decimal(15,4) DEFAULT 0,
+  `pconsp11` decimal(15,4) DEFAULT 0,
+  `pconsp12` decimal(15,4) DEFAULT 0,
+  `pconsp13` decimal(15,4) DEFAULT 0,
+  `pconsp2` decimal(15,4) DEFAULT 0,
+  `pconsp3` decimal(15,4) DEFAULT 0,
+  `pconsp4` decimal(15,4) DEFAULT 0,
+  `pconsp5` decimal(15,4) DEFAULT 0,
+  `pconsp6` decimal(15,4) DEFAULT 0,
+  `pconsp7` decimal(15,4) DEFAULT 0,
+  `pconsp8` decimal(15,4) DEFAULT 0,
+  `pconsp9` decimal(15,4) DEFAULT 0,
   `valor1` decimal(15,4) DEFAULT NULL,
   `valor10` decimal(15,4) DEFAULT NULL,
   `valor11` decimal(15,4) DEFAULT NULL,
@@ -1054,7 +1059,10 @@ CREATE TABLE `temp_hist_fatura_b` (
 CREATE TABLE `temp_item_fatura` (
   `coditem` varchar(255) DEFAULT NULL,
   `mesano` varchar(255) DEFAULT NULL,
-  `numnf` bigint(20) DEFAULT NULL
+  `numnf` bigint(20) DEFAULT NULL,
+  `descricao` varchar(255) DEFAULT NULL,
+  `valor` decimal(15,4) DEFAULT NULL,
+  `referencia` varchar(255) DEFAULT NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
 CREATE TABLE `uf` (
@@ -1318,12 +1326,59 @@ BEGIN
              WHERE `zona` = p_zona AND `livro` = p_livro AND `conta` = p_conta
              LIMIT 1);
 END //
--- The billing system's own procedures that fill its work tables (temp_hist_fatura_a/b,
--- temp_item_fatura) for an invoice print; their logic is not known here, so they are empty
--- stand-ins that let the printing code's CALLs run.
-CREATE PROCEDURE `CriaHistFaturaNF`(p_numnf DOUBLE, p_mesano VARCHAR(10), p_zona VARCHAR(10), p_livro VARCHAR(10), p_conta VARCHAR(20), p_tabela VARCHAR(64)) BEGIN END //
-CREATE PROCEDURE `CriaHistFaturaNFgrupoBNovo`(p_numnf VARCHAR(20), p_zona VARCHAR(10), p_livro VARCHAR(10), p_conta VARCHAR(20), p_tabela VARCHAR(64), p_anomes INT, p_cons_id VARCHAR(20), p_unid_id VARCHAR(20)) BEGIN END //
-CREATE PROCEDURE `criaitensfatura`(p_numnf DOUBLE, p_mesano VARCHAR(10)) BEGIN END //
+-- Stand-ins for the billing system's procedures that fill its work tables for an invoice print,
+-- from the invoices of p_tabela (nf): the unit's invoice of the month and up to 12 before it
+-- (month, consumption, value, due and payment dates), and the invoice's items with their
+-- descriptions (codigos). temp_hist_fatura_b holds one row per unit: <n> = 1 is the invoice's
+-- own month, 2 to 13 the earlier ones; pconsp<n> stays 0 for a month without an invoice.
+CREATE PROCEDURE `CriaHistFaturaNF`(p_numnf DOUBLE, p_mesano VARCHAR(10), p_zona VARCHAR(10), p_livro VARCHAR(10), p_conta VARCHAR(20), p_tabela VARCHAR(64))
+BEGIN
+    EXECUTE IMMEDIATE CONCAT('INSERT INTO `temp_hist_fatura_a` (`numnf`, `mesano`, `consumo`, `valor`, `datavenc`, `datapag`) ',
+        'SELECT ?, `mesano`, buscavaloritem(`itensserv`, ''0302010009''), `valortot`, `datavenc`, `datapag` FROM `', p_tabela, '` ',
+        'WHERE `zona` = ? AND `livro` = ? AND `conta` = ? AND IFNULL(`flgst`, '''') <> ''C'' ',
+        'AND CONCAT(RIGHT(`mesano`, 4), LEFT(`mesano`, 2)) <= CONCAT(RIGHT(?, 4), LEFT(?, 2)) ',
+        'ORDER BY CONCAT(RIGHT(`mesano`, 4), LEFT(`mesano`, 2)) DESC LIMIT 13')
+        USING p_numnf, p_zona, p_livro, p_conta, p_mesano, p_mesano;
+END //
+CREATE PROCEDURE `CriaHistFaturaNFgrupoBNovo`(p_numnf VARCHAR(20), p_zona VARCHAR(10), p_livro VARCHAR(10), p_conta VARCHAR(20), p_tabela VARCHAR(64), p_anomes INT, p_cons_id VARCHAR(20), p_unid_id VARCHAR(20))
+BEGIN
+    DECLARE v_n INT DEFAULT 1;
+    DELETE FROM `temp_hist_fatura_b` WHERE `zona` = p_zona AND `livro` = p_livro AND `conta` = p_conta;
+    INSERT INTO `temp_hist_fatura_b` (`zona`, `livro`, `conta`) VALUES (p_zona, p_livro, p_conta);
+    WHILE v_n <= 13 DO
+        EXECUTE IMMEDIATE CONCAT('UPDATE `temp_hist_fatura_b` h, (SELECT `mesano`, `datavenc`, `datapag`, `valortot`, ',
+            'buscavaloritem(`itensserv`, ''030201009'') + buscavaloritem(`itensserv`, ''030201019'') + ',
+            'buscavaloritem(`itensserv`, ''030201029'') + buscavaloritem(`itensserv`, ''030201039'') AS `consumo` FROM `', p_tabela, '` ',
+            'WHERE `zona` = ? AND `livro` = ? AND `conta` = ? AND IFNULL(`flgst`, '''') <> ''C'' ',
+            'AND CONCAT(RIGHT(`mesano`, 4), LEFT(`mesano`, 2)) <= ? ',
+            'ORDER BY CONCAT(RIGHT(`mesano`, 4), LEFT(`mesano`, 2)) DESC LIMIT ', v_n - 1, ', 1) f ',
+            'SET h.`mesano', v_n, '` = f.`mesano`, h.`datavct', v_n, '` = f.`datavenc`, h.`datapag', v_n, '` = f.`datapag`, ',
+            'h.`valor', v_n, '` = f.`valortot`', IF(v_n > 1, CONCAT(', h.`pconsp', v_n, '` = f.`consumo`'), ''), ' ',
+            'WHERE h.`zona` = ? AND h.`livro` = ? AND h.`conta` = ?')
+            USING p_zona, p_livro, p_conta, p_anomes, p_zona, p_livro, p_conta;
+        SET v_n = v_n + 1;
+    END WHILE;
+END //
+-- The items read "code?value$ref;", as in the functions above.
+CREATE PROCEDURE `criaitensfatura`(p_numnf DOUBLE, p_mesano VARCHAR(10))
+BEGIN
+    DECLARE v_item TEXT;
+    DECLARE v_resto TEXT;
+    SET v_resto = IFNULL((SELECT `itensserv` FROM `nf` WHERE `numnf` = p_numnf AND `mesano` = p_mesano LIMIT 1), '');
+    WHILE LOCATE(';', v_resto) > 0 DO
+        SET v_item = TRIM(SUBSTRING_INDEX(v_resto, ';', 1));
+        SET v_resto = SUBSTRING(v_resto, LOCATE(';', v_resto) + 1);
+        IF LOCATE('?', v_item) > 0 THEN
+            INSERT INTO `temp_item_fatura` (`numnf`, `mesano`, `coditem`, `descricao`, `valor`, `referencia`)
+            SELECT p_numnf, p_mesano, SUBSTRING_INDEX(v_item, '?', 1),
+                   IFNULL((SELECT `descri` FROM `codigos` WHERE `num` = SUBSTRING_INDEX(v_item, '?', 1) LIMIT 1), SUBSTRING_INDEX(v_item, '?', 1)),
+                   REPLACE(SUBSTRING_INDEX(SUBSTRING(v_item, LOCATE('?', v_item) + 1), '$', 1), ',', '.'),
+                   IF(LOCATE('$', v_item) > 0, SUBSTRING(v_item, LOCATE('$', v_item) + 1), '');
+        END IF;
+    END WHILE;
+END //
+-- The program calls criaitensfaturatrans only for invoice tables other than nf, which it never
+-- passes: an empty stand-in.
 CREATE PROCEDURE `criaitensfaturatrans`(p_numnf DOUBLE, p_mesano VARCHAR(10)) BEGIN END //
 DELIMITER ;
 
@@ -1646,8 +1701,8 @@ CREATE TABLE `cad_ordem` (
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
 -- medicao_pritavex: a metering database that the Testes form names inline ("medidores vs uc" in
--- frmTestes.9); its meters are those of medicao.
+-- frmTestes.9); its meters are those of medicao, through a view.
 CREATE DATABASE `medicao_pritavex` DEFAULT CHARACTER SET latin1;
 USE `medicao_pritavex`;
 
-CREATE TABLE `medidor` LIKE `medicao`.`medidor`;
+CREATE SQL SECURITY INVOKER VIEW `medidor` AS SELECT * FROM `medicao`.`medidor`;

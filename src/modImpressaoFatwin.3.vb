@@ -456,10 +456,10 @@ Partial Module modImpressaoFatwin
                         rptFatura.SetDataSource(rs)
 
                         If aintBarras >= 0 Then
-                            lngCons = GetValorCampoTabela("cons_id", strBD_FatWin & ".nf", "mesano = '" & EscaparTextoSql(mesano) & "'  AND numnf = " & Val(numnf.Replace(".", "")) & " ", 0, True)
+                            lngCons = GetValorCampoTabela("cons_id", strBD_FatWin & ".nf", "mesano = '" & EscaparTextoSql(rs.Fields("mesano").Value) & "'  AND numnf = " & rs.Fields("numnf").Value & " ", 0, True)
                             strPacRev = GetValorCampoTabela("conjuge", "consumidor", "consreg_fatwin=" & lngCons, "", True)
                             Dim vUnid As Long, vContaConjFat As Integer
-                            vUnid = GetValorCampoTabela("unid_id", strBD_FatWin & ".nf", "mesano = '" & EscaparTextoSql(mesano) & "'  AND numnf = " & Val(numnf.Replace(".", "")) & " ", 0, True)
+                            vUnid = GetValorCampoTabela("unid_id", strBD_FatWin & ".nf", "mesano = '" & EscaparTextoSql(rs.Fields("mesano").Value) & "'  AND numnf = " & rs.Fields("numnf").Value & " ", 0, True)
                             vContaConjFat = GetValorCampoTabela("conjuge_fatura", "uc", "unid_id_fatwin =" & vUnid, "", True)
                             If vContaConjFat = 0 Then
                                 strPacRev = ""

@@ -106,8 +106,8 @@ Public Class AtendimentoFaturaTestes
                                                  f.Close()
                                              End Sub)
         Dim protocolo = NaMesa(tela, Sub(frm) Tela.Clicar(frm, "mnuSolicitacaoServicos3005"))
-        ' O boleto só com o código de barras da fatura marcada.
-        Assert.Equal({"FaturaBarras.rpt: 1001 CARLOS FATURA T 01/2024"}, relatorios)
+        ' A segunda via, o boleto só com o código de barras da fatura marcada e o demonstrativo.
+        Assert.Equal({"FaturaSelritraGrupoBvelha.rpt: 1001 CARLOS FATURA T 01/2024", "FaturaBarras.rpt: 1001 CARLOS FATURA T 01/2024", "FaturaSelritraGrupoBvelha.rpt: 1001 CARLOS FATURA T 01/2024"}, relatorios)
         Assert.Equal({"Por favor, selecione uma fatura para emitir a segunda via"}, tela.Mensagens)
         Assert.Equal({"Deseja cobrar a segunda via?"}, cobrar)
         Assert.Equal("30.05" & vbTab & "8302" & vbTab & "CARLOS FATURA T" & vbTab & "Concluída" & vbTab & "Aprovada",
@@ -117,5 +117,41 @@ Public Class AtendimentoFaturaTestes
                      Ambiente.Sql("SELECT `zona`, `livro`, `conta`, `cons_id`, `unid_id`, `codigo`, FORMAT(`valor`, 2), `ref` FROM `taxas`", fatwin))
         Assert.StartsWith("GERADA E COBRADA 2ª VIA DA FATURA 1001 - 01/2024 EM ", amb.Valor("SELECT `historico` FROM `uc` WHERE `id` = 8302"))
     End Sub
+
+    <Fact>
+    Public Sub DemonstrativoDoGrupoAImprimeOHistoricoEOsItensDaFatura()
+        ' No banco de faturamento padrão, a unidade no grupo A4, com os itens de consumo e de energia do grupo A; o
+        ' leiaute é o da empresa 302.
+        amb.Valor("UPDATE `configuracoes` SET `valor` = '' WHERE `nome` = 'integracao.bd.fatwin'; UPDATE `uc` SET `grupo` = 'A4' WHERE `id` = 8302")
+        Ambiente.Sql("UPDATE `nf` SET `grupo` = 'A4', `itensserv` = '0302010009?140;' WHERE `numnf` = 1001;" &
+                     "UPDATE `nf` SET `grupo` = 'A4', `itensserv` = '0302010009?155;0302020008?12,5;' WHERE `numnf` = 1002;" &
+                     "INSERT INTO `codigos` (`num`, `descri`) VALUES ('0302020008', 'ENERGIA T')", fatwin)
+        Dim tela As New Tela
+        Dim rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        tela.AoAbrir("frmAtendimentoFatura", Sub(f)
+                                                 CType(Tela.Campo(f, "TabFaturas"), TabControl).SelectedTab = Tela.Campo(f, "tabUltimasFaturasPagas")
+                                                 CType(Tela.Campo(f, "lvFaturasPagas"), ListView).Items(0).Selected = True
+                                                 Tela.Clicar(f, "btDemonstrativo")
+                                                 rpt = Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Single(Function(r) r.Visible).cryRpt
+                                                 f.Close()
+                                             End Sub)
+        Dim empresa = classPrincipal.intIdEmpresa
+        classPrincipal.intIdEmpresa = 302
+        Try
+            NaMesa(tela, Sub(frm) Tela.Clicar(frm, "mnuInformacao1007"))
+        Finally
+            classPrincipal.intIdEmpresa = empresa
+        End Try
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal("FaturaSelritraGrupoAConvencionalVelha.rpt", rpt.Name)
+        Assert.Equal({"1002 02/2024 155.0000 2024-03-10 2024-03-05", "1002 01/2024 140.0000 2024-02-10 "},
+                     Linhas(rpt.Subreports("repHistorico"), "{0} {1} {2} {3:yyyy-MM-dd} {4:yyyy-MM-dd}", "numnf", "mesano", "consumo", "datavenc", "datapag"))
+        Assert.Equal({"0302020008 ENERGIA T 12.5000"}, Linhas(rpt.Subreports("repItem"), "{0} {1} {2}", "coditem", "descricao", "valor"))
+    End Sub
+
+    '// As linhas dadas ao relatório, com as colunas no formato
+    Private Shared Function Linhas(rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument, formato As String, ParamArray colunas() As String) As String()
+        Return rpt.Data.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) String.Format(Globalization.CultureInfo.InvariantCulture, formato, colunas.Select(Function(c) If(IsDBNull(r(c)), "", r(c))).ToArray())).ToArray()
+    End Function
 
 End Class

@@ -253,7 +253,7 @@ Public Class AtendimentoNovaLigacaoTestes
     End Sub
 
     Private Const DadosComuns As String = "INSERT INTO `tensao` (`id`, `tensao`) VALUES (9503, '220');" &
-        "INSERT INTO `cnae` (`id`, `codigo`, `controle`, `descricao`) VALUES (9501, '4711302', 'Usuario', 'COMERCIO VAREJISTA T')"
+        "INSERT INTO `cnae` (`id`, `codigo`, `controle`, `descricao`) VALUES (9501, '4711-3/02', 'Usuario', 'COMERCIO VAREJISTA T')"
 
     ''' <summary>
     ''' Numa cooperativa que pede o local de votação, a mesa (frmAtendimentoComercial.6) recusa o 30.01 do consumidor com
@@ -324,7 +324,7 @@ Public Class AtendimentoNovaLigacaoTestes
         Assert.Equal({divida, "Local de votação gravado com sucesso!", "Ordem de Serviço registrada com sucesso!" & vbCrLf & vbCrLf & "Aguarde a impressão dos documentos."}, tela.Mensagens)
         Assert.Equal("ESCOLA DA COOPERATIVA T|" & consumidor, amb.Valor("SELECT CONCAT_WS('|', `descricao_local_votacao`, `id_consumidor`) FROM `eleicao_local` WHERE `id_consumidor` = " & consumidor))
         Assert.Equal(String.Join(vbTab, {CStr(consumidor), "00105000777", "9502", "BANCO PADRAO T (341)", "0001", "12345-6", "B", "101", "9501", "ROSA COOPERADA T", "529.982.247-25", "D", "F",
-                                         "9501", "RUA DAS FLORES T", "55", "9501", "RUA DAS FLORES T", "A", "ABCN", "T", "220", "R", "10", "A", "1", "1", "1", "9501", "4711302", "Casado", "9501", "SSP"}),
+                                         "9501", "RUA DAS FLORES T", "55", "9501", "RUA DAS FLORES T", "A", "ABCN", "T", "220", "R", "10", "A", "1", "1", "1", "9501", "4711-3/02", "Casado", "9501", "SSP"}),
                      amb.Valor("SELECT `id_consumidor`, `zlc`, `id_banco`, `descricao_banco`, `agencia`, `conta_corrente`, `grupo`, `id_classe`, `id_classe_tarifaria`, `nome`, `cpf_cnpj`, `situacao`, `tipo`, " &
                                "`id_endereco`, `endereco`, `numero`, `id_endereco_entrega`, `endereco_entrega`, `tipo_ligacao`, `fase_ligacao`, `tipo_fase`, `tensao`, `regiao`, `dia_vencimento`, " &
                                "`doacao_material`, `doacao_material_ramal`, `doacao_material_padrao`, `doacao_material_kit`, `id_agrupamento`, `codigo_cnae`, `estado_civil`, `id_nacionalidade`, `orgao_expedicao` " &

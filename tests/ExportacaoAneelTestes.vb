@@ -110,6 +110,31 @@ Public Class ExportacaoAneelTestes
     End Sub
 
     <Fact>
+    Public Sub Anexo1XmlDaEmpresaNovaTrazAsReclamacoesDeCadaClasse()
+        ' Os totais do mês de duas classes; as tags das classes são as que a empresa criada de db/empresa.sql já traz.
+        Ambiente.Sql("DELETE FROM `anexoi_os`; DELETE FROM `anexoi_total`; DELETE FROM `anexoi_manifestacoes_total`;" &
+                     "INSERT INTO `anexoi_total` (`ano_mes`, `id_classificacao_comercial`, `recebida`, `procedente`, `improcedente`, `prazo_medio`) VALUES " &
+                     "(202403, '20.01', 2, 1, 1, 26.5), (202403, '20.08', 1, 0, 1, 0)", amb.Esquema)
+        Dim destino = Lembrar("CaminhoCsvQualidade")
+        Dim tela As New Tela
+        Dim confirmacao As New List(Of String)
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Dim rel = Tela.Mostrar(New frmRelatorioAnexo1Reclamacao())
+                          CType(Tela.Campo(rel, "dtpMesAno"), DateTimePicker).Value = New Date(2024, 3, 1)
+                          Tela.ResponderSim(confirmacao)
+                          Tela.Clicar(rel, "tsbExportarXml")
+                      End Sub)
+        Assert.Single(confirmacao)
+        Dim xml = XDocument.Load(Directory.GetFiles(destino).Single())
+        Dim medida = Function(nome As String) xml.Descendants(nome).Single().Elements().Select(Function(e) e.Name.LocalName & "=" & e.Value).ToArray()
+        Assert.Equal(18, medida("Quantidade_recebidas").Length)
+        Assert.Equal({"Tarifas=2", "Faturas=0"}, medida("Quantidade_recebidas").Take(2))
+        Assert.Equal({"Danos_eletricos=1", "Reclamacao_de_interrupcao=0"}, medida("Quantidade_improcedentes").Where(Function(t) t.StartsWith("Danos") OrElse t.StartsWith("Reclamacao_de_int")))
+        Assert.Equal("Tarifas=" & Format(26.5, "#,##0.00"), medida("Prazo_tratamento")(0))
+    End Sub
+
+    <Fact>
     Public Sub Anexo3ExportaAsOsDoMesNaOrdemDoModelo()
         Ambiente.Sql("DELETE FROM `uc`; DELETE FROM `anexoiii`; DELETE FROM `anexoiii_os`; DELETE FROM `anexoiii_ressarcimento`;" &
                      "INSERT INTO `uc` (`id`, `cidade`) VALUES (1, 'CIDADE A'), (2, 'CIDADE B');" &

@@ -13,7 +13,7 @@ Public Class ParcelamentoTestes
 
     Private ReadOnly amb As Ambiente
     Private ReadOnly fatwin As String
-    Private Const Protocolos As String = "2024614001, 2024614002, 2024614003, 2024614004"
+    Private Const Protocolos As String = "2024614001, 2024614002, 2024614003, 2024614004, 2024614005"
     Private Const Configuracoes As String = "'parcelamento.Banco', 'parcelamento.Banco.Cartao', 'parcelamento.DataConclusao.PrimeiroDia'"
 
     Public Sub New(amb As Ambiente)
@@ -25,11 +25,11 @@ Public Class ParcelamentoTestes
                      "INSERT INTO `unidb` (`unid_id`, `cons_id`, `nome`) VALUES (5140, 7140, 'LUIZ T614');" &
                      "INSERT INTO `nf` (`numnf`, `mesano`, `mesano_ref`, `datavenc`, `valortot`, `valorliq`, `itensserv`, `zona`, `livro`, `conta`, `unid_id`, `cons_id`, `grupo`, `flgst`) VALUES " &
                      "(8801, '01/2024', 202401, '2024-02-10', 100, 100, '0100?100;', '001', '03', '000041', 5140, 7140, 'B', '')," &
-                     "(8802, '02/2024', 202402, '2024-03-10', 50, 50, '0100?40;9050000009?10;', '001', '03', '000041', 5140, 7140, 'B', 'R')," &
+                     "(8802, '02/2024', 202402, '2024-03-10', 50, 50, '0100?40;0302990099?10;', '001', '03', '000041', 5140, 7140, 'B', 'R')," &
                      "(8800, '12/2023', 202312, '2024-01-10', 70, 70, '0100?70;', '001', '03', '000041', 5140, 7140, 'B', 'P');" &
                      "INSERT INTO `config` (`nomepar`, `valorpar`) VALUES ('MESANOFATURAMENTO', '03/2024')", fatwin)
         Ambiente.Sql("DELETE FROM `classificacao_comercial` WHERE `id` = '30.12.09';" &
-                     "INSERT INTO `classificacao_comercial` (`id`, `descricao`, `id_fatwin`) VALUES ('30.12.09', 'PARCELAMENTO DE DEBITO', '9050000009');" &
+                     "INSERT INTO `classificacao_comercial` (`id`, `descricao`, `id_fatwin`) VALUES ('30.12.09', 'PARCELAMENTO DE DEBITO', '0302990099');" &
                      "DELETE FROM `consumidor` WHERE `id` = 61401; DELETE FROM `uc` WHERE `id` IN (61402, 61403);" &
                      "INSERT INTO `consumidor` (`id`, `nome`, `consreg_fatwin`) VALUES (61401, 'LUIZ T614', 7140);" &
                      "INSERT INTO `uc` (`id`, `id_consumidor`, `nome`, `zlc`, `grupo`, `situacao`, `unid_id_fatwin`, `cpf_cnpj`) VALUES " &
@@ -91,11 +91,11 @@ Public Class ParcelamentoTestes
                                                         ' Sem a fatura já parcelada: a parcela maior passa a ser a primeira.
                                                         CType(Tela.Campo(f, "lvAberto"), ListView).Items(0).Checked = False
                                                         parcelas.Add(Linhas(f, "lvParcela", 0, 1))
-                                                        AddHandler Application.Idle, AddressOf ResponderImprimir
+                                                        AoMostrar(True)
                                                         esperando = confirmacoes
                                                         Tela.ResponderSim(confirmacoes)
                                                         Tela.Clicar(f, "tsb_Salvar")
-                                                        RemoveHandler Application.Idle, AddressOf ResponderImprimir
+                                                        AoMostrar(False)
                                                         salvarHabilitado = CType(Tela.Campo(f, "tsb_Salvar"), ToolStripButton).Enabled
                                                         If Not f.IsDisposed Then f.Close()
                                                     End Sub)
@@ -105,7 +105,7 @@ Public Class ParcelamentoTestes
                           Tela.Mostrar(New frmOrdemServicoParcelamento("2024614001", "61402"), True)
                       End Sub)
         Assert.Equal({"8802|02/2024|10/03/2024|50,00|61402|001.03.000041", "8801|01/2024|10/02/2024|100,00|61402|001.03.000041"}, abertas)
-        Assert.StartsWith("A NF 8802 de 02/2024 possui parcelamento no código 9050000009. Conf. Res. ANEEL 414/10 Art.118", Assert.Single(avisos))
+        Assert.StartsWith("A NF 8802 de 02/2024 possui parcelamento no código 0302990099. Conf. Res. ANEEL 414/10 Art.118", Assert.Single(avisos))
         Assert.Equal("150,00|150,00|LUIZ T614", totais)
         Assert.Empty(parcelas(0))
         Assert.Equal({"1|40,00", "2|40,00", "3|40,00"}, parcelas(1))
@@ -123,6 +123,38 @@ Public Class ParcelamentoTestes
 
         ' A unidade sem faturas vencidas em aberto.
         Assert.Equal({"Não existe dívidas em aberto!"}, amb.AbrirModal(Function() New frmOrdemServicoParcelamento("2024614004", "61403"), Sub(f) f.Close()))
+    End Sub
+
+    <Fact>
+    Public Sub ParcelamentoDeDuasFaturasImprimeAsFaturasDoFatwin()
+        ' As faturas no FatWin com o titular, a classe e a unidade que a impressão junta.
+        Ambiente.Sql("UPDATE `unidb` SET `zona` = '001', `livro` = '03', `conta` = '000041'; UPDATE `nf` SET `codclas` = '101';" &
+                     "INSERT INTO `consum` (`consreg`, `nome`) VALUES (7140, 'LUIZ T614'); INSERT INTO `classe` (`codigo`, `descricao`) VALUES ('101', 'RESIDENCIAL T')", fatwin)
+        Dim tela As New Tela
+        Dim confirmacoes As New List(Of String)
+        Dim faturas As String() = Nothing, historico As String() = Nothing
+        tela.AoAbrir("frmOrdemServicoParcelamento", Sub(f)
+                                                        Digitar(f, "txtValorEntrada", "30")
+                                                        Digitar(f, "txtQuantParcela", "3")
+                                                        AoMostrar(True)
+                                                        esperando = confirmacoes
+                                                        Tela.ResponderSim(confirmacoes)
+                                                        Tela.Clicar(f, "tsb_Salvar")
+                                                        AoMostrar(False)
+                                                        Dim rpts = Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio)().Where(Function(r) r.Visible).Select(Function(r) r.cryRpt).ToList()
+                                                        faturas = rpts.SelectMany(Function(rpt) rpt.Data.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) rpt.Name & " " & r("numnf").ToString & " " & r("mesano").ToString & " " & r("nomecons").ToString)).ToArray()
+                                                        historico = rpts.SelectMany(Function(rpt) rpt.Subreports("repHistorico").Data.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", {"zona", "livro", "conta", "mesano1", "mesano2", "mesano3"}.Select(Function(c) r(c).ToString)))).ToArray()
+                                                        If Not f.IsDisposed Then f.Close()
+                                                    End Sub)
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Tela.Mostrar(New frmOrdemServicoParcelamento("2024614005", "61402"), True)
+                      End Sub)
+        Assert.Equal({"Deseja salvar os dados do parcelamento atual?", "Deseja imprimir o contrato de Parcelamento, e as faturas?"}, confirmacoes)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal({"FaturaSelritraGrupoBvelha.rpt 8801 01/2024 LUIZ T614", "FaturaSelritraGrupoBvelha.rpt 8802 02/2024 LUIZ T614"}, faturas)
+        ' O histórico da unidade a partir da última fatura impressa.
+        Assert.Equal({"001|03|000041|02/2024|01/2024|12/2023"}, historico)
     End Sub
 
     '// Um parcelamento gravado (como frmOrdemServicoParcelamento grava) na OS aberta do protocolo, com as faturas do
@@ -176,11 +208,11 @@ Public Class ParcelamentoTestes
                       "Existem faturas que já foram pagas." & vbNewLine & vbNewLine & "Reprove a OS e refaça o processo."}, tela.Mensagens)
         Assert.Equal({"relParcelamentoConclusao.rpt"}, relatorios)
         Assert.False(concluir)
-        Assert.Equal("5140|7140|001|03|000041|9050000009|50.0000|2024-03-31|1|01/03|2024-03-10|1" & vbLf &
-                     "5140|7140|001|03|000041|9050000009|50.0000|2024-04-30|2|02/03|2024-03-10|1" & vbLf &
-                     "5140|7140|001|03|000041|9050000009|50.0000|2024-05-31|3|03/03|2024-03-10|1",
+        Assert.Equal("5140|7140|001|03|000041|0302990099|50.0000|2024-03-31|1|01/03|2024-03-10|1" & vbLf &
+                     "5140|7140|001|03|000041|0302990099|50.0000|2024-04-30|2|02/03|2024-03-10|1" & vbLf &
+                     "5140|7140|001|03|000041|0302990099|50.0000|2024-05-31|3|03/03|2024-03-10|1",
                      Valor("SELECT `unid_id`, `cons_id`, `zona`, `livro`, `conta`, `codigo`, `valor`, `data_referencia`, `numero_parcela`, `referencia`, `dt_cadastro`, `flg` = '' FROM `parcelamento` WHERE `id_parcela` = " & id & " ORDER BY `numero_parcela`", fatwin))
-        Assert.Equal("8800|P|||" & vbLf & "8801|P|2024-03-10|614.0000|BANCO T614" & vbLf & "8802|P|2024-03-10|614.0000|BANCO T614",
+        Assert.Equal("8800|P|||" & vbLf & "8801|P|2024-03-10|614|BANCO T614" & vbLf & "8802|P|2024-03-10|614|BANCO T614",
                      Valor("SELECT `numnf`, `flgst`, `datapag`, `banarrec`, `banident` FROM `nf` ORDER BY `numnf`", fatwin).Replace("NULL", ""))
         Assert.Equal("8802|02/2024|R", Valor("SELECT `numnf`, `mesano`, `flgst` FROM `reserva`", fatwin))
         Assert.Equal("2024-03-01" & vbLf & "2024-04-01" & vbLf & "2024-05-01", Valor("SELECT `data_referencia_faturamento` FROM `os_parcela_det` WHERE `id_parcela` = " & id & " ORDER BY `numero_parcela`"))
@@ -236,6 +268,15 @@ Public Class ParcelamentoTestes
     End Sub
 
     Private esperando As List(Of String)
+
+    '// Liga ResponderImprimir a cada formulário que se mostra (o evento interno do Mono de que a Tela também se serve),
+    '// antes que a Tela responda à caixa
+    Private Sub AoMostrar(ligar As Boolean)
+        Dim evento = GetType(Application).GetEvent("FormAdded", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        If ligar Then evento.GetAddMethod(True).Invoke(Nothing, {responder}) Else evento.GetRemoveMethod(True).Invoke(Nothing, {responder})
+    End Sub
+
+    Private ReadOnly responder As New EventHandler(AddressOf ResponderImprimir)
 
     '// Respondida a confirmação de salvar, a próxima caixa (imprimir) também recebe Sim
     Private Sub ResponderImprimir(sender As Object, e As EventArgs)
