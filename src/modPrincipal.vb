@@ -816,7 +816,7 @@ Module modPrincipal
         End If
 
         datFatDataInicio = datFatDataInicio.AddMonths(1)
-        datFatDataFim = datFatDataFim.AddMonths(1)
+        datFatDataFim = datFatDataInicio.AddMonths(1).AddDays(-1)
         strReferencia = Format(datFatDataInicio, "MM/yyyy")
 
         If (dblVlrSocioDistribuicao > 0) Then

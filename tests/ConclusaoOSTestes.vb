@@ -559,21 +559,32 @@ Public Class ConclusaoOSTestes
     <Fact>
     Public Sub LigacaoNovaCriaAUnidadeEOConsumidorComMedidorERamal()
         PedidoDeLigacao("'2024-05-05 15:00:00'")
+        ' Na cooperativa, o pedido de um novo sócio: a taxa de ingresso vai para o mês seguinte ao do faturamento (11/2024).
+        amb.Valor("UPDATE `os` SET `consumidor_novo_socio` = 1 WHERE `id` = 2024108001 AND `id_sub` = 1; DELETE FROM `convenios_taxas_diversos` WHERE `protocolo` = 2024108001;" &
+                  "DELETE FROM `configuracoes` WHERE `nome` LIKE 'cooperativa.CapitalSocial.%'; INSERT INTO `configuracoes` (`nome`, `valor`) VALUES " &
+                  "('cooperativa.CapitalSocial.Distribuição.Fatwin.codigo', '9030000001'), ('cooperativa.CapitalSocial.Distribuição.PF', '10')")
+        Ambiente.Sql("DELETE FROM `config`; INSERT INTO `config` (`nomepar`, `valorpar`) VALUES ('MESANOFATURAMENTO', '11/2024')", fatwin)
+        classPrincipal.cooperativa = True
         Dim tela As New Tela
-        tela.Executar(Sub()
-                          Dim frm = Abrir(Function() New frmOrdemServicoConclusaoNovaLigacao(2024108001, 1))
-                          Assert.Equal("001|04|000001|Monofásico|220", Tela.Texto(frm, "txtZona", "txtLivro", "txtConta", "cmbFase", "cmbTensao"))
-                          Assert.Equal({"Concluída Aprovada 2"}, CType(Tela.Campo(frm, "lvVistorias"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Text & " " & i.SubItems(1).Text & " " & i.SubItems(3).Text))
-                          Data(frm, "dtpConclusao", #5/6/2024 10:00:00 AM#)
-                          Tela.Clicar(frm, "btConcluir")
-                          ' O medidor e o ramal vagos, como as pesquisas os devolvem.
-                          frm.GetType().GetMethod("LocalizarMedidor").Invoke(frm, {10712})
-                          Tela.Clicar(frm, "btConcluir")
-                          frm.GetType().GetMethod("LocalizarRamal").Invoke(frm, {10722})
-                          Tela.Campo(frm, "txtLacreMedidor").Text = "L-108"
-                          Tela.Clicar(frm, "btConcluir")
-                          Assert.True(frm.IsDisposed)
-                      End Sub)
+        Try
+            tela.Executar(Sub()
+                              Dim frm = Abrir(Function() New frmOrdemServicoConclusaoNovaLigacao(2024108001, 1))
+                              Assert.Equal("001|04|000001|Monofásico|220", Tela.Texto(frm, "txtZona", "txtLivro", "txtConta", "cmbFase", "cmbTensao"))
+                              Assert.Equal({"Concluída Aprovada 2"}, CType(Tela.Campo(frm, "lvVistorias"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Text & " " & i.SubItems(1).Text & " " & i.SubItems(3).Text))
+                              Data(frm, "dtpConclusao", #5/6/2024 10:00:00 AM#)
+                              Tela.Clicar(frm, "btConcluir")
+                              ' O medidor e o ramal vagos, como as pesquisas os devolvem.
+                              frm.GetType().GetMethod("LocalizarMedidor").Invoke(frm, {10712})
+                              Tela.Clicar(frm, "btConcluir")
+                              frm.GetType().GetMethod("LocalizarRamal").Invoke(frm, {10722})
+                              Tela.Campo(frm, "txtLacreMedidor").Text = "L-108"
+                              Tela.Clicar(frm, "btConcluir")
+                              Assert.True(frm.IsDisposed)
+                          End Sub)
+        Finally
+            classPrincipal.cooperativa = False
+            amb.Valor("DELETE FROM `configuracoes` WHERE `nome` LIKE 'cooperativa.CapitalSocial.%'")
+        End Try
         Assert.Equal({"Por favor, selecione o medidor instalado na unidade consumidora!", "Por favor, selecione o ramal!", "Concluída com sucesso."}, tela.Mensagens)
         ' A unidade e o consumidor passam para os cadastros definitivos, e as OS do protocolo para eles.
         Assert.Equal("0|0", Valor("SELECT (SELECT COUNT(*) FROM `uc_nova_ligacao` WHERE `id` = 10801), (SELECT COUNT(*) FROM `reclamante` WHERE `id` = 10800)"))
@@ -589,6 +600,8 @@ Public Class ConclusaoOSTestes
         Assert.Equal("10712|1.0000", Valor("SELECT `id_medidor`, `quantidade` FROM `rel_medidores` WHERE `id` = 2024108001"))
         Assert.Equal("ORDEM DE SERVIÇO CONCLUÍDA", Valor("SELECT `historico` FROM `os_historico` WHERE `id_atendimento` = 2024108001 AND `id_uc` = " & uc))
         Assert.Equal("I", Valor("SELECT `evento_auditoria` FROM `uc_auditoria` WHERE `protocolo` = 2024108001"))
+        Assert.Equal(uc & "|9030000001|12/2024|10.0000|2024-12-01|2024-12-31",
+                     Valor("SELECT `id_uc`, `id_codigo`, `referencia`, `valor`, `data_inicio`, `data_termino` FROM `convenios_taxas_diversos` WHERE `protocolo` = 2024108001"))
     End Sub
 
     <Fact>
