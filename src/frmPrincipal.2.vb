@@ -148,6 +148,10 @@ Partial Public Class frmPrincipal
         Me.btControleOuvidoria.Visible = iblnMenuOuvidoria
         '/Config Notificação da Ouvidoria
 
+        'Config Atendimento Telefônico: o timer procura o arquivo na pasta do programa só quando há um nome configurado
+        pArquivoAtendimentoTelefonico = GetConfig("atendimento.telefonico.arquivo", "", "", "")
+        TimerAtendimentoTelefonico.Enabled = (pArquivoAtendimentoTelefonico <> "")
+
     End Sub
     ''' <summary>
     ''' Applies every stored permission row of the current profile for this system. Rows come

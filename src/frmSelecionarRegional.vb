@@ -152,7 +152,8 @@ Public Class frmSelecionarRegional
         ' With exactly one company, it is selected automatically.
         If Me.lvEmpresas.Items.Count = 1 And Me.lvEmpresas.SelectedItems.Count = 1 Then
             strBancoDados = strPrefixoTabelas & "_" & lvEmpresas.SelectedItems(0).Text
-            btSelecionar.PerformClick()
+            ' Posted to run in ShowDialog's loop: closed during Load, the form would be disposed before that loop (Mono).
+            BeginInvoke(New MethodInvoker(AddressOf btSelecionar.PerformClick))
         End If
     End Sub
 

@@ -47,6 +47,52 @@ Public Class LoginTestes
         Assert.Equal({"A senha digitada está incorreta!", "Por favor, digite o nome do usuário."}, tela.Mensagens)
     End Sub
 
+    <Fact>
+    Public Sub VersaoAnteriorEmVersionDatMostraOAvisoDeAtualizacaoEOHistorico()
+        Dim versao = IO.Path.Combine(Ambiente.PastaPrograma(), "version.dat")
+        IO.File.WriteAllText(versao, "0.9.0.0")
+        Dim tela As New Tela
+        Try
+            tela.Executar(Sub() Tela.Padrao("frmLogin").Show())
+            Assert.Equal(Application.ProductVersion, IO.File.ReadAllText(versao))
+        Finally
+            IO.File.Delete(versao)
+        End Try
+        ' O histórico é o historico.txt entregue ao lado do programa.
+        Assert.StartsWith("O sistema foi atualizado para a versão 1.0.0.0.", tela.Mensagens.Single())
+        Assert.Contains("Histórico de Alterações" & vbCrLf & vbCrLf & " - Primeira entrega do sistema.", tela.Mensagens.Single())
+    End Sub
+
+    <Fact>
+    Public Sub ComUmaSoEmpresaElaEEscolhidaSozinhaEAJanelaPrincipalAbre()
+        ' Um usuário do MySQL que só vê a empresa dos testes (e os bancos de integração dela e o selteza): uma empresa na lista.
+        Dim login = amb.NovoUsuario("segredo")
+        Dim banco = "um_" & amb.Empresa
+        Ambiente.Sql("CREATE USER '" & banco & "'@'%' IDENTIFIED BY 'um'; GRANT ALL ON `selteza`.* TO '" & banco & "'@'%';" &
+                     "GRANT ALL ON `%\_" & amb.Empresa & "`.* TO '" & banco & "'@'%'")
+        Dim tela As New Tela
+        ' Escolhida a empresa, nada resta a fazer; ainda aberta, fecha-se, para o teste falhar em vez de esperar.
+        tela.AoAbrir("frmSelecionarRegional", Sub(f) If Not f.IsDisposed Then f.Close())
+        Try
+            Microsoft.Win32.Registry.SetValue(Ambiente.ChaveRegistro, "MySqlUserName", banco)
+            Microsoft.Win32.Registry.SetValue(Ambiente.ChaveRegistro, "MySqlPassWord", classPrincipal.Crypt("um"))
+            tela.Executar(Sub()
+                              Dim frm = Tela.Padrao("frmLogin")
+                              frm.Show()
+                              Entrar(frm, login, "segredo")
+                              Dim principal = Tela.Aberto("frmPrincipal")
+                              Assert.NotNull(principal)
+                              Assert.Equal(amb.Esquema, classPrincipal.mySqlDataBase)
+                              Assert.Equal("EMPRESA DOS TESTES", Tela.Campo(principal, "labelNomeEmpresa").Text)
+                          End Sub)
+        Finally
+            amb.GravarRegistro()
+            tela = New Tela
+            tela.Executar(Sub() classMySQL.Conectar(Ambiente.Host, Ambiente.Porta, "", Ambiente.Usuario, Ambiente.Senha))
+            Ambiente.Sql("DROP USER '" & banco & "'@'%'")
+        End Try
+    End Sub
+
     '// Os argumentos do processo, que Command() lê (o Mono os guarda no runtime, fora do código gerenciado).
     <Runtime.InteropServices.DllImport("__Internal")>
     Private Shared Function mono_runtime_set_main_args(argc As Integer, argv As String()) As Integer

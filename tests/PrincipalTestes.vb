@@ -79,4 +79,37 @@ Public Class PrincipalTestes
         Assert.Contains("frmOrdemServico", abertas)
     End Sub
 
+    <Fact>
+    Public Sub ArquivoDaLigacaoNaPastaDoProgramaAbreUmAtendimentoTelefonicoEESomeDaPasta()
+        Dim arquivo = IO.Path.Combine(Ambiente.PastaPrograma(), "ligacao_" & amb.Empresa & ".txt")
+        Ambiente.Sql("REPLACE INTO `configuracoes` (`nome`, `valor`) VALUES ('atendimento.telefonico.arquivo', '" & IO.Path.GetFileName(arquivo) & "')", amb.Esquema)
+        Dim login = amb.NovoUsuario("segredo")
+        Dim tela As New Tela
+        tela.AoAbrir("frmSelecionarRegional", AddressOf amb.EscolherEmpresa)
+        Try
+            tela.Executar(Sub()
+                              Dim frm = Tela.Padrao("frmLogin")
+                              frm.Show()
+                              Tela.Campo(frm, "txtUsuario").Text = login
+                              Tela.Campo(frm, "txtSenha").Text = "segredo"
+                              Tela.Campo(frm, "btEntrar").PerformClick()
+                              IO.File.WriteAllText(arquivo, "")
+                              ' O timer olha a pasta a cada 3 segundos.
+                              Dim ate = Date.Now.AddSeconds(10)
+                              While Tela.Aberto("frmAtendimentoComercial") Is Nothing AndAlso Date.Now < ate
+                                  Application.DoEvents()
+                                  Threading.Thread.Sleep(20)
+                              End While
+                              Dim atendimento = Tela.Aberto("frmAtendimentoComercial")
+                              Assert.NotNull(atendimento)
+                              Assert.True(CType(Tela.Campo(atendimento, "rbTipoTelefonico"), RadioButton).Checked)
+                              Assert.NotEqual("", Tela.Campo(atendimento, "txtProtocolo").Text)
+                          End Sub)
+            Assert.False(IO.File.Exists(arquivo))
+        Finally
+            IO.File.Delete(arquivo)
+            Ambiente.Sql("DELETE FROM `configuracoes` WHERE `nome` = 'atendimento.telefonico.arquivo'", amb.Esquema)
+        End Try
+    End Sub
+
 End Class

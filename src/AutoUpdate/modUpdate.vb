@@ -110,7 +110,7 @@ Namespace Global.AutoUpdate
             End Using
         End Function
 
-        '// a versão que frmLogin grava em version.dat; compilado num repositório git, o SDK junta "+<commit>" a ela
+        '// a versão que frmLogin grava em version.dat (sem "+<commit>": ver Directory.Build.props)
         Private Function VersaoSistema() As String
             Return Application.ProductVersion.Split("+"c)(0)
         End Function
