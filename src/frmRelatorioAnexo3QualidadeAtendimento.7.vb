@@ -416,14 +416,11 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
 
     Private Sub tsbExportarXml_Click(sender As Object, e As EventArgs) Handles tsbExportarXml.Click
         ' Only the month's first XML asks, No being the default answer; after it the month can no longer be processed.
-        If classPrincipal.LerValor("tsbExportarXml_Click", "SELECT COUNT(*) FROM `anexoiii_os` WHERE `ano_mes` = ? AND `xml_gerado` = 1", 0, CLng(Format(dtpMesAno.Value, "yyyyMM"))) = 0 Then
-            If MessageBox.Show("Você está preste a gerar o arquivo XML." & vbNewLine & vbNewLine & _
-                               "Uma vez feito isso, não será mais possível processar." & vbNewLine & vbNewLine & _
-                               "Será permitido apenas pesquisar para consulta." & vbNewLine & vbNewLine & _
-                               "Deseja realmente gerar o arquivo agora?", classPrincipal.strTituloMensagem, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
-                GeraXml()
-            End If
-        Else
+        If classPrincipal.LerValor("tsbExportarXml_Click", "SELECT COUNT(*) FROM `anexoiii_os` WHERE `ano_mes` = ? AND `xml_gerado` = 1", 0, CLng(Format(dtpMesAno.Value, "yyyyMM"))) > 0 OrElse _
+           MessageBox.Show("Você está preste a gerar o arquivo XML." & vbNewLine & vbNewLine & _
+                           "Uma vez feito isso, não será mais possível processar." & vbNewLine & vbNewLine & _
+                           "Será permitido apenas pesquisar para consulta." & vbNewLine & vbNewLine & _
+                           "Deseja realmente gerar o arquivo agora?", classPrincipal.strTituloMensagem, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
             GeraXml()
         End If
     End Sub

@@ -346,6 +346,7 @@ Namespace Global.Modulos
             Dim protocolo As Decimal = Numero(pProtocolo)
             Dim idUc As Decimal = Numero(pIdUc)
             Dim idConsumidor As Decimal = Numero(pIdConsumidor)
+            Dim idSubParent As Decimal = Numero(pIdSubParent)
             Dim subProtocolo As Integer
             Dim strSQL As String
 
@@ -359,7 +360,7 @@ Namespace Global.Modulos
             strSQL &= "?, ?, ?, ?, ?, ?, ?, ?, 'Incluída', ?, NOW())"
             If ExecutarParametros("AbrirOS", strSQL, protocolo, subProtocolo, idConsumidor, IIf(idUc > 0, idUc, Nothing), pCodigoClassificacao, pCodigoClassificacao,
                                   idUc, idUc, idConsumidor, pSolicitante, pHistorico,
-                                  IIf(pTi = "", Nothing, pTi), If(TypeOf pKw Is String, Decimal.Parse(CStr(pKw), Globalization.CultureInfo.InvariantCulture), Numero(pKw)), pTipoFase, Numero(pIdMotivo), pDescricaoMotivo, IIf(Numero(pIdSubParent) > 0, Numero(pIdSubParent), Nothing), Numero(pUcNovaLigacao),
+                                  IIf(pTi = "", Nothing, pTi), If(TypeOf pKw Is String, Decimal.Parse(CStr(pKw), Globalization.CultureInfo.InvariantCulture), Numero(pKw)), pTipoFase, Numero(pIdMotivo), pDescricaoMotivo, IIf(idSubParent > 0, idSubParent, Nothing), Numero(pUcNovaLigacao),
                                   Global.MelreLia.modPrincipal.Prazo_Atendimento(pCodigoClassificacao, pTi), usuario.id) Then
                 Return subProtocolo
             End If
