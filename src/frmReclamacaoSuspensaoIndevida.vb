@@ -142,8 +142,7 @@ Public Class frmReclamacaoSuspensaoIndevida
             MsgBox(strMsgErro, MsgBoxStyle.Exclamation, "Informação requerida")
             Exit Sub
         Else
-            ' Both os rows below use the sub-protocol from this call. If the call does not set
-            ' intSubProtocolo, it stays 0.
+            ' Each os row below takes the sub-protocol of the "F" record written just before it.
             InserirRegistro(protocolo, codigo_classificacao_comercial, "F", intSubProtocolo)
 
             strSQL = ""

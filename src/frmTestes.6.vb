@@ -330,14 +330,14 @@ Partial Public Class frmTestes
     End Sub
 
     ''' <summary>
-    ''' Brings the meter of each legacy group A unit (unida: its number and constants) into the meter
-    ''' table, once per number, and puts it in the unit imported from that unit.
+    ''' Brings the meter of each legacy group A unit (unida: its id, its number in medkw and its constants)
+    ''' into the meter table under that id, once per number, and puts it in the unit imported from that unit.
     ''' </summary>
     Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
         Dim rs_Unidades As New Recordset
         Dim lngIdMedidor As Long
-        Dim str_SQL As String = "SELECT unid_id, num, const_consumo, const_cons_p, const_cons_fp, const_demanda, const_demanda_fp, const_kvarh, const_kvarh_p, const_kvarh_fp "
-        str_SQL &= "FROM " & classPrincipal.strBD_FatWin & ".unida WHERE num <> '' "
+        Dim str_SQL As String = "SELECT unid_id, idmedidor, CAST(medkw AS UNSIGNED) AS num, const_consumo, const_cons_p, const_cons_fp, const_demanda, const_demanda_fp, const_kvarh, const_kvarh_p, const_kvarh_fp "
+        str_SQL &= "FROM " & classPrincipal.strBD_FatWin & ".unida WHERE idmedidor > 0 AND medkw > 0 "
         If classMySQL.Consultar(str_SQL, rs_Unidades, True, True) Then
             Me.ProgressBarEx2.Maximum = rs_Unidades.RecordCount
             Me.ProgressBarEx2.Value = 0
@@ -346,11 +346,11 @@ Partial Public Class frmTestes
                 With rs_Unidades.Fields
                     lngIdMedidor = classPrincipal.LerValor("Button17_Click", "SELECT id FROM " & classPrincipal.strBD_Medicao & ".medidor WHERE numero = ?", 0, .Item("num").Value)
                     If lngIdMedidor = 0 Then
-                        str_SQL = "INSERT INTO " & classPrincipal.strBD_Medicao & ".medidor SET numero = ?, const_kwh = ?, const_kwh_p = ?, const_kwh_fp = ?, const_kw = ?, "
+                        str_SQL = "INSERT INTO " & classPrincipal.strBD_Medicao & ".medidor SET id = ?, numero = ?, const_kwh = ?, const_kwh_p = ?, const_kwh_fp = ?, const_kw = ?, "
                         str_SQL &= "const_kw_fp = ?, const_kvarh = ?, const_kvarh_p = ?, const_kvarh_fp = ?, situacao = 'I', ativo = 1, id_usuario = ?, data_hora_usuario = LOCALTIME"
-                        If classPrincipal.ExecutarParametros("Button17_Click", str_SQL, .Item("num").Value, .Item("const_consumo").Value, .Item("const_cons_p").Value, .Item("const_cons_fp").Value, _
+                        If classPrincipal.ExecutarParametros("Button17_Click", str_SQL, .Item("idmedidor").Value, .Item("num").Value, .Item("const_consumo").Value, .Item("const_cons_p").Value, .Item("const_cons_fp").Value, _
                             .Item("const_demanda").Value, .Item("const_demanda_fp").Value, .Item("const_kvarh").Value, .Item("const_kvarh_p").Value, .Item("const_kvarh_fp").Value, classPrincipal.usuario.id) Then
-                            lngIdMedidor = classPrincipal.GetLastInsertID(classPrincipal.strBD_Medicao & ".medidor")
+                            lngIdMedidor = .Item("idmedidor").Value
                         End If
                     End If
                     If lngIdMedidor > 0 Then

@@ -21,7 +21,7 @@ Public Class ManutencaoTestes
         Me.amb = amb
         If Directory.Exists(pasta) Then Directory.Delete(pasta, True)
         Directory.CreateDirectory(pasta)
-        Ambiente.Sql("DELETE FROM `os` WHERE `id` IN (20130815163134, 2016000001); DELETE FROM `uc` WHERE `id` IN (4201, 73011, 74011);" &
+        Ambiente.Sql("DELETE FROM `os` WHERE `id` IN (20130815163134, 2016000001); DELETE FROM `uc` WHERE `id` IN (4201, 73011, 73021, 74011);" &
                      "DELETE FROM `consumidor` WHERE `id` IN (4201, 42011, 42012); DELETE FROM `convenios_taxas_diversos` WHERE `id_uc` = 4201;" &
                      "DELETE FROM `configuracoes` WHERE `nome` = 'sistema.rpt.TermoDoacao' OR `nome` LIKE 'cooperativa.CapitalSocial.%'", amb.Esquema)
     End Sub
@@ -134,16 +134,19 @@ Public Class ManutencaoTestes
     End Sub
 
     <Fact>
-    Public Sub ConverterMedidoresDoGrupoACadastraOMedidorENaUnidade()
-        Ambiente.Sql("INSERT INTO `unida` (`unid_id`, `num`, `const_consumo`, `const_cons_p`, `const_cons_fp`, `const_demanda`, `const_demanda_fp`, `const_kvarh`, `const_kvarh_p`, `const_kvarh_fp`) VALUES " &
-                     "(7301, 'GA-7301', 40, 41, 42, 80, 81, 60, 61, 62), (7302, '', 1, 1, 1, 1, 1, 1, 1, 1)", amb.Integracao("fatwin"))
+    Public Sub ConverterMedidoresDoGrupoALevaOMedidorDeCadaUnidadeParaASuaUc()
+        ' Como o FatWin guarda o grupo A: o medidor em idmedidor e medkw, num vazio (é o campo do grupo B).
+        Ambiente.Sql("INSERT INTO `unida` (`unid_id`, `num`, `idmedidor`, `medkw`, `const_consumo`, `const_cons_p`, `const_cons_fp`, `const_demanda`, `const_demanda_fp`, `const_kvarh`, `const_kvarh_p`, `const_kvarh_fp`) VALUES " &
+                     "(7301, '', 73001, 5507301, 40, 41, 42, 80, 81, 60, 61, 62), (7302, '', 73002, 5507302, 1, 1, 1, 1, 1, 1, 1, 1), (7303, '', 0, 0, 1, 1, 1, 1, 1, 1, 1, 1)", amb.Integracao("fatwin"))
         Dim medicao = amb.Integracao("medicao")
-        Ambiente.Sql("INSERT INTO `uc` (`id`, `nome`, `grupo`, `unid_id_fatwin`) VALUES (73011, 'INDUSTRIA DO GRUPO A', 'A', '7301')", amb.Esquema)
+        ' O medidor da 7302 já está no cadastro; o da 7301 não.
+        Ambiente.Sql("INSERT INTO `medidor` (`id`, `numero`) VALUES (73002, '5507302')", medicao)
+        Ambiente.Sql("INSERT INTO `uc` (`id`, `nome`, `grupo`, `unid_id_fatwin`) VALUES (73011, 'INDUSTRIA DO GRUPO A', 'A', '7301'), (73021, 'FRIGORIFICO DO GRUPO A', 'A', '7302')", amb.Esquema)
         Dim tela = Clicar("Button17")
         Assert.Equal({"Concluído!"}, tela.Mensagens)
-        Dim medidor = Valor("SELECT `id`, `numero`, `const_kwh`, `const_kwh_p`, `const_kwh_fp`, `const_kw`, `const_kw_fp`, `const_kvarh`, `const_kvarh_p`, `const_kvarh_fp`, `situacao`, `ativo` FROM `medidor`", medicao)
-        Assert.Matches("^\d+\|GA-7301\|40\.0000\|41\.0000\|42\.0000\|80\.0000\|81\.0000\|60\.0000\|61\.0000\|62\.0000\|I\|1$", medidor)
-        Assert.Equal(medidor.Split("|"c)(0) & "|GA-7301", Valor("SELECT `id_medidor`, `numero_medidor` FROM `uc` WHERE `id` = 73011"))
+        Assert.Equal("73001|5507301|40.0000|41.0000|42.0000|80.0000|81.0000|60.0000|61.0000|62.0000|I|1" & vbLf & "73002|5507302|NULL|NULL|NULL|NULL|NULL|NULL|NULL|NULL|NULL|NULL",
+                     Valor("SELECT `id`, `numero`, `const_kwh`, `const_kwh_p`, `const_kwh_fp`, `const_kw`, `const_kw_fp`, `const_kvarh`, `const_kvarh_p`, `const_kvarh_fp`, `situacao`, `ativo` FROM `medidor` ORDER BY `id`", medicao))
+        Assert.Equal("73011|73001|5507301" & vbLf & "73021|73002|5507302", Valor("SELECT `id`, `id_medidor`, `numero_medidor` FROM `uc` WHERE `id` IN (73011, 73021) ORDER BY `id`"))
     End Sub
 
     <Fact>

@@ -124,7 +124,7 @@ Public Class ReclamacaoTestes
     End Sub
 
     <Fact>
-    Public Sub SuspensaoIndevidaGravaOMotivoEscolhidoEAReligacaoDeUrgencia()
+    Public Sub SuspensaoIndevidaGravaOMotivoEscolhidoEAReligacaoDeUrgenciaCadaUmaNoSeuSubProtocolo()
         Dim tela As New Tela
         tela.AoAbrir("frmReclamacaoSuspensaoIndevida", Sub(f)
                                                            CType(Tela.Campo(f, "cmbMotivo"), ComboBox).SelectedIndex = 0
@@ -137,8 +137,11 @@ Public Class ReclamacaoTestes
                           Tela.Mostrar(New frmReclamacaoSuspensaoIndevida("2024090111", "20.03", 9101, 9102, 0, "U", "U"), True)
                       End Sub)
         Assert.Empty(tela.Mensagens)
-        Assert.Equal("20.03" & vbTab & "1" & vbTab & "FATURA PAGA" & vbLf & "30.02.02" & vbTab & "NULL" & vbTab & "NULL",
-                     amb.Valor("SELECT `id_class_comercial`, `id_motivo`, `descricao_motivo` FROM `os` WHERE `id` = 2024090111 ORDER BY `sequencia_os`"))
+        ' Cada OS leva o sub-protocolo do seu registro "F".
+        Assert.Equal("20.03" & vbTab & "1" & vbTab & "FATURA PAGA" & vbTab & "2" & vbLf & "30.02.02" & vbTab & "NULL" & vbTab & "NULL" & vbTab & "4",
+                     amb.Valor("SELECT `id_class_comercial`, `id_motivo`, `descricao_motivo`, `id_sub` FROM `os` WHERE `id` = 2024090111 ORDER BY `sequencia_os`"))
+        Assert.Equal("20.03 F 2" & vbLf & "30.02.02 F 4",
+                     amb.Valor("SELECT CONCAT_WS(' ', `codigo_classificacao_comercial`, `evento`, `sub_protocolo`) FROM `atendimento_comercial` WHERE `protocolo` = 2024090111 AND `sub_protocolo` IN (2, 4) ORDER BY `id`"))
     End Sub
 
     <Fact>

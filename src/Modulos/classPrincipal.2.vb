@@ -323,18 +323,19 @@ Namespace Global.Modulos
 #Region "ATENDIMENTO E ORDENS DE SERVIÇO"
 
         ''' <summary>
-        ''' Registra em `atendimento_comercial` o início ("I") ou o fim ("F") de um atendimento do protocolo. O
-        ''' sub-protocolo é o informado ou o próximo do protocolo (o "F" segue o "I" do mesmo serviço). A tabela guarda
-        ''' só o consumidor, o nome da unidade e a observação (os demais argumentos não têm coluna nela).
+        ''' Registra em `atendimento_comercial` o início ("I") ou o fim ("F") de um atendimento do protocolo, com o
+        ''' próximo sub-protocolo do protocolo (o "F" segue o "I" do mesmo serviço), que volta em pSubProtocolo. A tabela
+        ''' guarda só o consumidor, o nome da unidade e a observação (os demais argumentos não têm coluna nela).
         ''' </summary>
-        Public Sub InserirRegistro(ByVal pProtocolo As Object, ByVal pCodigoClassificacao As String, ByVal pEvento As String, Optional ByVal pSubProtocolo As Object = 0, Optional ByVal pIdConsumidor As Object = 0, Optional ByVal pNomeConsumidor As String = "", Optional ByVal pIdUc As Object = 0, Optional ByVal pNomeUc As String = "", Optional ByVal pIdReclamante As Object = 0, Optional ByVal pNomeReclamante As String = "", Optional ByVal pObservacao As String = "")
+        Public Sub InserirRegistro(ByVal pProtocolo As Object, ByVal pCodigoClassificacao As String, ByVal pEvento As String, Optional ByRef pSubProtocolo As Object = 0, Optional ByVal pIdConsumidor As Object = 0, Optional ByVal pNomeConsumidor As String = "", Optional ByVal pIdUc As Object = 0, Optional ByVal pNomeUc As String = "", Optional ByVal pIdReclamante As Object = 0, Optional ByVal pNomeReclamante As String = "", Optional ByVal pObservacao As String = "")
             Dim strSQL As String
             Dim protocolo As Decimal = Numero(pProtocolo)
-            Dim subProtocolo As Decimal = Numero(pSubProtocolo)
 
             strSQL = "INSERT INTO `atendimento_comercial` (`protocolo`, `sub_protocolo`, `codigo_classificacao_comercial`, `data_hora`, `evento`, `id_consumidor`, `nome_uc`, `observacao`) "
-            strSQL &= "SELECT ?, IF(? > 0, ?, IFNULL(MAX(`sub_protocolo`), 0) + 1), ?, NOW(), ?, ?, ?, ? FROM `atendimento_comercial` WHERE `protocolo` = ?"
-            ExecutarParametros("InserirRegistro", strSQL, protocolo, subProtocolo, subProtocolo, pCodigoClassificacao, pEvento, Numero(pIdConsumidor), pNomeUc, pObservacao, protocolo)
+            strSQL &= "SELECT ?, IFNULL(MAX(`sub_protocolo`), 0) + 1, ?, NOW(), ?, ?, ?, ? FROM `atendimento_comercial` WHERE `protocolo` = ?"
+            If ExecutarParametros("InserirRegistro", strSQL, protocolo, pCodigoClassificacao, pEvento, Numero(pIdConsumidor), pNomeUc, pObservacao, protocolo) Then
+                pSubProtocolo = LerValor("InserirRegistro", "SELECT `sub_protocolo` FROM `atendimento_comercial` WHERE `id` = LAST_INSERT_ID()", 0)
+            End If
         End Sub
 
         ''' <summary>
