@@ -19,6 +19,17 @@ Namespace ADODB
             _posicao = 0
         End Sub
 
+        Public ReadOnly Property State As ObjectStateEnum
+            Get
+                Return If(_dados Is Nothing, ObjectStateEnum.adStateClosed, ObjectStateEnum.adStateOpen)
+            End Get
+        End Property
+
+        Public Sub Close()
+            _dados = Nothing
+            _posicao = 0
+        End Sub
+
         ' Reads NumBytes bytes (all that is left when -1) from the current position.
         Public Function Read(Optional NumBytes As Integer = -1) As Object
             If _dados Is Nothing Then Throw New InvalidOperationException("Operation is not allowed when the object is closed.")

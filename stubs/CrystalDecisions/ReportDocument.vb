@@ -90,6 +90,19 @@ Namespace CrystalDecisions.CrystalReports.Engine
             mParameters(name) = val
         End Sub
 
+        ''' <summary>Lets go of the loaded file, its parameters and its rows.</summary>
+        Public Sub Close()
+            mFileName = ""
+            mName = ""
+            mParameters.Clear()
+            mData = Nothing
+            mSubreports = New SubreportCollection()
+        End Sub
+
+        Public Sub Dispose()
+            Close()
+        End Sub
+
         Public Function ExportToStream(formatType As ExportFormatType) As Stream
             Return PdfSimples.Gerar(Linhas())
         End Function
