@@ -44,7 +44,7 @@ Public Class frmOrdemServicoParcelamento
         rsResultado = New ADODB.Recordset
         Try
             'Inclui a UC
-            If IIf(IsNumeric(Me.txtCodigoUCVinculada.Text), Me.txtCodigoUCVinculada.Text, 0) > 0 Then
+            If IIf(IsNumeric(Me.txtCodigoUCVinculada.Text), Me.txtCodigoUCVinculada.Text, 0) > 0 AndAlso Not UCJaIncluida(CDbl(IIf(IsNumeric(Me.txtCodigoUCVinculada.Text), Me.txtCodigoUCVinculada.Text, 0))) Then
                 strAdicional = "SELECT `grupo`, `rota`, `sequencia` FROM `uc` WHERE `id` = " & IIf(IsNumeric(Me.txtCodigoUCVinculada.Text), Me.txtCodigoUCVinculada.Text, 0)
 
                 If Consultar(strAdicional, rsResultado, True, True) Then
@@ -143,6 +143,13 @@ Public Class frmOrdemServicoParcelamento
             MessageBox.Show("Erro: " & ex.Message, strTituloMensagem, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
+    Private Function UCJaIncluida(ByVal pCodigo As Double) As Boolean
+        If pCodigo = idbl_Id_Unidade_Consumidora Then Return True
+        For Each lviUC As ListViewItem In lvUC.Items
+            If CDbl(IIf(IsNumeric(lviUC.Text), lviUC.Text, 0)) = pCodigo Then Return True
+        Next
+        Return False
+    End Function
     Private Sub txtQuantParcela_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtQuantParcela.GotFocus
         sender.SelectAll()
     End Sub
@@ -530,6 +537,7 @@ Public Class frmOrdemServicoParcelamento
         Dim dblIdUCParcelamento As Double = 0, intSub_Protocolo As Integer = 0, lngID_Os_Parcela As Double = 0, dblValorEntrada As Double = 0
         Dim strSql As String = "", strErro As String = ""
         Dim lviAux As ListViewItem
+        Dim blnGravado As Boolean = False
 
         Try
             dtmData_Hora_Atual = GetDataHoraMySQL()
@@ -595,6 +603,7 @@ Public Class frmOrdemServicoParcelamento
                             dbConnection.Execute(strSql)
                         Next
                         Executar("COMMIT", True, True, 0)
+                        blnGravado = True
 
                         If MessageBox.Show("Deseja imprimir o contrato de Parcelamento, e as faturas?", strTituloMensagem, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                             ' Save is disabled once printing starts, so the same plan cannot be
@@ -637,10 +646,10 @@ Public Class frmOrdemServicoParcelamento
 
             'Apagar
             If Not strErro.Trim = "" Then
-                ' Only a failure after the header was committed leaves an id here. The header row
-                ' is then deleted by hand, because the ROLLBACK above only undoes the second
-                ' transaction.
-                If lngID_Os_Parcela > 0 Then
+                ' Only a failure after the header was committed leaves an id here. Unless the whole
+                ' plan was committed too, the header row is then deleted by hand, because the ROLLBACK
+                ' above only undoes the second transaction.
+                If lngID_Os_Parcela > 0 And Not blnGravado Then
                     dbConnection.Execute("DELETE FROM `os_parcela` WHERE `id` = " & lngID_Os_Parcela)
                     ' MySQL never sets the counter below the highest existing id plus one, so this
                     ' only gives back ids above the remaining rows.
