@@ -59,10 +59,10 @@ Public Class frmPacLigReligDeslig
         sSQL &= "WHERE LEFT(TRIM(os.id_class_comercial),5) IN ('30.01','30.02','30.03') AND os.id_class_comercial NOT IN('30.01.01') "
 
         ' Only the date part of each picker is used, because the format writes the times as
-        ' literal text. The range therefore runs from 00:00:01 on the start day to 23:59:59 on the
+        ' literal text. The range therefore runs from 00:00:00 on the start day to 23:59:59 on the
         ' end day, both inclusive under BETWEEN. A record stamped exactly 00:00:00 on the start
-        ' day is not matched.
-        sSQL &= "and os.data  between '" & Format(Convert.ToDateTime(Me.dtpInicio.Value.Date & " 00:00:01"), "yyyy-MM-dd 00:00:01") & "' and '" & Format(Convert.ToDateTime(Me.dtpFim.Value.Date & " 23:59:59"), "yyyy-MM-dd 23:59:59") & "'"
+        ' day is matched.
+        sSQL &= "and os.data  between '" & Format(Convert.ToDateTime(Me.dtpInicio.Value.Date & " 00:00:00"), "yyyy-MM-dd 00:00:00") & "' and '" & Format(Convert.ToDateTime(Me.dtpFim.Value.Date & " 23:59:59"), "yyyy-MM-dd 23:59:59") & "'"
 
         sSQL &= "AND os.status = 'Concluída' "
         sSQL &= "AND os.status_sub = 'Aprovada' "
@@ -128,7 +128,7 @@ Public Class frmPacLigReligDeslig
                 .Worksheets(0).Cells(0, 12).Value = "Fase"
 
                 .Worksheets(0).Cells(0, 13).Style.Font.Weight = ExcelFont.BoldWeight
-                .Worksheets(0).Cells(0, 13).Value = "Finalizada"
+                .Worksheets(0).Cells(0, 13).Value = "Situação"
 
                 .Worksheets(0).Cells(0, 14).Style.Font.Weight = ExcelFont.BoldWeight
                 .Worksheets(0).Cells(0, 14).Value = "Valor (R$)"
@@ -195,6 +195,9 @@ Public Class frmPacLigReligDeslig
             Catch ex As Exception
                 MsgBox("Ocorreu um erro ao gravar o arquivo!" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation)
             End Try
+        End If
+        If rst.State = ADODB.ObjectStateEnum.adStateOpen Then
+            rst.Close()
         End If
         ' This is reached with the wait form still open only when the query fails; then no file is
         ' written.
