@@ -8,6 +8,7 @@ Public Class classNotificacaoOuvidoria
     Inherits Form
 
     Private iFormularioOrigem As Form
+    Private iEncaminhamentosExibidos As New System.Collections.Generic.List(Of String)
     Private WithEvents irtCaixaTexto As System.Windows.Forms.TextBox
 
     Private irtComponentes As System.ComponentModel.IContainer
@@ -146,6 +147,8 @@ Public Class classNotificacaoOuvidoria
                                 .Text = .Text & "Obs: " & IIf(IsDBNull(yRsConsulta.Fields("observacao").Value), "", yRsConsulta.Fields("observacao").Value)
                             End With
 
+                            iEncaminhamentosExibidos.Add(yRsConsulta.Fields("id_encaminhamento").Value.ToString())
+
                             yRsConsulta.MoveNext()
 
                             ' The separator goes only between referrals, never after the last one.
@@ -174,11 +177,13 @@ Public Class classNotificacaoOuvidoria
 
     ''' <summary>
     ''' Adds 1 to the alert count and sets the next alert to the server time plus 15 minutes, so
-    ''' closing at 10:00:00 stores 10:15:00. The filter is checked again at closing time, so it
-    ''' covers every referral due at that moment.
+    ''' closing at 10:00:00 stores 10:15:00. Only the referrals listed in the pop-up are
+    ''' updated.
     ''' </summary>
     Public Sub EventoFormulario_Fechado(ByVal sender As Object, ByVal e As FormClosedEventArgs)
         Dim irtDataHoraAtual As Date
+
+        If iEncaminhamentosExibidos.Count = 0 Then Exit Sub
 
         irtDataHoraAtual = GetDataHoraMySQL()
 
@@ -200,6 +205,7 @@ Public Class classNotificacaoOuvidoria
         yMySQL = yMySQL + "                FROM `ouvidoria_usuario_setor` "
         yMySQL = yMySQL + "               WHERE `ouvidoria_usuario_setor`.`id_ouvidoria_usuario` = " & usuario.id & " "
         yMySQL = yMySQL + "                 AND `ouvidoria_usuario_setor`.`id_ouvidoria_setor` = `ouvidoria_encaminhamento`.`id_ouvidoria_setor`) "
+        yMySQL = yMySQL + "   AND `ouvidoria_encaminhamento`.`id` IN (" & String.Join(",", iEncaminhamentosExibidos.ToArray()) & ") "
 
         Modulos.classMySQL.Executar(yMySQL, True, True, 0)
 
