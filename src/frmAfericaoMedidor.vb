@@ -88,8 +88,8 @@ Public Class frmAfericaoMedidor
     ''' </summary>
     Private Sub frmComunicacaoTensaoFornecimento_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         modPrincipal.CarregarComboColaborador(cmbResponsavel, 0)
-        Call CarregaMotivoAfericacao()
         Call Localizar(Protocolo, SubProtocolo)
+        Call CarregaMotivoAfericacao()
 
         ' When the order class is 30.10, the installation schedule picker is locked.
         If txtCodigoComercial.Text = "30.10" Then
@@ -349,7 +349,7 @@ Public Class frmAfericaoMedidor
             Sql &= " where id=" & txtCodigo.Text
         End If
 
-        Call classMySQL.Executar(Sql, True, True, 0)
+        If Not classMySQL.Executar(Sql, True, True, 0) Then Exit Function
 
         ' A comunicacao record is written only once a return date is given.
         If dtpDataRetorno.Checked = True Then
@@ -392,7 +392,7 @@ Public Class frmAfericaoMedidor
                     ' scheduling picker.
                     Sql = "INSERT INTO `os_agenda` SET "
                     Sql &= "`protocolo` = " & txtProtocolo.Text & ", "
-                    Sql &= "`sub_protocolo` = " & txtSubProtocolo.Text & ", "
+                    Sql &= "`sub_protocolo` = " & SubProtocolo & ", "
                     Sql &= "`data_hora` = '" & Format(dtpDataAgendamentoInstalacao.Value, "yyyy-MM-dd HH:mm:ss") & "', "
                     Sql &= "`tempo` = 0 "
 
@@ -432,8 +432,8 @@ Public Class frmAfericaoMedidor
             Sql = "update comunicacao set "
         End If
 
-        Sql &= " protocolo=" & Protocolo & ","
-        Sql &= " protocolo_sub=" & SubProtocolo & ","
+        Sql &= " protocolo=" & txtProtocolo.Text & ","
+        Sql &= " protocolo_sub=" & txtSubProtocolo.Text & ","
         ' The text was written as dd/MM/yyyy HH:mm:ss and is parsed here with the current culture.
         ' An empty box throws, and nothing in this method catches it.
         Sql &= " data_solicitacao='" & Format(Convert.ToDateTime(txtDataSolicitacao.Text), "yyyy-MM-dd HH:mm:ss") & "',"
@@ -465,12 +465,12 @@ Public Class frmAfericaoMedidor
             Sql &= " tipo_origem='" & pTipoOrigem & "'"
         End If
 
-        If classMySQL.Executar(Sql, True, True, idComunicacao) Then
+        If classMySQL.Executar(Sql, True, True, idComunicacao) AndAlso txtCodigo.Text = "" Then
             'pega o id do banco inserido
             idBanco = GetLastInsertID("comunicacao")
 
             ' The new id is padded to five digits; for example, 42 becomes "00042".
-            Call GravarHistoricoOs("{" & txtProtocolo.Text & "-" & txtSubProtocolo.Text & "} " & txtCodigoComercial.Text & "-" & txtDescrCodComercial.Text & ": Comunicação de Retorno de Aferição " & Format(idBanco, "00000") & " incluída.", pIdUc, pIdConsumidor, 0, Protocolo, SubProtocolo, "0")
+            Call GravarHistoricoOs("{" & txtProtocolo.Text & "-" & txtSubProtocolo.Text & "} " & txtCodigoComercial.Text & "-" & txtDescrCodComercial.Text & ": Comunicação de Retorno de Aferição " & Format(idBanco, "00000") & " incluída.", pIdUc, pIdConsumidor, 0, txtProtocolo.Text, txtSubProtocolo.Text, "0")
         End If
     End Sub
 
@@ -481,7 +481,7 @@ Public Class frmAfericaoMedidor
         If txtCodigo.Text.Length > 0 Then
             If MsgBox("Deseja excluir o registro selecionado?", vbQuestion + vbYesNo, "Exclusão") = vbYes Then
                 Call classMySQL.Executar("delete from afericao_medidor_laudo where id=" & txtCodigo.Text, True, True, 0)
-                Call GravarHistoricoOs("{" & txtProtocolo.Text & "-" & txtSubProtocolo.Text & "} " & txtCodigoComercial.Text & "-" & txtDescrCodComercial.Text & ": AFERIÇÃO N.º " & txtCodigo.Text & " EXCLUÍDA.", txtCodigoUC.Text, 0, 0, Protocolo, SubProtocolo, "0")
+                Call GravarHistoricoOs("{" & txtProtocolo.Text & "-" & txtSubProtocolo.Text & "} " & txtCodigoComercial.Text & "-" & txtDescrCodComercial.Text & ": AFERIÇÃO N.º " & txtCodigo.Text & " EXCLUÍDA.", txtCodigoUC.Text, 0, 0, txtProtocolo.Text, txtSubProtocolo.Text, "0")
                 Call LimparForm(Me)
             End If
         End If
