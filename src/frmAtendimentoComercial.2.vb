@@ -301,12 +301,12 @@ Partial Public Class frmAtendimentoComercial
         End Select
     End Sub
 
-    Private Sub dtgResultado_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtgResultado.RowEnter
+    Private Sub dtgResultado_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtgResultado.SelectionChanged
         VerificaAlteracaoLinha()
     End Sub
 
     ''' <summary>
-    ''' Sorting by a header can change which row is selected without a RowEnter for it, so details
+    ''' Sorting by a header can change which row is selected without a SelectionChanged for it, so details
     ''' are reloaded here too.
     ''' </summary>
     Private Sub dtgResultado_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dtgResultado.ColumnHeaderMouseClick
