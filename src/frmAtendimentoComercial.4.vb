@@ -107,6 +107,7 @@ Partial Public Class frmAtendimentoComercial
             Else
                 MsgBox("Ocorreu um erro ao consultar a unidade consumidora!", MsgBoxStyle.Critical)
             End If
+            If objRs.State = 1 Then objRs.Close()
         End If
 
     End Sub
@@ -215,6 +216,7 @@ Partial Public Class frmAtendimentoComercial
                 txtObservacao.Text += objRs.Fields("observacao").Value.ToString
             End If
         End If
+        If objRs.State = 1 Then objRs.Close()
 
     End Sub
 
@@ -272,6 +274,7 @@ Partial Public Class frmAtendimentoComercial
 
         Dim objForm As Apoio.UI.frmAguarde = New Apoio.UI.frmAguarde
         objForm.Show(Me)
+        Try
 
         ' Dots, slashes and hyphens are dropped, so a CPF/CNPJ typed with punctuation is searched
         ' by its digits. The single-column filter below uses the raw text instead.
@@ -352,7 +355,9 @@ Partial Public Class frmAtendimentoComercial
             End If
         Next
 
-        objForm.Close()
+        Finally
+            objForm.Close()
+        End Try
 
         ' With no rows, both detail tabs are cleared so data from the last selection is not left
         ' on screen.
