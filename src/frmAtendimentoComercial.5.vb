@@ -86,7 +86,7 @@ Partial Public Class frmAtendimentoComercial
                     End If
                 End If
 
-                If modPrincipal.GetParcelamentoEmAberto(IdConsumidorInt) Then
+                If VerificaAcessoMenu AndAlso modPrincipal.GetParcelamentoEmAberto(IdConsumidorInt) Then
                     If MsgBox("O consumidor possui parcelamento em aberto!" & vbCrLf & vbCrLf & "Deseja, mesmo assim, executar o serviço selecionado?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then
                         Call classPrincipal.GravarHistoricoOs("O usuário `" & classPrincipal.usuario.nome & "` permitiu a execução do serviço `" & CodigoComercial & "` para o consumidor de código " & IdConsumidor & ", o qual possui parcelamento em aberto .", IdUC, IdConsumidor, 0, txtProtocolo.Text, 0, "0")
                         Call classPrincipal.GravaRastreamento("O usuário `" & classPrincipal.usuario.nome & "` permitiu a execução do serviço `" & CodigoComercial & "` para o consumidor de código " & IdConsumidor & ", o qual possui parcelamento em aberto .")
