@@ -71,13 +71,13 @@ Partial Public Class frmAtendimentoComercial
             StrSql &= "WHERE `id_class_comercial` = '30.08' "
             StrSql &= "AND `data_conclusao` IS NULL "
             StrSql &= "AND `data_cancelamento` IS NULL "
-            ' For "C" and "R" rows idTipoUC stays 0, so this search then matches only orders whose
-            ' id_uc is 0.
+            ' For "C" and "R" rows idTipoUC stays 0, so this search is not run and the load-change
+            ' form opens.
             StrSql &= "AND `id_uc` = " & idTipoUC & " "
 
             ' If the query fails, existisOS stays False and the load-change form opens as if no
             ' order existed.
-            If classMySQL.Consultar(StrSql, objRec, True, True) Then
+            If idTipoUC > 0 AndAlso classMySQL.Consultar(StrSql, objRec, True, True) Then
                 ' Any 30.08 order that is neither concluded nor cancelled counts as open and sends
                 ' the attendant to inspection instead.
                 If objRec.RecordCount > 0 Then existisOS = True
