@@ -175,7 +175,7 @@ Public Class frmAtendimentoComercialRegistroEntrega
     Private Sub btnSalvar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalvar.Click
         Dim lblnResult As Boolean = True
 
-        Dim ldtDataHoraAtendimeto As Date = Format(classPrincipal.GetDataHoraMySQL, "dd/MM/yyyy HH:mm:ss")
+        Dim ldtDataHoraAtendimeto As Date = classPrincipal.GetDataHoraMySQL
         Dim lstrMsgValid As String
 
         lstrMsgValid = classPrincipal.TestarCampos(New Control() {txtNome, txtCpf_cnpj})
@@ -382,7 +382,7 @@ Public Class frmAtendimentoComercialRegistroEntrega
                 lfmrAguarde.Show(Me)
 
                 Call Relatorio.UI.modImpressao.AtendimentoProtocolo(Me, _
-                    txtProtocolo.Text, llngControleSub, "Registro de Entrega", "", False, _
+                    txtProtocolo.Text, CLng(llngControleSub + IIf(llngControleSub = 0, 1, 0)), "Registro de Entrega", "", False, _
                     txtNome.Text, txtCpf_cnpj.Text, lstrObservacao)
 
                 lfmrAguarde.Close()
@@ -393,8 +393,9 @@ Public Class frmAtendimentoComercialRegistroEntrega
             End If
 
         Catch ex As Exception
+            If lfmrAguarde IsNot Nothing Then lfmrAguarde.Close()
             MsgBox("Ocorreu um erro ao gravar os dados do Registro de Entrega do Protocolo!" & vbCrLf & ex.Message, _
-                   MsgBoxStyle.OkOnly, MsgBoxStyle.Critical)
+                   MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, classPrincipal.strTituloMensagem)
             classMySQL.dbConnection.Execute("ROLLBACK")
         End Try
 
