@@ -569,7 +569,7 @@ Partial Class frmAtendimentoFatura
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lvFaturasAbertoOutrasUC.CheckBoxes = True
         Me.lvFaturasAbertoOutrasUC.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.colOutrosAbertoMesAnoFat, Me.colOutrosAbertoVencimento, Me.colOutrosAbertoValor, Me.colOutrosAbertoFatura, Me.colOutrosAbertoDias, Me.colOutrosAbertoZLC, Me.colOutrosAbertoNome, Me.colOutrosAbertoGrupo, Me.colOutrosAbertoMesano})
-        Me.lvFaturasAbertoOutrasUC.ContextMenuStrip = Me.CMSFaturasAberto
+        Me.lvFaturasAbertoOutrasUC.ContextMenuStrip = Me.CMSFaturasAbertoOutras
         Me.lvFaturasAbertoOutrasUC.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lvFaturasAbertoOutrasUC.FullRowSelect = True
         Me.lvFaturasAbertoOutrasUC.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Nonclickable
