@@ -101,6 +101,7 @@ Partial Public Class frmAtendimentoFatura
                     End If
 
                     Aguarde.Show(Me)
+                    Try
 
                     If Utilizar_fatwin = "S" Then
                         ' Both records are written back to back for code 30.05 before any charge
@@ -142,7 +143,9 @@ Partial Public Class frmAtendimentoFatura
                         ' Mode 1 is the one used by both second-copy handlers.
                         ImprimirFaturas(1, zzFat.Replace(".", ""), zzMesAno, zzGrupo, Me, CodBarras, , zzMesAnoFat)
                     End If
-                    Aguarde.Close()
+                    Finally
+                        Aguarde.Close()
+                    End Try
                 End If
             Else
                 MsgBox("Por favor, selecione uma fatura para emitir a segunda via", MsgBoxStyle.Exclamation, "Mensagem do Sistema")
@@ -180,6 +183,7 @@ Partial Public Class frmAtendimentoFatura
                     End If
 
                     Aguarde.Show(Me)
+                    Try
 
                     If Utilizar_fatwin = "S" Then
                         InserirRegistro(protocolo, "30.05", "I")
@@ -198,7 +202,9 @@ Partial Public Class frmAtendimentoFatura
                         ' This uses the form-level grupo, not a group taken from the selected row.
                         ImprimirFaturas(1, zzFat.Replace(".", ""), zzMesAno, grupo, Me, CodBarras, , zzMesAnoFat)
                     End If
-                    Aguarde.Close()
+                    Finally
+                        Aguarde.Close()
+                    End Try
                 End If
             Else
                 MsgBox("Por favor, selecione uma fatura para emitir a segunda via", MsgBoxStyle.Exclamation, "Mensagem do Sistema")
@@ -269,10 +275,9 @@ Partial Public Class frmAtendimentoFatura
             Dim complemento As String = ""
             Dim Aguarde As New frmAguarde
             Dim CodBarras As Boolean = False
-            ' With two or more checked rows, all of them go to one batch. With one or no checked
-            ' rows, only the selected rows print, one slip each, so a single checked row that is
-            ' not selected prints nothing.
-            If lvFaturasAberto.CheckedItems.Count > 1 Then
+            ' With two or more checked rows, or one checked row and no selected row, all checked
+            ' rows go to one batch. Otherwise only the selected rows print, one slip each.
+            If lvFaturasAberto.CheckedItems.Count > 1 Or (lvFaturasAberto.CheckedItems.Count = 1 And lvFaturasAberto.SelectedItems.Count = 0) Then
                 Dim Faturas(0) As String
                 Dim Cont As Integer = 0
                 For Each ct As ListViewItem In lvFaturasAberto.CheckedItems
@@ -332,13 +337,18 @@ Partial Public Class frmAtendimentoFatura
             Dim zzMesAnoFat As String = lvFaturasAberto.CheckedItems(0).SubItems(colAbertoMesAnoFat.Index).Text
             Dim Aguarde As New frmAguarde
             Aguarde.Show(Me)
+            Try
             If banco_dados_faturamento <> "" And banco_dados_faturamento <> "fatwin" Then
             Else
                 ' Mode 2 is used by both statement handlers. No requester is needed and no service
                 ' order is recorded.
                 ImprimirFaturas(2, zzFat.Replace(".", ""), zzMesAno, grupo, Me, , , zzMesAnoFat)
             End If
-            Aguarde.Close()
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, strTituloMensagem)
+            Finally
+                Aguarde.Close()
+            End Try
         Else
             MsgBox("Por favor, selecione uma fatura para emitir o demonstrativo", MsgBoxStyle.Exclamation, "Mensagem do Sistema")
         End If
