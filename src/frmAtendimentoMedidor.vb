@@ -276,11 +276,14 @@ Public Class frmAtendimentoMedidor
 
         If Consultar(sSQL, rs, True, True) Then
             If Not rs.RecordCount <= 0 Then
-                item = lvHistorico.Items.Add(Format(rs("data").Value, "dd/MM/yyyy HH:mm:ss"))
-                item.SubItems.Add(rs("id_atendimento").Value)
-                item.SubItems.Add(rs("historico").Value.ToString)
-                item.SubItems.Add(rs("nome_usuario").Value.ToString)
-                item.SubItems.Add(Format(rs("data_hora_usuario").Value, "dd/MM/yyyy HH:mm:ss"))
+                While Not rs.EOF
+                    item = lvHistorico.Items.Add(Format(rs("data").Value, "dd/MM/yyyy HH:mm:ss"))
+                    item.SubItems.Add(rs("id_atendimento").Value)
+                    item.SubItems.Add(rs("historico").Value.ToString)
+                    item.SubItems.Add(rs("nome_usuario").Value.ToString)
+                    item.SubItems.Add(Format(rs("data_hora_usuario").Value, "dd/MM/yyyy HH:mm:ss"))
+                    rs.MoveNext()
+                End While
             End If
         End If
 
@@ -388,9 +391,9 @@ Public Class frmAtendimentoMedidor
 
                     sSql = "UPDATE `consumidor` SET "
                     sSql = sSql & "`email` = '" & EscaparTexto(Trim(txtEmail.Text)) & "', "
-                    sSql = sSql & "`telefone` = '" & txtTelefone.Text & "', "
-                    sSql = sSql & "`celular` = '" & txtCelular.Text & "', "
-                    sSql = sSql & "`fax` = '" & txtFax.Text & "' "
+                    sSql = sSql & "`telefone` = '" & EscaparTexto(txtTelefone.Text) & "', "
+                    sSql = sSql & "`celular` = '" & EscaparTexto(txtCelular.Text) & "', "
+                    sSql = sSql & "`fax` = '" & EscaparTexto(txtFax.Text) & "' "
                     sSql = sSql & "WHERE `id` = " & txtCodigoConsumidor.Text & " "
                     If Executar(sSql, True, True, 0) Then
 
@@ -408,6 +411,9 @@ Public Class frmAtendimentoMedidor
                         ctrlContatoTelefone = GetNumericFromString(txtTelefone.Text)
                     Else
                         MsgBox("Ocorreu um erro ao realizar a alteração cadastral do consumidor " & txtCodigoConsumidor.Text & "!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
+                        salvo = True
+                        btSalvar.Enabled = False
+                        btCancelar.Text = "Fechar"
                         Exit Sub
                     End If
 
