@@ -153,6 +153,8 @@ Partial Public Class frmAtendimentoNovaLigacao
                         txtTotalFaturaAberto.Text = "ERRO!"
                     End If
 
+                    If (rs.State = ADODB.ObjectStateEnum.adStateOpen) Then rs.Close()
+
                 End If
 
                 ' Carrega informações referente a UC:
@@ -177,6 +179,7 @@ Partial Public Class frmAtendimentoNovaLigacao
                     txtZona.Enabled = False
                     txtLivro.Enabled = False
                     txtConta.Enabled = False
+                    btPesqZLC.Enabled = False
                     btPesqUCProxima.Enabled = False
 
                     CarregarDadosCarga("U")
