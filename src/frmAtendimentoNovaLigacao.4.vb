@@ -118,16 +118,16 @@ Partial Public Class frmAtendimentoNovaLigacao
                               "Deseja rever a opção?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Ação necessária") = MsgBoxResult.Yes Then
                         TabControl1.SelectedTab = TabPageConsumidor
                         Exit Sub
-                    Else
-                        If rbDoacaoAceito.Checked = True Then
-                            If chkDoacaoKit.Checked = False And chkDoacaoPadrao.Checked = False And chkDoacaoPadrao.Checked = False Then
-                                MsgBox("Atenção:" & vbNewLine & vbNewLine & _
-                                        "A ligação foi apontada como optante de doação de materiais, selecione pelo menos uma das opções de doação antes de salvar.", MsgBoxStyle.Exclamation, "Atenção")
-                                Exit Sub
-                            End If
-                        End If
                     End If
                 End If
+            End If
+        End If
+
+        If rbDoacaoAceito.Checked = True Then
+            If chkDoacaoKit.Checked = False And chkDoacaoPadrao.Checked = False And chkDoacaoRamal.Checked = False Then
+                MsgBox("Atenção:" & vbNewLine & vbNewLine & _
+                        "A ligação foi apontada como optante de doação de materiais, selecione pelo menos uma das opções de doação antes de salvar.", MsgBoxStyle.Exclamation, "Atenção")
+                Exit Sub
             End If
         End If
 
@@ -173,6 +173,11 @@ Partial Public Class frmAtendimentoNovaLigacao
                 ' Each part is padded to a fixed width before lookup, so "7", "3" and "42" become
                 ' "007", "03" and "000042". The combined code is "00703000042". The fields must
                 ' hold integer text at this point.
+                Dim vZonaNum, vLivroNum, vContaNum As Integer
+                If Not (Integer.TryParse(txtZona.Text, vZonaNum) And Integer.TryParse(txtLivro.Text, vLivroNum) And Integer.TryParse(txtConta.Text, vContaNum)) Then
+                    MsgBox("Informe apenas números no Zona-Livro-Conta.", MsgBoxStyle.Exclamation, pstrSistema)
+                    Exit Sub
+                End If
                 txtZona.Text = Format(Convert.ToInt32(txtZona.Text), "000")
                 txtLivro.Text = Format(Convert.ToInt32(txtLivro.Text), "00")
                 txtConta.Text = Format(Convert.ToInt32(txtConta.Text), "000000")
