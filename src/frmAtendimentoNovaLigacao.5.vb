@@ -10,6 +10,7 @@ Partial Public Class frmAtendimentoNovaLigacao
         Dim strSQL As String = ""
         Dim frm As New frmAguarde
         frm.Show(Me)
+        Try
 
         Dim idsubp As Integer
         Dim idsub As Integer
@@ -348,7 +349,7 @@ Partial Public Class frmAtendimentoNovaLigacao
             ImprimeOS(protocolo, txtCodigoUC.Text, "VISTORIA PARA NOVA LIGAÇÃO", "30.01.01 Vistoria" & IIf(matricula > 0, " - Matrícula: " & matricula, ""), Me, True, idsub, IIf(Me.nova_uc, "uc_nova_ligacao", "uc"))
 
             'Ficha de Reprovação de Vistoria
-            ImprimeReprovacaoVistoriaNovaLigacao(protocolo, txtCodigoUC.Text, "Formulário de Vistoria de Unidade Consumidora", "30.01.01 Vistoria", Me, True, idsubp, IIf(Me.nova_uc, "uc_nova_ligacao", "uc"))
+            ImprimeReprovacaoVistoriaNovaLigacao(protocolo, txtCodigoUC.Text, "Formulário de Vistoria de Unidade Consumidora", "30.01.01 Vistoria", Me, True, idsub, IIf(Me.nova_uc, "uc_nova_ligacao", "uc"))
 
         End If
 
@@ -375,5 +376,8 @@ Partial Public Class frmAtendimentoNovaLigacao
             ImprimirContratoNovaLigacao(Me, True, txtCodigoUC.Text, IIf(Me.nova_uc, "uc_nova_ligacao", "uc"), LCase(txtTipoSolicitante.Text))
         End If
 
+        Finally
+            frm.Close()
+        End Try
     End Sub
 End Class
