@@ -236,7 +236,7 @@ Public Class frmBaixaParcelamento
                 CarregaParcelas()
             End If
         Catch ex As Exception
-
+            MessageBox.Show("Erro ao carregar os dados: " & ex.Message, strTituloMensagem, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -422,6 +422,8 @@ Public Class frmBaixaParcelamento
         e.Graphics.DrawString("Sem Diferença", FonteNormal, Brushes.Black, iInicialX + 30, iInicialY + (50 + 142))
         e.Graphics.DrawImage(Me.imglistStatus.Images(4), iInicialX + 10, iInicialY + (50 + 160))
         e.Graphics.DrawString("Em Aberto", FonteNormal, Brushes.Black, iInicialX + 30, iInicialY + (50 + 162))
+        FonteNegrito.Dispose()
+        FonteNormal.Dispose()
     End Sub
     '-----------------------------------------------------------------
 End Class
