@@ -111,7 +111,7 @@ Public Class frmCalculoRessarcimentoAtendimento
         Query &= "FROM `os` "
         Query &= "LEFT JOIN uc ON (os.id_uc = uc.id) "
         Query &= "LEFT JOIN `reclamacao_equipamento` AS `re` ON (`os`.`id` = `re`.`protocolo` AND `os`.`id_sub` = `re`.`sub_protocolo`) "
-        Query &= "LEFT JOIN `laudo_dano_eletrico` AS `lde` ON (`os`.`id` = `lde`.`protocolo` AND `os`.`id_sub` = `re`.`sub_protocolo`) "
+        Query &= "LEFT JOIN `laudo_dano_eletrico` AS `lde` ON (`os`.`id` = `lde`.`protocolo` AND `os`.`id_sub` = `lde`.`sub_protocolo`) "
         Query &= "LEFT JOIN `convenios_taxas_diversos` AS `ctd` ON (`os`.`id` = `ctd`.`protocolo` AND `os`.`id_sub` = `ctd`.`sub_protocolo`) "
         Query &= "LEFT JOIN `classificacao_comercial` AS `cc`  ON (`os`.`id_class_comercial` = `cc`.`id`) "
 
@@ -281,6 +281,7 @@ Public Class frmCalculoRessarcimentoAtendimento
                                     End If
 
                                 End If
+                                rcUC.Close()
 
                             End If
 
