@@ -90,10 +90,10 @@ Public Class frmConsultaSolicitacaoServicos
 
                                         ' DateDiff counts calendar-day boundaries, not 24-hour
                                         ' spans. Opened on the 10th with a deadline of 3 days,
-                                        ' this is 1 anywhere on the 14th. It must be tested before
-                                        ' the <= check, which is also true then; on the 15th this
-                                        ' is 2, so the order falls to status 0.
-                                        If DateDiff("d", dataAbertura.AddDays(prazo), dataAtual) = 1 Then
+                                        ' this is 1 anywhere on the 12th, the day before the
+                                        ' deadline. Once the deadline has passed, the <= check
+                                        ' below gives status 0.
+                                        If DateDiff("d", dataAtual, dataAbertura.AddDays(prazo)) = 1 Then
                                             'Vencimento SLA
                                             intStatus = 1
 
