@@ -192,7 +192,7 @@ Public Class frmConsumidorDePara
         Dim strConsReg As String = ""
         Dim rsAux As New ADODB.Recordset
 
-        If Not IsNumeric(txtConsumidorDe.Text) Or Not IsNumeric(txtConsumidorPara.Text) Then
+        If Not IsNumeric(txtConsumidorDe.Text) Or Not IsNumeric(txtConsumidorPara.Text) OrElse CLng(txtConsumidorDe.Text) = CLng(txtConsumidorPara.Text) Then
             Exit Sub
         End If
 
@@ -203,10 +203,10 @@ Public Class frmConsumidorDePara
             For i = 0 To .Rows.Count - 1
                 strTabela = .Item("tabela", i).Value
                 strColuna = .Item("campo", i).Value
-                ' Only the last grid row gets ablnAux False, so that table's rows are deleted
-                ' instead of repointed. Every other table is updated or cleaned by
-                ' UpdateConsumidor. Row order in the grid decides which table this is.
-                blnSegue = UpdateConsumidor(mySqlDataBase, strTabela, strColuna, CLng(txtConsumidorDe.Text), CLng(txtConsumidorPara.Text), IIf(i < .Rows.Count - 1, True, False), False)
+                ' Only the last table of istrTabelasLC gets ablnAux False, so that table's rows
+                ' are deleted instead of repointed. Every other table is updated or cleaned by
+                ' UpdateConsumidor.
+                blnSegue = UpdateConsumidor(mySqlDataBase, strTabela, strColuna, CLng(txtConsumidorDe.Text), CLng(txtConsumidorPara.Text), strTabela <> istrTabelasLC(UBound(istrTabelasLC)), False)
                 If Not blnSegue Then
                     ' Setting i to the last index ends the For loop after this pass. blnSegue
                     ' stays False, so the whole transfer is rolled back.
@@ -218,9 +218,11 @@ Public Class frmConsumidorDePara
         ' If the source grid has no rows, blnSegue is still False. Nothing is changed, and no
         ' message is shown.
         If blnSegue Then
-            ' When both consumers share the same FatWin code, only the first database is changed
-            ' before the commit.
-            If txtConsRegDe.Text <> txtConsRegPara.Text Then
+            ' When both consumers share the same FatWin code, or the source has none, only the
+            ' first database is changed before the commit. A missing code cancels the transfer.
+            If Not IsNumeric(txtConsRegDe.Text) Or Not IsNumeric(txtConsRegPara.Text) Then
+                blnSegue = False
+            ElseIf txtConsRegDe.Text <> txtConsRegPara.Text And CLng(txtConsRegDe.Text) <> 0 Then
                 With dgvFatWinDe
                     For i = 0 To .Rows.Count - 1
                         strTabela = .Item("tabela", i).Value
@@ -232,7 +234,7 @@ Public Class frmConsumidorDePara
                             blnTransfere = True
                         End If
 
-                        blnSegue = UpdateConsumidor(strBD_FatWin, strTabela, strColuna, CLng(txtConsRegDe.Text), CLng(txtConsRegPara.Text), IIf(i < .Rows.Count - 1, True, False), blnTransfere)
+                        blnSegue = UpdateConsumidor(strBD_FatWin, strTabela, strColuna, CLng(txtConsRegDe.Text), CLng(txtConsRegPara.Text), strTabela <> istrTabelasFW(UBound(istrTabelasFW)), blnTransfere)
                         If Not blnSegue Then
                             i = .Rows.Count - 1
                         End If
@@ -348,6 +350,9 @@ Public Class frmConsumidorDePara
                         "Nascto: " & IIf(IsDBNull(rsAux.Fields("data_nascimento").Value), "", rsAux.Fields("data_nascimento").Value) & vbCrLf & _
                         "Matr.: " & IIf(IsDBNull(rsAux.Fields("matricula").Value), "", rsAux.Fields("matricula").Value) & vbCrLf & _
                         "FatWin: " & IIf(IsDBNull(rsAux.Fields("consreg_fatwin").Value), "", rsAux.Fields("consreg_fatwin").Value) & vbCrLf
+                    Else
+                        atxtConsReg.Text = ""
+                        alblConsumidor.Text = ""
                     End If
                     .Close()
                 End If
@@ -415,6 +420,7 @@ Public Class frmConsumidorDePara
                     Else
                         blnRetorno = False
                     End If
+                    .Close()
                 End If
             End With
         End If
@@ -471,7 +477,7 @@ Public Class frmConsumidorDePara
             For iLinha = 0 To .RowCount - 1
                 lngMatricula = CLng(.Item("matricula", iLinha).Value)
                 lngId = CLng(.Item("id", iLinha).Value)
-                lngConsreg = CLng(.Item("consreg_fatwin", iLinha).Value)
+                lngConsreg = CLng(IIf(IsDBNull(.Item("consreg_fatwin", iLinha).Value), 0, .Item("consreg_fatwin", iLinha).Value))
                 strNome = .Item("nome", iLinha).Value
                 strCpfCnpj = IIf(IsDBNull(.Item("cpf_cnpj", iLinha).Value), "", .Item("cpf_cnpj", iLinha).Value)
                 strRg = IIf(IsDBNull(.Item("rg", iLinha).Value), "", .Item("rg", iLinha).Value)
