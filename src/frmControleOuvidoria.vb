@@ -327,13 +327,13 @@ Public Class frmControleOuvidoria
 
         For i As Integer = 1 To Len(tstbTxtSetor.Text)
             If InStr(atual, tstbTxtSetor.Text, "|") > 0 Then
-                ant_setor = InStr(i, tstbTxtSetor.Text, "|") + 1
+                ant_setor = InStr(atual, tstbTxtSetor.Text, "|") + 1
             Else
-                ant_setor = (Len(tstbTxtSetor.Text) - ant_setor)
+                ant_setor = Len(tstbTxtSetor.Text) + 1
                 i = Len(tstbTxtSetor.Text)
             End If
-            strSql &= IIf(strSql.Trim <> "", " OR ", "") & "`ove`.`descricao_ouvidoria_setor`" & " LIKE '%" & classPrincipal.SetStringMySql(Mid(tstbTxtSetor.Text, atual, ant_setor).Replace("|", "").Trim, False) & "%' "
-            atual = ant_setor + 1
+            strSql &= IIf(strSql.Trim <> "", " OR ", "") & "`ove`.`descricao_ouvidoria_setor`" & " LIKE '%" & classPrincipal.SetStringMySql(Mid(tstbTxtSetor.Text, atual, ant_setor - atual).Replace("|", "").Trim, False) & "%' "
+            atual = ant_setor
         Next
 
         strSql = IIf(strSql.Trim <> "", "(", "") & strSql & IIf(strSql.Trim <> "", ")", "")
@@ -415,11 +415,13 @@ Public Class frmControleOuvidoria
         Dim frmRecOuvidoria As frmReclamacaoOuvidoria
         ' Routes by Setor first, then Estado. PerformClick only raises Click when the button is
         ' enabled, so a double-click obeys the state set in dtgResultado_SelectionChanged.
-        If dtgResultado("Setor", dtgResultado.CurrentRow.Index).Value = "PE" Then
+        ' A NULL Setor counts as PE, as in dtgResultado_SelectionChanged.
+        Dim strSetor As String = IIf(String.IsNullOrEmpty(dtgResultado("Setor", dtgResultado.CurrentRow.Index).Value.ToString), "PE", dtgResultado("Setor", dtgResultado.CurrentRow.Index).Value.ToString)
+        If strSetor = "PE" Then
             tsbAtender.PerformClick()
-        ElseIf dtgResultado("Estado", dtgResultado.CurrentRow.Index).Value = "PE" And dtgResultado("Setor", dtgResultado.CurrentRow.Index).Value = "EC" Then
+        ElseIf dtgResultado("Estado", dtgResultado.CurrentRow.Index).Value = "PE" And strSetor = "EC" Then
             tsbConclusao.PerformClick()
-        ElseIf dtgResultado("Estado", dtgResultado.CurrentRow.Index).Value = "EC" And dtgResultado("Setor", dtgResultado.CurrentRow.Index).Value = "EC" Then
+        ElseIf dtgResultado("Estado", dtgResultado.CurrentRow.Index).Value = "EC" And strSetor = "EC" Then
             frmRecOuvidoriaFinal = New frmReclamacaoOuvidoriaConclusao(CLng(dtgResultado("Sequência", dtgResultado.CurrentRow.Index).Value), _
                                                     dtgResultado("Estado", dtgResultado.CurrentRow.Index).Value, _
                                                     dtgResultado("Setor", dtgResultado.CurrentRow.Index).Value)
@@ -678,6 +680,7 @@ Public Class frmControleOuvidoria
         On Error Resume Next
 
         Dim datAgora As Date = classPrincipal.GetDataHoraMySQL
+        Dim datHoje As Date = datAgora
         Dim strSql As String = ""
         Dim dgr_Linha As DataGridViewRow
         Dim datPrazo As Date
@@ -717,14 +720,14 @@ Public Class frmControleOuvidoria
                 strSetorAtual = IIf(String.IsNullOrEmpty(dgr_Linha.Cells("Setor").Value.ToString), "PE", dgr_Linha.Cells("Setor").Value.ToString)
 
                 'Prazos
-                datInclusao = IIf(IsDate(strInclusao), strInclusao, datAgora)
+                datInclusao = IIf(IsDate(strInclusao), strInclusao, datHoje)
                 datPrazo = IIf(IsDate(strPrazo), strPrazo, datInclusao)
                 'Atualizado o prazo '15/05/2010'
                 If strPrazo = "" Then datPrazo = DateAdd(DateInterval.Day, 15, datPrazo)
-                datPrazoAviso = DateAdd(DateInterval.Day, 2, datPrazo)
+                datPrazoAviso = DateAdd(DateInterval.Day, -2, datPrazo)
                 ' Drops the time of day. The round trip through "dd/MM/yyyy" relies on a culture
                 ' that reads the day first.
-                datAgora = Convert.ToDateTime(Format(datAgora, "dd/MM/yyyy"))
+                datAgora = Convert.ToDateTime(Format(datHoje, "dd/MM/yyyy"))
 
                 datConclusao = IIf(IsDate(strConclusao), strConclusao, "01/01/1900")
                 ' A concluded row is judged on its conclusion date instead of today, so one
@@ -738,8 +741,8 @@ Public Class frmControleOuvidoria
                 If datPrazo < datAgora Then 'Fora do Prazo
                     dgr_Linha.Cells("P").Value = imglistStatus.Images("01.png") 'Fora do Prazo
                     dgr_Linha.Cells("P").ToolTipText = "Fora do Prazo"
-                ElseIf datPrazoAviso = datAgora Then 'Terminando o prazo
-                    dgr_Linha.Cells("P").Value = imglistStatus.Images("02.png")
+                ElseIf datPrazoAviso <= datAgora Then 'Terminando o prazo
+                    dgr_Linha.Cells("P").Value = imglistStatus.Images("04.png")
                     dgr_Linha.Cells("P").ToolTipText = "Terminando o prazo"
                 Else ' Dentro do Prazo 
                     dgr_Linha.Cells("P").Value = imglistStatus.Images("02.png") 'Dentro do Prazo
@@ -856,6 +859,9 @@ Public Class frmControleOuvidoria
         e.Graphics.DrawString("Pendente", objFont, Brushes.Black, intColunaLegenda03 + 25, intLinhaLegenda02 + 2)
         e.Graphics.DrawImage(imglistStatus.Images("03.png"), intColunaLegenda03 + 10, intLinhaLegenda03)
         e.Graphics.DrawString("Encerrado", objFont, Brushes.Black, intColunaLegenda03 + 25, intLinhaLegenda03 + 2)
+
+        objFontBold.Dispose()
+        objFont.Dispose()
 
     End Sub
 End Class
