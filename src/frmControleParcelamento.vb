@@ -306,11 +306,11 @@ Public Class frmControleParcelamento
                 ElseIf strNomeFiltro = "Cartão em aberto" Then
                     strRetorno &= "AND (`os_parcela`.`tipo_parcela` = 'C' AND (SELECT COUNT(*) FROM `os_parcela_det` WHERE `os_parcela_det`.`id_parcela` = `os_parcela`.`id` AND `os_parcela_det`.`data_pagamento` IS NULL)>0) "
                 ElseIf strNomeFiltro = "Cartão encerradas" Then
-                    strRetorno &= "AND (`os_parcela`.`tipo_parcela` = 'C' AND (SELECT COUNT(*) FROM `os_parcela_det` WHERE `os_parcela_det`.`id_parcela` = `os_parcela`.`id` AND `os_parcela_det`.`data_pagamento` IS NOT NULL)>0) "
+                    strRetorno &= "AND (`os_parcela`.`tipo_parcela` = 'C' AND (SELECT COUNT(*) FROM `os_parcela_det` WHERE `os_parcela_det`.`id_parcela` = `os_parcela`.`id` AND `os_parcela_det`.`data_pagamento` IS NULL)=0) "
                 ElseIf strNomeFiltro = "Fatur. em aberto" Then
                     strRetorno &= "AND (`os_parcela`.`tipo_parcela` = 'F' AND (SELECT COUNT(*) FROM `os_parcela_det` WHERE `os_parcela_det`.`id_parcela` = `os_parcela`.`id` AND `os_parcela_det`.`data_pagamento` IS NULL)>0) "
                 ElseIf strNomeFiltro = "Fatur. encerradas" Then
-                    strRetorno &= "AND (`os_parcela`.`tipo_parcela` = 'F' AND (SELECT COUNT(*) FROM `os_parcela_det` WHERE `os_parcela_det`.`id_parcela` = `os_parcela`.`id` AND `os_parcela_det`.`data_pagamento` IS NOT NULL)>0) "
+                    strRetorno &= "AND (`os_parcela`.`tipo_parcela` = 'F' AND (SELECT COUNT(*) FROM `os_parcela_det` WHERE `os_parcela_det`.`id_parcela` = `os_parcela`.`id` AND `os_parcela_det`.`data_pagamento` IS NULL)=0) "
                 ElseIf strNomeFiltro = "Reprovadas" Then
                     strRetorno &= "AND (`os`.`status_sub` = 'Reprovada')"
                 End If
@@ -516,6 +516,9 @@ Public Class frmControleParcelamento
 
         e.Graphics.DrawImage(Me.imglistStatus.Images(2), intPosicao_Coluna_3 + 10, intPosicao_Linha_3)
         e.Graphics.DrawString("Todas as Parcelas Pagas", fntTexto, Brushes.Black, intPosicao_Coluna_3 + 25, intPosicao_Linha_3 + 2)
+
+        fntTitulo.Dispose()
+        fntTexto.Dispose()
 
     End Sub
 
