@@ -185,6 +185,7 @@ Public Class frmControleProjeto
         Dim liItemLista As ListViewItem
         Dim lstrValor As String
         Dim lstrSQLFiltro As String = ""
+        Dim lstrSQLStatus As String = ""
 
 
         For Each liItemLista In lvFiltro.Items
@@ -201,49 +202,53 @@ Public Class frmControleProjeto
                     End If
                 ElseIf lstrValor = "Cancelados" Then
                     If liItemLista.Checked Then
-                        lstrSQLFiltro += "AND `orcamento_projeto`.`status` = 'CA' "
+                        lstrSQLStatus += "OR `orcamento_projeto`.`status` = 'CA' "
                     End If
                 ElseIf lstrValor = "Aprovados" Then
                     If liItemLista.Checked Then
-                        lstrSQLFiltro += "AND `orcamento_projeto`.`status` = 'AP' "
+                        lstrSQLStatus += "OR `orcamento_projeto`.`status` = 'AP' "
                     End If
                 ElseIf lstrValor = "Suspensos" Then
                     If liItemLista.Checked Then
-                        lstrSQLFiltro += "AND `orcamento_projeto`.`status` = 'SU' "
+                        lstrSQLStatus += "OR `orcamento_projeto`.`status` = 'SU' "
                     End If
                 ElseIf lstrValor = "Reprovados" Then
                     If liItemLista.Checked Then
-                        lstrSQLFiltro += "AND `orcamento_projeto`.`status` = 'RE' "
+                        lstrSQLStatus += "OR `orcamento_projeto`.`status` = 'RE' "
                     End If
                 ElseIf lstrValor = "Pendentes" Then
                     If liItemLista.Checked Then
-                        lstrSQLFiltro += "AND `orcamento_projeto`.`status` = 'PE' "
+                        lstrSQLStatus += "OR `orcamento_projeto`.`status` = 'PE' "
                     End If
 
                     'Orçando
                 ElseIf lstrValor = "Orçando" Then
                     If liItemLista.Checked Then
-                        lstrSQLFiltro += "AND `orcamento_projeto`.`status` = 'OR' "
+                        lstrSQLStatus += "OR `orcamento_projeto`.`status` = 'OR' "
                     End If
                 ElseIf lstrValor = "Em Planejamento" Then
                     If liItemLista.Checked Then
-                        lstrSQLFiltro += "AND `orcamento_projeto`.`status` = 'EP' "
+                        lstrSQLStatus += "OR `orcamento_projeto`.`status` = 'EP' "
                     End If
                 ElseIf lstrValor = "Em Execução" Then
                     If liItemLista.Checked Then
-                        lstrSQLFiltro += "AND `orcamento_projeto`.`status` = 'EE' "
+                        lstrSQLStatus += "OR `orcamento_projeto`.`status` = 'EE' "
                     End If
                 ElseIf lstrValor = "Executados" Then
                     If liItemLista.Checked Then
-                        lstrSQLFiltro += "AND `orcamento_projeto`.`status` = 'EX' "
+                        lstrSQLStatus += "OR `orcamento_projeto`.`status` = 'EX' "
                     End If
                 ElseIf lstrValor = "Finalizados" Then
                     If liItemLista.Checked Then
-                        lstrSQLFiltro += "AND `orcamento_projeto`.`status` = 'PF' "
+                        lstrSQLStatus += "OR `orcamento_projeto`.`status` = 'PF' "
                     End If
                 End If
             End If
         Next
+
+        If lstrSQLStatus <> "" Then
+            lstrSQLFiltro += "AND (" & Mid(lstrSQLStatus, 4) & ") "
+        End If
 
         Return lstrSQLFiltro
     End Function
@@ -252,6 +257,7 @@ Public Class frmControleProjeto
     Private Sub PintaPrazos()
         On Error Resume Next
         Dim mdatHoraSistema As Date = Modulos.classPrincipal.GetDataHoraMySQL()
+        Dim ldatDataSistema As Date = Convert.ToDateTime(Format(mdatHoraSistema, "dd/MM/yyyy"))
         Dim mdatDataAtual As Date
         Dim mdatDataPrazoLimite As Date
         Dim lstrZlc As String = ""
@@ -292,7 +298,7 @@ Public Class frmControleProjeto
 
                 lstrZlc = IIf(String.IsNullOrEmpty(dtg.Cells("Cód UC").Value.ToString), "", CStr(dtg.Cells("Cód UC").Value.ToString))
 
-                mdatDataAtual = IIf(IsDate(dtg.Cells("Data/Hora").Value), dtg.Cells("Data/Hora").Value, "01/01/1900")
+                mdatDataAtual = IIf(IsDate(dtg.Cells("Solicitado").Value), dtg.Cells("Solicitado").Value, "01/01/1900")
                 ldatInicio = IIf(IsDate(lstrInicio), lstrInicio, mdatDataAtual)
                 ldatLimite = IIf(IsDate(lstrLimite), lstrLimite, ldatInicio)
 
@@ -301,9 +307,9 @@ Public Class frmControleProjeto
                     ldatLimite = DateAdd(DateInterval.Day, 120, ldatLimite)
                 End If
 
-                mdatDataPrazoLimite = DateAdd(DateInterval.Day, 2, ldatLimite)
+                mdatDataPrazoLimite = DateAdd(DateInterval.Day, -2, ldatLimite)
 
-                mdatHoraSistema = Convert.ToDateTime(Format(mdatHoraSistema, "dd/MM/yyyy"))
+                mdatHoraSistema = ldatDataSistema
 
                 lstrDataConclusao = IIf(IsDate(lstrConclusao), lstrConclusao, "01/01/1900")
 
@@ -320,8 +326,8 @@ Public Class frmControleProjeto
                 If ldatLimite < mdatHoraSistema Then
                     dtg.Cells("P").Value = imglistStatus.Images.Item(0)
                     dtg.Cells("P").ToolTipText = "Fora do Prazo"
-                ElseIf mdatDataPrazoLimite = mdatHoraSistema Then
-                    dtg.Cells("P").Value = imglistStatus.Images.Item(2)
+                ElseIf mdatDataPrazoLimite <= mdatHoraSistema Then
+                    dtg.Cells("P").Value = imglistStatus.Images.Item(1)
                     dtg.Cells("P").ToolTipText = "Terminando o prazo"
                 Else
                     dtg.Cells("P").Value = imglistStatus.Images.Item(2)
@@ -583,6 +589,8 @@ Public Class frmControleProjeto
 
         e.Graphics.DrawImage(imglistStatus.Images(3), StartLeftC + 120, StartTopImg1)
         e.Graphics.DrawString("Projeto Finalizado", normalFont, Brushes.Black, StartLeftC + 135, StartTopImg1 + 2)
+        myFont.Dispose()
+        normalFont.Dispose()
 
         '---------------------------------------------------------------------------------------------
     End Sub
@@ -613,6 +621,7 @@ Public Class frmControleProjeto
         Dim frmOsVisualiza As frmOrdemServicoVisualizacao
         Dim frmOsVisualizaDanoEletrico As frmOrdemServicoVisualizacaoDanoEletrico
 
+        If dtgResultado.CurrentRow Is Nothing Then Exit Sub
         lintProtocolo = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
         lintSubProtocolo = dtgResultado("Sub", dtgResultado.CurrentRow.Index).Value
         lstrIdClassComercial = dtgResultado("Cód Class. Comer.", dtgResultado.CurrentRow.Index).Value.ToString
