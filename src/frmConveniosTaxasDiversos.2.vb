@@ -86,7 +86,9 @@ Partial Public Class frmConveniosTaxasDiversos
             vSql &= "FROM `" & classPrincipal.strBD_FatWin & "`.`unidade_consumidora` "
             vSql &= "WHERE `unid_id` = " & vUnidIdFatwin.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
             vSql &= "AND (`grupo` = " & IIf(rbGrupoA.Checked, "'A'", "'B' OR `grupo` = ''") & ") "
-            If classMySQL.Consultar(vSql, rsUC, True, True) Then
+            Dim vSqlUC As String = vSql
+            vSql = ""
+            If classMySQL.Consultar(vSqlUC, rsUC, True, True) Then
                 If rsUC.RecordCount = 1 Then
                     If txtCodigoConvenio.Text = "" Then
                         vSql = "INSERT INTO `" & classPrincipal.strBD_FatWin & "`.`convenios` SET "
@@ -119,6 +121,7 @@ Partial Public Class frmConveniosTaxasDiversos
                     End If
                 End If
             End If
+            If rsUC.State = ADODB.ObjectStateEnum.adStateOpen Then rsUC.Close()
         Else
             If txtCodigoConvenio.Text = "" Then
                 vSql = "INSERT INTO `convenios_taxas_diversos` SET "
@@ -128,7 +131,7 @@ Partial Public Class frmConveniosTaxasDiversos
             vSql &= "`id_consumidor` = " & IIf(txtIdConsumidor.Text = "", "NULL", vIdConsumidor.ToString(System.Globalization.CultureInfo.InvariantCulture)) & ", "
             vSql &= "`id_uc` = " & vIdUc.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
             vSql &= "`id_codigo` = " & (Microsoft.VisualBasic.Left(cmbConvenios.SelectedItem, 10)) & ", "
-            vSql &= "`descricao` = '" & Mid(cmbConvenios.SelectedItem, 14) & "', "
+            vSql &= "`descricao` = '" & classPrincipal.SetStringMySql(Mid(cmbConvenios.SelectedItem, 14), False) & "', "
             vSql &= "`referencia` = '" & classPrincipal.SetStringMySql(txtReferenciaConvenio.Text.Trim, False) & "', "
             vSql &= "`valor` = " & classPrincipal.SetDoubleMySql(txtValorConvenio.Text) & ", "
             vSql &= "`data_inicio` = '" & Format(dtpInicioConvenio.Value, "yyyy-MM-dd") & "', "
@@ -138,6 +141,11 @@ Partial Public Class frmConveniosTaxasDiversos
             If Not txtCodigoConvenio.Text = "" Then
                 vSql &= "WHERE `id` = " & vIdConvenio.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
             End If
+        End If
+
+        If vSql = "" Then
+            MsgBox("Unidade consumidora não localizada!", vbCritical, "Erro ao salvar")
+            Exit Sub
         End If
 
         If classMySQL.Executar(vSql, True, True, vErro) Then
