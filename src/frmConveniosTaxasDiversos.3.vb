@@ -58,7 +58,12 @@ Partial Public Class frmConveniosTaxasDiversos
                         vSql &= "`dt_cancelado` = '0000-00-00', "
                         vSql &= "`dt_removido` = '0000-00-00', "
                         vSql &= "`motivo` = '' "
+                    Else
+                        MsgBox("Não foi possível identificar a unidade consumidora!", MsgBoxStyle.Critical, "Erro ao salvar")
+                        Exit Sub
                     End If
+                Else
+                    Exit Sub
                 End If
             Else
                 vSql = "INSERT INTO `convenios_taxas_diversos` SET "
@@ -143,7 +148,12 @@ Partial Public Class frmConveniosTaxasDiversos
                         vSql &= "`dt_cancelado` = '0000-00-00', "
                         vSql &= "`dt_removido` = '0000-00-00', "
                         vSql &= "`motivo` = '' "
+                    Else
+                        MsgBox("Não foi possível identificar a unidade consumidora!", MsgBoxStyle.Critical, "Erro ao salvar")
+                        Exit Sub
                     End If
+                Else
+                    Exit Sub
                 End If
             Else
                 vSql = "INSERT INTO `convenios_taxas_diversos` SET "
@@ -221,7 +231,12 @@ Partial Public Class frmConveniosTaxasDiversos
                         vSql &= "`dt_cancelado` = '0000-00-00', "
                         vSql &= "`dt_removido` = '0000-00-00', "
                         vSql &= "`motivo` = '' "
+                    Else
+                        MsgBox("Não foi possível identificar a unidade consumidora!", MsgBoxStyle.Critical, "Erro ao salvar")
+                        Exit Sub
                     End If
+                Else
+                    Exit Sub
                 End If
             Else
                 vSql = "INSERT INTO `convenios_taxas_diversos` SET "
