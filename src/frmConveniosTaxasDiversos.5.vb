@@ -44,8 +44,8 @@ Partial Class frmConveniosTaxasDiversos
                     ' "Standard" gives thousands separators and two decimals in the current
                     ' culture, e.g. 1234.5 becomes "1.234,50" under a comma-decimal culture.
                     lvTaxas.Items(lvTaxas.Items.Count - 1).SubItems.Add(Format(rsDados_tx.Fields("valor").Value, "Standard"))
-                    lvTaxas.Items(lvTaxas.Items.Count - 1).SubItems.Add(rsDados_tx.Fields("data_inicio").Value)
-                    lvTaxas.Items(lvTaxas.Items.Count - 1).SubItems.Add(rsDados_tx.Fields("data_termino").Value)
+                    lvTaxas.Items(lvTaxas.Items.Count - 1).SubItems.Add(TextoData(rsDados_tx.Fields("data_inicio").Value))
+                    lvTaxas.Items(lvTaxas.Items.Count - 1).SubItems.Add(TextoData(rsDados_tx.Fields("data_termino").Value))
                     lvTaxas.Items(lvTaxas.Items.Count - 1).SubItems.Add(rsDados_tx.Fields("referencia").Value.ToString)
 
                     'Adicionar Valor da Taxa ao Valor Total
@@ -60,6 +60,12 @@ Partial Class frmConveniosTaxasDiversos
             txtValorTotalTaxas.Text = Format(valor_total_tx, "Standard")
         End If
     End Sub
+
+    'Converte Data do Banco em Texto (Nulo vira Texto Vazio)
+    Private Function TextoData(ByVal valor As Object) As String
+        If IsDBNull(valor) Then Return ""
+        Return CStr(valor)
+    End Function
 
     ''' <summary>
     ''' Sub-Rotina de Exibição dos Convênios, Serviços Prestados, Devoluções, etc com Lista Variável de Arquivo Enviado (Usada no FatWin)
@@ -127,8 +133,8 @@ Partial Class frmConveniosTaxasDiversos
                             lvConvenios.Items(lvConvenios.Items.Count - 1).SubItems.Add(rsDados_cv.Fields("descricao").Value.ToString)
                         End If
                         lvConvenios.Items(lvConvenios.Items.Count - 1).SubItems.Add(Format(rsDados_cv.Fields("valor").Value, "Standard"))
-                        lvConvenios.Items(lvConvenios.Items.Count - 1).SubItems.Add(rsDados_cv.Fields("data_inicio").Value)
-                        lvConvenios.Items(lvConvenios.Items.Count - 1).SubItems.Add(rsDados_cv.Fields("data_termino").Value)
+                        lvConvenios.Items(lvConvenios.Items.Count - 1).SubItems.Add(TextoData(rsDados_cv.Fields("data_inicio").Value))
+                        lvConvenios.Items(lvConvenios.Items.Count - 1).SubItems.Add(TextoData(rsDados_cv.Fields("data_termino").Value))
                         lvConvenios.Items(lvConvenios.Items.Count - 1).SubItems.Add(rsDados_cv.Fields("referencia").Value.ToString)
 
                         'Pintar os itens *CANCELADOS* e *REMOVIDOS* com Outra Cor
@@ -148,8 +154,8 @@ Partial Class frmConveniosTaxasDiversos
                             lvDiversos.Items(lvDiversos.Items.Count - 1).SubItems.Add(rsDados_cv.Fields("id_codigo").Value.ToString)
                             lvDiversos.Items(lvDiversos.Items.Count - 1).SubItems.Add(rsDados_cv.Fields("descricao").Value.ToString)
                             lvDiversos.Items(lvDiversos.Items.Count - 1).SubItems.Add(Format(rsDados_cv.Fields("valor").Value, "Standard"))
-                            lvDiversos.Items(lvDiversos.Items.Count - 1).SubItems.Add(rsDados_cv.Fields("data_inicio").Value)
-                            lvDiversos.Items(lvDiversos.Items.Count - 1).SubItems.Add(rsDados_cv.Fields("data_termino").Value)
+                            lvDiversos.Items(lvDiversos.Items.Count - 1).SubItems.Add(TextoData(rsDados_cv.Fields("data_inicio").Value))
+                            lvDiversos.Items(lvDiversos.Items.Count - 1).SubItems.Add(TextoData(rsDados_cv.Fields("data_termino").Value))
                             lvDiversos.Items(lvDiversos.Items.Count - 1).SubItems.Add(rsDados_cv.Fields("referencia").Value.ToString)
                             'Adicionar Valor do Serviço Diverso ao Valor Total
                             valor_total_dv += rsDados_cv.Fields("valor").Value
@@ -165,8 +171,8 @@ Partial Class frmConveniosTaxasDiversos
                             lvDevolucoes.Items(lvDevolucoes.Items.Count - 1).SubItems.Add(rsDados_cv.Fields("id_codigo").Value.ToString)
                             lvDevolucoes.Items(lvDevolucoes.Items.Count - 1).SubItems.Add(rsDados_cv.Fields("descricao").Value.ToString)
                             lvDevolucoes.Items(lvDevolucoes.Items.Count - 1).SubItems.Add(Format(rsDados_cv.Fields("valor").Value, "Standard"))
-                            lvDevolucoes.Items(lvDevolucoes.Items.Count - 1).SubItems.Add(rsDados_cv.Fields("data_inicio").Value)
-                            lvDevolucoes.Items(lvDevolucoes.Items.Count - 1).SubItems.Add(rsDados_cv.Fields("data_termino").Value)
+                            lvDevolucoes.Items(lvDevolucoes.Items.Count - 1).SubItems.Add(TextoData(rsDados_cv.Fields("data_inicio").Value))
+                            lvDevolucoes.Items(lvDevolucoes.Items.Count - 1).SubItems.Add(TextoData(rsDados_cv.Fields("data_termino").Value))
                             lvDevolucoes.Items(lvDevolucoes.Items.Count - 1).SubItems.Add(rsDados_cv.Fields("referencia").Value.ToString)
                             'Adicionar Valor da Devolução ao Valor Total
                             valor_total_dt += rsDados_cv.Fields("valor").Value
@@ -335,9 +341,12 @@ Partial Class frmConveniosTaxasDiversos
                 ' The key press is suppressed only when a lookup runs, so Enter does not also
                 ' reach the text box.
                 e.SuppressKeyPress = True
-                ' CInt throws if the typed digits exceed the Integer range, since the key filter
-                ' limits which characters are typed but not how many.
-                LocalizarUC(CInt(txtIdUc.Text))
+                ' The lookup runs only if the typed digits fit the Integer range, since the key
+                ' filter limits which characters are typed but not how many.
+                Dim idUc As Integer
+                If Integer.TryParse(txtIdUc.Text, idUc) Then
+                    LocalizarUC(idUc)
+                End If
             End If
         End If
     End Sub
