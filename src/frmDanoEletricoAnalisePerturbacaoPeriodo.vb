@@ -226,10 +226,11 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
                 End If
 
                 If txtArquivo.Text <> "" Then
-                    ' btnPdf is enabled only when Localizar found an archived document for this
+                    ' btnPdf is enabled only when an archived document exists for this
                     ' record, so enabled means update the existing document row and disabled means
                     ' insert one.
                     GravaArquivoEletronico(id_relatorio, "analise_perturbacao", "PDF", IIf(btnPdf.Enabled = True, "U", "I"))
+                    btnPdf.Enabled = True
                 End If
 
                 ' Runs before txtCodigoAnalise is filled at the next line on purpose.
@@ -267,7 +268,7 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
         SQL &= "`id_usuario` = " & usuario.id & ", "
         SQL &= "`nome_usuario` = '" & SetStringMySql(usuario.nome, False) & "', "
         SQL &= "`data_hora_usuario` = '" & Format(GetDataHoraMySQL(), "yyyy-MM-dd HH:mm:ss") & "' "
-        If pTipoUpdate = "U" Then SQL &= "WHERE id_registro = " & pIdRegistro
+        If pTipoUpdate = "U" Then SQL &= "WHERE id_registro = " & pIdRegistro & " AND nome_tabela = '" & SetStringMySql(pNomeTabela, False) & "'"
 
         Dim id As Integer
 
@@ -280,7 +281,7 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
                 ' An insert re-reads its new row by id. An update re-reads by id_registro.
                 SQL &= "WHERE `id` = " & id_documento & " "
             Else
-                SQL &= "WHERE `id_registro` = " & pIdRegistro & " "
+                SQL &= "WHERE `id_registro` = " & pIdRegistro & " AND `nome_tabela` = '" & SetStringMySql(pNomeTabela, False) & "' "
             End If
             If Consultar(SQL, rstArka) Then
                 ' The blob is written only when exactly one document row matches. Any other count
@@ -295,11 +296,13 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
                     ' saved through the recordset.
                     rstArka.Fields("imagem").Value = Strm.Read
                     rstArka.Update()
+                    Strm.Close()
                 Else
                     MsgBox("Houve um problema na consulta!" & vbNewLine & vbNewLine & _
                            "Era esperada uma linha de retorno, mas retornaram " & rstArka.RecordCount & " linhas.", _
                            vbExclamation + vbOKOnly)
                 End If
+                rstArka.Close()
             Else
                 MsgBox("Ocorreu um erro ao consultar o registro inserido para adicionar a imagem e a miniatura!", _
                        vbExclamation + vbOKOnly)
@@ -318,6 +321,7 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
         SQL = "SELECT `id`, `imagem`, `tipo_documento` "
         SQL &= "FROM `" & strBD_ArquivamentoEletronico & "`.`documento` "
         SQL &= "WHERE `id_registro` = '" & SetStringMySql(CStr(pIdRegistro), False) & "' "
+        SQL &= "AND `nome_tabela` = 'analise_perturbacao' "
         If Consultar(SQL, rstArka) Then
             ' Opening requires exactly one archived row for this analysis id.
             If rstArka.RecordCount = 1 Then
@@ -381,9 +385,8 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
                     txtCodigo.Text = protocolo
                     txtSubCodigo.Text = sub_protocolo
                     txtNumeroOcorrencia.Text = rst.Fields("numero_ocorrencia").Value & ""
-                    ' Only the date is shown here, so a later save parses it back with a time of
-                    ' 00:00:00.
-                    txtDataSolicitacao.Text = Format(rst.Fields("data_solicitacao").Value, "dd/MM/yyyy")
+                    ' Date and time are shown here, so a later save parses back the same value.
+                    txtDataSolicitacao.Text = Format(rst.Fields("data_solicitacao").Value, "dd/MM/yyyy HH:mm:ss")
                     dtpInicioAnalise.Text = Format(rst.Fields("data_inicio").Value, "dd/MM/yyyy HH:mm:ss")
                     dtpFimAnalise.Text = Format(rst.Fields("data_fim").Value, "dd/MM/yyyy HH:mm:ss")
                     txtNomeSolicitante.Text = rst.Fields("nome_solicitante").Value & ""
@@ -408,6 +411,7 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
                     sql = "SELECT `id` "
                     sql &= "FROM `" & strBD_ArquivamentoEletronico & "`.`documento` "
                     sql &= "WHERE `id_registro` = '" & SetStringMySql(txtCodigoAnalise.Text, False) & "' "
+                    sql &= "AND `nome_tabela` = 'analise_perturbacao' "
                     ' Enables PDF viewing only when an archived document exists for this analysis
                     ' id. This state also steers Salvar's U/I choice.
                     If Consultar(sql, rstDocOrigem) Then
@@ -490,7 +494,11 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
         Dim id As Integer
 
         If Executar(sql, True, True, id) Then
-            id_comunicacao = GetLastInsertID("comunicacao")
+            If txtCodigoAnalise.Text = "" Then
+                id_comunicacao = GetLastInsertID("comunicacao")
+            Else
+                id_comunicacao = GetValorCampoTabela("`id`", "`comunicacao`", "`id_origem` = " & pidOrigem & " AND `tipo_origem` = '" & SetStringMySql(pTipoOrigem, False) & "'")
+            End If
             GravarHistoricoOs("Comunicação de Análise de Perturbação código " & id_comunicacao & " incluída.", id_uc, id_consumidor, Nothing, protocolo, sub_protocolo, "0")
         End If
     End Sub
@@ -555,6 +563,7 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
 
     Private Sub btNovo_Click(sender As Object, e As EventArgs) Handles btNovo.Click
         LimparForm(Me)
+        btnPdf.Enabled = False
         btCancelar.Enabled = False
     End Sub
 
@@ -563,8 +572,8 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
     End Sub
 
     ''' <summary>
-    ''' Removes the analysis and its comunicacao rows matched by protocol, sub-protocol and origin
-    ''' id. Only these two tables are touched here.
+    ''' Removes the analysis and its comunicacao rows matched by protocol, sub-protocol, origin
+    ''' id and tipo_origem. Only these two tables are touched here.
     ''' </summary>
     Private Sub btCancelar_Click(sender As Object, e As EventArgs) Handles btCancelar.Click
         Dim sql As String = ""
@@ -576,9 +585,11 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
         sql &= " WHERE protocolo = '" & SetStringMySql(protocolo, False) & "'"
         sql &= " AND protocolo_sub = '" & sub_protocolo & "'"
         sql &= " AND id_origem = '" & SetStringMySql(txtCodigoAnalise.Text, False) & "'"
+        sql &= " AND tipo_origem = '" & SetStringMySql(pTipoOrigem, False) & "'"
         Executar(sql)
         MsgBox("Análise perturbação excluído com sucesso!", vbInformation + vbOKOnly, pstrSistema)
         LimparForm(Me)
+        btnPdf.Enabled = False
         btCancelar.Enabled = False
     End Sub
 
