@@ -117,6 +117,8 @@ Public Class frmDanoEletricoEncAssistencia
                 lblAnalisePerturbacao.Text = "Análise de Perturbação: NÃO REALIZADA"
                 lblAnalisePerturbacao.Image = imgSituacao.Images(1)
             End If
+
+            rs.Close()
         End If
     End Sub
 
@@ -134,6 +136,8 @@ Public Class frmDanoEletricoEncAssistencia
                     rs.MoveNext()
                 End While
             End If
+
+            rs.Close()
         End If
     End Sub
 
@@ -248,14 +252,16 @@ Public Class frmDanoEletricoEncAssistencia
             If (rs.RecordCount > 0) Then
                 While Not rs.EOF
                     lvi = lvEquipFornecedor.Items.Add(Format(rs.Fields("id_equipamento").Value, "00000"))
-                    lvi.SubItems.Add(rs.Fields("descricao_equipamento").Value)
-                    lvi.SubItems.Add(rs.Fields("marca").Value)
-                    lvi.SubItems.Add(rs.Fields("modelo").Value)
-                    lvi.SubItems.Add(rs.Fields("descricao_fornecedor").Value)
+                    lvi.SubItems.Add(rs.Fields("descricao_equipamento").Value & "")
+                    lvi.SubItems.Add(rs.Fields("marca").Value & "")
+                    lvi.SubItems.Add(rs.Fields("modelo").Value & "")
+                    lvi.SubItems.Add(rs.Fields("descricao_fornecedor").Value & "")
                     lvi.SubItems.Add(rs.Fields("id").Value)
                     rs.MoveNext()
                 End While
             End If
+
+            rs.Close()
         End If
     End Sub
 
@@ -301,9 +307,11 @@ Public Class frmDanoEletricoEncAssistencia
             ' ABC" gives "00042", which MySQL reads as 42. The text after the dash becomes
             ' descricao_fornecedor.
             sql = "update reclamacao_equipamento set id_fornecedor=" & Strings.Left(cmbAssistencia.Text, InStr(cmbAssistencia.Text, "-", CompareMethod.Text) - 1).Trim & ", descricao_fornecedor='" & SetStringMySql(Mid(cmbAssistencia.Text, InStr(cmbAssistencia.Text, "-", CompareMethod.Text) + 1).Trim) & "', data_encaminhamento='" & Format(txtDataRecebido.Value, "yyyy-MM-dd HH:mm:ss") & "' where id=" & item.SubItems(5).Text
-            Executar(sql)
-
-            item.Remove()
+            If Executar(sql) Then
+                item.Remove()
+            Else
+                lvi.Remove()
+            End If
         Next
     End Sub
 
@@ -326,9 +334,11 @@ Public Class frmDanoEletricoEncAssistencia
             lvi.SubItems.Add(item.SubItems(5).Text)
 
             sql = "update reclamacao_equipamento set id_fornecedor=0, descricao_fornecedor='' where id=" & item.SubItems(5).Text
-            Executar(sql)
-
-            item.Remove()
+            If Executar(sql) Then
+                item.Remove()
+            Else
+                lvi.Remove()
+            End If
         Next
     End Sub
 
