@@ -53,6 +53,7 @@ Public Class frmDanoEletricoInfoEntrega
                     lm.MoveNext()
                 End While
             End If
+            lm.Close()
         End If
 
     End Sub
@@ -100,8 +101,11 @@ Public Class frmDanoEletricoInfoEntrega
 
     Private Sub btExcluir_Click(sender As System.Object, e As System.EventArgs) Handles btExcluir.Click
         Dim item As ListViewItem
-        ' With nothing checked, no row is updated, but the history entry and the success message
-        ' are still written.
+        ' With nothing checked, the user is warned and nothing is updated or written to history.
+        If lvEquipamento.CheckedItems.Count <= 0 Then
+            MsgBox("Pelo menos um equipamento deve estar marcado antes de excluir.", MsgBoxStyle.Exclamation, "Atenção")
+            Exit Sub
+        End If
         For Each item In lvEquipamento.CheckedItems
             classMySQL.Executar("update reclamacao_equipamento set data_entrega=NULL, id_usuario_entrega=NULL, responsavel_entrega='' where id=" & item.SubItems(5).Text, True, True, 0)
         Next
@@ -126,6 +130,7 @@ Public Class frmDanoEletricoInfoEntrega
                 txtMotivo.Text = lm.Fields("descricao_motivo").Value & ""
                 txtSolicitante.Text = lm.Fields("solicitante").Value & ""
             End If
+            lm.Close()
         End If
     End Sub
 End Class
