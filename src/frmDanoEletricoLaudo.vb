@@ -48,8 +48,8 @@ Public Class frmDanoEletricoLaudo
                 Case "frmOrdemServico"
                     CallByName(Me.Owner, "Pesquisar", CallType.Method)
             End Select
+            Me.Owner.BringToFront()
         End If
-        Me.Owner.BringToFront()
         Dispose()
     End Sub
 
@@ -171,7 +171,7 @@ Public Class frmDanoEletricoLaudo
                             txtCodigoLaudo.Text = IIf(IsDBNull(.Fields("id").Value), 0, .Fields("id").Value)
                             txtCodigo.Text = Me.protocolo
                             txtSubCodigo.Text = Me.sub_protocolo
-                            txtDataSolicitacao.Text = Format(IIf(IsDBNull(.Fields("data_solicitacao").Value), "01/01/1900", .Fields("data_solicitacao").Value), "dd/MM/yyyy")
+                            txtDataSolicitacao.Text = Format(IIf(IsDBNull(.Fields("data_solicitacao").Value), "01/01/1900", .Fields("data_solicitacao").Value), "dd/MM/yyyy HH:mm:ss")
                             txtNomeSolicitante.Text = IIf(IsDBNull(.Fields("nome_solicitante").Value), "", .Fields("nome_solicitante").Value) & ""
                             txtMotivo.Text = IIf(IsDBNull(.Fields("descricao_motivo").Value), "", .Fields("descricao_motivo").Value) & ""
                             txtCodigoVar.Text = IIf(IsDBNull(.Fields("id_uc").Value), 0, .Fields("id_uc").Value)
@@ -381,7 +381,7 @@ Public Class frmDanoEletricoLaudo
                     ' refund date is cleared.
                     If blnTemReclProcedente Then
                         sqlLaudo &= "`procedente`         = 1, " & vbCrLf
-                        sqlLaudo &= "`data_ressarcimento` = '" & Format(dtpRessarcimento.Value, "yyyy-MM-dd") & "', " & vbCrLf
+                        sqlLaudo &= "`data_ressarcimento` = " & IIf(dtpRessarcimento.Checked, "'" & Format(dtpRessarcimento.Value, "yyyy-MM-dd") & "'", "NULL") & ", " & vbCrLf
                         sqlLaudo &= "`tipo_ressarcimento` = '" & IIf(rbAssistencia.Checked, "A", "C") & "' " & vbCrLf
                     Else
                         sqlLaudo &= "`procedente`         = 0, " & vbCrLf
@@ -418,11 +418,10 @@ Public Class frmDanoEletricoLaudo
                                    " WHERE `id` = " & dblIdReclamacaoEquipamento
                         classMySQL.dbConnection.Execute(sqlLaudo)
 
-                        ' The same PDF is stored once per equipment row. btnPdf.Enabled shows
-                        ' whether a document exists for the last clicked row, and that one flag
-                        ' picks UPDATE or INSERT for every row.
+                        ' The same PDF is stored once per equipment row. Whether a document
+                        ' already exists for each row picks UPDATE or INSERT for that row.
                         If txtArquivo.Text <> "" Then
-                            GravaArquivoEletronico(dblIdReclamacaoEquipamento, "reclamacao_equipamento", "PDF", IIf(btnPdf.Enabled, "U", "I"))
+                            GravaArquivoEletronico(dblIdReclamacaoEquipamento, "reclamacao_equipamento", "PDF", IIf(classPrincipal.VerificaRegistroTabela("`id`", classPrincipal.strBD_ArquivamentoEletronico & ".`documento` ", "`id_registro` = " & dblIdReclamacaoEquipamento & " AND `nome_tabela` = 'reclamacao_equipamento'"), "U", "I"))
                         End If
                     Next
 
@@ -451,7 +450,7 @@ Public Class frmDanoEletricoLaudo
     Public Sub LocalizarEquipamentosFornecedor()
         Dim sqlConsulta As String = ""
         Dim rstConsulta As New ADODB.Recordset
-        Dim lngIdFornecedor As Long = Strings.Left(cmbFornecedor.Text, InStr(cmbFornecedor.Text, "-", CompareMethod.Text) - 1).Trim
+        Dim lngIdFornecedor As Long = 0
         Dim dblId As Double = 0
         Dim lngIdEquipamento As Long = 0
         Dim strTipoProcedencia As String = ""
@@ -465,6 +464,7 @@ Public Class frmDanoEletricoLaudo
         Dim dtEntrega As Date = Nothing
 
         Try
+            lngIdFornecedor = Strings.Left(cmbFornecedor.Text, InStr(cmbFornecedor.Text, "-", CompareMethod.Text) - 1).Trim
             dtgEquipamento.Rows.Clear()
             ' This baseline is earlier than any real delivery, so the loop below can keep the
             ' latest date found.
@@ -687,12 +687,12 @@ Public Class frmDanoEletricoLaudo
                 With rstConsulta
                     If .State = 1 Then
                         If .RecordCount = 1 Then
-                            ' pArquivoTemp is a single field, so opening another file before the
-                            ' first viewer exits changes which path the exit handler deletes.
+                            ' Each viewer process deletes the file it was started with when it
+                            ' exits.
                             pArquivoTemp = My.Application.Info.DirectoryPath & "\" & pIdRegistro & "." & IIf(IsDBNull(.Fields("tipo_documento").Value), "", .Fields("tipo_documento").Value)
-                            Dim saida As New FileStream(pArquivoTemp, FileMode.Create, FileAccess.Write)
-                            saida.Write(.Fields("imagem").Value, 0, .Fields("imagem").Value.Length)
-                            saida.Close()
+                            Using saida As New FileStream(pArquivoTemp, FileMode.Create, FileAccess.Write)
+                                saida.Write(.Fields("imagem").Value, 0, .Fields("imagem").Value.Length)
+                            End Using
 
                             If File.Exists(pArquivoTemp) Then
                                 Dim p As New Process
@@ -723,15 +723,16 @@ Public Class frmDanoEletricoLaudo
     Private Sub processoTerminou(sender As Object, e As EventArgs)
         Dim processo As Process
         processo = CType(sender, Process)
-        If File.Exists(pArquivoTemp) Then
-            File.Delete(pArquivoTemp)
+        Dim strArquivo As String = processo.StartInfo.FileName
+        If File.Exists(strArquivo) Then
+            File.Delete(strArquivo)
         End If
     End Sub
 
     ''' <summary>
     ''' Writes in two steps: the metadata row through SQL, then the file bytes through a recordset.
-    ''' "U" updates every documento row with this id_registro. Exceptions are swallowed, so Salvar
-    ''' still commits if the file write fails.
+    ''' "U" updates every documento row with this id_registro. Exceptions are passed to the caller,
+    ''' so Salvar rolls back if the file write fails.
     ''' </summary>
     Public Sub GravaArquivoEletronico(ByVal pIdRegistro As Integer, ByVal pNomeTabela As String, ByVal pTipoDocumento As String, ByVal pTipoUpdate As String)
         Dim lngIdDocumento As Long = 0
@@ -776,13 +777,16 @@ Public Class frmDanoEletricoLaudo
                         ' The bytes are written only when exactly one row matches.
                         If .RecordCount = 1 Then
                             Dim streamEletr As New ADODB.Stream
+                            Try
+                                streamEletr.Type = 1 '  adTypeBinary
+                                streamEletr.Open()
+                                streamEletr.LoadFromFile(Me.txtArquivo.Text)
 
-                            streamEletr.Type = 1 '  adTypeBinary
-                            streamEletr.Open()
-                            streamEletr.LoadFromFile(Me.txtArquivo.Text)
-
-                            .Fields("imagem").Value = streamEletr.Read()
-                            .Update()
+                                .Fields("imagem").Value = streamEletr.Read()
+                                .Update()
+                            Finally
+                                If streamEletr.State = ADODB.ObjectStateEnum.adStateOpen Then streamEletr.Close()
+                            End Try
                         End If
 
                         .Close()
@@ -792,6 +796,7 @@ Public Class frmDanoEletricoLaudo
 
 
         Catch ex As Exception
+            Throw
         Finally
             rstConsulta = Nothing
         End Try
