@@ -76,7 +76,7 @@ Public Class frmDanoEletricoMotivosIndeferimento
                     CallByName(Me.Owner, "Pesquisar", CallType.Method)
             End Select
         End If
-        Me.Owner.BringToFront()
+        If Not Me.Owner Is Nothing Then Me.Owner.BringToFront()
         Me.Dispose()
     End Sub
 
@@ -307,7 +307,7 @@ Public Class frmDanoEletricoMotivosIndeferimento
 
     Private Sub btFechar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFechar.Click
 
-        Me.Owner.BringToFront()
+        If Not Me.Owner Is Nothing Then Me.Owner.BringToFront()
 
         Me.Dispose()
         Me.Close()
@@ -315,8 +315,10 @@ Public Class frmDanoEletricoMotivosIndeferimento
     End Sub
 
     Private Sub btNovo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btNovo.Click
-        ' Clears every control and marks the next save as a new record.
+        ' Clears every control except the protocol and sub, and marks the next save as a new record.
         classPrincipal.LimparForm(Me)
+        txtCodigo.Text = protocolo
+        txtSubCodigo.Text = sub_protocolo
         btCancelar.Enabled = False
         iblnNovoReg = True
     End Sub
