@@ -39,6 +39,7 @@ Public Class frmEnvioEmail
 				tempItem.SubItems.Add(rsTemp.Fields("email").Value.ToString)
 				rsTemp.MoveNext()
 			End While
+			rsTemp.Close()
 		End If
 	End Sub
 
@@ -98,6 +99,10 @@ Public Class frmEnvioEmail
 			MsgBox("Erro ao enviar email: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Erro")
 		Finally
 			file.Close()
+			' The caller's stream is detached first so that disposing the message leaves it open.
+			NovaMsg.Attachments.Clear()
+			NovaMsg.Dispose()
+			smtp.Dispose()
 		End Try
 
 	End Sub
