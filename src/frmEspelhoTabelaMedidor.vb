@@ -21,14 +21,33 @@ Public Class frmEspelhoTabelaMedidor
         Me.Close()
     End Sub
 
-    ''' <summary>
-    ''' Runs the whole export on the UI thread: query, header and folder choice, one spreadsheet row
-    ''' per record, then the save and a UTF-8 rewrite of the same file.
-    ''' </summary>
+    Private Sub frmEspelhoTabelaMedidor_FormClosing( _
+        ByVal sender As Object, _
+        ByVal e As System.Windows.Forms.FormClosingEventArgs) _
+        Handles Me.FormClosing
+
+        If booExportar Then e.Cancel = True
+    End Sub
+
     Private Sub tsbExportar_Click( _
         ByVal sender As System.Object, _
         ByVal e As System.EventArgs) _
         Handles tsbExportar.Click
+
+        If booExportar Then Exit Sub
+        booExportar = True
+        Try
+            Exportar()
+        Finally
+            booExportar = False
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Runs the whole export on the UI thread: query, header and folder choice, one spreadsheet row
+    ''' per record, then the save and a UTF-8 rewrite of the same file.
+    ''' </summary>
+    Private Sub Exportar()
 
         Dim pstrSQL As String = ""
         Dim recList As New ADODB.Recordset
@@ -102,6 +121,10 @@ Public Class frmEspelhoTabelaMedidor
             ' This must run before any row is written, because it replaces exc_arq with a new file
             ' and sets pCaminhoCsv and pNomeArquivo, which the save below depends on.
             CriaCabecalho()
+            If pCaminhoCsv = "" Then
+                If recList.State = ADODB.ObjectStateEnum.adStateOpen Then recList.Close()
+                Exit Sub
+            End If
             ' Row 0 holds the header, so data starts at row 1.
             pintLinha = 1
 
@@ -203,6 +226,8 @@ Public Class frmEspelhoTabelaMedidor
 
             End If
 
+        Else
+            Exit Sub
         End If
 
         ' SaveCsv writes semicolon-delimited text, even though the file name ends in .xls.
@@ -302,9 +327,12 @@ Public Class frmEspelhoTabelaMedidor
         ' by 14 digits. Two exports within the same second get the same name.
         pNomeArquivo = "Espelho_MEDIDOR_" & Format(classPrincipal.GetDataHoraMySQL(), "yyyyMMddHHmmss") & ".xls"
 
-        sfd.ShowDialog()
-        ' The dialog result is not checked. Cancel leaves SelectedPath at whatever it held before
-        ' the dialog opened, and that value is used and stored.
+        ' Cancel clears pCaminhoCsv and returns without storing a folder, so the caller stops
+        ' the export.
+        If sfd.ShowDialog() <> DialogResult.OK Then
+            pCaminhoCsv = ""
+            Exit Sub
+        End If
         pCaminhoCsv = sfd.SelectedPath
 
         ' Stores the chosen folder under the current user, so the next export starts there.
@@ -346,11 +374,10 @@ Public Class frmEspelhoTabelaMedidor
                         .Value += 1
                         ' Fix truncates the percentage: 2 of 3 gives 66%, not 67%.
                         Percentural.Text = Format(Fix(.Value * 100 / .Maximum), "###0") & "%"
-                        ' Len on an Integer returns its size in bytes (4), not its digit count, so
-                        ' the counter is always padded to five digits. For example, 7 of 250 shows
-                        ' "00007 até 250".
+                        ' The counter is padded to the digit count of the maximum. For example,
+                        ' 7 of 250 shows "007 até 250".
                         Informativo.Text = " Processando " _
-                            & Format(.Value, StrDup(Len(.Maximum) + 1, ("0"))) _
+                            & Format(.Value, StrDup(Len(CStr(.Maximum)), ("0"))) _
                             & " até " & CStr(.Maximum)
                     End If
             End Select
