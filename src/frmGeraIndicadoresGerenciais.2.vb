@@ -43,19 +43,17 @@ Partial Public Class frmGeraIndicadoresGerenciais
         ' DoEvents lets the status text paint before the long step runs.
         Application.DoEvents()
 
-        ' The grid is only built on the first run, so its month columns come from the date range
-        ' chosen at that time and must contain every key the loop below writes to.
-        If Me.dtsDados.Tables.Count = 0 Then
-            Call PreparaDataGridView()
-        End If
+        ' The grid is rebuilt on every run, so its month columns come from the date range
+        ' chosen now and contain every key the loop below writes to.
+        Call PreparaDataGridView()
         Call CarregaColunas(classPrincipal.mySqlDataBase, IIf(Me.Rbt_Indger.Checked = True, "indger", "indger_tom_sub"))
         Application.DoEvents()
 
-        ldtmDataAux = Me.dtpDataInicial.Value.Date
+        ldtmDataAux = New Date(Me.dtpDataInicial.Value.Year, Me.dtpDataInicial.Value.Month, 1)
 
         ' The month keys here must match those made in PreparaDataGridView, so all three loops
-        ' start on the same day and step by DateAdd. A start on the 31st gives the 31st, then the
-        ' last day of the next month, then that day number after.
+        ' start on the same day and step by DateAdd. Each starts on the first day of the initial
+        ' month, so the final month of the range is always reached.
         Do While ldtmDataAux <= Me.dtpDataFinal.Value.Date
             With Me.dgwTabelaColunas
                 ' Rows 0 to 4 are set by index, so they must be the first five rows CarregaColunas
@@ -133,7 +131,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
             .Tables(0).Columns.Add("Posicao", GetType(System.Int32))
             .Tables(0).Columns.Add("Nome", GetType(System.String))
 
-            ldtmDataAux = Me.dtpDataInicial.Value.Date
+            ldtmDataAux = New Date(Me.dtpDataInicial.Value.Year, Me.dtpDataInicial.Value.Month, 1)
             Do While ldtmDataAux <= Me.dtpDataFinal.Value.Date
                 .Tables(0).Columns.Add(Format(ldtmDataAux.Date, "MM/yyyy"), GetType(System.String))
                 ldtmDataAux = DateAdd(DateInterval.Month, 1, ldtmDataAux)
@@ -161,7 +159,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
             .Columns("Nome").Width = 80
             .Columns("Nome").Resizable = DataGridViewTriState.NotSet
 
-            ldtmDataAux = Me.dtpDataInicial.Value.Date
+            ldtmDataAux = New Date(Me.dtpDataInicial.Value.Year, Me.dtpDataInicial.Value.Month, 1)
             Do While ldtmDataAux <= Me.dtpDataFinal.Value.Date
                 .Columns(Format(ldtmDataAux.Date, "MM/yyyy")).HeaderText = Format(ldtmDataAux.Date, "MM/yyyy")
                 .Columns(Format(ldtmDataAux.Date, "MM/yyyy")).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -214,7 +212,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
                             dtwRegistros.Item("Descricao") = IIf(IsDBNull(.Fields("COLUMN_COMMENT").Value) = True, "", .Fields("COLUMN_COMMENT").Value)
                             dtwRegistros.Item("Posicao") = IIf(IsDBNull(.Fields("ORDINAL_POSITION").Value) = True, 0, .Fields("ORDINAL_POSITION").Value)
                             dtwRegistros.Item("Nome") = IIf(IsDBNull(.Fields("COLUMN_NAME").Value) = True, "", .Fields("COLUMN_NAME").Value)
-                            ldtmDataAux = Me.dtpDataInicial.Value.Date
+                            ldtmDataAux = New Date(Me.dtpDataInicial.Value.Year, Me.dtpDataInicial.Value.Month, 1)
                             Do While ldtmDataAux <= Me.dtpDataFinal.Value.Date
                                 ' Every month starts at "0", so a month the calculations never
                                 ' touch still has a value.
