@@ -96,8 +96,8 @@ Partial Public Class frmGeraIndicadoresGerenciais
         strSQL = strSQL & "   AND `uc`.`id` = `os`.`id_uc` AND LEFT(`uc`.`zlc`,3) = '" & strZona & "' "
         ' Selects orders that either started or concluded in the month. One order can therefore
         ' count as started, concluded, or both, and each test in the loop checks its own date.
-        strSQL = strSQL & "   AND ((`data` BETWEEN '" & Format(datInicioAno, "yyyy-MM-dd hh:mm:ss") & "' AND '" & Format(datAtendimento, "yyyy-MM-dd hh:mm:ss") & "') OR"
-        strSQL = strSQL & "        (`data_conclusao` BETWEEN '" & Format(datInicioAno, "yyyy-MM-dd hh:mm:ss") & "' AND '" & Format(datAtendimento, "yyyy-MM-dd hh:mm:ss") & "')) "
+        strSQL = strSQL & "   AND ((`data` BETWEEN '" & Format(datInicioAno, "yyyy-MM-dd HH:mm:ss") & "' AND '" & Format(datAtendimento, "yyyy-MM-dd HH:mm:ss") & "') OR"
+        strSQL = strSQL & "        (`data_conclusao` BETWEEN '" & Format(datInicioAno, "yyyy-MM-dd HH:mm:ss") & "' AND '" & Format(datAtendimento, "yyyy-MM-dd HH:mm:ss") & "')) "
 
         rst = New ADODB.Recordset
         ' The same recordset object is reused for the fatwin query, so it is closed at the end of
@@ -299,13 +299,15 @@ Partial Public Class frmGeraIndicadoresGerenciais
                                     End If
                                 Case "30.07"
                                     'iniciou
-                                    lngNSA = 1
+                                    If datInicioApto >= datInicioAno And datInicioApto <= datAtendimento Then
+                                        lngNSA = lngNSA + 1
+                                    End If
                                     'Verifica se esta dentro do prazo regulamentar
                                     If DateDiff(DateInterval.Hour, datInicioApto, datConclusao) <= intPrazoApto Then
                                         'se a data de conclusao do apto estiver dentro do ano
                                         If datConclusao >= datInicioAno And datConclusao <= datAtendimento Then
                                             'encerrou
-                                            lngNEA = 1
+                                            lngNEA = lngNEA + 1
                                         End If
                                     End If
                                 Case "30.10"
