@@ -121,11 +121,11 @@ Partial Public Class frmGeraIndicadoresGerenciais
         adblAtendimento = 0
 
         ' astrMesAno must be "MM/yyyy", and the text is parsed with the current culture, so
-        ' day-first is assumed. For example, "03/2015" gives a window from 01/03/2015 00:00:01 to
-        ' the GetUltimoDiaMes day of March 2015 at 23:59:59. The start is one second past
-        ' midnight, so a request stamped exactly 00:00:00 on the 1st falls outside the month. A
-        ' null time on that day becomes 00:00:00 and is excluded the same way.
-        dtDataInicio = "01/" & astrMesAno & " 00:00:01"
+        ' day-first is assumed. For example, "03/2015" gives a window from 01/03/2015 00:00:00 to
+        ' the GetUltimoDiaMes day of March 2015 at 23:59:59. The start is midnight, so a request
+        ' stamped exactly 00:00:00 on the 1st falls inside the month. A null time on that day
+        ' becomes 00:00:00 and is included the same way.
+        dtDataInicio = "01/" & astrMesAno & " 00:00:00"
         dtDataFinal = GetUltimoDiaMes(dtDataInicio.Month, dtDataInicio.Year) & "/" & astrMesAno & " 23:59:59"
 
         dtDataEncerramento = "01/01/1900 00:00:00"
@@ -386,13 +386,16 @@ Partial Public Class frmGeraIndicadoresGerenciais
                                     End If
                                 Case "904000002"
 
-                                    dblNSA = 1
+                                    If dtDataEncerramento >= dtDataInicio And _
+                                        dtDataEncerramento <= dtDataFinal Then
+                                        dblNSA = dblNSA + 1
+                                    End If
                                     ' This item is checked without regard to unit type or zone,
                                     ' against a 30-hour limit.
                                     If DateDiff(DateInterval.Hour, dtDataSolicitacao, dtDataEncerramento) <= 30 Then
                                         If dtDataSolicitacao >= dtDataInicio And _
                                                     dtDataSolicitacao <= dtDataFinal Then
-                                            dblNEA = 1
+                                            dblNEA = dblNEA + 1
                                         End If
                                     End If
                             End Select
