@@ -78,7 +78,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
                     strCampos &= IIf(strCampos <> "", ",", "") & .Item("Nome", intIndice).Value
                 End If
             Next
-            Dim data As Date = dtpDataInicial.Value.Date
+            Dim data As Date = New Date(dtpDataInicial.Value.Year, dtpDataInicial.Value.Month, 1)
 
             Do While data <= dtpDataFinal.Value.Date
                 strWhere = ""
@@ -121,7 +121,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
     Private Sub tsbSalvar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbSalvar.Click
         LigDes(False)
 
-        If Rbt_Indger.Checked Then
+        If Rbt_Indger.Checked Or Rbt_Tom_Sub.Checked Then
             Salvar_Indger()
         End If
 
@@ -155,7 +155,10 @@ Partial Public Class frmGeraIndicadoresGerenciais
             istrNomeArquivo = "RECLAMA.csv"
         End If
 
-        sfd.ShowDialog()
+        If sfd.ShowDialog() <> DialogResult.OK Then
+            istrCaminhoCsv = ""
+            Exit Sub
+        End If
         istrCaminhoCsv = sfd.SelectedPath
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsvQualidade", istrCaminhoCsv)
     End Sub
@@ -221,7 +224,9 @@ Partial Public Class frmGeraIndicadoresGerenciais
     Private Sub tsbExportar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbExportar.Click
         LigDes(False)
         CriaCabecalhoCsv()
-        ExportaDados()
+        If istrCaminhoCsv <> "" Then
+            ExportaDados()
+        End If
         LigDes(True)
     End Sub
 
