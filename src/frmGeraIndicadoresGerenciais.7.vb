@@ -480,7 +480,9 @@ Partial Public Class frmGeraIndicadoresGerenciais
                 Next
             End With
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+        Finally
+            If ladoqry.State = 1 Then ladoqry.Close()
         End Try
 
 
