@@ -54,6 +54,8 @@ Partial Public Class frmGeraIndicadoresGerenciais
             ' Every exception becomes False, so callers treat a database error as "no
             ' micro-generation".
             Return False
+        Finally
+            If rs IsNot Nothing AndAlso rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         End Try
     End Function
     ''' <summary>
