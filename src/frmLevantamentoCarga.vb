@@ -18,6 +18,7 @@ Public Class frmLevantamentoCarga
     Dim pTipo As String = ""
     Dim form_origem As Form = Nothing
     Dim istr_Metodo_AtualizaCarga As String = ""
+    Dim salvou As Boolean = False
 
 #End Region
 
@@ -231,6 +232,7 @@ Public Class frmLevantamentoCarga
                     Call LocalizarEquipamentos(rs.Fields("id_carga").Value)
                 End If
             End If
+            rs.Close()
         End If
 
     End Sub
@@ -272,6 +274,7 @@ Public Class frmLevantamentoCarga
                     Call LocalizarEquipamentos(rs.Fields("id_carga").Value)
                 End If
             End If
+            rs.Close()
         End If
 
     End Sub
@@ -353,6 +356,8 @@ Public Class frmLevantamentoCarga
     ''' </summary>
     Private Sub Salvar(ByVal pExibirMensagem As Boolean)
 
+        salvou = False
+
         If Me.txtResponsavel.Text = "" Then
             MsgBox("Por favor, digite o nome do responsável pelo levantamento de carga!", MsgBoxStyle.Exclamation)
             Me.txtResponsavel.Select()
@@ -409,6 +414,8 @@ Public Class frmLevantamentoCarga
 
         If classMySQL.Executar(str_SQL) Then
 
+            salvou = True
+
             If Me.txtCodigoCarga.Text = "" Then
                 ' The new header id must be known before the detail rows, which reference it.
                 Me.txtCodigoCarga.Text = classPrincipal.GetLastInsertID("`carga`")
@@ -442,6 +449,8 @@ Public Class frmLevantamentoCarga
                 End If
             Next
 
+        Else
+            Exit Sub
         End If
 
         If Me.txtCodigoCarga.Text = "" Then
@@ -525,6 +534,7 @@ Public Class frmLevantamentoCarga
                 End If
 
             End If
+            rs.Close()
         End If
 
         ' Leaves the code selected so the next code can be typed over it.
@@ -572,11 +582,12 @@ Public Class frmLevantamentoCarga
     End Sub
 
     ''' <summary>
-    ''' Clears only the identification fields. The equipment list and txtCodigoCarga keep their
+    ''' Clears only the identification fields and txtCodigoCarga. The equipment list keeps its
     ''' values.
     ''' </summary>
     Private Sub btLimparFormPesqUC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btLimparFormPesqUC.Click
         Me.txtCodUC.Clear()
+        Me.txtCodigoCarga.Clear()
         Me.txtNomeUC.Clear()
         Me.txtEndereco.Clear()
     End Sub
@@ -606,7 +617,9 @@ Public Class frmLevantamentoCarga
         End If
 
         Call Salvar(True)
-        Me.Close()
+        If salvou Then
+            Me.Close()
+        End If
     End Sub
 
 #End Region
@@ -778,6 +791,7 @@ Public Class frmLevantamentoCarga
                 ' The new row's total is 0, so txtTotalW does not need recalculating.
                 Me.lvEquip.Items(Me.lvEquip.Items.Count - 1).SubItems.Add(0) 'coluna de controle
             End If
+            rs.Close()
 
         Else
             MsgBox("Ocorreu um problema ao adicionar o novo equipamento à lista!", vbExclamation)
