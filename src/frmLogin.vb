@@ -104,6 +104,8 @@ Public Class frmLogin
 
                 intPos2 = cmdLineArgs.IndexOf("/s:")
 
+                If (intPos2 < 0) Then intPos2 = cmdLineArgs.Length + 1
+
                 strLogin = Mid(cmdLineArgs, intPos0 + 4, intPos2 - (intPos0 + 4))
 
                 strSenha = Mid(cmdLineArgs, intPos2 + 4)
@@ -173,6 +175,8 @@ Public Class frmLogin
                             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\CalvaBex\CallCenter.NET", "UltimoLoginUtilizado", rsUsuarios.Fields("login").Value)
 
                             frmPrincipal.Show()
+
+                            Exit Sub
 
                         Else
                             MsgBox("A senha digitada está incorreta!", MsgBoxStyle.Exclamation)
