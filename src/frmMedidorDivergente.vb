@@ -66,6 +66,8 @@ Public Class frmMedidorDivergente
         txtTipoPadraoMedicao.Text = ""
         txtConstante.Text = ""
         txtCorrente.Text = ""
+        txtCodigoTransformador.Text = ""
+        txtDisjuntor.Text = ""
         txtObs.Text = ""
     End Sub
 
@@ -104,6 +106,7 @@ Public Class frmMedidorDivergente
         Else
             MsgBox("Ocorreu um erro ao pesquisar o medidor " & pIdMedidor & "!", MsgBoxStyle.Critical)
         End If
+        If rst.State = ADODB.ObjectStateEnum.adStateOpen Then rst.Close()
         ' Focus goes back to the code box in every case, so the user can type another code at
         ' once.
         txtCodigoMedidor.Select()
