@@ -221,11 +221,11 @@ Partial Public Class frmNovoDanoEletricoSolicitacao
                                     tnPai(0) = tvwEquipamentosPorFamilia.Nodes.Add(llngId_Familia, lstrDs_Familia)
                                 End If
 
-                                ' Equipment nodes are keyed by description and compared only by
-                                ' description, so rows with the same description and different
-                                ' types fall under one node. This works only because the query
-                                ' sorts by family, then description, then type.
-                                If (lstrDs_Equipamento_Ant <> lstrDs_Equipamento) Then
+                                ' Equipment nodes are keyed by description and compared by family
+                                ' and description, so rows of one family with the same description
+                                ' and different types fall under one node. This works only because
+                                ' the query sorts by family, then description, then type.
+                                If (llngId_Familia_Ant <> llngId_Familia) OrElse (lstrDs_Equipamento_Ant <> lstrDs_Equipamento) Then
                                     tnPai(1) = tnPai(0).Nodes.Add(lstrDs_Equipamento, lstrDs_Equipamento)
                                 End If
 
