@@ -351,6 +351,7 @@ Partial Public Class frmNovoDanoEletricoSolicitacao
     Private Sub dgwMarcas_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgwMarcas.DoubleClick
         'Rotina de seleção da marca
         Dim strMarca As String = ""
+        If sender.CurrentCell Is Nothing Then Exit Sub
         strMarca = sender.Item(0, sender.CurrentCell.RowIndex).Value
 
         ' Only a numeric id is passed on, where it becomes a Long, so only a number reaches the
