@@ -223,6 +223,8 @@ Public Class frmNovoDanoEletrico_ControlePrincipal
         Catch ex As Exception
             ' An error stops drawing, but steps already added to the panel stay on screen.
             MsgBox(ex.Message, MsgBoxStyle.Information, classPrincipal.pstrSistema)
+        Finally
+            If lrsRegistro.State = ADODB.ObjectStateEnum.adStateOpen Then lrsRegistro.Close()
         End Try
     End Sub
 
@@ -710,7 +712,7 @@ Public Class frmNovoDanoEletrico_ControlePrincipal
 
                                 'Monta string final de previsão a ser mostrada
                                 'Verifica se é necessário quebra de linha entre itens
-                                lstrAjuda &= IIf(lstrAjuda.Trim <> "", vbNewLine, "") & IIf(lintGrupo = 1, IIf(lstrGrupo.Trim <> "", lstrTipoItem.Trim & " " & lstrGrupo.Trim & vbNewLine, ""), "") & IIf(lintItem = 1, IIf(lstrItem.Trim <> "", (lstrTipoSubItem.Trim & " " & lstrItem.Trim).Trim, ""), "") & IIf((lintGrupo = 1 Or lintItem = 1) And lintSubitem = 1, " - ", "") & IIf(lintSubitem = 1, lstrSubItem.Trim, "") & IIf(((lintGrupo = 1 Or lintItem = 1) Or lintSubitem) = 1, " - ", " ") & lstrDescricao.Trim
+                                lstrAjuda &= IIf(lstrAjuda.Trim <> "", vbNewLine, "") & IIf(lintGrupo = 1, IIf(lstrGrupo.Trim <> "", lstrTipoItem.Trim & " " & lstrGrupo.Trim & vbNewLine, ""), "") & IIf(lintItem = 1, IIf(lstrItem.Trim <> "", (lstrTipoSubItem.Trim & " " & lstrItem.Trim).Trim, ""), "") & IIf((lintGrupo = 1 Or lintItem = 1) And lintSubitem = 1, " - ", "") & IIf(lintSubitem = 1, lstrSubItem.Trim, "") & IIf(lintGrupo = 1 Or lintItem = 1 Or lintSubitem = 1, " - ", " ") & lstrDescricao.Trim
 
                                 'seleciona o proximo registro
                                 .MoveNext()
