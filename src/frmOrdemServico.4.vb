@@ -49,6 +49,7 @@ Partial Public Class frmOrdemServico
             Loop
 
         End If
+        If rsMenu.State = 1 Then rsMenu.Close()
     End Sub
 
     ''' <summary>
