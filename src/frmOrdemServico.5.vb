@@ -39,6 +39,7 @@ Partial Public Class frmOrdemServico
         Dim rs As New Recordset
         Dim rsCarga As New Recordset
 
+        If dtgResultado.CurrentRow Is Nothing Then Exit Sub
         protocolo = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
         ' An empty Cód UC cell becomes 0. A non-empty value is converted from its text to Integer.
         ' An id with no matching row leaves RecordCount at 0, so no report opens.
@@ -71,6 +72,8 @@ Partial Public Class frmOrdemServico
                     rel.Load(My.Application.Info.DirectoryPath & "\rel\RelTermoOcorrenciaInspecao.rpt")
                 Catch ex As Exception
                     MsgBox("Não foi possível localizar o arquivo `RelTermoOcorrenciaInspecao.rpt`!", MsgBoxStyle.Critical)
+                    rs.Close()
+                    rel.Dispose()
                     frmA.Close()
                     Exit Sub
                 End Try
