@@ -220,6 +220,7 @@ Public Class frmOrdemServicoAgenda
         SqlLocal = "SELECT `placa`, `descricao`, `indicativo` FROM " & classPrincipal.strBD_Veiculos & ".`veiculo` WHERE `id` = " & pIdVeiculo
         txtCodigoVeiculo.Clear()
         txtDescricaoVeiculo.Clear()
+        txtIndicativo.Clear()
         If classMySQL.Consultar(SqlLocal, RSLocal, True, True) Then
             If RSLocal.RecordCount > 0 Then
                 txtCodigoVeiculo.Text = Format(pIdVeiculo, "00000")
@@ -467,6 +468,7 @@ Public Class frmOrdemServicoAgenda
                 ' for children.
                 txtCodigoPrincipal.Text = Format(classPrincipal.GetLastInsertID("`os_agenda`"), "00000")
                 classPrincipal.GravarHistoricoOs("SERVIÇO AGENDADO PARA O DIA " & Format(dtpData.Value, "dd/MM/yyyy") & " ÀS " & Format(dtpData.Value, "HH:mm:ss") & " - PROTOCOLO " & protocolo & "-" & sub_protocolo, id_cliente, id_cliente_final, id_reclclamante, protocolo.ToString, sub_protocolo, "0")
+                ctrlDataHoraAgendamento = dtpData.Value
             Else
                 ' A change entry is written only when the date/time actually moved. Saving with
                 ' only a new estimated time adds no history line.
@@ -505,7 +507,8 @@ Public Class frmOrdemServicoAgenda
         End If
 
         If Not txtCodigoColaborador.Text = "" Then
-            AdicionarColaborador(txtCodigoColaborador.Text)
+            LocalizarColaborador(txtCodigoColaborador.Text)
+            If Not txtCodigoColaborador.Text = "" Then AdicionarColaborador(txtCodigoColaborador.Text)
         End If
     End Sub
 
@@ -680,6 +683,8 @@ Public Class frmOrdemServicoAgenda
                 txtCodigoPrincipal.Text = pIdAgendamento
                 dtpData.Value = RSLocal.Fields("data_hora").Value
                 txtTempo.Text = RSLocal.Fields("tempo").Value
+                protocolo = RSLocal.Fields("protocolo").Value.ToString
+                sub_protocolo = RSLocal.Fields("sub_protocolo").Value
                 LocalizarOS(RSLocal.Fields("protocolo").Value, RSLocal.Fields("sub_protocolo").Value)
 
                 ListarEquipes()
@@ -899,6 +904,7 @@ Public Class frmOrdemServicoAgenda
                 classMySQL.Executar("DELETE FROM os_agenda_equipe WHERE id_os_agenda = " & txtCodigoPrincipal.Text, True, True)
                 classMySQL.Executar("DELETE FROM os_agenda_notas WHERE id_os_agenda = " & txtCodigoPrincipal.Text, True, True)
                 classMySQL.Executar("DELETE FROM os_agenda_veiculo WHERE id_os_agenda = " & txtCodigoPrincipal.Text, True, True)
+                txtCodigoPrincipal.Clear()
 
                 MsgBox("Agendamento excluído!", MsgBoxStyle.Information)
             End If
