@@ -17,8 +17,7 @@ Public Class frmOrdemServicoAjuda
     ''' Content starts at y 65 to clear the 54-pixel ToolStrip.
     ''' </summary>
     Private Sub frmOrdemServicoAjuda_Paint(sender As Object, e As PaintEventArgs) Handles MyBase.Paint
-        Dim fonte As Font = New System.Drawing.Font("Segoe UI", 9, FontStyle.Bold)
-        Dim fonte1 As Font = New System.Drawing.Font("Segoe UI", 9)
+        Using fonte As Font = New System.Drawing.Font("Segoe UI", 9, FontStyle.Bold), fonte1 As Font = New System.Drawing.Font("Segoe UI", 9)
         e.Graphics.Clear(Color.White)
 
         ' Indices 0 to 5 must follow the icon order of frmOrdemServico's imglistStatus; with fewer
@@ -56,6 +55,7 @@ Public Class frmOrdemServicoAjuda
         e.Graphics.DrawString(" - Encaminhamento para Projeto.", fonte1, Brushes.Black, 20, 200)
         e.Graphics.DrawString(" - Com alocação de Equipe.", fonte1, Brushes.Black, 20, 220)
         e.Graphics.DrawString(" - Liberação para Operação.", fonte1, Brushes.Black, 20, 240)
+        End Using
 
     End Sub
 End Class
