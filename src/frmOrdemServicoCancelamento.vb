@@ -111,6 +111,8 @@ Public Class frmOrdemServicoCancelamento
 
             txtMotivoCancelamento.Focus()
         End If
+
+        If drOs.State = ADODB.ObjectStateEnum.adStateOpen Then drOs.Close()
     End Sub
 #End Region
 
@@ -179,7 +181,7 @@ Public Class frmOrdemServicoCancelamento
 #End Region
 
     Private Sub txtHoraSaidaLostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtHora.GotFocus
-        If Len(Trim(Replace(txtHora.Text, ":", ""))) < 5 Then
+        If Len(Trim(Replace(txtHora.Text, ":", ""))) < 4 Then
             txtHora.Text = classPrincipal.BuscarHoraAtual()
         End If
     End Sub
