@@ -28,9 +28,9 @@ Public Class frmOrdemServicoConclusao
                 Case "frmOrdemServico"
                     CallByName(Owner, "Pesquisar", CallType.Method)
             End Select
+            Me.Owner.BringToFront()
         End If
 
-        Me.Owner.BringToFront()
         Me.Dispose()
 
     End Sub
@@ -231,6 +231,7 @@ Public Class frmOrdemServicoConclusao
                             rs.MoveNext()
                         End While
                         MsgBox("Existe(m) ordem(ns) de serviço em aberto para o protocolo de atendimento " & protocolo & "!" & vbNewLine & vbNewLine & concluir_pendentes & vbNewLine & "É necessário encerrá-las antes de concluir a ordem de serviço de Troca de Local de Padrão.", MsgBoxStyle.Exclamation)
+                        rs.Close()
                         Exit Sub
                     End If
                     rs.Close()
