@@ -28,9 +28,10 @@ Public Class frmOrdemServicoConclusaoAfericao
                 Case "frmOrdemServico"
                     CallByName(Me.Owner, "Pesquisar", CallType.Method)
             End Select
+
+            Me.Owner.BringToFront()
         End If
 
-        Me.Owner.BringToFront()
         Me.Dispose()
     End Sub
 
@@ -299,7 +300,7 @@ Public Class frmOrdemServicoConclusaoAfericao
         strSQL = "SELECT descricao_fabricante, modelo, numero, numero_digitos, id_tipo_padrao_medicao, id_disjuntor, id_transformador, descricao_tipo_medidor, descricao_tensao, descricao_corrente, const_kwh, ultima_leitura_kwh, lacre_medidor, lacre_caixa, outros_lacres "
         strSQL &= "FROM `" & classPrincipal.strBD_Medicao & "`.`medidor` "
         strSQL &= "WHERE `id` = " & pIdMedidor & " "
-        strSQL &= "AND `situacao` = 'I' "
+        strSQL &= "AND `situacao` IN ('I', 'V') "
 
         If classMySQL.Consultar(strSQL, rstAux, True, True) Then
             If rstAux.RecordCount > 0 Then
@@ -314,7 +315,7 @@ Public Class frmOrdemServicoConclusaoAfericao
                 Me.txtCorrente.Text = rstAux.Fields("descricao_corrente").Value.ToString
                 Me.txtConstante.Text = rstAux.Fields("const_kwh").Value.ToString
                 Me.txtLacreInserido.Text = rstAux.Fields("lacre_medidor").Value.ToString
-                Me.txtLeituraMedidorInstalado.Text = rstAux.Fields("lacre_caixa").Value.ToString
+                Me.txtLeituraMedidorInstalado.Text = rstAux.Fields("ultima_leitura_kwh").Value.ToString
                 Me.txtCodigoTransformador.Text = rstAux.Fields("id_transformador").Value.ToString
 
                 If Not IsDBNull(rstAux.Fields("id_tipo_padrao_medicao").Value) Then
