@@ -66,7 +66,7 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
                 ' A non-empty zlc means a different unit already holds this meter, so it cannot be
                 ' installed here.
                 If zlcOutraUC.Trim <> "" Then
-                    MsgBox("O medidor informado pertecente a unidade consumidora " + zlcOutraUC.Substring(1, 3) + "." + zlcOutraUC.Substring(4, 2) + "." + zlcOutraUC.Substring(6, 6) + "!" + vbNewLine + "Informe outro medidor!", MsgBoxStyle.Exclamation, strTituloMensagem)
+                    MsgBox("O medidor informado pertecente a unidade consumidora " + zlcOutraUC.Substring(0, 3) + "." + zlcOutraUC.Substring(3, 2) + "." + zlcOutraUC.Substring(5, 6) + "!" + vbNewLine + "Informe outro medidor!", MsgBoxStyle.Exclamation, strTituloMensagem)
                     ok = False
                 ElseIf txtMedidorLeitura.Text = "" Then
                     MsgBox("Por favor, informe a leitura do medidor!", MsgBoxStyle.Exclamation, strTituloMensagem)
