@@ -216,10 +216,12 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
 
                             End If
 
-                            ' Neutral is only ever set here, never cleared, so it keeps its
-                            ' earlier state when fase_ligacao has no "N".
+                            ' Neutral is checked when fase_ligacao has an "N" and cleared
+                            ' otherwise.
                             If InStr(strFaseLigacao, "N") > 0 Then
                                 chkFaseN.Checked = True
+                            Else
+                                chkFaseN.Checked = False
                             End If
 
                         Else
@@ -242,6 +244,7 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
             MsgBox("Erro: " & ex.Message, MsgBoxStyle.Exclamation, strTituloMensagem)
 
         Finally
+            If Not tsRegistros Is Nothing AndAlso tsRegistros.State = 1 Then tsRegistros.Close()
             tsRegistros = Nothing
 
         End Try
