@@ -92,7 +92,9 @@ Public Class frmOrdemServicoConclusaoDesligProgramado
                 Else
                     txtDataVencto.Text = "<Sem prazo>"
                 End If
-                LocalizarMedidor(rsTemp.Fields("id_medidor").Value)
+                If Not IsDBNull(rsTemp.Fields("id_medidor").Value) Then
+                    LocalizarMedidor(rsTemp.Fields("id_medidor").Value)
+                End If
             End If
         End If
     End Sub
