@@ -63,7 +63,10 @@ Public Class frmOrdemServicoConclusaoMotivoReprovacao
                 ' Backslashes are doubled because MySQL reads them as escapes inside string
                 ' literals. Quotes are doubled to stay inside the literal.
                 strSQL &= "`descricao_motivo` = '" & item.SubItems(1).Text.Replace("\", "\\").Replace("'", "''") & "' "
-                classMySQL.Executar(strSQL, True, True, 0)
+                If classMySQL.Executar(strSQL, True, True, 0) = False Then
+                    MsgBox("Ocorreu um erro ao gravar o(s) motivo(s) da reprovação!" & vbCrLf & vbCrLf & "A operação será cancelada.", MsgBoxStyle.Exclamation)
+                    Exit Sub
+                End If
 
                 ' Grava o historico da O.S.
                 classPrincipal.GravarHistoricoOs("{" & Me.protocolo & "-" & Me.sub_protocolo & "} " & Me.id_class_comercial & "-" & Me.ds_class_comercial & ": " & item.SubItems(0).Text & " - " & item.SubItems(1).Text, Me.id_uc, Me.id_consumidor, Me.id_reclamante, Me.protocolo, Me.sub_protocolo, id_os_item)
@@ -101,6 +104,9 @@ Public Class frmOrdemServicoConclusaoMotivoReprovacao
                 ListView1.Items.Item(ListView1.Items.Count - 1).SubItems.Add(RS.Fields.Item("descricao").Value.ToString)
                 RS.MoveNext()
             End While
+        End If
+        If RS.State = ADODB.ObjectStateEnum.adStateOpen Then
+            RS.Close()
         End If
     End Sub
 
