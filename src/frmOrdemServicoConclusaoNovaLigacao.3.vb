@@ -170,6 +170,7 @@ Partial Public Class frmOrdemServicoConclusaoNovaLigacao
 
                 Me.CarregaVistorias()
             End If
+            rst.Close()
         End If
     End Sub
 
@@ -375,7 +376,7 @@ Partial Public Class frmOrdemServicoConclusaoNovaLigacao
 
             ' Any failure comes back as the message text, so callers block the action just as for
             ' a failed check. The picker is also reset.
-            If vistoria = Convert.ToDateTime("01/01/1900 00:00:01") Then
+            If vistoria = Convert.ToDateTime("01/01/1900 00:00:01") OrElse vistoria = Date.MinValue Then
 
                 dtpConclusao.Value = classPrincipal.GetDataHoraMySQL
 
