@@ -201,7 +201,7 @@ Partial Public Class frmOrdemServicoConclusaoNovaLigacao
             If uc_nova_ligacao = True Then
                 strSQL = "UPDATE `uc_nova_ligacao` SET "
                 If ZLC_automatica = True Then
-                    strSQL &= "`zlc` = '" & EscapaTextoSql(txtZona.Text) & EscapaTextoSql(txtLivro.Text) & EscapaTextoSql(txtConta.Text) & "', "
+                    strSQL &= "`zlc` = '" & EscapaTextoSql(Format(Convert.ToInt32(txtZona.Text), "000")) & EscapaTextoSql(Format(Convert.ToInt32(txtLivro.Text), "00")) & EscapaTextoSql(Format(Convert.ToInt32(txtConta.Text), "000000")) & "', "
                 End If
                 ' An empty route becomes NULL. Non-numeric text makes CLng throw, which rolls back
                 ' the whole update.
