@@ -237,11 +237,13 @@ Partial Public Class frmOrdemServicoConclusaoNovaLigacao
             socio = classPrincipal.GetConfig("atendimento.30.01.zlc.automatica", "S", "", "") = "S"
 
             Dim numero_digitos As Int64 = 0
+            Dim id_medidor As Int64 = 0
+            Int64.TryParse(txtCodigoMedidor.Text, Globalization.NumberStyles.Integer, Globalization.CultureInfo.InvariantCulture, id_medidor)
 
             If IsNumeric(txtCodigoMedidor.Text) Then
                 ' A meter without a stored digit count is recorded with 9 digits.
                 numero_digitos = classPrincipal.GetValorCampoTabela("IFNULL(numero_digitos,9) numero_digitos", _
-                                                                    classPrincipal.strBD_Medicao & ".`medidor`", "`id` = " & txtCodigoMedidor.Text, "", True)
+                                                                    classPrincipal.strBD_Medicao & ".`medidor`", "`id` = " & txtCodigoMedidor.Text, 9, True)
             End If
 
 
@@ -261,7 +263,7 @@ Partial Public Class frmOrdemServicoConclusaoNovaLigacao
                 sql &= "`historico` = '" & classPrincipal.SetStringMySql(txtOBS.Text, False) & "',"
                 sql &= "`justificativa` = '" & classPrincipal.SetStringMySql(txtJustificativa.Text, False) & "',"
 
-                sql &= "`id_medidor` = " & IIf(IsNumeric(txtCodigoMedidor.Text), txtCodigoMedidor.Text, 0) & ", "
+                sql &= "`id_medidor` = " & id_medidor & ", "
 
                 sql &= "`medidor_marca` = '" & classPrincipal.SetStringMySql(txtFabricante.Text, False) & "', "
                 sql &= "`medidor_modelo` = '" & classPrincipal.SetStringMySql(txtModelo.Text, False) & "', "
@@ -334,7 +336,7 @@ Partial Public Class frmOrdemServicoConclusaoNovaLigacao
                 sql &= "`sequencia` = " & If(txtSequencia.Text = "", "NULL", NumeroSql(txtSequencia.Text)) & ", "
                 ' With no numeric meter code, the unit gets id_medidor 0 and an empty
                 ' numero_medidor, even if a number was typed.
-                sql &= "`id_medidor` = " & IIf(IsNumeric(txtCodigoMedidor.Text), txtCodigoMedidor.Text, 0) & ", "
+                sql &= "`id_medidor` = " & id_medidor & ", "
                 sql &= "`numero_medidor` = '" & IIf(IsNumeric(txtCodigoMedidor.Text), classPrincipal.SetStringMySql(txtNumeroMedidor.Text, False), "") & "', "
                 sql &= "`data_ligacao` = '" & Format(dtpConclusao.Value, "yyyy-MM-dd HH:mm:ss") & "', "
                 sql &= "`situacao` = 'L', "
