@@ -77,6 +77,7 @@ Partial Public Class frmOrdemServicoConclusaoNovaLigacao
                 End If
 
             End If
+            rsDados.Close()
         End If
         ' The code box is focused with its text selected, so the next code typed replaces it.
         Me.txtCodigoMedidor.Select()
@@ -204,9 +205,10 @@ Partial Public Class frmOrdemServicoConclusaoNovaLigacao
                         End While
 
                     End If
+                    rsUCs.Close()
                 End If
             End If
-
+            rsDados.Close()
         End If
     End Sub
     Private Sub btPesqRamal_Click(sender As System.Object, e As System.EventArgs) Handles btPesqRamal.Click
