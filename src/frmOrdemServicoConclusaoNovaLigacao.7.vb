@@ -109,6 +109,7 @@ Partial Public Class frmOrdemServicoConclusaoNovaLigacao
             End While
             ' A single voltage option is selected automatically.
             If cmbTensao.Items.Count = 1 Then cmbTensao.SelectedIndex = 0
+            rst.Close()
         End If
     End Sub
 
