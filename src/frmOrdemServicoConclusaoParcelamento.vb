@@ -470,7 +470,7 @@ Public Class frmOrdemServicoConclusaoParcelamento
 
         Try
 
-            If Not classPrincipal.strBD_FatWin = "" Then
+            If Not classPrincipal.strBD_FatWin = "" AndAlso txtUnidIdFatwin.Text.Trim <> "" Then
                 str_sql = "SELECT `zona`, `livro`, `conta`, `cons_id`, `unid_id` " _
                         & "  FROM " & classPrincipal.strBD_FatWin & ".`unidade_consumidora` " _
                         & " WHERE `unid_id` = " & txtUnidIdFatwin.Text _
@@ -618,6 +618,8 @@ Public Class frmOrdemServicoConclusaoParcelamento
                 classMySQL.dbConnection.Execute(str_sql)
 
                 classMySQL.dbConnection.Execute("COMMIT")
+                btConcluir.Enabled = False
+                btReprovar.Enabled = False
                 MessageBox.Show("Ordem de serviço concluída com sucesso." _
                 , classPrincipal.strTituloMensagem _
                 , MessageBoxButtons.OK _
@@ -626,8 +628,6 @@ Public Class frmOrdemServicoConclusaoParcelamento
 
                 ' imprimir a conclusão
                 Relatorio.UI.modImpressao.ImprimirConclusaoParcelamento(Me, idbl_Id_Parcela, False)
-                btConcluir.Enabled = False
-                btReprovar.Enabled = False
 
             Catch ex As Exception
 
