@@ -237,7 +237,8 @@ Public Class frmOrdemServicoConclusaoReligProgramada
                 str_sql = str_sql & "medidor_num_digitos = " & txtNrDigitos.Text & ", "
                 str_sql = str_sql & "medidor_tensao = '" & classPrincipal.SetStringMySql(txtTensao.Text, True) & "', "
                 str_sql = str_sql & "medidor_corrente = '" & classPrincipal.SetStringMySql(txtCorrente.Text, True) & "', "
-                str_sql = str_sql & "medidor_constante = " & classPrincipal.SetDoubleMySql(CDbl(txtConstante.Text)) & ", "
+                ' A meter without a constant is recorded with 1, as the new connection does.
+                str_sql = str_sql & "medidor_constante = " & classPrincipal.SetDoubleMySql(IIf(IsNumeric(txtConstante.Text), txtConstante.Text, 1)) & ", "
                 str_sql = str_sql & "medidor_leitura_kwh = " & classPrincipal.SetDoubleMySql(CDbl(txtMedidorLeitura.Text)) & ", "
                 str_sql = str_sql & "medidor_lacre = '" & classPrincipal.SetStringMySql(txtLacreMedidor.Text, True) & "', "
                 str_sql = str_sql & "medidor_lacre_caixa = '" & classPrincipal.SetStringMySql(txtLacreCaixa.Text, True) & "', "
@@ -254,7 +255,9 @@ Public Class frmOrdemServicoConclusaoReligProgramada
             str_sql = str_sql & "id_usuario = " & classPrincipal.usuario.id & ", "
             str_sql = str_sql & "data_hora_usuario = data "
 
-            classMySQL.Executar(str_sql, True, True, 0)
+            If classMySQL.Executar(str_sql, True, True, 0) = False Then
+                MsgBox("Ocorreu um erro ao gravar os dados da conclusão da OS!", MsgBoxStyle.Exclamation)
+            End If
 
             If aprovada = True Then
                 If chkTrocaMedidor.Checked = True Then
@@ -350,7 +353,9 @@ Public Class frmOrdemServicoConclusaoReligProgramada
 
                     str_sql = str_sql & " WHERE `id` = " & txtCodigoRamal.Text & " "
 
-                    classMySQL.Executar(str_sql, True, True, 0)
+                    If classMySQL.Executar(str_sql, True, True, 0) = False Then
+                        MsgBox("Ocorreu um erro ao atualizar as informações do ramal!", MsgBoxStyle.Exclamation)
+                    End If
 
                     classPrincipal.SalvarAuditoria("`" & classPrincipal.strBD_Medicao & "`.ramal", CInt(txtCodigoRamal.Text), "U", protocolo, sub_protocolo, txtCodigoComercial.Text)
                 End If
