@@ -79,6 +79,7 @@ Public Class frmOrdemServicoConclusaoReligacao
                 End If
             End If
 
+            If rstMedidor.State = 1 Then rstMedidor.Close()
         End If
 
         txtCodigoMedidor.Select()
@@ -184,6 +185,8 @@ Public Class frmOrdemServicoConclusaoReligacao
 
                 rst.MoveNext()
             End While
+
+            If rst.State = 1 Then rst.Close()
         End If
 
     End Sub
