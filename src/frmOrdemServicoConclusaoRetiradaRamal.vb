@@ -5,6 +5,7 @@ Public Class frmOrdemServicoConclusaoRetiradaRamal
 
     Private protocolo As String = ""
     Private sub_protocolo As Integer = 0
+    Private possuiUC As Boolean = False
 
     Public Sub New(ByVal pProtocolo As String, ByVal pSubProtocolo As Integer)
 
@@ -53,6 +54,7 @@ Public Class frmOrdemServicoConclusaoRetiradaRamal
                 If Not IsDBNull(rsTemp.Fields("id_uc").Value) Then
                     lblVar.Text = "Código UC:"
                     txtCodigoVar.Text = rsTemp.Fields("id_uc").Value
+                    possuiUC = True
                 Else
                     lblVar.Text = "Cód Recl.:"
                     txtCodigoVar.Text = rsTemp.Fields("id_reclamante").Value
@@ -74,7 +76,9 @@ Public Class frmOrdemServicoConclusaoRetiradaRamal
                     txtDataVencto.Text = "<Sem prazo>"
                 End If
 
-                txtCodigoRamal.Text = classPrincipal.GetValorCampoTabela("id_ramal", "uc", "id=" & txtCodigoVar.Text, "", True)
+                If possuiUC Then
+                    txtCodigoRamal.Text = classPrincipal.GetValorCampoTabela("id_ramal", "uc", "id=" & txtCodigoVar.Text, "", True)
+                End If
 
             End If
         End If
@@ -257,9 +261,13 @@ Public Class frmOrdemServicoConclusaoRetiradaRamal
             strSQL &= "`procedente` = " & IIf(aprovada, 1, 0) & ", "
             strSQL = strSQL & "`id_usuario` = " & classPrincipal.usuario.ID & ", "
             strSQL = strSQL & "`data_hora_usuario` = CURRENT_TIMESTAMP() "
-            classMySQL.Executar(strSQL, True, True, qtdeRegistros)
+            If Not classMySQL.Executar(strSQL, True, True, qtdeRegistros) Then
+                Msg = "Ocorreu um erro ao gravar a conclusão da OS!"
+                MsgBox(Msg, MsgBoxStyle.Critical)
+                Exit Sub
+            End If
 
-            If aprovada Then
+            If aprovada AndAlso possuiUC Then
 
                 'salvar auditoria
                 classPrincipal.SalvarAuditoria("uc", txtCodigoVar.Text, "O", protocolo, sub_protocolo, txtCodigoComercial.Text)
@@ -268,7 +276,11 @@ Public Class frmOrdemServicoConclusaoRetiradaRamal
                 strSQL = strSQL & "`id_ramal` = 0, "
                 strSQL = strSQL & "`situacao` = 'I' "
                 strSQL = strSQL & "WHERE `id` = " & txtCodigoVar.Text & " "
-                classMySQL.Executar(strSQL, True, True, qtdeRegistros)
+                If Not classMySQL.Executar(strSQL, True, True, qtdeRegistros) Then
+                    Msg = "Ocorreu um erro ao atualizar a UC!"
+                    MsgBox(Msg, MsgBoxStyle.Critical)
+                    Exit Sub
+                End If
 
                 'salvar auditoria
                 classPrincipal.SalvarAuditoria("uc", txtCodigoVar.Text, "U", protocolo, sub_protocolo, txtCodigoComercial.Text)
@@ -281,7 +293,11 @@ Public Class frmOrdemServicoConclusaoRetiradaRamal
                 strSQL = strSQL & "`almox_destino` = '" & Microsoft.VisualBasic.Left(cmbAlmox.Text, 2) & "', "
                 strSQL = strSQL & "`situacao` = 'D' "
                 strSQL = strSQL & "WHERE `id` = " & txtCodigoRamal.Text & " "
-                classMySQL.Executar(strSQL, True, True, qtdeRegistros)
+                If Not classMySQL.Executar(strSQL, True, True, qtdeRegistros) Then
+                    Msg = "Ocorreu um erro ao atualizar o ramal!"
+                    MsgBox(Msg, MsgBoxStyle.Critical)
+                    Exit Sub
+                End If
 
                 'salvar auditoria
                 classPrincipal.SalvarAuditoria("`" & classPrincipal.strBD_Medicao & "`.ramal", txtCodigoRamal.Text, "U", protocolo, sub_protocolo, txtCodigoComercial.Text)
