@@ -109,6 +109,7 @@ Public Class frmOrdemServicoConclusaoTipo
                 End If
             End If
         End If
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
     End Sub
 
     Private Sub btFechar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFechar.Click
