@@ -137,6 +137,10 @@ Public Class frmOrdemServicoConclusaoTrocaMedidor
                 MsgBox("Por favor, selecione o medidor instalado!", MsgBoxStyle.Exclamation)
                 txtCodigoMedidor.Select()
                 Exit Sub
+            ElseIf txtConstante.Text = "" Then
+                MsgBox("Por favor, selecione o medidor instalado!", MsgBoxStyle.Exclamation)
+                txtCodigoMedidor.Select()
+                Exit Sub
             ElseIf txtMedidorLeitura.Text = "" Then
                 MsgBox("Por favor, informe a leitura do medidor instalado!", MsgBoxStyle.Exclamation)
                 txtMedidorLeitura.Select()
@@ -221,7 +225,11 @@ Public Class frmOrdemServicoConclusaoTrocaMedidor
                 strS &= "justificativa = '" & classPrincipal.SetStringMySql(txtJustificativa.Text, True) & "', "
                 strS &= "id_usuario = " & classPrincipal.usuario.id & ", "
                 strS &= "data_hora_usuario = CURRENT_TIMESTAMP() "
-                classMySQL.Executar(strS, True, True, 0)
+                If Not classMySQL.Executar(strS, True, True, 0) Then
+                    MsgBox("Ocorreu um erro ao gravar a conclusão da OS!", MsgBoxStyle.Critical)
+                    Me.Close()
+                    Exit Sub
+                End If
 
                 If aprovada Then
                     '*-*-*-* medidor *-*-*-*
@@ -301,7 +309,7 @@ Public Class frmOrdemServicoConclusaoTrocaMedidor
                     End If
                     classPrincipal.SalvarAuditoria("`" & classPrincipal.strBD_Medicao & "`.medidor", id_medidor, "U", protocolo, CStr(sub_protocolo), txtCodigoComercial.Text)
 
-                    classPrincipal.GravarHistoricoOs("{" & protocolo & "-" & sub_protocolo & "} " & txtCodigoComercial.Text & "-" & txtDescrCodComercial.Text & ": Novo Medidor: " & txtNrMedidor.Text & " Leitura Kwh: " & txtUltimaLeitura.Text & ".", id_uc, id_consumidor, 0, protocolo, sub_protocolo, "0")
+                    classPrincipal.GravarHistoricoOs("{" & protocolo & "-" & sub_protocolo & "} " & txtCodigoComercial.Text & "-" & txtDescrCodComercial.Text & ": Novo Medidor: " & txtNrMedidor.Text & " Leitura Kwh: " & txtMedidorLeitura.Text & ".", id_uc, id_consumidor, 0, protocolo, sub_protocolo, "0")
                 Else
                     strS = "INSERT "
                     strS &= "INTO `os_reprovacao` SET "
@@ -364,6 +372,10 @@ Public Class frmOrdemServicoConclusaoTrocaMedidor
                 txtOutrosLacres.Text = RsS.Fields("outros_lacres").Value.ToString
                 txtCodigoTransformador.Text = RsS.Fields("id_transformador").Value.ToString
                 Dim fase As String
+                chkFaseA.Checked = False
+                chkFaseB.Checked = False
+                chkFaseC.Checked = False
+                chkFaseN.Checked = False
                 For i As Integer = 1 To RsS.Fields("fase_ligacao").Value.ToString.Length + 1
                     fase = Mid(RsS.Fields("fase_ligacao").Value.ToString, i, 1)
                     If fase = "A" Then
