@@ -213,6 +213,15 @@ Public Class frmOrdemServicoConclusaoVerifLeitura
     End Function
 
     ''' <summary>
+    ''' Returns the value as a whole number for SQL text, or padrao when it is empty or not numeric.
+    ''' </summary>
+    Private Function InteiroSql(ByVal valor As String, ByVal padrao As String) As String
+        Dim numero As Long
+        If Long.TryParse(Trim(valor), numero) Then Return numero.ToString(Globalization.CultureInfo.InvariantCulture)
+        Return padrao
+    End Function
+
+    ''' <summary>
     ''' aprovada chooses the Aprovada or Reprovada sub-status. Both paths set the order status to
     ''' Concluída.
     ''' </summary>
@@ -243,18 +252,18 @@ Public Class frmOrdemServicoConclusaoVerifLeitura
         strSQL = "UPDATE `os` SET "
         strSQL = strSQL & "`data_conclusao` = '" & Format(Me.dtpConclusao.Value, "yyyy-MM-dd HH:mm:ss") & "', "
 
-        ' Written unquoted, so txtCodigoMedidor must hold the numeric id that only
-        ' LocalizarMedidor sets.
-        strSQL = strSQL & "id_medidor = " & Me.txtCodigoMedidor.Text & ", "
+        ' Written as numbers; without a meter on the UC the empty meter fields are stored as NULL
+        ' (the digit count as 0).
+        strSQL = strSQL & "id_medidor = " & InteiroSql(Me.txtCodigoMedidor.Text, "NULL") & ", "
         strSQL = strSQL & "medidor_marca = '" & classPrincipal.SetStringMySql(Me.txtMarca.Text, False) & "', "
         strSQL = strSQL & "medidor_modelo = '" & classPrincipal.SetStringMySql(Me.txtModelo.Text, False) & "', "
         strSQL = strSQL & "medidor_numero = '" & classPrincipal.SetStringMySql(Me.txtNrMedidor.Text, False) & "', "
-        ' An empty digit count is stored as 0; any other text goes in as typed.
-        strSQL = strSQL & "medidor_num_digitos = " & IIf(Trim(Me.txtNrDigitos.Text).Length = 0, 0, Me.txtNrDigitos.Text) & ", "
+        ' An empty or non-numeric digit count is stored as 0.
+        strSQL = strSQL & "medidor_num_digitos = " & InteiroSql(Me.txtNrDigitos.Text, "0") & ", "
         strSQL = strSQL & "medidor_tensao = '" & classPrincipal.SetStringMySql(Me.txtTensao.Text, False) & "', "
         strSQL = strSQL & "medidor_corrente = '" & classPrincipal.SetStringMySql(Me.txtCorrente.Text, False) & "', "
-        strSQL = strSQL & "medidor_constante = " & classPrincipal.SetDoubleMySql(Me.txtConstante.Text) & ", "
-        strSQL = strSQL & "medidor_leitura_kwh = " & classPrincipal.SetDoubleMySql(Me.txtMedidorLeitura.Text) & ", "
+        strSQL = strSQL & "medidor_constante = " & If(Trim(Me.txtConstante.Text) = "", "NULL", classPrincipal.SetDoubleMySql(Me.txtConstante.Text)) & ", "
+        strSQL = strSQL & "medidor_leitura_kwh = " & If(Trim(Me.txtMedidorLeitura.Text) = "", "NULL", classPrincipal.SetDoubleMySql(Me.txtMedidorLeitura.Text)) & ", "
         strSQL = strSQL & "medidor_lacre = '" & classPrincipal.SetStringMySql(Me.txtLacreMedidor.Text, False) & "', "
         strSQL = strSQL & "medidor_lacre_caixa = '" & classPrincipal.SetStringMySql(Me.txtLacreCaixa.Text, False) & "', "
         strSQL = strSQL & "medidor_outros_lacres = '" & classPrincipal.SetStringMySql(Me.txtLacreOutros.Text, False) & "', "
@@ -313,15 +322,15 @@ Public Class frmOrdemServicoConclusaoVerifLeitura
             strSQL = strSQL & "`historico`='" & classPrincipal.SetStringMySql(Me.txtOBS.Text, True) & "',"
             strSQL = strSQL & "`justificativa`='" & classPrincipal.SetStringMySql(Me.txtJustificativa.Text, True) & "',"
 
-            strSQL = strSQL & "id_medidor = " & Me.txtCodigoMedidor.Text & ", "
+            strSQL = strSQL & "id_medidor = " & InteiroSql(Me.txtCodigoMedidor.Text, "NULL") & ", "
             strSQL = strSQL & "medidor_marca = '" & classPrincipal.SetStringMySql(Me.txtMarca.Text, False) & "', "
             strSQL = strSQL & "medidor_modelo = '" & classPrincipal.SetStringMySql(Me.txtModelo.Text, False) & "', "
             strSQL = strSQL & "medidor_numero = '" & classPrincipal.SetStringMySql(Me.txtNrMedidor.Text, False) & "', "
-            strSQL = strSQL & "medidor_num_digitos = " & IIf(Trim(Me.txtNrDigitos.Text).Length = 0, 0, Me.txtNrDigitos.Text) & ", "
+            strSQL = strSQL & "medidor_num_digitos = " & InteiroSql(Me.txtNrDigitos.Text, "0") & ", "
             strSQL = strSQL & "medidor_tensao = '" & classPrincipal.SetStringMySql(Me.txtTensao.Text, False) & "', "
             strSQL = strSQL & "medidor_corrente = '" & classPrincipal.SetStringMySql(Me.txtCorrente.Text, False) & "', "
-            strSQL = strSQL & "medidor_constante = " & classPrincipal.SetDoubleMySql(Me.txtConstante.Text) & ", "
-            strSQL = strSQL & "medidor_leitura_kwh = " & classPrincipal.SetDoubleMySql(Me.txtMedidorLeitura.Text) & ", "
+            strSQL = strSQL & "medidor_constante = " & If(Trim(Me.txtConstante.Text) = "", "NULL", classPrincipal.SetDoubleMySql(Me.txtConstante.Text)) & ", "
+            strSQL = strSQL & "medidor_leitura_kwh = " & If(Trim(Me.txtMedidorLeitura.Text) = "", "NULL", classPrincipal.SetDoubleMySql(Me.txtMedidorLeitura.Text)) & ", "
             strSQL = strSQL & "medidor_lacre = '" & classPrincipal.SetStringMySql(Me.txtLacreMedidor.Text, False) & "', "
             strSQL = strSQL & "medidor_lacre_caixa = '" & classPrincipal.SetStringMySql(Me.txtLacreCaixa.Text, False) & "', "
             strSQL = strSQL & "medidor_outros_lacres = '" & classPrincipal.SetStringMySql(Me.txtLacreOutros.Text, False) & "', "
@@ -333,14 +342,15 @@ Public Class frmOrdemServicoConclusaoVerifLeitura
             strSQL = strSQL & "`data_hora_usuario` = `data`, "
             strSQL = strSQL & "`id_usuario` = " & classPrincipal.usuario.id & " "
 
-            classMySQL.Executar(strSQL, True, True, 0)
+            If Not classMySQL.Executar(strSQL, True, True, 0) Then
+                MsgBox("Ocorreu um erro ao gravar a conclusão da OS!", vbExclamation)
+            End If
 
+            ' The form closes only after the order update succeeds.
+            Me.Close()
         Else
             MsgBox("Ocorreu um erro ao concluir a OS!", vbCritical)
         End If
-
-        ' The form closes whatever the outcome, including after a failed update.
-        Me.Close()
 
     End Sub
 
