@@ -28,9 +28,9 @@ Public Class frmOrdemServicoConclusaoVistoria
                 Case "frmOrdemServico"
                     CallByName(Me.Owner, "Pesquisar", CallType.Method)
             End Select
+            Me.Owner.Enabled = True
+            Me.Owner.BringToFront()
         End If
-        Me.Owner.Enabled = True
-        Me.Owner.BringToFront()
 
         Me.Dispose()
 
