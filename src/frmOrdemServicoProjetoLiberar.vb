@@ -299,12 +299,12 @@ Public Class frmOrdemServicoProjetoLiberar
     Private Sub Salvar()
         Dim oblnImprimirVistoria As Boolean = False
         Dim osSQL As String = ""
-        ' The matricula is looked up by consumer id, or by reclamante id when the consumer id is
-        ' 0. It only feeds the printed label.
-        Dim dblMatricula As Double = GetValorCampoTabela("matricula", "consumidor", "id=" & IIf(os_id_consumidor > 0, os_id_consumidor, os_id_reclamante), 0, True)
+        ' The matricula is looked up by consumer id, or by reclamante id in reclamante when the
+        ' consumer id is 0. It only feeds the printed label.
+        Dim dblMatricula As Double = GetValorCampoTabela("matricula", IIf(os_id_consumidor > 0, "consumidor", "reclamante"), "id=" & IIf(os_id_consumidor > 0, os_id_consumidor, os_id_reclamante), 0, True)
         Dim integerSubProtocolo As Integer = 0
         Dim hSubProtocolo As Integer
-        Dim oForm As Apoio.UI.frmAguarde
+        Dim oForm As Apoio.UI.frmAguarde = Nothing
 
         ' The question is asked before any database change. The default answer is No.
         oblnImprimirVistoria = MessageBox.Show("Deseja gerar uma vistoria?" & vbNewLine & "Protocolo: " & txtProtocolo.Text & vbNewLine & "Serviço: " & txtIdClassComercial.Text & " - " & txtDescrClassComercial.Text, strTituloMensagem, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes
@@ -375,7 +375,7 @@ Public Class frmOrdemServicoProjetoLiberar
                 ' Abertura do atendimento comercial
 
                 ' Imprimir
-                If vbYes = MsgBox("Nova vistoria solicitada com sucesso!" & vbNewLine & vbNewLine & "Deseja imprimir?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, MsgBoxStyle.Information) Then
+                If vbYes = MsgBox("Nova vistoria solicitada com sucesso!" & vbNewLine & vbNewLine & "Deseja imprimir?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, strTituloMensagem) Then
                     ' The unit data is read from uc_nova_ligacao or uc by the same flag used in
                     ' the query.
                     ImprimeOS(txtProtocolo.Text, os_id_uc, "VISTORIA PARA NOVA LIGAÇÃO", "30.01.01 Vistoria" & IIf(dblMatricula > 0, " - Matrícula: " & dblMatricula, ""), Me, True, hSubProtocolo, IIf(os_uc_nova_ligacao > 0, "uc_nova_ligacao", "uc"))
@@ -423,6 +423,7 @@ Public Class frmOrdemServicoProjetoLiberar
             btCancelar.Text = "&Fechar"
 
         Catch ex As Exception
+            If oForm IsNot Nothing Then oForm.Close()
             MessageBox.Show("Erro: " & ex.Message, strTituloMensagem, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
