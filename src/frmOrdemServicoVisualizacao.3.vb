@@ -239,8 +239,10 @@ Partial Public Class frmOrdemServicoVisualizacao
                         lvHistorico.Items(lvHistorico.Items.Count - 1).SubItems.Add(rsx.Fields("historico").Value.ToString)
                         rsx.MoveNext()
                     Loop
+                    rsx.Close()
                 End If
             End If
+            rsOs.Close()
         End If
 
     End Sub
@@ -325,8 +327,11 @@ Partial Public Class frmOrdemServicoVisualizacao
         Dim fAguarde As New frmAguarde
         fAguarde.Show(Me)
 
-        modImpressao.ImprimirReclamacao(Me, os_id, os_id_sub, False)
-        fAguarde.Close()
+        Try
+            modImpressao.ImprimirReclamacao(Me, os_id, os_id_sub, False)
+        Finally
+            fAguarde.Close()
+        End Try
     End Sub
     'Imprimir Reclamação
     Private Sub mnuReclamacaoDanoEletrico_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuReclamacaoDanoEletrico.Click
