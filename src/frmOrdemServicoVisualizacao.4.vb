@@ -336,6 +336,8 @@ Partial Public Class frmOrdemServicoVisualizacao
                     rptToi.Load(My.Application.Info.DirectoryPath & "\rel\RelTermoOcorrenciaInspecao.rpt")
                 Catch ex As Exception
                     MsgBox("Não foi possível localizar o arquivo `RelTermoOcorrenciaInspecao.rpt`!", MsgBoxStyle.Critical)
+                    rsUc.Close()
+                    frmAguarde.Close()
                     Exit Sub
                 End Try
 
