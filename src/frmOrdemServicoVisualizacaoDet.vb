@@ -85,7 +85,7 @@ Public Class frmOrdemServicoVisualizacaoDet
                 ' Image 2 marks a finished order (completion date set) and image 1 an open one.
                 Node02.ImageIndex = IIf(Not IsDBNull(active.Fields("data_conclusao").Value), 2, 1)
                 ' This text format is parsed back by the selection handler, so it must keep the
-                ' "Seq: " prefix and five-digit padding.
+                ' "Seq: " prefix and the " :: " after the number.
                 Node02.Text = "Seq: " & Format(active.Fields("sequencia_os").Value, "00000") & " :: " & active.Fields("id_class_comercial").Value & " - " & active.Fields("descr_class_comercial").Value.ToString()
 
                 tvOrdemServico.Nodes(active.Fields("id").Value.ToString()).Nodes.Add("", Node02.Text, Node02.ImageIndex, Node02.ImageIndex)
@@ -100,7 +100,7 @@ Public Class frmOrdemServicoVisualizacaoDet
         For Each Node In tvOrdemServico.Nodes
             For Each Filho As TreeNode In Node.Nodes
                 If Filho.IsSelected Then
-                    Call LocalizarOSDet(Mid(Filho.Text, 6, 5))
+                    Call LocalizarOSDet(Mid(Filho.Text, 6, InStr(Filho.Text, " :: ") - 6))
                 End If
             Next
         Next
@@ -116,7 +116,7 @@ Public Class frmOrdemServicoVisualizacaoDet
             If Rst.RecordCount > 0 Then
                 ' Only the values are listed, in the column order of the first matching row.
                 For i = 0 To Rst.Fields.Count - 1
-                    lvDetalhe.Items.Add(Rst.Fields(i).Value)
+                    lvDetalhe.Items.Add(IIf(IsDBNull(Rst.Fields(i).Value), "", Rst.Fields(i).Value))
                 Next
             End If
         End If
