@@ -66,22 +66,22 @@ Partial Public Class frmOrdensServicosEstorno
                             txtClassificacaoComercial.Text = IIf(IsDBNull(.Fields("descr_class_comercial").Value), "", .Fields("descr_class_comercial").Value)
                             txtSolicitante.Text = IIf(IsDBNull(.Fields("solicitante").Value), "", .Fields("solicitante").Value)
                             If Not IsDBNull(.Fields("data").Value) Then
-                                txtDtSolicitacao.Text = Format(IIf(IsDBNull(.Fields("data").Value), "1900-01-01", .Fields("data").Value), "dd/MM/yyyy hh:mm:ss")
+                                txtDtSolicitacao.Text = Format(IIf(IsDBNull(.Fields("data").Value), "1900-01-01", .Fields("data").Value), "dd/MM/yyyy HH:mm:ss")
                             Else
                                 txtDtSolicitacao.Text = ""
                             End If
                             If Not IsDBNull(.Fields("data_conclusao").Value) Then
-                                txtDtConclusao.Text = Format(IIf(IsDBNull(.Fields("data_conclusao").Value), "1900-01-01", .Fields("data_conclusao").Value), "dd/MM/yyyy hh:mm:ss")
+                                txtDtConclusao.Text = Format(IIf(IsDBNull(.Fields("data_conclusao").Value), "1900-01-01", .Fields("data_conclusao").Value), "dd/MM/yyyy HH:mm:ss")
                             Else
                                 txtDtConclusao.Text = ""
                             End If
                             If Not IsDBNull(.Fields("data_reprovacao").Value) Then
-                                txtDtReprovacao.Text = Format(IIf(IsDBNull(.Fields("data_reprovacao").Value), "1900-01-01", .Fields("data_reprovacao").Value), "dd/MM/yyyy hh:mm:ss")
+                                txtDtReprovacao.Text = Format(IIf(IsDBNull(.Fields("data_reprovacao").Value), "1900-01-01", .Fields("data_reprovacao").Value), "dd/MM/yyyy HH:mm:ss")
                             Else
                                 txtDtReprovacao.Text = ""
                             End If
                             If Not IsDBNull(.Fields("data_cancelamento").Value) Then
-                                txtDtCancelada.Text = Format(IIf(IsDBNull(.Fields("data_cancelamento").Value), "1900-01-01", .Fields("data_cancelamento").Value), "dd/MM/yyyy hh:mm:ss")
+                                txtDtCancelada.Text = Format(IIf(IsDBNull(.Fields("data_cancelamento").Value), "1900-01-01", .Fields("data_cancelamento").Value), "dd/MM/yyyy HH:mm:ss")
                             Else
                                 txtDtCancelada.Text = ""
                             End If
@@ -160,12 +160,16 @@ Partial Public Class frmOrdensServicosEstorno
         rst = New ADODB.Recordset
         Try
 
-            ' The meter fields are reset before the query so that a missing completion row leaves
-            ' 0 and "" instead of the previously loaded order's meters.
+            ' The meter, service connection and procedente fields are reset before the query so
+            ' that a missing completion row leaves 0 and "" instead of the previously loaded
+            ' order's values.
             ilngIdMedidorOS = 0
             istrNrMedidorOS = ""
             ilngIdMedidorOSAnt = 0
             istrNrMedidorOSAnt = ""
+            ilngIdRamalOS = 0
+            ilngIdRamalOSAnt = 0
+            iintProcedente = 0
 
             If Consultar(strSQL, rst, True, True) Then
                 With rst
