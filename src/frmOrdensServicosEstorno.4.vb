@@ -214,7 +214,7 @@ Partial Public Class frmOrdensServicosEstorno
                 If strUc.Length = 11 Then
                   strUc = Strings.Left(strUc, 3) & "." & Mid(strUc, 4, 2) & "." & Strings.Right(strUc, 6)
                 End If
-                strRetorno = "Não é possível estornar essa O.S., pois o medidor ( " & ilngIdMedidorOS & " - " & istrNrMedidorOS & " ) " & vbNewLine & "está sendo utilizado pela U.C. ( " & lngIdUc & " - " & strUc & " )!"
+                strRetorno = "Não é possível estornar essa O.S., pois o medidor ( " & ilngIdMedidorOSAnt & " - " & istrNrMedidorOSAnt & " ) " & vbNewLine & "está sendo utilizado pela U.C. ( " & lngIdUc & " - " & strUc & " )!"
               End If
             Case "30.08"    '[30.08	Retirada de Medidor/Micro Usina]
               lngIdUc = GetIdUc_Medidor(ilngIdMedidorOSAnt)
@@ -223,7 +223,7 @@ Partial Public Class frmOrdensServicosEstorno
                 If strUc.Length = 11 Then
                   strUc = Strings.Left(strUc, 3) & "." & Mid(strUc, 4, 2) & "." & Strings.Right(strUc, 6)
                 End If
-                strRetorno = "Não é possível estornar essa O.S., pois o medidor ( " & ilngIdMedidorOS & " - " & istrNrMedidorOS & " ) " & vbNewLine & "está sendo utilizado pela U.C. ( " & lngIdUc & " - " & strUc & " )!"
+                strRetorno = "Não é possível estornar essa O.S., pois o medidor ( " & ilngIdMedidorOSAnt & " - " & istrNrMedidorOSAnt & " ) " & vbNewLine & "está sendo utilizado pela U.C. ( " & lngIdUc & " - " & strUc & " )!"
               End If
             Case "30.12.12"  '[30.12.12 - Instalação]
               lngIdUc = GetIdUc_Medidor(ilngIdMedidorOS)
