@@ -194,7 +194,7 @@ Partial Public Class frmOrdensServicosEstorno
         ' EXCLUÍDA".
         strHistorico = "{" & adblProtocolo & "-" & alngProtocolo_Sub & "} " & _
             astrIdClassComercial & "-" & astrDsClassComercial & _
-            IIf(Strings.Left(astrIdClassComercial, 2) = "20", ": RECLAMAÇÃO", ": O.S. ") & IIf(istrEvento = "Estornado", "ESTORNADA", "EXCLUÍDA")
+            IIf(Strings.Left(astrIdClassComercial, 2) = "20", ": RECLAMAÇÃO ", ": O.S. ") & IIf(istrEvento = "Estornado", "ESTORNADA", "EXCLUÍDA")
 
 
         ' The text is escaped once here and then reused in both the INSERT and the UPDATE below.
@@ -273,7 +273,7 @@ Partial Public Class frmOrdensServicosEstorno
         strTabela = "`os_conclusao`"
         SalvaRegistro_Estorno_Exclusao(strTabela, strFiltro & IIf(astrIdClassComercial.Trim <> "", " AND `id_class_comercial` = '" & classPrincipal.SetStringMySql(astrIdClassComercial, True) & "' ", ""))
 
-        Exclui_Registro(strTabela, strFiltro)
+        Exclui_Registro(strTabela, strFiltro & IIf(astrIdClassComercial.Trim <> "", " AND `id_class_comercial` = '" & classPrincipal.SetStringMySql(astrIdClassComercial, True) & "' ", ""))
 
     End Sub
 
