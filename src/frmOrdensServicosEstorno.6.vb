@@ -203,7 +203,7 @@ Partial Public Class frmOrdensServicosEstorno
                     "         '" & classPrincipal.GetValorComboBoxDDS(cmbMotivos, 1).ToString.Replace("\", "\\").Replace("'", "\'") & "' `ds_motivo_estorno_exclusao`, " &
                     "         '" & txtMotivo.Text.Replace("\", "\\").Replace("'", "\'") & "' `ds_motivo_estorno_exclusao_outros`, " &
                     "          " & classPrincipal.usuario.id & " `id_usuario_auditoria`, " &
-                    "         '" & classPrincipal.usuario.nome & "' `nome_usuario_auditoria` " &
+                    "         '" & classPrincipal.usuario.nome.Replace("\", "\\").Replace("'", "\'") & "' `nome_usuario_auditoria` " &
                     "    FROM " & astrTabela &
                     "   WHERE " & astrCriterio & ") "
         classMySQL.dbConnection.Execute(lstrQuery)
