@@ -85,18 +85,18 @@ Partial Public Class frmOrdensServicosEstorno
         ' from checking the rest.
         Try
 
-            ' Lists columns of the e_ copy whose names have no match in the source table. The
+            ' Lists columns of the source table whose names have no match in the e_ copy. The
             ' audit bookkeeping columns exist only in the copy, so they are excluded and never
             ' reported.
             strSQL = strSQL & "SELECT `a`.`COLUMN_NAME`, `a`.`COLUMN_TYPE` , `a`.`ORDINAL_POSITION`, `a`.`IS_NULLABLE`, `a`.`COLUMN_DEFAULT` "
             strSQL = strSQL & "  FROM `information_schema`.COLUMNS `a` "
             strSQL = strSQL & " WHERE `a`.`TABLE_SCHEMA` = '" & mySqlDataBase & "'"
-            strSQL = strSQL & "   AND `a`.`TABLE_NAME`   = 'e_" & astrTabela & "' "
+            strSQL = strSQL & "   AND `a`.`TABLE_NAME`   = '" & astrTabela & "' "
             strSQL = strSQL & "   AND `a`.`COLUMN_NAME` NOT IN('id_auditoria','data_auditoria','evento_auditoria','id_motivo_estorno_exclusao','ds_motivo_estorno_exclusao','ds_motivo_estorno_exclusao_outros','id_usuario_auditoria','nome_usuario_auditoria') "
             strSQL = strSQL & "   AND NOT EXISTS ("
             strSQL = strSQL & "                   SELECT `b`.`column_name` FROM `information_schema`.`COLUMNS` `b` "
             strSQL = strSQL & "                    WHERE `b`.`TABLE_SCHEMA` = `a`.`TABLE_SCHEMA` "
-            strSQL = strSQL & "                      AND `b`.`TABLE_NAME`   = '" & astrTabela & "' "
+            strSQL = strSQL & "                      AND `b`.`TABLE_NAME`   = 'e_" & astrTabela & "' "
             strSQL = strSQL & "                      AND `b`.`COLUMN_NAME`  = `a`.`COLUMN_NAME` "
             strSQL = strSQL & "                   )"
 
