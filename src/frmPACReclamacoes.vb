@@ -38,9 +38,9 @@ Public Class frmPACReclamacoes
         ' Keeps only class codes whose first two characters are "20", which also admits '200.01'.
         SQL = SQL + "where left(trim(os.id_class_comercial),2) = 20 "
 
-        ' The formats fix the times, so the range runs from 00:00:01 on the start day to 23:59:59
+        ' The formats fix the times, so the range runs from 00:00:00 on the start day to 23:59:59
         ' on the end day whatever time the pickers hold.
-        SQL = SQL + "and os.data  between '" & Format(Convert.ToDateTime(dtpInicio.Value.Date & " 00:00:01"), "yyyy-MM-dd 00:00:01") & "' and '" & Format(Convert.ToDateTime(dtpFim.Value.Date & " 23:59:59"), "yyyy-MM-dd 23:59:59") & "'"
+        SQL = SQL + "and os.data  between '" & Format(Convert.ToDateTime(dtpInicio.Value.Date & " 00:00:00"), "yyyy-MM-dd 00:00:00") & "' and '" & Format(Convert.ToDateTime(dtpFim.Value.Date & " 23:59:59"), "yyyy-MM-dd 23:59:59") & "'"
 
         ' Keeps only concluded orders. A NULL conclusion date also fails this comparison, so those
         ' rows are dropped.
@@ -136,6 +136,8 @@ Public Class frmPACReclamacoes
 
 
         End If
+
+        If objRecord.State = ADODB.ObjectStateEnum.adStateOpen Then objRecord.Close()
 
         ' This also covers a failed query. The IsDisposed check skips the form when it was already
         ' closed above.
