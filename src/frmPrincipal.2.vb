@@ -176,6 +176,7 @@ Partial Public Class frmPrincipal
                 rs.MoveNext()
             Loop
         End If
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
     End Sub
     ''' <summary>
     ''' Every top-level item must be a ToolStripMenuItem, since the loop variable is typed that way.
