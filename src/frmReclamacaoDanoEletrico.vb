@@ -81,11 +81,11 @@ Public Class frmReclamacaoDanoEletrico
             Exit Function
         End If
 
-        If (dateDiff.Days * -1) > 90 Then
-            MsgBox("Aviso: A ocorrência é de período superior à 90 dias." & vbCrLf & vbCrLf & "Fora do prazo há: " & (dateDiff.Days * -1) & " dias.", MsgBoxStyle.Information, "Atenção")
+        If (dateDiff.Days * -1) > prazoUrbano Then
+            MsgBox("Aviso: A ocorrência é de período superior à " & prazoUrbano & " dias." & vbCrLf & vbCrLf & "Fora do prazo há: " & (dateDiff.Days * -1) & " dias.", MsgBoxStyle.Information, "Atenção")
         End If
 
-        If Me.lvEquipamento.Items.Count <= 0 Then
+        If mostrar_msg AndAlso Me.lvEquipamento.Items.Count <= 0 Then
             MsgBox("Pelo menos um equipamento deve ser adicionado antes de salvar.", vbExclamation, "Informação requerida")
             Exit Function
         End If
@@ -124,7 +124,7 @@ Public Class frmReclamacaoDanoEletrico
             SQL &= "`id_reclamante` = " & idConsumidorReclamante & ", "
         End If
 
-        If idUnidadeConsumidora = 0 Then
+        If Val(idUnidadeConsumidora) = 0 Then
             SQL &= "`nome` = (SELECT `nome` FROM `reclamante` WHERE `id` = " & idConsumidorReclamante & "), "
         Else
             SQL &= "`nome` = (SELECT `nome` FROM `uc` WHERE `id` = " & idUnidadeConsumidora & "), "
@@ -152,16 +152,18 @@ Public Class frmReclamacaoDanoEletrico
         SQL &= "`mediacao` = '" & SetStringMySql(txtMediacao.Text, True) & "', "
         SQL &= "`acao` = '" & SetStringMySql(txtComunicacaoAcao.Text, True) & "' "
 
-        If Executar(SQL) Then
-            GravarHistoricoOs("RECLAMAÇÃO DE DANO ELÉTRICO INCLUÍDA", txtCodigoUC.Text, 0, 0, protocolo, subProtocolo)
+        ' Without a UC the first equipment added has already saved the complaint.
+        Dim jaSalva As Boolean = VerificaRegistroTabela("`id`", "`os`", "`id` = " & protocolo & " AND `id_sub` = " & subProtocolo)
+        If jaSalva OrElse Executar(SQL) Then
+            If Not jaSalva Then GravarHistoricoOs("RECLAMAÇÃO DE DANO ELÉTRICO INCLUÍDA", txtCodigoUC.Text, 0, 0, protocolo, subProtocolo)
 
+            sucesso = True
             If mostrar_msg Then
                 MsgBox("Reclamação registrada com sucesso!", MsgBoxStyle.Information)
-                sucesso = True
             End If
 
             If GetConfig("os.abertura.imprimirDocumentos", False) Then
-                If txtCodigoUC.Text > 0 Then
+                If Val(txtCodigoUC.Text) > 0 Then
                     Dim frmAguarde As New Apoio.UI.frmAguarde
                     frmAguarde.Show(Me)
 
@@ -193,7 +195,7 @@ Public Class frmReclamacaoDanoEletrico
             sucesso = False
         End If
 
-        If Not exito Then
+        If Not exito AndAlso sucesso AndAlso mostrar_msg Then
             Me.Close()
         End If
 
@@ -201,7 +203,6 @@ Public Class frmReclamacaoDanoEletrico
     End Function
 
     Private Sub btFechar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFechar.Click
-        InserirRegistro(protocolo, codigoClassificacaoComercial, "F")
         Me.Close()
     End Sub
 
@@ -211,7 +212,7 @@ Public Class frmReclamacaoDanoEletrico
 
     Private Sub frmReclamacaoDanoEletrico_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CarregarEquipamento()
-        LocalizarUC(idUnidadeConsumidora)
+        LocalizarUC(Val(idUnidadeConsumidora))
     End Sub
 
     Private Sub CarregarEquipamento()
@@ -254,6 +255,7 @@ Public Class frmReclamacaoDanoEletrico
             If Not Salvar(False) Then
                 Exit Sub
             End If
+            Me.txtProtocolo.Text = protocolo
         End If
 
         If Me.txtCodigoEquipamento.Text.Length > 0 Then
@@ -278,7 +280,10 @@ Public Class frmReclamacaoDanoEletrico
                                                       "perecivel=" & GetValorCampoTabela("perecivel", "familia", "id=" & familia, 0)
 
         Dim LvItem As New ListViewItem
-        Executar(SQL)
+        If Not Executar(SQL) Then
+            MsgBox("Ocorreu um erro ao adicionar o equipamento!", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
 
         LvItem = lvEquipamento.Items.Add(Mid(cmbEquipamento.Text, 7))
         LvItem.SubItems.Add(Me.txtDefeito.Text)
