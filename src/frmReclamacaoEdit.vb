@@ -101,7 +101,7 @@ Public Class frmReclamacaoEdit
                 ' A NULL date leaves the box unchecked but still gives the picker the server's
                 ' current time as a starting value if the user ticks it.
                 If Not (IsDBNull(rst.Fields("data_agendamento").Value) = True) Then
-                    Me.dtpAgenda.Value = Format(rst.Fields("data_agendamento").Value, "dd/MM/yyyy HH:mm:ss")
+                    Me.dtpAgenda.Value = CDate(rst.Fields("data_agendamento").Value)
                     Me.dtpAgenda.Checked = True
                 Else
                     Me.dtpAgenda.Value = classPrincipal.GetDataHoraMySQL() 'Definir Data no componente
@@ -112,7 +112,13 @@ Public Class frmReclamacaoEdit
             rst.Close()
         Else
             MsgBox("Ocorreu um erro ao consultar os dados da reclamação!", MsgBoxStyle.Exclamation)
-            Me.Close()
+            If Me.IsHandleCreated Then
+                Me.Close()
+            Else
+                ' let the Load handler close the form once it is shown
+                protocolo = 0
+                sub_protocolo = 0
+            End If
         End If
 
         Me.txtReclamacao.Select() 'focar campo
@@ -160,6 +166,7 @@ Public Class frmReclamacaoEdit
                 MsgBox("Ocorreu um problema e o registro da reclamação não foi alterado!" & vbNewLine & vbNewLine & "Registros afetados: " & reg_afetados, MsgBoxStyle.Exclamation)
             End If
         Else
+            classMySQL.Rollback() 'deu errado, desfaz TODAS as alterações feita no conjunto de instruções
             MsgBox("Ocorreu um erro ao atualizar as informações!", MsgBoxStyle.Exclamation)
         End If
 
