@@ -223,7 +223,8 @@ Partial Public Class frmReclamacaoOuvidoria
         Call PesquisaAtendimentoComercial_AjustarColunas()
 
         xTimeTermino = GetDataHoraMySQL()
-        iBarraEstado_Rotulo(1).Text = "Tempo: " & Format((xTimeTermino.Ticks - xTimeInicio.Ticks) / (10 ^ 4), "00:00:00:000")
+        Dim xDuracao As TimeSpan = New TimeSpan(xTimeTermino.Ticks - xTimeInicio.Ticks)
+        iBarraEstado_Rotulo(1).Text = "Tempo: " & String.Format("{0:00}:{1:00}:{2:00}:{3:000}", Math.Floor(xDuracao.TotalHours), xDuracao.Minutes, xDuracao.Seconds, xDuracao.Milliseconds)
 
         xfAguarde.Close()
 
