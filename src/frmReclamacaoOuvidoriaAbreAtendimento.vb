@@ -301,7 +301,10 @@ ByVal pstrIdClasComercial As String, ByVal pstrDsClassComercial As String)
     End Sub
 
     Private Sub dtgResultado_RowEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dtgResultado.RowEnter
-        VerificaAlteracaoLinha()
+        If e.RowIndex >= 0 Then
+            txtCodigoUc.Text = dtgResultado.Rows(e.RowIndex).Cells("id_uc").Value
+            LocalizarUnidade(txtCodigoUc.Text)
+        End If
     End Sub
 
     Private Sub dtgResultado_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles dtgResultado.ColumnHeaderMouseClick
@@ -392,7 +395,7 @@ ByVal pstrIdClasComercial As String, ByVal pstrDsClassComercial As String)
                     End Select
 
                     strTemp = IIf(IsDBNull(.Fields("situacao").Value), "N", .Fields("situacao").Value)
-                    strSituacao = db("situacao").Value.ToString()
+                    strSituacao = strTemp
                     If strSituacao = "L" Then
                         txtSitucaoUc.Text = "Ligado"
                     ElseIf strSituacao = "D" Then
@@ -409,7 +412,7 @@ ByVal pstrIdClasComercial As String, ByVal pstrDsClassComercial As String)
 
                     ' Dots are removed first, so a value already stored formatted is not split
                     ' twice. An empty value becomes "000.00.000000".
-                    strTemp = IIf(IsDBNull(.Fields("zlc").Value), "0", .Fields("zlc").Value).ToString().Replace(".", "")
+                    strTemp = IIf(IsDBNull(.Fields("zlc").Value), "", .Fields("zlc").Value).ToString().Replace(".", "")
                     If strTemp.Trim() = "" Then strTemp = "00000000000"
                     txtZlc.Text = Mid(strTemp, 1, 3) & "." & Mid(strTemp, 4, 2) & "." & Mid(strTemp, 6, 6)
 
@@ -438,6 +441,9 @@ ByVal pstrIdClasComercial As String, ByVal pstrDsClassComercial As String)
         Else
             MsgBox("Ocorreu um erro ao consultar a unidade consumidora!", MsgBoxStyle.Critical, strTituloMensagem)
         End If
+
+        If db.State = ADODB.ObjectStateEnum.adStateOpen Then db.Close()
+        db = Nothing
     End Sub
 
     Private Sub tsbFechar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbFechar.Click
@@ -448,6 +454,10 @@ ByVal pstrIdClasComercial As String, ByVal pstrDsClassComercial As String)
         Dim frm As Windows.Forms.Form = Nothing
 
         ' Every branch reads the selected grid row, so a unit must be selected before Processar.
+        If dtgResultado.SelectedRows.Count = 0 Then
+            MsgBox("Selecione uma unidade consumidora!", MsgBoxStyle.Exclamation, strTituloMensagem)
+            Exit Sub
+        End If
         Select Case txtIdClassComercial.Text
             Case "20.03" '---> SUSPENSÃO INDEVIDA
                 frm = New frmReclamacaoSuspensaoIndevida(txtProtocolo.Text, txtIdClassComercial.Text, txtIdConsumidor.Text, txtCodigoUc.Text, 0, dtgResultado.SelectedRows(0).Cells("tipo_c").Value, Microsoft.VisualBasic.Left(txtTipoInstalacao.Text, 1))
