@@ -181,7 +181,7 @@ Partial Class frmReclamacaoOuvidoriaAdiamento
         Me.txtObservacao.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.txtObservacao.Size = New System.Drawing.Size(459, 87)
         Me.txtObservacao.TabIndex = 15
-        Me.txtObservacao.UseSystemPasswordChar = True
+        Me.txtObservacao.UseSystemPasswordChar = False
         '
         'txtProtocoloSub
         '
