@@ -389,7 +389,7 @@ Public Class frmReclamacaoOuvidoriaAnalise
     Private Sub Salvar()
         ' One server timestamp is reused for data_termino, data_movimento and data_hora_usuario,
         ' so the three columns match exactly.
-        Dim datDataMovimento As Date = Format(classPrincipal.GetDataHoraMySQL(), "dd/MM/yyyy HH:mm:ss")
+        Dim datDataMovimento As Date = classPrincipal.GetDataHoraMySQL()
         Dim strSQL As String = ""
 
         Try
@@ -401,7 +401,7 @@ Public Class frmReclamacaoOuvidoriaAnalise
             strSQL += " `data_termino` = '" & Format(datDataMovimento, "yyyy-MM-dd HH:mm:ss") & "' " & vbCrLf
             ' Filtering by id, control and complaint closes only the forwarding shown in the
             ' header.
-            strSQL += " WHERE `id` = " & txtIdOuvidoriaEncaminhamento.Text & " " & vbCrLf
+            strSQL += " WHERE `id` = " & Val(txtIdOuvidoriaEncaminhamento.Text) & " " & vbCrLf
             strSQL += "   AND `id_ouvidoria_controle` = " & txtIdOuvidoriaControle.Text & " " & vbCrLf
             strSQL += "   AND `id_ouvidoria_controle_ouvidoria` = " & iintIdOuvidoria & " "
 
