@@ -168,7 +168,7 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
 
                             ' A control row that has a forwarding record takes the row after it as
                             ' its analysis, so rows are read in pairs. At the end of the data, the
-                            ' analysis keeps the type, date and text from the previous pair.
+                            ' analysis has an empty type and text and the null date.
                             If lngOuvidoriaEncaminhamento > 0 Then
                                 ' This MoveNext and the one at the loop's end together skip the
                                 ' analysis row, so the next pass starts at the following
@@ -178,6 +178,10 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
                                     strOuvidoriaControleTipo = IIf(IsDBNull(.Fields("descricao_ouvidoria_controle_tipos").Value), "", .Fields("descricao_ouvidoria_controle_tipos").Value)
                                     datOuvidoriaSequencia = IIf(IsDBNull(.Fields("data_movimento").Value), "01/01/1900 00:00:00", .Fields("data_movimento").Value)
                                     strOuvidoriaText = IIf(IsDBNull(.Fields("motivo").Value), "", .Fields("motivo").Value)
+                                Else
+                                    strOuvidoriaControleTipo = ""
+                                    datOuvidoriaSequencia = CDate("01/01/1900 00:00:00")
+                                    strOuvidoriaText = ""
                                 End If
 
                                 '=== Encaminhamentos =================================================
