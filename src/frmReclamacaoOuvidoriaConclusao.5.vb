@@ -14,7 +14,7 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
 
     ''' <summary>
     ''' Rebuilds the selection's font from the Checked state of the four style buttons and the size
-    ''' in isngTamanhoFonte. The family is taken from the control's Font, not from the selection.
+    ''' in isngTamanhoFonte. The family is taken from the selection's font.
     ''' When the selection spans several fonts, SelectionFont is Nothing and the empty Catch leaves
     ''' the text unchanged.
     ''' </summary>
@@ -79,7 +79,7 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
 
             'Formata o texto selecionado.
             richtbTextoEncerramento.SelectionFont = New Font( _
-                richtbTextoEncerramento.Font.Name, _
+                richtbTextoEncerramento.SelectionFont.Name, _
                 isngTamanhoFonte, _
                 styleFonte _
             )
@@ -95,12 +95,16 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
 
         Try
             fntStyle = richtbTextoEncerramento.SelectionFont.Style
-            ' Only these 13 of the 16 style combinations are listed. Bold with Underline or
-            ' Strikeout but without Italic matches no case, so the buttons keep their previous
-            ' state.
+            ' All 16 style combinations are listed.
             Select Case fntStyle
                 Case FontStyle.Bold 'Negrito
                     Call RichTextBoxMarcaDesmarcaBotoesBarraFerramentas(True, False, False, False)
+                Case FontStyle.Bold Or FontStyle.Underline
+                    Call RichTextBoxMarcaDesmarcaBotoesBarraFerramentas(True, False, True, False)
+                Case FontStyle.Bold Or FontStyle.Strikeout
+                    Call RichTextBoxMarcaDesmarcaBotoesBarraFerramentas(True, False, False, True)
+                Case FontStyle.Bold Or FontStyle.Underline Or FontStyle.Strikeout
+                    Call RichTextBoxMarcaDesmarcaBotoesBarraFerramentas(True, False, True, True)
                 Case FontStyle.Bold Or FontStyle.Italic 'Itálico
                     Call RichTextBoxMarcaDesmarcaBotoesBarraFerramentas(True, True, False, False)
                 Case FontStyle.Bold Or FontStyle.Italic Or FontStyle.Underline 'Sublinhado
@@ -350,16 +354,18 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
     Private Sub tspbBarraFerramentasTextoRealce_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tspbBarraFerramentasTextoRealce.Click
         Dim lngCor As System.Drawing.Color
         If richtbTextoEncerramento.CanSelect Then
-            cdgCores.ShowDialog()
-            richtbTextoEncerramento.SelectionBackColor = cdgCores.Color
+            If cdgCores.ShowDialog() = DialogResult.OK Then
+                richtbTextoEncerramento.SelectionBackColor = cdgCores.Color
+            End If
         End If
     End Sub
 
     Private Sub tspbBarraFerramentasTextoCor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tspbBarraFerramentasTextoCor.Click
         Dim lngCor As System.Drawing.Color
         If richtbTextoEncerramento.CanSelect Then
-            cdgCores.ShowDialog()
-            richtbTextoEncerramento.SelectionColor = cdgCores.Color
+            If cdgCores.ShowDialog() = DialogResult.OK Then
+                richtbTextoEncerramento.SelectionColor = cdgCores.Color
+            End If
         End If
     End Sub
 
