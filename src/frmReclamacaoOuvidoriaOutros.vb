@@ -91,6 +91,7 @@ Public Class frmReclamacaoOuvidoriaOutros
                 Me.Close()
                 Exit Sub
             End If
+            Me.Close()
         Catch ex As Exception
             Exit Sub
         End Try
@@ -115,7 +116,7 @@ Public Class frmReclamacaoOuvidoriaOutros
         Dim lngProtocoloSub As Long = 0
         Dim lngProtocoloNivelTres As Long = 0
         Dim strSQL As String
-        datData = Format(GetDataHoraMySQL(), "dd/MM/yyyy HH:mm:ss")
+        datData = GetDataHoraMySQL()
         strSQL = ""
         Try
             ' Both inserts share one transaction, so a case is never left without its opening
@@ -227,6 +228,7 @@ Public Class frmReclamacaoOuvidoriaOutros
         Catch ex As Exception
             MsgBox("Erro " & ex.Message.ToString, MsgBoxStyle.Critical, strTituloMensagem)
             dbConnection.Execute("ROLLBACK")
+            iblnContinua = False
         End Try
     End Sub
 
