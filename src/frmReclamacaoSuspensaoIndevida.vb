@@ -17,6 +17,7 @@ Public Class frmReclamacaoSuspensaoIndevida
     Dim tipo_registro As String = ""
     Dim tipo_instalacao As String = ""
     Dim zlc() As String
+    Dim registro_finalizado As Boolean = False
 
     Sub New(ByVal pProtocolo As String, ByVal pCodigoClassificacaoComercial As String, ByVal pIdConsumidor As Integer, ByVal pIdUc As Integer, ByVal pIdReclamante As Integer, ByVal pTipoRegistro As String, ByVal pTipoInstalacao As String)
 
@@ -110,11 +111,14 @@ Public Class frmReclamacaoSuspensaoIndevida
     End Sub
 
     ''' <summary>
-    ''' Closing always writes an "F" entry, whichever way the form is closed. Owner must be set, so
+    ''' Closing writes an "F" entry unless one was already written for this form. Owner must be set, so
     ''' the form has to be shown with an owner.
     ''' </summary>
     Private Sub frmReclamacaoSuspensaoIndevida_FormClosed(sender As System.Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        InserirRegistro(protocolo, codigo_classificacao_comercial, "F")
+        If Not registro_finalizado Then
+            InserirRegistro(protocolo, codigo_classificacao_comercial, "F")
+            registro_finalizado = True
+        End If
         Owner.BringToFront()
         Me.Dispose()
     End Sub
@@ -125,6 +129,7 @@ Public Class frmReclamacaoSuspensaoIndevida
 
     Private Sub btCancelar_Click(sender As System.Object, e As System.EventArgs) Handles btCancelar.Click
         InserirRegistro(protocolo, codigo_classificacao_comercial, "F")
+        registro_finalizado = True
         Me.Close()
     End Sub
 
@@ -144,6 +149,7 @@ Public Class frmReclamacaoSuspensaoIndevida
         Else
             ' Each os row below takes the sub-protocol of the "F" record written just before it.
             InserirRegistro(protocolo, codigo_classificacao_comercial, "F", intSubProtocolo)
+            registro_finalizado = True
 
             strSQL = ""
             strSQL = "insert into os set "
@@ -171,7 +177,7 @@ Public Class frmReclamacaoSuspensaoIndevida
                 strSQL &= "id_motivo = " & Mid(cmbMotivo.Text, 1, 3) & ", "
                 strSQL &= "descricao_motivo = '" & SetStringMySql(Mid(cmbMotivo.Text, 7)) & "', "
             End If
-            strSQL &= "prazo = " & GetValorCampoTabela(IIf(tipo_instalacao = "U", "prazo_urbano", "prazo_rural"), "classificacao_comercial", "id='" & codigo_classificacao_comercial & "'", "0") & ", "
+            strSQL &= "prazo = " & Replace(GetValorCampoTabela(IIf(tipo_instalacao = "U", "prazo_urbano", "prazo_rural"), "classificacao_comercial", "id='" & codigo_classificacao_comercial & "'", "0"), ",", ".") & ", "
             strSQL &= "historico = '" & SetStringMySql(txtObs.Text) & "', "
             strSQL &= "id_usuario = " & usuario.id & ", "
             strSQL &= "data_hora_usuario = CURRENT_TIMESTAMP(), "
