@@ -173,6 +173,8 @@ Public Class frmReclamacaoTensaoFornecLaudo
             End If
             If Executar(strSql, True, True, 0) Then
                 Salvar = True
+            Else
+                Return False
             End If
 
             MsgBox("Laudo gravado com sucesso.", MsgBoxStyle.Information, "Salvo.")
@@ -193,13 +195,12 @@ Public Class frmReclamacaoTensaoFornecLaudo
                 For Each ltItem In ltTensao.Items
                     strSql = "insert into laudo_tensao_det set "
                     strSql &= "id_laudo=" & SetDoubleMySql(Val(txtCodigoLaudo.Text)) & ","
-                    ' Columns 2 and 3 must parse as numbers here, since CDbl throws on empty text
-                    ' and this loop is outside the Try.
-                    strSql &= "id_tipo_tensao=" & SetDoubleMySql(CDbl(ltItem.SubItems(4).Text)) & ","
+                    ' Empty columns 2, 3 and 4 are written as 0, the value Localizar shows for a null.
+                    strSql &= "id_tipo_tensao=" & SetDoubleMySql(Val(ltItem.SubItems(4).Text)) & ","
                     strSql &= "descricao='" & SetStringMySql(ltItem.SubItems(0).Text, False) & "',"
                     strSql &= "intervalo='" & SetStringMySql(ltItem.SubItems(1).Text, False) & "',"
-                    strSql &= "leitura=" & SetDoubleMySql(CDbl(ltItem.SubItems(2).Text)) & ","
-                    strSql &= "eficiencia=" & SetDoubleMySql(CDbl(ltItem.SubItems(3).Text))
+                    strSql &= "leitura=" & SetDoubleMySql(If(ltItem.SubItems(2).Text = "", 0, CDbl(ltItem.SubItems(2).Text))) & ","
+                    strSql &= "eficiencia=" & SetDoubleMySql(If(ltItem.SubItems(3).Text = "", 0, CDbl(ltItem.SubItems(3).Text)))
                     Call Executar(strSql, True, True, 0)
 
                     ' The new detail id is written back so that a later remove or edit targets the
@@ -440,6 +441,8 @@ Public Class frmReclamacaoTensaoFornecLaudo
                 If Not Salvar() Then
                     Exit Sub
                 End If
+            Else
+                Exit Sub
             End If
         End If
 
@@ -449,6 +452,7 @@ Public Class frmReclamacaoTensaoFornecLaudo
             strSql = "update laudo_tensao_det set "
         Else
             strSql = "insert into laudo_tensao_det set "
+            strSql &= "id_laudo=" & SetDoubleMySql(Val(txtCodigoLaudo.Text)) & ","
         End If
 
         strSql &= "id_tipo_tensao=" & SetDoubleMySql(Val(txtCodigoPadraoTensao.Text)) & ","
