@@ -115,8 +115,11 @@ Public Class frmReclamacaoVariacaoConsumo
             If classMySQL.Consultar(SQL, rs, True, True) Then
                 If rs.RecordCount > 0 Then
                     ' If no value is read, sub_atendimento stays 0.
-                    sub_atendimento = rs!sub.Value
+                    If Not IsDBNull(rs!sub.Value) Then sub_atendimento = rs!sub.Value
                 End If
+            End If
+            If rs.State = 1 Then
+                rs.Close()
             End If
             SQL = "INSERT INTO `os` SET "
             SQL &= "`id` = '" & EscaparMySql(protocolo) & "', "
@@ -250,6 +253,9 @@ Public Class frmReclamacaoVariacaoConsumo
                 sub_atendimento = rs!sub.Value
             End If
         End If
+        If rs.State = 1 Then
+            rs.Close()
+        End If
         SQL = "insert into os set "
         SQL &= "id = '" & EscaparMySql(protocolo) & "', "
         SQL &= "id_sub = " & sub_atendimento & ", "
@@ -281,7 +287,7 @@ Public Class frmReclamacaoVariacaoConsumo
         SQL &= "id_usuario = " & usuario.id & ", "
         SQL &= "data_hora_usuario = '" & Format(data, "yyyy-MM-dd HH:mm:ss") & "', "
         SQL &= "forma_contato = '" & EscaparMySql(cmbForma.Text) & "' "
-        classMySQL.Executar(SQL, True, True, 0)
+        If Not classMySQL.Executar(SQL, True, True, 0) Then Exit Sub
         If dtpAgenda.Checked Then
             SQL = "insert into os_agenda set "
             SQL &= "protocolo = '" & EscaparMySql(protocolo) & "', "
