@@ -39,10 +39,10 @@ Public Class frmRegistraCorteConsulta
     Private Sub PesquisaCortes()
 
         ' yyyy-MM-dd keeps the literal independent of the PC's culture. Cuts stamped exactly
-        ' 00:00:00 on the start date fall outside the range.
+        ' 00:00:00 on the start date fall inside the range.
         Dim strSQL As String = "SELECT CONCAT(`zona`,'.', `livro`, '.', `conta`) 'Z.L.C.', `nome` 'Nome', `datacorte` 'Corte', `leitura` 'Leitura' " & _
         "  FROM " & classPrincipal.strBD_FatWin & ".`concorte` " & _
-        " WHERE `datacorte` BETWEEN '" & Format(dtpIni.Value.Date, "yyyy-MM-dd") & " 00:00:01' " & _
+        " WHERE `datacorte` BETWEEN '" & Format(dtpIni.Value.Date, "yyyy-MM-dd") & " 00:00:00' " & _
         "                       AND '" & Format(dtpFim.Value.Date, "yyyy-MM-dd") & " 23:59:59' "
         Try
 
