@@ -101,6 +101,7 @@ Public Class frmRelConvenios
                     cryRpt.Load(My.Application.Info.DirectoryPath & "\rel\Convenios.rpt")
                 Catch ex As Exception
                     MsgBox("Não foi possível localizar o arquivo `Convenios.rpt`!", MsgBoxStyle.Critical)
+                    cryRpt.Dispose()
                     frm.Close()
                     Me.Enabled = True
                     Exit Sub
@@ -117,9 +118,11 @@ Public Class frmRelConvenios
                 frmRel.Show(Me)
             Else
                 MsgBox("Sem registros para imprimir!", MsgBoxStyle.Exclamation)
+                cryRpt.Dispose()
             End If
         Else
             MsgBox("Erro ao consultar!", MsgBoxStyle.Critical)
+            cryRpt.Dispose()
         End If
         rstDados.Close()
         Me.Enabled = True
