@@ -33,7 +33,7 @@ Public Class frmRelMedidores
 
         If strNomeEmpresa = "pritavex" Then
             sSQL = "Update `rel_medidores` rm, (Select * FROM uc) uc  Set rm.ti = uc.regiao  WHERE rm.`id_consumidor` = uc.`id_consumidor` And rm.`id_medidor` = uc.`id_medidor` AND data between '" & _
-                                Format(dtpDataInicial.Value, "yyyy-MM-dd 00:00:01") & "' and '" & _
+                                Format(dtpDataInicial.Value, "yyyy-MM-dd 00:00:00") & "' and '" & _
                                 Format(dtpDataFinal.Value, "yyyy-MM-dd 23:59:59") & "' "
             Call classMySQL.Executar(sSQL, True, True, 0)
         End If
@@ -48,9 +48,9 @@ Public Class frmRelMedidores
         Filtro = "SELECT rm.*, med.`numero`, med.`id_almox`, uc.`zlc` FROM rel_medidores rm, `" & strBD_Medicao & "`.`medidor` med, uc"
         Filtro = Filtro & " WHERE rm.`id_medidor` = med.`id` AND rm.`id_uc` = uc.`id`"
 
-        ' The range starts at 00:00:01, so a row stamped exactly at midnight on the first day
-        ' falls outside it.
-        Filtro = Filtro & " AND data between '" & Format(dtpDataInicial.Value, "yyyy-MM-dd 00:00:01") & "' and '" & _
+        ' The range starts at 00:00:00, so a row stamped exactly at midnight on the first day
+        ' falls inside it.
+        Filtro = Filtro & " AND data between '" & Format(dtpDataInicial.Value, "yyyy-MM-dd 00:00:00") & "' and '" & _
                                               Format(dtpDataFinal.Value, "yyyy-MM-dd 23:59:59") & "' ORDER BY data"
         If classMySQL.Consultar(Filtro, rst, True, True) Then
             If rst.RecordCount > 0 Then
@@ -58,6 +58,9 @@ Public Class frmRelMedidores
                     report.Load(My.Application.Info.DirectoryPath & "\rel\RelMedidores.rpt")
                 Catch ex As Exception
                     MsgBox("Não foi possível localizar o arquivo `RelMedidores.rpt`!", MsgBoxStyle.Critical)
+                    rst.Close()
+                    Me.Enabled = True
+                    Aguarde.Close()
                     Exit Sub
                 End Try
 
@@ -67,7 +70,7 @@ Public Class frmRelMedidores
                 ' Counts every rel_medidores row in the period without the medidor and uc joins,
                 ' so this total can be larger than the number of printed rows.
                 report.SetParameterValue("pQuantidadeTotal", GetValorCampoTabela("COUNT(*)", "rel_medidores", "data between '" & _
-                                                                                 Format(dtpDataInicial.Value, "yyyy-MM-dd 00:00:01") & "' and '" & _
+                                                                                 Format(dtpDataInicial.Value, "yyyy-MM-dd 00:00:00") & "' and '" & _
                                                                                  Format(dtpDataFinal.Value, "yyyy-MM-dd 23:59:59") & "' ORDER BY data", "0", True))
                 report.SetParameterValue("pDetalhado", IIf(chkDetalhado.Checked, "1", "0"))
 
