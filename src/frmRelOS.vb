@@ -61,6 +61,7 @@ Public Class frmRelOS
                     rst.MoveNext()
                 Loop
             End If
+            rst.Close()
         End If
     End Sub
     Private Sub lnkNenhum_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lnkNenhum.Click
@@ -114,9 +115,9 @@ Public Class frmRelOS
         Else
             strI_F &= "data_conclusao"
         End If
-        ' BETWEEN is inclusive. The range runs from 00:00:01 on the first day to 23:59:59 on the
+        ' BETWEEN is inclusive. The range runs from 00:00:00 on the first day to 23:59:59 on the
         ' last day.
-        strI_F &= " between '" & Format(Convert.ToDateTime(dtpDataInicial.Value.Date & " 00:00:01"), "yyyy-MM-dd 00:00:01") & "' and '" & Format(Convert.ToDateTime(dtpDataFinal.Value.Date & " 23:59:59"), "yyyy-MM-dd 23:59:59") & "'"
+        strI_F &= " between '" & Format(Convert.ToDateTime(dtpDataInicial.Value.Date & " 00:00:00"), "yyyy-MM-dd 00:00:00") & "' and '" & Format(Convert.ToDateTime(dtpDataFinal.Value.Date & " 23:59:59"), "yyyy-MM-dd 23:59:59") & "'"
 
         'Verificar se foi selecionado uma lista de tipos de Atendimento
         If lvAtend.CheckedItems.Count > 0 Then
