@@ -93,6 +93,7 @@ Public Class frmRelUCDesligadaRamal
                     res = rs.Fields("sequencia_os").Value
                 End If
             End If
+            rs.Close()
         End If
 
         Return res
@@ -126,14 +127,17 @@ Public Class frmRelUCDesligadaRamal
                     If rs.RecordCount > 0 Then
                         ' Each unit gets its own attendance protocol, opened just before its
                         ' order.
-                        classPrincipal.AbrirOS(IniciarAtendimento(False), rs.Fields("id_consumidor").Value.ToString, _
-                                       "30.12.04", rs.Fields("nome").Value.ToString, "RETIRADA DE RAMAL GERADA PELO SISTEMA", CInt(item.SubItems(0).Text), rs.Fields("regiao").Value.ToString, _
-                                       0, "", 0, "", 0, 0)
-                        id_os = classPrincipal.GetLastInsertID("os")
-                        item.SubItems(6).Text = Format(id_os, "00000")
-                        item.Checked = False
-                        item.BackColor = Color.ForestGreen
-                        registros_processados += 1
+                        Dim protocolo As Double = IniciarAtendimento(False)
+                        If protocolo <> 0 Then
+                            classPrincipal.AbrirOS(protocolo, rs.Fields("id_consumidor").Value.ToString, _
+                                           "30.12.04", rs.Fields("nome").Value.ToString, "RETIRADA DE RAMAL GERADA PELO SISTEMA", CInt(item.SubItems(0).Text), rs.Fields("regiao").Value.ToString, _
+                                           0, "", 0, "", 0, 0)
+                            id_os = classPrincipal.GetLastInsertID("os")
+                            item.SubItems(6).Text = Format(id_os, "00000")
+                            item.Checked = False
+                            item.BackColor = Color.ForestGreen
+                            registros_processados += 1
+                        End If
                     End If
                     rs.Close()
                 End If
@@ -146,6 +150,8 @@ Public Class frmRelUCDesligadaRamal
 
     End Sub
 
+    Private ultimoProtocolo As String = ""
+
     Private Function IniciarAtendimento(ByVal pProtocoloSequencial As Boolean) As Double
 
         Dim protocolo As String = ""
@@ -156,6 +162,11 @@ Public Class frmRelUCDesligadaRamal
         Else
             ' Both branches give a 14-digit protocol, matching the width of the sequential format.
             protocolo = Format(classPrincipal.GetDataHoraMySQL, "yyyyMMddHHmmss")
+            Do While protocolo = ultimoProtocolo
+                System.Threading.Thread.Sleep(100)
+                protocolo = Format(classPrincipal.GetDataHoraMySQL, "yyyyMMddHHmmss")
+            Loop
+            ultimoProtocolo = protocolo
         End If
 
         Dim sSQL As String = ""
