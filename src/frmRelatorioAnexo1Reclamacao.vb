@@ -92,9 +92,9 @@ Public Class frmRelatorioAnexo1Reclamacao
     End Sub
 
     Private Sub tsbExportarXml_Click(sender As Object, e As EventArgs) Handles tsbExportarXml.Click
-        ' This check has no ano_mes filter. The confirmation appears only while no month in
-        ' anexoi_os has xml_gerado = 1. After that the XML is generated without asking.
-        Dim bIntConfirma As Integer = IIf(VerificaRegistroTabela("xml_gerado", strBD_MelreLia & ".`anexoi_os`", "`xml_gerado`= 1"), 1, 0)
+        ' The confirmation appears only while the selected month in anexoi_os has no row with
+        ' xml_gerado = 1. After that the XML is generated without asking.
+        Dim bIntConfirma As Integer = IIf(VerificaRegistroTabela("xml_gerado", strBD_MelreLia & ".`anexoi_os`", "`xml_gerado`= 1 AND `ano_mes` = " & Format(dtpMesAno.Value, "yyyyMM")), 1, 0)
         If (bIntConfirma = 0) Then
             ' Button2 makes No the default answer.
             Select Case MessageBox.Show("Você está preste a gerar o arquivo XML." & vbNewLine & vbNewLine & _
@@ -340,8 +340,8 @@ Public Class frmRelatorioAnexo1Reclamacao
                      "  LEFT JOIN " & strBD_MelreLia & ".`uc` ON (`os`.`id_uc` = `uc`.`id`) " & _
                      " WHERE `cc`.`id` = `os`.`id_class_comercial` AND `cc`.`anexoi` = 1 " & _
                      "  AND ( " & _
-                     "       (`os`.`data` BETWEEN '" & Format(dteAnexoi_Ini, "yyyy-MM-dd 00:00:01") & "' AND '" & Format(dteAnexoi_Fim, "yyyy-MM-dd 23:59:59") & "') OR  " & _
-                     "       (`os`.`data_conclusao` BETWEEN '" & Format(dteAnexoi_Ini, "yyyy-MM-dd 00:00:01") & "' AND '" & Format(dteAnexoi_Fim, "yyyy-MM-dd 23:59:59") & "') " & _
+                     "       (`os`.`data` BETWEEN '" & Format(dteAnexoi_Ini, "yyyy-MM-dd 00:00:00") & "' AND '" & Format(dteAnexoi_Fim, "yyyy-MM-dd 23:59:59") & "') OR  " & _
+                     "       (`os`.`data_conclusao` BETWEEN '" & Format(dteAnexoi_Ini, "yyyy-MM-dd 00:00:00") & "' AND '" & Format(dteAnexoi_Fim, "yyyy-MM-dd 23:59:59") & "') " & _
                      "      ) " & _
                      "ORDER BY `os`.`id_class_comercial` "
             If (classMySQL.Consultar(strSQL, r, True, True)) Then
@@ -911,6 +911,7 @@ Public Class frmRelatorioAnexo1Reclamacao
         Dim rpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument  '// Cria objeto do relatório
         Dim strSQL As String = ""
         Dim r As New ADODB.Recordset
+        Dim blnExibido As Boolean = False
         Try
             '// Carrega relatorio
             rpt.Load(My.Application.Info.DirectoryPath & "\rel\relatorio_reclamacao.rpt")
@@ -930,6 +931,7 @@ Public Class frmRelatorioAnexo1Reclamacao
                             .Text = "Relatório de Reclamações - MES/ANO: " & dtpMesAno.Text
                             .cryRpt = rpt
                             frmRel.Show(Me)
+                            blnExibido = True
                         End With
                     End If
                     r.Close()
@@ -939,6 +941,7 @@ Public Class frmRelatorioAnexo1Reclamacao
         Catch ex As Exception
             MessageBox.Show("Errro: " & ex.Message, strTituloMensagem, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
+            If (Not blnExibido) Then rpt.Close() : rpt.Dispose()
             r = Nothing
         End Try
     End Sub
@@ -967,16 +970,17 @@ Public Class frmRelatorioAnexo1Reclamacao
         Dim dblPrazoMedio As Double = 0
         Dim exc_arq As New GemBox.Spreadsheet.ExcelFile             '// Objeto ExcelFile
         Dim caminho_salvar As Object = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsv", "")
-        Dim strNomeArquivo As String = "Reclamacao_" & Format(classPrincipal.GetDataHoraMySQL(), "yyyyMMddhhmmss") & ".csv"  '// Monta o nome do arquivo
+        Dim strNomeArquivo As String = "Reclamacao_" & Format(classPrincipal.GetDataHoraMySQL(), "yyyyMMddHHmmss") & ".csv"  '// Monta o nome do arquivo
         Dim strCaminhoCsv As String = ""                            '// Pega o caminho do diretório de exportação para arquivos CSV
         Dim x As Integer = 0
         Try
             '// Abre caixa para informar o diretório
             If (caminho_salvar <> "") Then sfd.SelectedPath = caminho_salvar
             ' The dialog result is not checked. The chosen or preset path is saved to the registry
-            ' and used.
+            ' and used; with no path nothing is exported.
             sfd.ShowDialog(Me)
             strCaminhoCsv = sfd.SelectedPath
+            If (strCaminhoCsv = "") Then Exit Sub
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsv", strCaminhoCsv)
             With exc_arq
                 .Worksheets.Add("Plan1")
@@ -1171,9 +1175,8 @@ Public Class frmRelatorioAnexo1Reclamacao
             If (strCaminhoCsv_Qualidade <> "") Then
                 sfd.SelectedPath = strCaminhoCsv_Qualidade
             End If
-            ' The dialog result is not checked. On Cancel, SelectedPath keeps its preset value and
-            ' the file goes there.
-            sfd.ShowDialog()
+            ' On Cancel nothing is written and the month is not marked as generated.
+            If (sfd.ShowDialog() <> Windows.Forms.DialogResult.OK) Then Exit Sub
             strCaminhoCsv_Qualidade = sfd.SelectedPath
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsvQualidade", strCaminhoCsv_Qualidade)
             If (strConteudo.Trim <> "") Then
