@@ -69,7 +69,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
         strSql &= "LEFT JOIN `uc` ON (`os`.`id_uc` = `uc`.`id`) "
         strSql &= "LEFT JOIN `consumidor` ON (`os`.`id_consumidor` = `consumidor`.`id`) "
         strSql &= "LEFT JOIN `reclamacao_equipamento` AS `re` ON (`os`.`id` = `re`.`protocolo` AND `os`.`id_sub` = `re`.`sub_protocolo`) "
-        strSql &= "LEFT JOIN `laudo_dano_eletrico` AS `lde` ON (`os`.`id` = `lde`.`protocolo` AND `os`.`id_sub` = `re`.`sub_protocolo`) "
+        strSql &= "LEFT JOIN `laudo_dano_eletrico` AS `lde` ON (`os`.`id` = `lde`.`protocolo` AND `os`.`id_sub` = `lde`.`sub_protocolo`) "
         strSql &= "LEFT JOIN `convenios_taxas_diversos` AS `ctd` ON (`os`.`id` = `ctd`.`protocolo` AND `os`.`id_sub` = `ctd`.`sub_protocolo`) "
         strSql &= "LEFT JOIN `classificacao_comercial` AS `cc`  ON (`os`.`id_class_comercial` = `cc`.`id`) "
         ' Art. 197 matches every class sharing the first two characters, minus the listed
