@@ -169,6 +169,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
                         CrR.Load(My.Application.Info.DirectoryPath & "\rel\RelQualidadeAtendimento.rpt")
                     Catch ex As Exception
                         MsgBox("Não foi possível localizar o arquivo `RelQualidadeAtendimento.rpt`!" & ex.Message, MsgBoxStyle.Critical, Nothing)
+                        frmA.Close()
                         Exit Sub
                     End Try
                     CrR.SetDataSource(rs)
