@@ -133,6 +133,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
 
         Catch ex As Exception
             Executar("ROLLBACK")
+            If adoRegistro IsNot Nothing AndAlso adoRegistro.State = ADODB.ObjectStateEnum.adStateOpen Then adoRegistro.Close()
             MsgBox("Ocorreu um erro ao gravar o ressarcimento no faturamento!", MsgBoxStyle.Exclamation)
         End Try
 
