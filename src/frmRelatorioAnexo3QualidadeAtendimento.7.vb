@@ -318,7 +318,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
         Try
 
             'Limpa o conteudo anterior
-            classMySQL.dbConnection.Execute("UPDATE `tmp_relatorio_atendimento` SET `quantidade`=0,`prazo_medio` =0,`valor` = 0")
+            classMySQL.dbConnection.Execute("UPDATE `tmp_relatorio_atendimento` SET `quantidade`=0,`prazo_medio` =0,`quantidade_maior` =0,`valor` = 0")
 
             'Ordem A
             If classMySQL.Consultar(lStrSqlOrdemA, lRcsResultado, True, True) = True Then
