@@ -95,6 +95,7 @@ Public Class frmRelatorioBanco
                     relatorio.Load(My.Application.Info.DirectoryPath & "\rel\banco.rpt")
                 Catch ex As Exception
                     MsgBox("Não foi possível localizar o arquivo `banco.rpt`!", 16)
+                    relatorio.Dispose()
                     fValida.Close()
                     Me.Enabled = True
                     fAguarde.Close()
@@ -110,9 +111,11 @@ Public Class frmRelatorioBanco
                 fRel.Show(Me)
             Else
                 MsgBox("Sem registros para imprimir!", 48)
+                relatorio.Dispose()
             End If
         Else
             MsgBox("Erro ao consultar!", 16)
+            relatorio.Dispose()
         End If
 
         fValida.Close()
