@@ -180,6 +180,10 @@ Public Class frmRelatorioIndicadores3001e300202
             End With
         End If
 
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then
+            rs.Close()
+        End If
+
         ' Also covers a failed query, when nothing is exported. The IsDisposed check allows for
         ' the form already being closed above.
         If Not WaitForm.IsDisposed Then
