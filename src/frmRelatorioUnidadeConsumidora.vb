@@ -9,6 +9,8 @@ Imports Apoio.UI
 
 Public Class frmRelatorioUnidadeConsumidora
 
+    Private bSaindoCodigoUC As Boolean = False
+
     Private Sub btnFechar_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Me.Close()
     End Sub
@@ -170,11 +172,11 @@ Public Class frmRelatorioUnidadeConsumidora
         sSql = sSql & "GROUP BY `rota` "
         sSql = sSql & "ORDER BY `rota` "
 
+        'inserindo item TODAS
+        cbxRota.Items.Add("TODAS")
+
         If Consultar(sSql, rsRota, True, True) Then
             If rsRota.RecordCount > 0 Then
-
-                'inserindo item TODAS
-                cbxRota.Items.Add("TODAS")
 
                 While Not rsRota.EOF
                     ' For example, route 3 is listed as "0003".
@@ -230,15 +232,19 @@ Public Class frmRelatorioUnidadeConsumidora
         End If
 
         'deixa campo código em edição com texto selecionado
-        txtCodigoUC.Select()
-        txtCodigoUC.SelectAll()
+        If Not bSaindoCodigoUC Then
+            txtCodigoUC.Select()
+            txtCodigoUC.SelectAll()
+        End If
     End Sub
 
     Private Sub txtCodigoUC_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCodigoUC.KeyDown
         If e.KeyCode = Keys.Enter Then
             If Not txtCodigoUC.Text = "" Then
                 e.SuppressKeyPress = True
-                LocalizarUC(CInt(txtCodigoUC.Text))
+                Dim iIdUc As Integer
+                Integer.TryParse(txtCodigoUC.Text, iIdUc)
+                LocalizarUC(iIdUc)
             End If
         End If
     End Sub
@@ -248,7 +254,11 @@ Public Class frmRelatorioUnidadeConsumidora
         If txtCodigoUC.Text = "" Then
             Me.txtNomeUC.Clear()
         Else
-            LocalizarUC(CInt(txtCodigoUC.Text))
+            Dim iIdUc As Integer
+            Integer.TryParse(txtCodigoUC.Text, iIdUc)
+            bSaindoCodigoUC = True
+            LocalizarUC(iIdUc)
+            bSaindoCodigoUC = False
         End If
     End Sub
 
