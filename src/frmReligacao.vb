@@ -167,18 +167,20 @@ Public Class frmReligacao
 
         If MsgBox("Deseja salvar os dados?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
 
-        'amarrando o protocolo ao lote
-        classPrincipal.InserirRegistro(protocolo, codigoClassificacaoComercial, "F", 0, 0, "", 0, "", 0, "", "")
+        If subProtocolo = 0 Then
+            'amarrando o protocolo ao lote
+            classPrincipal.InserirRegistro(protocolo, codigoClassificacaoComercial, "F", 0, 0, "", 0, "", 0, "", "")
 
-        'Abre a OS
-        sql = ""
-        subProtocolo = classPrincipal.AbrirOS(protocolo, id_consumidor, codigoClassificacaoComercial, txtSolicitante.Text, txtObs.Text, id_uc, ti, 0, "", 0, "", 0, 0)
+            'Abre a OS
+            sql = ""
+            subProtocolo = classPrincipal.AbrirOS(protocolo, id_consumidor, codigoClassificacaoComercial, txtSolicitante.Text, txtObs.Text, id_uc, ti, 0, "", 0, "", 0, 0)
 
-        'Histórico para o consumidor
-        classPrincipal.GravarHistoricoOs(txtObs.Text, id_uc, IIf(id_uc = 0, 0, id_consumidor), IIf(id_uc = 0, id_consumidor, 0), protocolo, subProtocolo, "0")
+            'Histórico para o consumidor
+            classPrincipal.GravarHistoricoOs(txtObs.Text, id_uc, IIf(id_uc = 0, 0, id_consumidor), IIf(id_uc = 0, id_consumidor, 0), protocolo, subProtocolo, "0")
 
-        'Histórico para o sistema
-        classPrincipal.GravarHistoricoOs("SOLICITAÇÃO DE RELIGAÇÃO INCLUÍDA", id_uc, IIf(id_uc = 0, 0, id_consumidor), IIf(id_uc = 0, id_consumidor, 0), protocolo, subProtocolo, "0")
+            'Histórico para o sistema
+            classPrincipal.GravarHistoricoOs("SOLICITAÇÃO DE RELIGAÇÃO INCLUÍDA", id_uc, IIf(id_uc = 0, 0, id_consumidor), IIf(id_uc = 0, id_consumidor, 0), protocolo, subProtocolo, "0")
+        End If
 
         'Alterar informações cadastrais do consumidor
         If txtCodigoConsumidor.Text <> "" Then
@@ -189,9 +191,9 @@ Public Class frmReligacao
                 (ctrlContatoTelefone <> classPrincipal.GetNumericFromString(txtTelefone.Text))) Then
                 sql = "UPDATE `consumidor` SET "
                 sql += "`email` = '" & Replace(Replace(Trim(txtEmail.Text), "\", "\\"), "'", "''") & "', "
-                sql += "`telefone` = '" & txtTelefone.Text & "', "
-                sql += "`celular` = '" & txtCelular.Text & "', "
-                sql += "`fax` = '" & txtFax.Text & "' "
+                sql += "`telefone` = '" & Replace(Replace(txtTelefone.Text, "\", "\\"), "'", "''") & "', "
+                sql += "`celular` = '" & Replace(Replace(txtCelular.Text, "\", "\\"), "'", "''") & "', "
+                sql += "`fax` = '" & Replace(Replace(txtFax.Text, "\", "\\"), "'", "''") & "' "
                 sql += "WHERE `id` = " & txtCodigoConsumidor.Text & " "
 
                 If classMySQL.Executar(sql, True, True, 0) Then
