@@ -41,7 +41,7 @@ Public Class frmReligacaoAutomatica
                         ' A unit is skipped while a reconnection order (class starting with 30.02)
                         ' is still open, meaning it is neither cancelled nor concluded.
                         iOs = classPrincipal.GetValorCampoTabela("id", "os", "LEFT(id_class_comercial,5)='30.02' and id_uc=" & dUnid_Id & " and isnull(data_cancelamento) and isnull(data_conclusao)", 0, True)
-                        If iOs = 0 Then
+                        If iOs = 0 AndAlso dUnid_Id <> 0 Then
                             ' Column 0 holds the id from the local uc table, found by zlc, and not
                             ' the unid_id from the billing table.
                             itmX = lv.Items.Add(dUnid_Id)
@@ -86,7 +86,7 @@ Public Class frmReligacaoAutomatica
 
                         dUnid_Id = classPrincipal.GetValorCampoTabela("id", "uc", "zlc='" & Replace(Replace(Convert.ToString(Rst.Fields("zlc").Value), "\", "\\"), "'", "''") & "'", 0, True)
                         iOs = classPrincipal.GetValorCampoTabela("id", "os", "LEFT(id_class_comercial,5)='30.02' and id_uc=" & dUnid_Id & " and isnull(data_cancelamento) and isnull(data_conclusao)", 0, True)
-                        If iOs = 0 Then
+                        If iOs = 0 AndAlso dUnid_Id <> 0 Then
                             itmX = lv.Items.Add(dUnid_Id)
                             itmX.SubItems.Add(Rst.Fields("zlc").Value.ToString)
                             itmX.SubItems.Add(Rst.Fields("nome").Value.ToString)
