@@ -54,11 +54,13 @@ Public Class frmSelecionarRegional
                     ' Select stays disabled until the selection changes and SelectedIndexChanged
                     ' enables it again.
                     btSelecionar.Enabled = False
+                    If objRecordset.State = ADODB.ObjectStateEnum.adStateOpen Then objRecordset.Close()
                     Return
                 End If
             Else
                 MsgBox("Você não tem permissão para acessar a empresa selecionada!", vbExclamation)
                 btSelecionar.Enabled = False
+                If objRecordset.State = ADODB.ObjectStateEnum.adStateOpen Then objRecordset.Close()
                 Return
             End If
         End If
@@ -139,15 +141,16 @@ Public Class frmSelecionarRegional
                     If Strings.Right(objRecordset.Fields("schema_name").Value, 6) = "_teste" And usuario.id = 0 Or Not Strings.Right(objRecordset.Fields("schema_name").Value, 6) = "_teste" Then
                         ' Mid strips the prefix and underscore, so "abc_norte" becomes "NORTE".
                         ' The image key equals the item text so the item finds its logo.
-                        Me.imgListEmpresa.Images.Add(UCase(Mid(objRecordset.Fields("schema_name").Value, Len(strPrefixoTabelas) + 2)), getLogoEmpresa(Mid(objRecordset.Fields("schema_name").Value, Len(strPrefixoTabelas) + 2)))
                         Me.lvEmpresas.Items.Add(UCase(Mid(objRecordset.Fields("schema_name").Value, Len(strPrefixoTabelas) + 2)), UCase(Mid(objRecordset.Fields("schema_name").Value, Len(strPrefixoTabelas) + 2)))
+                        Me.imgListEmpresa.Images.Add(UCase(Mid(objRecordset.Fields("schema_name").Value, Len(strPrefixoTabelas) + 2)), getLogoEmpresa(Mid(objRecordset.Fields("schema_name").Value, Len(strPrefixoTabelas) + 2)))
                     End If
                 Catch ex As Exception
                 End Try
                 objRecordset.MoveNext()
             End While
         End If
-        Me.lvEmpresas.Items(0).Selected = True
+        If objRecordset.State = ADODB.ObjectStateEnum.adStateOpen Then objRecordset.Close()
+        If Me.lvEmpresas.Items.Count > 0 Then Me.lvEmpresas.Items(0).Selected = True
 
         ' With exactly one company, it is selected automatically.
         If Me.lvEmpresas.Items.Count = 1 And Me.lvEmpresas.SelectedItems.Count = 1 Then
@@ -201,6 +204,8 @@ Public Class frmSelecionarRegional
             End If
         Catch ex As Exception
             Return Nothing
+        Finally
+            If objRecordset.State = ADODB.ObjectStateEnum.adStateOpen Then objRecordset.Close()
         End Try
 
     End Function
