@@ -95,6 +95,7 @@ Public Class frmSolicitacaoMedidor
     Private Sub SolicitarMedidores()
         Dim mSQL As String = ""
         Dim item As ListViewItem
+        Dim mOk As Boolean = True
 
         If lvOrdensServico.CheckedItems.Count = 0 Then
             MsgBox("Pelo menos uma ordem de serviço deve ser selecionada!", MsgBoxStyle.Exclamation)
@@ -121,8 +122,19 @@ Public Class frmSolicitacaoMedidor
             ' unknown phase shows as empty text and is stored as ''.
             mSQL = mSQL & "`fase_medidor` = '" & Microsoft.VisualBasic.Left(item.SubItems(6).Text, 1) & "' "
 
-            Call classMySQL.Executar(mSQL, True, True, 0)
+            If Not classMySQL.Executar(mSQL, True, True, 0) Then
+                mOk = False
+                Exit For
+            End If
         Next
+
+        If Not mOk Then
+            classMySQL.Rollback()
+
+            MsgBox("Não foi possível solicitar os medidores!", MsgBoxStyle.Exclamation)
+
+            Exit Sub
+        End If
 
         classMySQL.Commit()
 
