@@ -354,7 +354,7 @@ Public Class frmSolicitacaoServicosDiversos
                 AtendimentoProtocolo(Me, _
                                      protocolo, _
                                      sub_protocolo, _
-                                     IIf(Text = "30.13.02 Solicitação de Serviços: Outros", Text & " - " & txtObs.Text, Text & ""), _
+                                     IIf(codigo_classificacao_comercial = "30.13.02", Text & " - " & txtObs.Text, Text & ""), _
                                      "", _
                                      True, _
                                      txtSolicitante.Text, _
