@@ -327,14 +327,14 @@ Public Class frmRelatorioControleAtendimentos
         'determinando periodos
 
         If rbtPeriodoReferencia.Checked Then
-            ' The range runs from 00:00:01 on the first day to 23:59:59 on the last, so a record
-            ' stamped exactly at midnight on the first day falls outside it. Day 0 of the
+            ' The range runs from 00:00:00 on the first day to 23:59:59 on the last, so a record
+            ' stamped exactly at midnight on the first day falls inside it. Day 0 of the
             ' following month is the last day of this month; for month 12, day 0 of month 13 rolls
             ' back to day 31 of month 12.
-            lteDataIni = New Date(dtpMesAno.Value.Year, dtpMesAno.Value.Month, 1, 0, 0, 1)
+            lteDataIni = New Date(dtpMesAno.Value.Year, dtpMesAno.Value.Month, 1, 0, 0, 0)
             lteDataFim = Convert.ToDateTime(Format(DateSerial(dtpMesAno.Value.Year, dtpMesAno.Value.Month + 1, 0), "yyyy-MM-dd") & " 23:59:59")
         ElseIf rbtPeriodoPeriodoFaixa.Checked Then
-            lteDataIni = New Date(dtpIni.Value.Year, dtpIni.Value.Month, dtpIni.Value.Day, 0, 0, 1)
+            lteDataIni = New Date(dtpIni.Value.Year, dtpIni.Value.Month, dtpIni.Value.Day, 0, 0, 0)
             lteDataFim = New Date(dtpFim.Value.Year, dtpFim.Value.Month, dtpFim.Value.Day, 23, 59, 59)
         End If
 
