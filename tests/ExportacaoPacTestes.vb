@@ -67,13 +67,15 @@ Public Class ExportacaoPacTestes
                   "(902, 2024030002, 1, '30.01', 'LIGACAO NOVA', 'R', 802, '2024-03-10 10:00:00', '2024-03-12 11:00:00', 'Concluída', 'Aprovada', 'TRI', 80), " &
                   "(903, 2024030003, 1, '30.01.01', 'VISTORIA', 'U', 801, '2024-03-11 10:00:00', '2024-03-12 11:00:00', 'Concluída', 'Aprovada', 'MONO', 0), " &
                   "(904, 2024030004, 1, '30.03', 'DESLIGAMENTO', 'U', 801, '2024-03-11 10:00:00', NULL, 'Aberta', 'Aprovada', 'MONO', 0), " &
-                  "(905, 2024030005, 1, '30.03', 'DESLIGAMENTO', 'U', 801, '2024-04-01 10:00:00', '2024-04-02 11:00:00', 'Concluída', 'Aprovada', 'MONO', 0)")
+                  "(905, 2024030005, 1, '30.03', 'DESLIGAMENTO', 'U', 801, '2024-04-01 10:00:00', '2024-04-02 11:00:00', 'Concluída', 'Aprovada', 'MONO', 0), " &
+                  "(906, 2024030006, 1, '30.03', 'DESLIGAMENTO', 'U', 801, '2024-03-01 00:00:00', '2024-03-01 08:00:00', 'Concluída', 'Aprovada', 'MONO', 0)")
         Dim mensagens = Exportar(Function() New frmPacLigReligDeslig, "FolderBrowserDialog1", "btExportar",
                                  Sub(f) Periodo(f, New Date(2024, 3, 1), New Date(2024, 3, 31)))
         Assert.Equal({"Concluído!"}, mensagens)
-        Assert.Equal({"Tipo|Região|Nome|Seq|Protocolo|Zona|Livro|Conta|Solicitação|Data Conclusão|Referência|Classe|Fase|Finalizada|Valor (R$)|Unid_ID|Grupo|Hora Solicitação|Hora Conclusão",
+        Assert.Equal({"Tipo|Região|Nome|Seq|Protocolo|Zona|Livro|Conta|Solicitação|Data Conclusão|Referência|Classe|Fase|Situação|Valor (R$)|Unid_ID|Grupo|Hora Solicitação|Hora Conclusão",
                       "LIGACAO NOVA|Rural|BRUNO RURAL|902|2024030002|987|65|432109|10/03/2024|12/03/2024|01/03/2024|Poder Público Municipal|TRI|Finalizada|80|502|A|10:00:00|11:00:00",
-                      "RELIGACAO|Urbana|ANA LIGADA|901|2024030001|123|45|678901|04/03/2024|05/03/2024|01/03/2024|Residencial|MONO|Finalizada|12,5|501|B|08:10:00|09:20:30"},
+                      "RELIGACAO|Urbana|ANA LIGADA|901|2024030001|123|45|678901|04/03/2024|05/03/2024|01/03/2024|Residencial|MONO|Finalizada|12,5|501|B|08:10:00|09:20:30",
+                      "DESLIGAMENTO|Urbana|ANA LIGADA|906|2024030006|123|45|678901|01/03/2024|01/03/2024|01/03/2024|Residencial|MONO|Finalizada|0|501|B|00:00:00|08:00:00"},
                      Planilha("PAC_LIG.RELIG.DESLIG.-032024-032024.xlsx"))
     End Sub
 

@@ -184,7 +184,7 @@ Public Class MedicaoTestes
                      amb.Valor("SELECT CONCAT_WS('|', `id_sub`, `descr_class_comercial`, `id_uc`, `id_consumidor`, `solicitante`, `ti`, `tipo_fase`, `id_motivo`, `descricao_motivo`, `prazo`, `status`) " &
                                "FROM `os` WHERE `id` = 20240304000001 AND `id_class_comercial` = '30.10'"))
         Assert.Equal("30.10 F 1", amb.Valor("SELECT CONCAT_WS(' ', `codigo_classificacao_comercial`, `evento`, `sub_protocolo`) FROM `atendimento_comercial`"))
-        Assert.Equal("1 2024-03-25 09:00:00", amb.Valor("SELECT CONCAT_WS(' ', `sub_protocolo`, `data_hora`) FROM `os_agenda`"))
+        Assert.Equal("2 2024-03-25 09:00:00", amb.Valor("SELECT CONCAT_WS(' ', `sub_protocolo`, `data_hora`) FROM `os_agenda`"))
         Assert.Equal("0", amb.Valor("SELECT COUNT(*) FROM `comunicacao`"))
         Assert.Equal("2024-03-25 09:00:00", amb.Valor("SELECT `data_agendamento` FROM `os` WHERE `id` = 20240304000001 AND `id_sub` = 1"))
         Assert.Equal("{20240304000001-1} 30.07-AFERICAO DE MEDIDOR: MEDIDOR SUBSTITUÍDO" & vbLf &

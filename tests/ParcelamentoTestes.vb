@@ -74,13 +74,17 @@ Public Class ParcelamentoTestes
     Public Sub ParcelamentoParcelaAsFaturasMarcadasGravaEImprimeOContrato()
         Dim tela As New Tela
         Dim salvarHabilitado As Boolean = True
-        Dim abertas As String() = Nothing, avisos As String() = Nothing, totais As String = ""
+        Dim abertas As String() = Nothing, avisos As String() = Nothing, totais As String = "", repetida As String = ""
         Dim parcelas As New List(Of String())
         Dim confirmacoes As New List(Of String)
         tela.AoAbrir("frmOrdemServicoParcelamento", Sub(f)
                                                         abertas = Linhas(f, "lvAberto", 0, 1, 2, 3, 4, 5)
                                                         avisos = CType(Tela.Campo(f, "lbMensagem"), ListBox).Items.Cast(Of Object).Select(Function(o) o.ToString).ToArray()
                                                         totais = f.Text & "|" & Tela.Texto(f, "lblTotalAberto", "lblTotalParcelar", "txtSolicitante")
+                                                        ' A própria unidade, incluída de novo como vinculada, não repete as faturas.
+                                                        Tela.Campo(f, "txtCodigoUCVinculada").Text = "61402"
+                                                        Tela.Clicar(f, "btn_Vincular_Inclui_Unidade_Consumidora")
+                                                        repetida = Linhas(f, "lvAberto", 0).Length & "|" & Tela.Texto(f, "lblTotalAberto")
                                                         ' Entrada maior que a dívida: fica a dívida toda de entrada e nenhuma parcela.
                                                         Digitar(f, "txtValorEntrada", "200")
                                                         parcelas.Add(Linhas(f, "lvParcela", 0, 1))
@@ -107,6 +111,7 @@ Public Class ParcelamentoTestes
         Assert.Equal({"8802|02/2024|10/03/2024|50,00|61402|001.03.000041", "8801|01/2024|10/02/2024|100,00|61402|001.03.000041"}, abertas)
         Assert.StartsWith("A NF 8802 de 02/2024 possui parcelamento no código 0302990099. Conf. Res. ANEEL 414/10 Art.118", Assert.Single(avisos))
         Assert.Equal("30.12.09 - Ordem de Serviço: Parcelamento de Dívidas|150,00|150,00|LUIZ T614", totais)
+        Assert.Equal("2|150,00", repetida)
         Assert.Empty(parcelas(0))
         Assert.Equal({"1|40,00", "2|40,00", "3|40,00"}, parcelas(1))
         Assert.Equal({"1|23,34", "2|23,33", "3|23,33"}, parcelas(2))
