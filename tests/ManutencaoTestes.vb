@@ -210,6 +210,26 @@ Public Class ManutencaoTestes
     End Sub
 
     <Fact>
+    Public Sub ConsumidorDeParaSemCodigoDoFatwinNaoMexeNoFatwin()
+        Dim fatwin = amb.Integracao("fatwin")
+        amb.Valor("DELETE FROM `consumidor` WHERE `id` IN (9913, 9914);" &
+                  "INSERT INTO `consumidor` (`id`, `nome`, `consreg_fatwin`) VALUES (9913, 'ANA DUPLICADA', NULL), (9914, 'ANA DUPLICADA', 7014)")
+        ' Uma fatura de outra unidade, sem consumidor.
+        Ambiente.Sql("INSERT INTO `nf` (`cons_id`, `unid_id`, `numnf`, `mesano`) VALUES (0, 5913, 1913, '01/2024')", fatwin)
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Dim frm = Tela.Mostrar(New frmConsumidorDePara)
+                          Digitar(frm, "txtConsumidorDe", "9913")
+                          Digitar(frm, "txtConsumidorPara", "9914")
+                          Tela.Clicar(frm, "btnConsumidorDePara")
+                      End Sub)
+        Assert.Equal({"Transferido com sucesso."}, tela.Mensagens)
+        Assert.Equal("0", Ambiente.Sql("SELECT `cons_id` FROM `nf` WHERE `numnf` = 1913", fatwin))
+        Assert.Equal("9914", amb.Valor("SELECT GROUP_CONCAT(`id`) FROM `consumidor` WHERE `id` IN (9913, 9914)"))
+    End Sub
+
+    <Fact>
     Public Sub MedidoresVsUcGravaOMedidorDeCadaUnidadeDoBancoDeMedicao()
         ' medicao_pritavex, o banco que a rotina lê pelo nome, mostra os medidores do banco medicao entregue.
         Ambiente.Sql("DELETE FROM `medicao`.`medidor` WHERE `id` = 9962;" &

@@ -232,7 +232,7 @@ Public Class ParcelamentoTestes
         Parcelamento(2024614004, "F", "Concluída", "'2024-03-01'")
         Dim tela As New Tela
         Dim lista As String() = Nothing, depois As String() = Nothing, dono As Boolean = True, baixa As String = ""
-        Dim parcelas As String() = Nothing
+        Dim parcelas As String() = Nothing, encerradas As String() = Nothing
         tela.Executar(Sub()
                           amb.UsarEmpresa()
                           ' Como o menu Atendimento Comercial > Controle de Parcelamentos.
@@ -260,6 +260,12 @@ Public Class ParcelamentoTestes
                           parcelas = det.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", {"Parcela", "Vlr.Parc.", "Des.Bco.Baixa", "Vlr.Pago"}.Select(Function(c) Convert.ToString(r.Cells(c).Value)))).ToArray()
                           Tela.Clicar(bx, "tsbFechar")
                           depois = linhas()
+                          ' Com uma parcela paga de três, o cartão ainda não está entre os encerrados.
+                          For Each item As ListViewItem In CType(Tela.Campo(frm, "lvFiltro"), ListView).Items
+                              item.Checked = item.Text = "Cartão encerradas"
+                          Next
+                          Tela.Clicar(frm, "tsbPesquisa")
+                          encerradas = linhas()
                       End Sub)
         Assert.Equal({"2024614003|LUIZ T614|Cartão|3,0000|3|0"}, lista)
         Assert.False(dono)
@@ -267,6 +273,7 @@ Public Class ParcelamentoTestes
         Assert.Equal({"Baixe a(s) parcela(s) anterior(es) em aberto primeiro!", "Baixado com sucesso.", "Esta parcela já foi baixada, deseja atualizar ela novamente?"}, tela.Mensagens)
         Assert.Equal({"1,0000|50,00|BANCO T614|45,00", "2,0000|50,00||", "3,0000|50,00||"}, parcelas)
         Assert.Equal({"2024614003|LUIZ T614|Cartão|3,0000|2|0"}, depois)
+        Assert.Empty(encerradas)
         Dim banco = Valor("SELECT `id` FROM `banco` WHERE `id_fatwin` = 614")
         Assert.Equal("1.0000|" & banco & "|BANCO T614|45.0000|" & Date.Today.ToString("yyyy-MM-dd") & vbLf & "2.0000||||" & vbLf & "3.0000||||",
                      Valor("SELECT `numero_parcela`, `id_banco`, `descricao_banco`, `valor_pago`, `data_pagamento` FROM `os_parcela_det` WHERE `id_parcela` = " & cartao & " ORDER BY `numero_parcela`").Replace("NULL", ""))

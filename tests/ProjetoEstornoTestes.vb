@@ -70,7 +70,7 @@ Public Class ProjetoEstornoTestes
     <Fact>
     Public Sub PainelListaAsOSEnviadasParaProjetoEFiltraPelaSituacao()
         Dim tela As New Tela
-        Dim enviadas As String() = Nothing, pesquisadas As String() = Nothing, todas As String() = Nothing
+        Dim enviadas As String() = Nothing, pesquisadas As String() = Nothing, todas As String() = Nothing, duas As String() = Nothing
         tela.Executar(Sub()
                           amb.UsarEmpresa()
                           Dim painel = AbrirPainel()
@@ -83,12 +83,19 @@ Public Class ProjetoEstornoTestes
                           CType(Tela.Campo(painel, "lvFiltro"), ListView).Items(0).Checked = True
                           Tela.Clicar(painel, "btPesquisa")
                           todas = Linhas(grade, "Protocolo", "Situação")
+                          ' Duas situações marcadas trazem as OS de uma e de outra.
+                          For Each item As ListViewItem In CType(Tela.Campo(painel, "lvFiltro"), ListView).Items
+                              item.Checked = item.Text = "Aprovados" OrElse item.Text = "Pendentes"
+                          Next
+                          Tela.Clicar(painel, "btPesquisa")
+                          duas = Linhas(grade, "Protocolo", "Situação")
                           painel.Close()
                       End Sub)
         Assert.Empty(tela.Mensagens)
         Assert.Equal({"2024770101|1|7702|010.02.007702|Em Projeto|771|REDE NOVA DA RUA|EX", "2024770102|1|7702|010.02.007702|Em Projeto|772|POSTE NOVO|PE"}, enviadas.OrderBy(Function(l) l))
         Assert.Equal({"2024770102"}, pesquisadas)
         Assert.Equal({"2024770101|EX", "2024770102|PE", "2024770103|AP"}, todas.OrderBy(Function(l) l))
+        Assert.Equal({"2024770102|PE", "2024770103|AP"}, duas.OrderBy(Function(l) l))
     End Sub
 
     '// roda a ação depois do Load da tela: o frmAguarde que o Load mostra deixa a Tela responder antes de ele terminar
