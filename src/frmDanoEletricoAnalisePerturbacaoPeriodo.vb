@@ -335,8 +335,7 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
                     Dim myProcess As New Process()
                     myProcess.StartInfo.FileName = pArquivoTemp
                     myProcess.EnableRaisingEvents = True
-                    ' processoTerminou deletes whatever pArquivoTemp holds when the viewer exits.
-                    ' Opening another file before then changes which file that is.
+                    ' processoTerminou deletes the file this viewer was started with when it exits.
                     AddHandler myProcess.Exited, AddressOf processoTerminou
                     myProcess.Start()
                 End If
@@ -354,7 +353,7 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
 
     Private Sub processoTerminou(ByVal sender As Object, ByVal e As EventArgs)
         Dim myProcess As Process = sender
-        If File.Exists(pArquivoTemp) Then File.Delete(pArquivoTemp)
+        If File.Exists(myProcess.StartInfo.FileName) Then File.Delete(myProcess.StartInfo.FileName)
     End Sub
 
     Public Sub Localizar(ByVal id As Double)
