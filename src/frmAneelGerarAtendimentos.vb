@@ -1268,7 +1268,7 @@ Public Class frmAneelGerarAtendimentos
                 If .Value < .Maximum Then
                     .Value += 1
                     Percentural.Text = Format(Fix((.Value * 100) / .Maximum), "###0") & "%"
-                    Informativo.Text = " Processando " & Format(.Value, StrDup(Len(.Maximum) + 1, "0")) & " até " & .Maximum
+                    Informativo.Text = " Processando " & Format(.Value, StrDup(Len(CStr(.Maximum)), "0")) & " até " & .Maximum
                 End If
             End If
         End With

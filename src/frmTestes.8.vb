@@ -262,9 +262,9 @@ Partial Public Class frmTestes
                     ' For example, Fix(37 * 100 / 150) = 24 shows "24%". The Value < Maximum guard
                     ' means Maximum is above zero whenever this divides.
                     Percentural.Text = Format(Fix((.Value * 100) / .Maximum), "###0") & "%"
-                    ' Len of an Integer is its size in bytes (4), so the count is padded to five
-                    ' digits. For example, 37 of 150 shows " Processando 00037 até 150".
-                    Informativo.Text = " Processando " & Format(.Value, StrDup(Len(.Maximum) + 1, "0")) & " até " & .Maximum
+                    ' The count is padded to the digit count of the maximum. For example, 37 of
+                    ' 150 shows " Processando 037 até 150".
+                    Informativo.Text = " Processando " & Format(.Value, StrDup(Len(CStr(.Maximum)), "0")) & " até " & .Maximum
                 End If
             End If
         End With

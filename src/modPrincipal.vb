@@ -930,7 +930,7 @@ Module modPrincipal
                     Percentural.Owner.Refresh()
                 End If
                 If Not Informativo Is Nothing Then
-                    Informativo.Text = " Processando " & Format(.ProgressBar.Value, StrDup(Len(.ProgressBar.Maximum) + 1, "0")) & " até " & Format(.ProgressBar.Maximum, StrDup(Len(.ProgressBar.Maximum) + 1, "0"))
+                    Informativo.Text = " Processando " & Format(.ProgressBar.Value, StrDup(Len(CStr(.ProgressBar.Maximum)), "0")) & " até " & Format(.ProgressBar.Maximum, StrDup(Len(CStr(.ProgressBar.Maximum)), "0"))
                     Informativo.Owner.Refresh()
                 End If
                 If .ProgressBar.Value = .ProgressBar.Maximum Then
