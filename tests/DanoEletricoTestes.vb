@@ -131,7 +131,7 @@ Public Class DanoEletricoTestes
     Public Sub LaudoRecusaCamposVaziosERecebimentoAntesDaEntregaGravaOsEquipamentosEImprime()
         amb.Valor("UPDATE `reclamacao_equipamento` SET `id_fornecedor` = 7601, `descricao_fornecedor` = 'ASSISTENCIA T' WHERE `id` = 7512")
         Dim tela As New Tela
-        Dim impresso As String = "", fornecedores As String() = Nothing, equipamentos As String() = Nothing, laudo As String = ""
+        Dim impresso As String = "", fornecedores As String() = Nothing, equipamentos As String() = Nothing, laudo As String = "", semData As String = ""
         tela.Executar(Sub()
                           amb.UsarEmpresa()
                           ' Como o item Laudo do menu Danos Elétricos da lista de OS (Show com dono).
@@ -158,8 +158,13 @@ Public Class DanoEletricoTestes
                           editar(1, "MotivoIndeferimento", "B")
                           Tela.Campo(f, "txtArquivo").Text = pdf
                           Tela.Campo(f, "rbConsumidor").Checked = True
-                          CType(Tela.Campo(f, "dtpRessarcimento"), DateTimePicker).Value = New Date(2024, 6, 15)
                           CType(Tela.Campo(f, "dtpDataRecebimento"), DateTimePicker).Value = New Date(2024, 6, 9, 10, 0, 0)
+                          Tela.Clicar(f, "btSalvar")
+                          ' Sem a data de ressarcimento marcada, não grava nenhuma; marcada, grava a escolhida.
+                          semData = amb.Valor("SELECT `data_ressarcimento` FROM `laudo_dano_eletrico` WHERE `protocolo` = " & Os)
+                          Dim ressarcimento As DateTimePicker = Tela.Campo(f, "dtpRessarcimento")
+                          ressarcimento.Checked = True
+                          ressarcimento.Value = New Date(2024, 6, 15)
                           Tela.Clicar(f, "btSalvar")
                           laudo = Tela.Texto(f, "txtCodigoLaudo")
                           impresso = Mostrados(tela, Sub() Tela.Clicar(f, "btImprimir"))
@@ -167,11 +172,12 @@ Public Class DanoEletricoTestes
                       End Sub)
         Assert.Equal({"", "07601 - ASSISTENCIA T"}, fornecedores)
         Assert.Equal({"7511|04/06/2024 09:00:00", "7512|Não Entregue"}, equipamentos)
-        Assert.Equal(3, tela.Mensagens.Count)
+        Assert.Equal(4, tela.Mensagens.Count)
         Assert.StartsWith("Preencha o(s) campo(s) a seguir:", tela.Mensagens(0))
         ' Com todos os equipamentos com procedência, fechar não pergunta.
         Assert.Equal({"A data do recebimento do laudo não pode ser menor que a data de entrega na assistência",
-                      "Laudo número: " & laudo & ",  gravado com sucesso."}, tela.Mensagens.Skip(1))
+                      "Laudo número: " & laudo & ",  gravado com sucesso.", "Laudo número: " & laudo & ",  gravado com sucesso."}, tela.Mensagens.Skip(1))
+        Assert.Equal("NULL", semData)
         Assert.Equal(Os & vbTab & "1" & vbTab & "7502" & vbTab & "PEDRO QUEIMADO" & vbTab & "75" & vbTab & "TECNICO T" & vbTab & "LAUDO DA ASSISTENCIA" & vbTab & "2024-06-09" & vbTab &
                      "7601" & vbTab & "ASSISTENCIA T" & vbTab & "1" & vbTab & "2024-06-15" & vbTab & "C",
                      amb.Valor("SELECT `protocolo`, `sub_protocolo`, `id_uc`, `nome_uc`, `id_colaborador`, `nome_colaborador`, `observacao_laudo`, `data_laudo_assistencia`, " &
@@ -199,6 +205,8 @@ Public Class DanoEletricoTestes
                           Tela.Campo(f, "rbProcedente").Checked = True
                           Tela.Campo(f, "txtArquivo").Text = pdf
                           Tela.Clicar(f, "btSalvar")
+                          ' Salvar de novo com o PDF atualiza o documento arquivado, sem outro.
+                          Tela.Clicar(f, "btSalvar")
                           codigo = Tela.Texto(f, "txtCodigoAnalise")
                           antes = amb.Valor("SELECT `numero_ocorrencia`, `id_causa`, `descricao_causa`, `id_servico`, `descricao_servico`, `id_colaborador`, `nome_colaborador`, `procedente`, `documento_externo`, `id_uc` FROM `analise_perturbacao` WHERE `protocolo` = " & Os) &
                                   vbLf & amb.Valor("SELECT `tipo_origem`, `id_origem`, `id_uc`, `observacao` FROM `comunicacao` WHERE `protocolo` = " & Os)
@@ -208,9 +216,9 @@ Public Class DanoEletricoTestes
                           depois = amb.Valor("SELECT COUNT(*) FROM `analise_perturbacao` WHERE `protocolo` = " & Os) & amb.Valor("SELECT COUNT(*) FROM `comunicacao` WHERE `protocolo` = " & Os)
                           Tela.Clicar(f, "btFechar")
                       End Sub)
-        Assert.Equal(3, tela.Mensagens.Count)
+        Assert.Equal(4, tela.Mensagens.Count)
         Assert.StartsWith("Preencha o(s) campo(s) a seguir:", tela.Mensagens(0))
-        Assert.Equal({"Análise gravada com sucesso.", "Análise perturbação excluído com sucesso!"}, tela.Mensagens.Skip(1))
+        Assert.Equal({"Análise gravada com sucesso.", "Análise gravada com sucesso.", "Análise perturbação excluído com sucesso!"}, tela.Mensagens.Skip(1))
         Assert.Equal("OC-75" & vbTab & "751" & vbTab & "DESCARGA ATMOSFERICA" & vbTab & "752" & vbTab & "TROCA DE ELO" & vbTab & "75" & vbTab & "TECNICO T" & vbTab & "1" & vbTab &
                      "analise_perturbacao_" & Os & ".1.pdf" & vbTab & "7502" & vbLf & "ANALISE_PERTURBACAO" & vbTab & codigo & vbTab & "7502" & vbTab & "RAIO NA REDE", antes)
         Assert.Equal("analise_perturbacao" & vbTab & codigo & vbTab & "PDF" & vbTab & "%PDF-1.4 LAUDO DOS TESTES", arquivados)
@@ -304,6 +312,7 @@ Public Class DanoEletricoTestes
                           amb.UsarEmpresa()
                           Dim f = Tela.Mostrar(New frmDanoEletricoMotivosIndeferimento(Os, 1))
                           Tela.Clicar(f, "btSalvar")
+                          Tela.Clicar(f, "btNovo")
                           Tela.Clicar(f, "btPesquisarMotivoIndeferimentor")
                           Tela.Pesquisar("nexo", 2)
                           Tela.Escolher(0)
