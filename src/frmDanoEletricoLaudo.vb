@@ -679,7 +679,7 @@ Public Class frmDanoEletricoLaudo
     ''' registered for that type and is deleted when that process exits.
     ''' </summary>
     Private Sub AbrirArquivoEletronico(ByVal pIdRegistro)
-        Dim sqlConsulta As String = "SELECT `id`, `imagem`, `tipo_documento` FROM `" & classPrincipal.strBD_ArquivamentoEletronico & "`.`documento` WHERE `id_registro` = " & pIdRegistro & " "
+        Dim sqlConsulta As String = "SELECT `id`, `imagem`, `tipo_documento` FROM `" & classPrincipal.strBD_ArquivamentoEletronico & "`.`documento` WHERE `id_registro` = " & pIdRegistro & " AND `nome_tabela` = 'reclamacao_equipamento' "
         Dim rstConsulta As New ADODB.Recordset
 
         Try
@@ -731,8 +731,8 @@ Public Class frmDanoEletricoLaudo
 
     ''' <summary>
     ''' Writes in two steps: the metadata row through SQL, then the file bytes through a recordset.
-    ''' "U" updates every documento row with this id_registro. Exceptions are passed to the caller,
-    ''' so Salvar rolls back if the file write fails.
+    ''' "U" updates every documento row with this id_registro and table. Exceptions are passed to
+    ''' the caller, so Salvar rolls back if the file write fails.
     ''' </summary>
     Public Sub GravaArquivoEletronico(ByVal pIdRegistro As Integer, ByVal pNomeTabela As String, ByVal pTipoDocumento As String, ByVal pTipoUpdate As String)
         Dim lngIdDocumento As Long = 0
@@ -754,7 +754,7 @@ Public Class frmDanoEletricoLaudo
                           "`nome_usuario`      = '" & classPrincipal.SetStringMySql(classPrincipal.usuario.nome, True) & "', " & _
                           "`data_hora_usuario` = '" & Format(classPrincipal.GetDataHoraMySQL(), "yyyy-MM-dd HH:mm:ss") & "' "
             If pTipoUpdate = "U" Then
-                sqlArquivar = sqlArquivar & "WHERE `id_registro` = " & pIdRegistro
+                sqlArquivar = sqlArquivar & "WHERE `id_registro` = " & pIdRegistro & " AND `nome_tabela` = '" & pNomeTabela & "'"
             End If
             classMySQL.dbConnection.Execute(sqlArquivar)
 
@@ -768,7 +768,7 @@ Public Class frmDanoEletricoLaudo
             If pTipoUpdate = "I" Then
                 sqlArquivar = sqlArquivar & "`id` = " & lngIdDocumento & " "
             Else
-                sqlArquivar = sqlArquivar & "`id_registro` = " & pIdRegistro & " "
+                sqlArquivar = sqlArquivar & "`id_registro` = " & pIdRegistro & " AND `nome_tabela` = '" & pNomeTabela & "' "
             End If
 
             If classMySQL.Consultar(sqlArquivar, rstConsulta, False, True) Then
@@ -807,7 +807,7 @@ Public Class frmDanoEletricoLaudo
     Private Sub txtCodigoReclamacao_TextChanged(sender As Object, e As EventArgs) Handles txtCodigoReclamacao.TextChanged
         ' The button is enabled only when a documento row exists for this id. A non-numeric id is
         ' looked up as 0.
-        btnPdf.Enabled = classPrincipal.VerificaRegistroTabela("`id`", classPrincipal.strBD_ArquivamentoEletronico & ".`documento` ", "`id_registro` = " & CDbl(IIf(IsNumeric(txtCodigoReclamacao.Text), txtCodigoReclamacao.Text, 0)))
+        btnPdf.Enabled = classPrincipal.VerificaRegistroTabela("`id`", classPrincipal.strBD_ArquivamentoEletronico & ".`documento` ", "`id_registro` = " & CDbl(IIf(IsNumeric(txtCodigoReclamacao.Text), txtCodigoReclamacao.Text, 0)) & " AND `nome_tabela` = 'reclamacao_equipamento'")
     End Sub
 
 End Class

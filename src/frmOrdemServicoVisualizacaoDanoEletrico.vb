@@ -642,6 +642,7 @@ Public Class frmOrdemServicoVisualizacaoDanoEletrico
         lSQL = "SELECT `id`, `imagem`, `tipo_documento` "
         lSQL = lSQL & "FROM `" & strBD_ArquivamentoEletronico & "`.`documento` "
         lSQL = lSQL & "WHERE `id_registro` = " & pIdRegistro & " "
+        lSQL = lSQL & "AND `nome_tabela` = 'analise_perturbacao' "
 
         If classMySQL.Consultar(lSQL, rst, True, True) = True Then
 
