@@ -82,8 +82,8 @@ Partial Public Class frmGeraIndicadoresGerenciais
         datConclusao = CDate("01/01/1900 00:00:00")
         strReclamacaoResolvida = ""
         ' astrMesAno is expected as month/year; the text built here is day first, so the month is
-        ' read in a day/month date culture. The window starts at 00:00:01 on day 1.
-        datInicioAno = CDate("01/" & astrMesAno & " 00:00:01")
+        ' read in a day/month date culture. The window starts at 00:00:00 on day 1.
+        datInicioAno = CDate("01/" & astrMesAno & " 00:00:00")
         ' Ends the window at 23:59:59 on the day GetUltimoDiaMes returns for that month and year.
         ' Every started or concluded test below compares against this pair of bounds.
         datAtendimento = CDate(classPrincipal.GetUltimoDiaMes(datInicioAno.Month, datInicioAno.Year) & "/" & astrMesAno & " 23:59:59")

@@ -86,9 +86,9 @@ Partial Public Class frmGeraIndicadoresGerenciais
         ' astrMesAno must be month/year, so that prefixing "01/" gives a day-first date that CDate
         ' parses with the current culture. The same string is also used as the grid column name
         ' when the counts are written.
-        ldatPrimeiroDiaMes = CDate("01/" & astrMesAno & " 00:00:01")
+        ldatPrimeiroDiaMes = CDate("01/" & astrMesAno & " 00:00:00")
         ' The window closes at 23:59:59 on the day number GetUltimoDiaMes returns. For a 30-day
-        ' month it runs from day 1 at 00:00:01 to day 30 at 23:59:59, inclusive at both ends, in
+        ' month it runs from day 1 at 00:00:00 to day 30 at 23:59:59, inclusive at both ends, in
         ' both the query and the in-memory checks.
         ldatUltimoDiaMes = CDate(CStr(GetUltimoDiaMes(ldatPrimeiroDiaMes.Month, ldatPrimeiroDiaMes.Year)) & "/" & astrMesAno & " 23:59:59")
 
