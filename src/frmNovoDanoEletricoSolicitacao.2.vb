@@ -356,6 +356,7 @@ Partial Public Class frmNovoDanoEletricoSolicitacao
 
         Dim lstrId As String = ""
 
+        If sender.CurrentCell Is Nothing Then Exit Sub
         ' The id comes from hidden column 0 of the current row, whatever column was clicked.
         lstrId = sender.Item(0, sender.CurrentCell.RowIndex).Value
 
