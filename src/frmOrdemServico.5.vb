@@ -196,6 +196,7 @@ Partial Public Class frmOrdemServico
 
 
     Private Sub tbAtender_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbAtender.Click
+        If dtgResultado.CurrentRow Is Nothing Then Exit Sub
         MontaMenusAtendimento_Desalocacao()
     End Sub
 
