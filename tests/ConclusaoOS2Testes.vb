@@ -136,4 +136,20 @@ Public Class ConclusaoOS2Testes
         Assert.Equal(Date.Today.ToString("yyyy-MM-dd") & "|MARIA DO LEVANTAMENTO", Valor("SELECT `data`, `responsavel` FROM `carga` WHERE `id_uc` = 12601"))
     End Sub
 
+    <Fact>
+    Public Sub LimparAUnidadeESalvarOutraNaoTiraOLevantamentoDaPrimeira()
+        amb.Valor("DELETE FROM `carga` WHERE `id_uc` IN (12601, 12701);" &
+                  "INSERT INTO `carga` (`id_uc`, `data`, `responsavel`) VALUES (12701, '2024-05-06', 'JOSE DO LEVANTAMENTO')")
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Dim frm = Tela.Mostrar(New frmLevantamentoCarga(0, "U", Nothing, Nothing), dono:=New Form With {.Name = "frmPrincipal"})
+                          frm.GetType().GetMethod("LocalizarUC").Invoke(frm, {12701})
+                          Tela.Clicar(frm, "btLimparFormPesqUC")
+                          Tela.Campo(frm, "txtCodUC").Text = "12601"
+                          Tela.Clicar(frm, "btSalvar")
+                      End Sub)
+        Assert.Equal("12601,12701", Valor("SELECT GROUP_CONCAT(`id_uc` ORDER BY `id_uc`) FROM `carga` WHERE `id_uc` IN (12601, 12701)"))
+    End Sub
+
 End Class

@@ -5,7 +5,8 @@ Imports Modulos
 ''' As exportações em CSV e XML dos relatórios da ANEEL (Anexo I de reclamações, Anexo III da qualidade do atendimento,
 ''' indicadores gerenciais), abertos como o menu de frmPrincipal os abre (New() e Show com dono). Cada tela pergunta a
 ''' pasta num FolderBrowserDialog já posto na pasta que ela lembra no registro e usa a que ele devolve, sem olhar a
-''' resposta: a Tela o cancela, e o arquivo vai para a pasta gravada no registro pelo teste.
+''' resposta: a Tela o cancela, e o arquivo vai para a pasta gravada no registro pelo teste. Os indicadores gerenciais só
+''' exportam com OK.
 ''' </summary>
 <Collection("MelreLia")>
 Public Class ExportacaoAneelTestes
@@ -179,6 +180,11 @@ Public Class ExportacaoAneelTestes
                      "(202402, 39, '3550308', 2, 2024, 7, 1), (202401, 39, '3550308', 1, 2024, 3, NULL)", amb.Esquema)
         Dim destino = Lembrar("CaminhoCsvQualidade")
         Dim tela As New Tela
+        ' Esta tela só exporta com OK: o usuário confirma a pasta lembrada.
+        tela.AoAbrir("", Sub(f)
+                             tela.Dialogos.Add(Tela.Textos(f))
+                             f.DialogResult = DialogResult.OK
+                         End Sub)
         tela.Executar(Sub()
                           amb.UsarEmpresa()
                           Dim frm = Tela.Mostrar(New frmGeraIndicadoresGerenciais())
@@ -229,6 +235,20 @@ Public Class ExportacaoAneelTestes
         ' Ano/mês, distribuidora, IBGE, mês e ano; a reclamação 20.01 recebida, encerrada e procedente.
         Assert.Equal("202403" & vbTab & "39" & vbTab & "3550308" & vbTab & "3" & vbTab & "2024" & vbTab & "1" & vbTab & "1" & vbTab & "1",
                      Ambiente.Sql("SELECT `ano_mes`, `recl_001`, `recl_002`, `recl_003`, `recl_004`, `recl_005`, `recl_006`, `recl_007` FROM `indger_tom_sub`", amb.Esquema))
+        ' Processado de novo na mesma tela, de 15/02 a 01/03: cada mês tem a sua coluna, e o mês final também conta.
+        tela = New Tela
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Dim frm = Tela.Mostrar(New frmGeraIndicadoresGerenciais())
+                          CType(Tela.Campo(frm, "dtpDataInicial"), DateTimePicker).Value = New Date(2024, 1, 1)
+                          CType(Tela.Campo(frm, "dtpDataFinal"), DateTimePicker).Value = New Date(2024, 1, 1)
+                          Tela.Clicar(frm, "tsbProcessar")
+                          CType(Tela.Campo(frm, "dtpDataInicial"), DateTimePicker).Value = New Date(2024, 2, 15)
+                          CType(Tela.Campo(frm, "dtpDataFinal"), DateTimePicker).Value = New Date(2024, 3, 1)
+                          Tela.Clicar(frm, "tsbProcessar")
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal("202402:0,202403:1", Ambiente.Sql("SELECT GROUP_CONCAT(`ano_mes`, ':', `recl_005` ORDER BY `ano_mes`) FROM `indger_tom_sub`", amb.Esquema))
     End Sub
 
     ''' <summary>As linhas 1 e 11 do modelo da ANEEL (e a 16 do outro) e as OS que o processamento gravou em 12/2024 e 01/2025.</summary>
