@@ -326,9 +326,9 @@ Partial Public Class frmOrdemServicoConclusaoNovaLigacao
                 '   Atualiza UC e cliente com as informacoes dos medidores
                 sql = "UPDATE `uc` SET "
                 If socio Then
-                    ' Plain concatenation with no padding: zona "01", livro "002", conta "0003"
-                    ' give "010020003".
-                    sql &= "`zlc` = '" & classPrincipal.SetStringMySql(txtZona.Text & txtLivro.Text & txtConta.Text, False) & "', "
+                    ' Padded as the duplicate check pads it: zona "1", livro "2", conta "3" give
+                    ' "00102000003".
+                    sql &= "`zlc` = '" & classPrincipal.SetStringMySql(Format(Convert.ToInt32(txtZona.Text), "000") & Format(Convert.ToInt32(txtLivro.Text), "00") & Format(Convert.ToInt32(txtConta.Text), "000000"), False) & "', "
                 End If
                 ' An empty rota or sequencia clears the column to NULL. Non-numeric text throws,
                 ' and the whole conclusion is rolled back.
