@@ -141,6 +141,20 @@ Public Class ConclusaoAltCargaTestes
     End Sub
 
     <Fact>
+    Public Sub MedidorDeOutraUnidadeERecusadoComAZonaLivroContaDela()
+        Valor("UPDATE `uc` SET `zlc` = '00104000002', `id_medidor` = 8812 WHERE `id` = 8802")
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          Dim frm = Abrir(2024088002)
+                          frm.GetType().GetMethod("LocalizarMedidor").Invoke(frm, {8812L})
+                          Preencher(frm, "Bifásico", "002 - 220/380", True)
+                          Tela.Campo(frm, "btConcluir").PerformClick()
+                          Assert.False(frm.IsDisposed)
+                      End Sub)
+        Assert.Equal({"O medidor informado pertecente a unidade consumidora 001.04.000002!" & vbNewLine & "Informe outro medidor!"}, tela.Mensagens)
+    End Sub
+
+    <Fact>
     Public Sub MedidorTrocadoHabilitaSoEntaoOsDadosDoNovoMedidor()
         Dim habilitado As New List(Of Boolean)
         Dim tela As New Tela

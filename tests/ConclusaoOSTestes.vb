@@ -340,6 +340,8 @@ Public Class ConclusaoOSTestes
                           amb.Valor("INSERT INTO `afericao_medidor_laudo` (`protocolo`, `sub_protocolo`, `procedente`, `id_medidor_retirado`) VALUES (2024113001, 1, 0, 10711)")
                           frm = Abrir(Function() New frmOrdemServicoConclusaoAfericao(2024113001, 1))
                           Assert.StartsWith("Laudo de Aferição IMPROCEDENTE", Tela.Campo(frm, "lblProcedente").Text)
+                          ' A leitura do medidor instalado vem da última leitura do cadastro.
+                          Assert.Equal("10711|100,0000", Tela.Texto(frm, "txtCodigoMedidor", "txtLeituraMedidorInstalado"))
                           Assert.Equal({"71 - PEDRO ELETRICISTA", "72 - ANTONIO AJUDANTE"}, CType(Tela.Campo(frm, "cmbResponsavel"), ComboBox).Items.Cast(Of String))
                           Data(frm, "dtpConclusao", #5/6/2024 10:00:00 AM#)
                           CType(Tela.Campo(frm, "cmbResponsavel"), ComboBox).SelectedIndex = 0
