@@ -319,6 +319,23 @@ Public Class ConclusaoOSTestes
         Assert.Equal("100.0000", Valor("SELECT `ultima_leitura_kwh` FROM `medidor` WHERE `id` = 10711", medicao))
     End Sub
 
+    <Fact>
+    Public Sub VerificacaoDeLeituraDeUnidadeSemMedidorTambemConclui()
+        amb.Valor("UPDATE `uc` SET `id_medidor` = NULL WHERE `id` = 10701")
+        NovaOS(2024112002, 1, "30.06")
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          Dim frm = Abrir(Function() New frmOrdemServicoConclusaoVerifLeitura(2024112002, 1))
+                          Data(frm, "dtpConclusao", #5/6/2024 10:00:00 AM#)
+                          Tela.Campo(frm, "txtMedidorLeitura").Text = "123"
+                          Tela.Clicar(frm, "btConcluir")
+                          Assert.True(frm.IsDisposed)
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal("Concluída|NULL|123.0000", Valor("SELECT `status`, `id_medidor`, `medidor_leitura_kwh` FROM `os` WHERE `id` = 2024112002"))
+        Assert.Equal("NULL|NULL|123.0000", Valor("SELECT `id_medidor`, `medidor_constante`, `medidor_leitura_kwh` FROM `os_conclusao` WHERE `id` = 2024112002"))
+    End Sub
+
     ' ---- 113: frmOrdemServicoConclusaoAfericao ----
 
     <Fact>
@@ -387,7 +404,7 @@ Public Class ConclusaoOSTestes
         Assert.Equal("10712|MED-10712|ABN", Valor("SELECT `id_medidor`, `numero_medidor`, `fase_ligacao` FROM `uc` WHERE `id` = 10701"))
         Assert.Equal({"10711|V|130.0000|", "10712|I|7.0000|L-5"}, Linhas("SELECT `id`, `situacao`, `ultima_leitura_kwh`, IFNULL(`lacre_medidor`, '') FROM `medidor` ORDER BY `id`", medicao))
         Assert.Equal({"10711|-1.0000", "10712|1.0000"}, Linhas("SELECT `id_medidor`, `quantidade` FROM `rel_medidores` WHERE `id` = 2024115001 ORDER BY `quantidade`"))
-        Assert.Equal({"{2024115001-1} 30.10-TROCA DE MEDIDOR: Novo Medidor: MED-10712 Leitura Kwh: 130.", "{2024115001-1} 30.10-TROCA DE MEDIDOR: CONLUÍDA."}, Historico(2024115001))
+        Assert.Equal({"{2024115001-1} 30.10-TROCA DE MEDIDOR: Novo Medidor: MED-10712 Leitura Kwh: 7,0000.", "{2024115001-1} 30.10-TROCA DE MEDIDOR: CONLUÍDA."}, Historico(2024115001))
     End Sub
 
     ' ---- 116: frmOrdemServicoConclusaoRetiradaRamal ----

@@ -87,14 +87,16 @@ Public Class ExportacaoPacTestes
                   "(2024031003, 1, '20.99', '2024-03-20 14:00:00', '2024-03-21 15:30:00', 5), " &
                   "(2024031004, 1, '20.02', '2024-03-05 09:00:00', NULL, 5), " &
                   "(2024031005, 1, '30.01', '2024-03-05 09:00:00', '2024-03-06 09:00:00', 5), " &
-                  "(2024031006, 1, '20.08', '2024-02-28 09:00:00', '2024-03-01 09:00:00', 5);" &
+                  "(2024031006, 1, '20.08', '2024-02-28 09:00:00', '2024-03-01 09:00:00', 5), " &
+                  "(2024031007, 1, '20.01', '2024-03-01 00:00:00', '2024-03-02 10:00:00', 5);" &
                   "INSERT INTO `os_conclusao` (`id`, `id_sub`, `procedente`) VALUES (2024031001, 1, 1), (2024031003, 1, 0)")
         Dim mensagens = Exportar(Function() New frmPACReclamacoes, "FolderBrowserDialog1", "btExportar",
                                  Sub(f) Periodo(f, New Date(2024, 3, 1), New Date(2024, 3, 31)))
         Assert.Equal({"Concluído!"}, mensagens)
         Dim linhas = Planilha("PAC_Reclamacoes-032024-032024.xlsx")
         Assert.Equal("Solicitação|Hora Sol|Conclusão|Hora Concl|Proc|Prazo|Gravidade|Resolvida|Tp Rec", linhas(0))
-        Assert.Equal({"2024-03-02|08:30:00|2024-03-06|17:45:10|S|30|0|1|3",
+        Assert.Equal({"2024-03-01|00:00:00|2024-03-02|10:00:00|N|5|0|1|4",
+                      "2024-03-02|08:30:00|2024-03-06|17:45:10|S|30|0|1|3",
                       "2024-03-03|09:00:00|2024-03-04|10:00:00|N|15|0|1|1",
                       "2024-03-20|14:00:00|2024-03-21|15:30:00|N|5|0|1|17"}, linhas.Skip(1).OrderBy(Function(l) l))
     End Sub
