@@ -17,8 +17,8 @@ Public Class frmOrdemServicoConclusaoTrocaMedidor
                 Case "frmOrdemServico"
                     CallByName(Me.Owner, "Pesquisar", CallType.Method)
             End Select
+            Me.Owner.BringToFront()
         End If
-        Me.Owner.BringToFront()
         Me.Dispose()
     End Sub
 
