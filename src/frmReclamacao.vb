@@ -82,7 +82,7 @@ Public Class frmReclamacao
 
         Sql = "SELECT MAX(sub_protocolo)+1 AS sub FROM atendimento_comercial WHERE protocolo = '" & protocolo & "' "
         If Consultar(Sql, rs, True, True) Then
-            If rs.RecordCount > 0 Then sub_os = rs!sub
+            If rs.RecordCount > 0 AndAlso Not IsDBNull(rs!sub.Value) Then sub_os = rs!sub
         End If
 
         Sql = "insert into os set "

@@ -119,7 +119,7 @@ Public Class frmReclamacaoTensaoFornec
 
         If Consultar(sql, rs, True, True) Then
             If rs.RecordCount > 0 Then
-                subProtocolo = rs.Fields("sub").Value
+                If Not IsDBNull(rs.Fields("sub").Value) Then subProtocolo = rs.Fields("sub").Value
             End If
         End If
 
