@@ -289,6 +289,23 @@ Public Class FatwinTestes
     End Sub
 
     <Fact>
+    Public Sub ConsultaDosCortesTrazOCorteDaMeiaNoiteDoDiaInicial()
+        Ambiente.Sql("INSERT INTO `concorte` (`regnum`, `zona`, `livro`, `conta`, `nome`, `sit`, `mesano`, `numnf`, `datacorte`, `leitura`) VALUES " &
+                     "(911, '001', '02', '000035', 'CORTE DA MEIA-NOITE', 'C', '03/2024', 4460, '" & Date.Today.ToString("yyyy-MM-dd") & " 00:00:00', 1234)", fatwin)
+        Dim tela As New Tela
+        Dim nomes As String() = Nothing
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Dim cons = Tela.Mostrar(New frmRegistraCorteConsulta())
+                          CType(Tela.Campo(cons, "dtpIni"), DateTimePicker).Value = Date.Today
+                          CType(Tela.Campo(cons, "dtpFim"), DateTimePicker).Value = Date.Today
+                          Tela.Clicar(cons, "tsbPesquisar")
+                          nomes = CType(Tela.Campo(cons, "dwgReavisos"), DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Nome").Value.ToString).ToArray()
+                      End Sub)
+        Assert.Contains("CORTE DA MEIA-NOITE", nomes)
+    End Sub
+
+    <Fact>
     Public Sub RessarcimentoCalculaOAtrasoDoMesELancaOCreditoNoFatwin()
         ' Uma troca de medidor (prazo de 30 dias corridos) concluída 60 dias depois de pedida, em 04/2019; o
         ' custo mínimo da unidade: 73 kWh (item 030201009 da fatura) à tarifa 01B31012 de R$ 2.000,00 o MWh.

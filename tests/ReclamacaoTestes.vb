@@ -142,6 +142,8 @@ Public Class ReclamacaoTestes
                      amb.Valor("SELECT `id_class_comercial`, `id_motivo`, `descricao_motivo`, `id_sub` FROM `os` WHERE `id` = 2024090111 ORDER BY `sequencia_os`"))
         Assert.Equal("20.03 F 2" & vbLf & "30.02.02 F 4",
                      amb.Valor("SELECT CONCAT_WS(' ', `codigo_classificacao_comercial`, `evento`, `sub_protocolo`) FROM `atendimento_comercial` WHERE `protocolo` = 2024090111 AND `sub_protocolo` IN (2, 4) ORDER BY `id`"))
+        ' Um só "F" por classificação: fechar depois de salvar não grava outro.
+        Assert.Equal("20.03 I,20.03 F,30.02.02 I,30.02.02 F", amb.Eventos("2024090111"))
     End Sub
 
     <Fact>
