@@ -43,14 +43,14 @@ Public Class ConclusaoOS2Testes
                           Dim frm = Tela.Mostrar(New frmReligacaoAutomatica())
                           Tela.Clicar(frm, "btPesquisar")
                           Dim lista As ListView = Tela.Campo(frm, "lv")
-                          Assert.Equal({"12601|00103000001|ROSA RELIGADA|-|01/04/2024|6001|U|True", "0|00901000001|INDUSTRIA|-|-|6004|R|True"},
+                          ' A 6004, sem unidade aqui, não entra na lista (abriria a OS da unidade 0).
+                          Assert.Equal({"12601|00103000001|ROSA RELIGADA|-|01/04/2024|6001|U|True"},
                                        lista.Items.Cast(Of ListViewItem).Select(Function(i) String.Join("|", {0, 1, 2, 3, 4, 6, 7}.Select(Function(c) i.SubItems(c).Text)) & "|" & i.Checked))
-                          Assert.Equal("2", Tela.Campo(frm, "lblQuantidade").Text)
-                          ' Só a unidade daqui fica marcada; a impressão não é pedida.
-                          lista.Items(1).Checked = False
+                          Assert.Equal("1", Tela.Campo(frm, "lblQuantidade").Text)
+                          ' A impressão não é pedida.
                           Tela.ResponderSim(perguntas)
                           Tela.Clicar(frm, "btGerarOS")
-                          Assert.Equal({"0"}, lista.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                          Assert.Empty(lista.Items)
                       End Sub)
         Assert.Equal({"Atenção, deseja gerar OS de Religação Normal para os consumidores selecionados?"}, perguntas)
         Assert.Equal({"Deseja imprimir as OSs geradas?"}, tela.Mensagens)

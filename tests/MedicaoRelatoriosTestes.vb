@@ -83,9 +83,10 @@ Public Class MedicaoRelatoriosTestes
     <Fact>
     Public Sub MedidoresLigadosEDesligadosListaOsDoPeriodoOuAvisaQueNaoHa()
         Ambiente.Sql("INSERT INTO `medidor` (`id`, `numero`) VALUES (11, 'A11'), (12, 'B12'), (13, 'C13')", medicao)
+        ' A do primeiro dia à meia-noite, como a conclusão da OS a grava (só a data), entra no relatório.
         Ambiente.Sql("INSERT INTO `uc` (`id`, `nome`, `zlc`) VALUES (601, 'ANA', '00112000345'), (602, 'BIA', '00112000346');" &
                      "INSERT INTO `rel_medidores` (`id`, `id_sub`, `data`, `id_medidor`, `id_uc`, `id_consumidor`, `quantidade`, `tipo_fase`) VALUES " &
-                     "(2024009901, 1, '2024-04-04 10:00:00', 11, 601, 1, 1, 'MONOFASICO'), " &
+                     "(2024009901, 1, '2024-04-04 00:00:00', 11, 601, 1, 1, 'MONOFASICO'), " &
                      "(2024009902, 1, '2024-04-20 14:00:00', 12, 602, 2, -1, 'TRIFASICO'), " &
                      "(2024009903, 1, '2024-05-02 09:00:00', 13, 601, 1, 1, 'MONOFASICO')", amb.Esquema)
         Dim tela As New Tela
