@@ -133,11 +133,7 @@ Public Class frmOrdemServicoConclusaoTrocaMedidor
 
     Private Sub ConcluirOs(ByVal aprovada As Boolean)
         If aprovada Then
-            If txtCodigoMedidor.Text = "" Then
-                MsgBox("Por favor, selecione o medidor instalado!", MsgBoxStyle.Exclamation)
-                txtCodigoMedidor.Select()
-                Exit Sub
-            ElseIf txtConstante.Text = "" Then
+            If txtCodigoMedidor.Text = "" Or txtConstante.Text = "" Then
                 MsgBox("Por favor, selecione o medidor instalado!", MsgBoxStyle.Exclamation)
                 txtCodigoMedidor.Select()
                 Exit Sub
