@@ -63,11 +63,9 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Dim caminho As String = filename
             If Not File.Exists(caminho) Then caminho = LocalizarArquivo(filename)
             If caminho Is Nothing Then Throw New FileNotFoundException("Report file not found: " & filename, filename)
+            Close()
             mFileName = caminho
             mName = NomeArquivo(caminho)
-            mParameters.Clear()
-            mData = Nothing
-            mSubreports = New SubreportCollection()
         End Sub
 
         ''' <summary>Copies the rows of an ADODB.Recordset, a DataTable or a DataSet at once, so the source may be
