@@ -300,11 +300,8 @@ ByVal pstrIdClasComercial As String, ByVal pstrDsClassComercial As String)
         End If
     End Sub
 
-    Private Sub dtgResultado_RowEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dtgResultado.RowEnter
-        If e.RowIndex >= 0 Then
-            txtCodigoUc.Text = dtgResultado.Rows(e.RowIndex).Cells("id_uc").Value
-            LocalizarUnidade(txtCodigoUc.Text)
-        End If
+    Private Sub dtgResultado_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtgResultado.SelectionChanged
+        VerificaAlteracaoLinha()
     End Sub
 
     Private Sub dtgResultado_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles dtgResultado.ColumnHeaderMouseClick
