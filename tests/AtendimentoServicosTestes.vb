@@ -286,13 +286,9 @@ Public Class AtendimentoServicosTestes
         Dim os As ListView = Tela.Campo(f, lista)
         os.Items.Cast(Of ListViewItem).First(Function(i) i.Text = protocolo).Selected = True
         Assert.True(Tela.Campo(f, "btNovaVistoria").Enabled)
-        Tela.ResponderSim(confirmacoes)
         ' Com imprimir, confirmada a vistoria, a pergunta de imprimir também recebe Sim.
-        Dim n = confirmacoes.Count + 1
-        Dim responder As EventHandler = Sub(s, e) If imprimir AndAlso confirmacoes.Count = n Then Tela.ResponderSim(confirmacoes)
-        AddHandler Application.Idle, responder
+        Tela.ResponderSim(confirmacoes, If(imprimir, 2, 1))
         Tela.Clicar(f, "btNovaVistoria")
-        RemoveHandler Application.Idle, responder
         Assert.False(Tela.Campo(f, "btNovaVistoria").Enabled)
         Assert.Equal(2, CType(Tela.Campo(f, "lvVistoria"), ListView).Items.Count)
         f.Close()

@@ -34,6 +34,7 @@ Public Class Tela
     ' ficam para o coletor; todos são descartados ao fim.
     Private ReadOnly mostrados As New List(Of Form)
     Private sim As List(Of String)
+    Private simVezes As Integer
     Private abortado As Form
     Private abortadoEm As Date
     Private prazo As Date
@@ -58,11 +59,12 @@ Public Class Tela
     End Sub
 
     ''' <summary>
-    ''' Responde Sim à próxima caixa de mensagem (a Tela responde OK, que não confirma), guardando o texto dela.
+    ''' Responde Sim às próximas caixas de mensagem (a Tela responde OK, que não confirma), guardando o texto delas.
     ''' Chamado na thread de interface, antes do clique que abre a caixa.
     ''' </summary>
-    Public Shared Sub ResponderSim(textos As List(Of String))
+    Public Shared Sub ResponderSim(textos As List(Of String), Optional vezes As Integer = 1)
         atual.sim = textos
+        atual.simVezes = vezes
     End Sub
 
     Private Sub Rodar(corpo As Action, fim As ManualResetEventSlim)
@@ -118,7 +120,8 @@ Public Class Tela
         Dim campo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
         If campo IsNot Nothing AndAlso sim IsNot Nothing Then
             sim.Add(CStr(campo.GetValue(f)))
-            sim = Nothing
+            simVezes -= 1
+            If simVezes = 0 Then sim = Nothing
             f.DialogResult = DialogResult.Yes
         ElseIf campo IsNot Nothing Then
             Mensagens.Add(CStr(campo.GetValue(f)))
