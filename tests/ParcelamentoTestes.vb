@@ -95,11 +95,9 @@ Public Class ParcelamentoTestes
                                                         ' Sem a fatura já parcelada: a parcela maior passa a ser a primeira.
                                                         CType(Tela.Campo(f, "lvAberto"), ListView).Items(0).Checked = False
                                                         parcelas.Add(Linhas(f, "lvParcela", 0, 1))
-                                                        AoMostrar(True)
-                                                        esperando = confirmacoes
-                                                        Tela.ResponderSim(confirmacoes)
+                                                        ' Salvar e imprimir: as duas perguntas recebem Sim.
+                                                        Tela.ResponderSim(confirmacoes, 2)
                                                         Tela.Clicar(f, "tsb_Salvar")
-                                                        AoMostrar(False)
                                                         salvarHabilitado = CType(Tela.Campo(f, "tsb_Salvar"), ToolStripButton).Enabled
                                                         If Not f.IsDisposed Then f.Close()
                                                     End Sub)
@@ -141,11 +139,9 @@ Public Class ParcelamentoTestes
         tela.AoAbrir("frmOrdemServicoParcelamento", Sub(f)
                                                         Digitar(f, "txtValorEntrada", "30")
                                                         Digitar(f, "txtQuantParcela", "3")
-                                                        AoMostrar(True)
-                                                        esperando = confirmacoes
-                                                        Tela.ResponderSim(confirmacoes)
+                                                        ' Salvar e imprimir: as duas perguntas recebem Sim.
+                                                        Tela.ResponderSim(confirmacoes, 2)
                                                         Tela.Clicar(f, "tsb_Salvar")
-                                                        AoMostrar(False)
                                                         Dim rpts = Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio)().Where(Function(r) r.Visible).Select(Function(r) r.cryRpt).ToList()
                                                         faturas = rpts.SelectMany(Function(rpt) rpt.Data.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) rpt.Name & " " & r("numnf").ToString & " " & r("mesano").ToString & " " & r("nomecons").ToString)).ToArray()
                                                         historico = rpts.SelectMany(Function(rpt) rpt.Subreports("repHistorico").Data.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", {"zona", "livro", "conta", "mesano1", "mesano2", "mesano3"}.Select(Function(c) r(c).ToString)))).ToArray()
@@ -277,25 +273,6 @@ Public Class ParcelamentoTestes
         Dim banco = Valor("SELECT `id` FROM `banco` WHERE `id_fatwin` = 614")
         Assert.Equal("1.0000|" & banco & "|BANCO T614|45.0000|" & Date.Today.ToString("yyyy-MM-dd") & vbLf & "2.0000||||" & vbLf & "3.0000||||",
                      Valor("SELECT `numero_parcela`, `id_banco`, `descricao_banco`, `valor_pago`, `data_pagamento` FROM `os_parcela_det` WHERE `id_parcela` = " & cartao & " ORDER BY `numero_parcela`").Replace("NULL", ""))
-    End Sub
-
-    Private esperando As List(Of String)
-
-    '// Liga ResponderImprimir a cada formulário que se mostra (o evento interno do Mono de que a Tela também se serve),
-    '// antes que a Tela responda à caixa
-    Private Sub AoMostrar(ligar As Boolean)
-        Dim evento = GetType(Application).GetEvent("FormAdded", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
-        If ligar Then evento.GetAddMethod(True).Invoke(Nothing, {responder}) Else evento.GetRemoveMethod(True).Invoke(Nothing, {responder})
-    End Sub
-
-    Private ReadOnly responder As New EventHandler(AddressOf ResponderImprimir)
-
-    '// Respondida a confirmação de salvar, a próxima caixa (imprimir) também recebe Sim
-    Private Sub ResponderImprimir(sender As Object, e As EventArgs)
-        If esperando IsNot Nothing AndAlso esperando.Count = 1 Then
-            Tela.ResponderSim(esperando)
-            esperando = Nothing
-        End If
     End Sub
 
 End Class
