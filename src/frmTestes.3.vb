@@ -32,20 +32,21 @@ Partial Public Class frmTestes
         Dim sql As String
         Dim total_pendente As Double = 0
         Dim valor_pendente As Double = 0
+        Dim meses_consumo As Integer = 0
 
         ' Only digits are kept because AnoMes goes into the first query without quotes. Slashes or
         ' dashes typed between year and month are removed, so it compares as a plain number
         ' against n.ano_mes.
         If AnoMes IsNot Nothing Then AnoMes = Regex.Replace(AnoMes, "[^0-9]", "")
 
-        ' The table is rebuilt for every print, so the select at the end only sees the bill being
-        ' printed now.
-        sql = "DROP TABLE tmp_impressao_nf"
+        ' Rows of this workstation are cleared for every print, so the select at the end only sees
+        ' the bill being printed now.
+        sql = "DELETE FROM tmp_impressao_nf WHERE nome_maquina = """ & EscaparSql(Environment.MachineName) & """"
         Call Executar(sql)
 
         ' Column names here must match the names written by the INSERT and read by the final
         ' select. Columns that neither of them touches stay NULL.
-        sql = "CREATE TABLE `tmp_impressao_nf` ( "
+        sql = "CREATE TABLE IF NOT EXISTS `tmp_impressao_nf` ( "
         sql += "`numero_nf` int(11) NULL DEFAULT NULL, "
         sql += "`cfop` varchar(10) NULL DEFAULT NULL, "
         sql += "`id_uc` varchar(30) NULL DEFAULT NULL, "
@@ -138,9 +139,9 @@ Partial Public Class frmTestes
         sql += "n.data_vencimento, n.ano_mes, i.consumo_faturado_qtdade, "
         sql += "n.data_apresentacao, n.data_leitura_atual, n.data_leitura_anterior, n.data_leitura_proxima, "
         sql += "n.leitura_atual, n.leitura_anterior, i.consumo_lido_qtdade, i.consumo_faturado_qtdade, i.consumo_faturado_valor, "
-        ' MAX runs over every other month of the same unit, so this is the highest billed quantity
-        ' outside the current month.
-        sql += "(SELECT MAX(nf_itens.consumo_faturado_qtdade) FROM nf LEFT OUTER JOIN nf_itens ON (nf.id = nf_itens.id_nf) WHERE nf.id_uc = n.id_uc AND nf.ano_mes <> n.ano_mes ORDER BY ano_mes DESC LIMIT 13) AS maior_consumo, "
+        ' MAX runs over the earlier months of the same unit, so this is the highest billed quantity
+        ' before the current month.
+        sql += "(SELECT MAX(nf_itens.consumo_faturado_qtdade) FROM nf LEFT OUTER JOIN nf_itens ON (nf.id = nf_itens.id_nf) WHERE nf.id_uc = n.id_uc AND nf.ano_mes < n.ano_mes ORDER BY ano_mes DESC LIMIT 13) AS maior_consumo, "
         ' This day count is the divisor for media_consumo_diario and valor_diario.
         sql += "DATEDIFF(n.data_leitura_atual, n.data_leitura_anterior) AS dias_consumo, o.descricao AS ocorrencia, n.leitura_atual_reativo, n.leitura_anterior_reativo, i.consumo_reativo_qtdade, "
         sql += "numero_medidor, constante_medidor, fase, tensao, dec_meta, dec_realizado, fec_meta, fec_realizado, dmic_meta, dmic_realizado, "
@@ -154,17 +155,18 @@ Partial Public Class frmTestes
         If Consultar(sql, rs) Then
             If rs.RecordCount > 0 Then
 
-                ' Takes the three highest ano_mes values other than the current one for the same
-                ' unit. Later months count too, because the filter is <> and not <.
+                ' Takes the three highest ano_mes values before the current one for the same
+                ' unit. Later months are left out by the < filter.
                 sql = "SELECT nf_itens.consumo_faturado_qtdade "
                 sql += "FROM nf LEFT OUTER JOIN nf_itens ON (nf.id = nf_itens.id_nf) "
                 sql += "WHERE nf.id_uc = """ & EscaparSql(classPrincipal.ValidarCampo(rs.Fields("id_uc"), "")) & """ "
-                sql += "  AND nf.ano_mes <> """ & EscaparSql(classPrincipal.ValidarCampo(rs.Fields("ano_mes"), "")) & """ "
+                sql += "  AND nf.ano_mes < """ & EscaparSql(classPrincipal.ValidarCampo(rs.Fields("ano_mes"), "")) & """ "
                 sql += "ORDER BY ano_mes DESC LIMIT 3"
                 If Consultar(sql, rs_aux) Then
                     If rs_aux.RecordCount > 0 Then
                         Do While Not rs_aux.EOF
                             consumo_3_meses += classPrincipal.ValidarCampo(rs_aux.Fields("consumo_faturado_qtdade"), "")
+                            meses_consumo += 1
                             rs_aux.MoveNext()
                         Loop
                     End If
@@ -189,6 +191,7 @@ Partial Public Class frmTestes
                 ' Numbers are sent inside quotes too, and MySQL converts them to the numeric
                 ' column types.
                 sql = "INSERT INTO tmp_impressao_nf SET "
+                sql += "nome_maquina = """ & EscaparSql(Environment.MachineName) & """, "
                 sql += "numero_nf = " & classPrincipal.ValidarCampo(rs.Fields("numero_nf"), "") & ", "
                 sql += "cfop = """ & EscaparSql(classPrincipal.ValidarCampo(rs.Fields("cfop"), "")) & """, "
                 sql += "nome = """ & EscaparSql(classPrincipal.ValidarCampo(rs.Fields("nome"), "")) & """, "
@@ -223,17 +226,16 @@ Partial Public Class frmTestes
                 sql += "leitura_atual = """ & classPrincipal.ValidarCampo(rs.Fields("leitura_atual"), "") & """, "
                 sql += "leitura_anterior = """ & classPrincipal.ValidarCampo(rs.Fields("leitura_anterior"), "") & """, "
                 sql += "consumo_lido = """ & classPrincipal.ValidarCampo(rs.Fields("consumo_lido_qtdade"), "") & """, "
-                ' The sum is always divided by 3, whatever the number of rows found. Example: 300
-                ' + 240 from only two months gives 180.
-                sql += "media_consumo_3_meses = """ & Replace(CStr(consumo_3_meses / 3), ",", ".") & """, "
+                ' The sum is divided by the number of rows found. Example: 300 + 240 from only two
+                ' months gives 270.
+                sql += "media_consumo_3_meses = """ & Replace(CStr(If(meses_consumo > 0, consumo_3_meses / meses_consumo, 0)), ",", ".") & """, "
                 sql += "maior_consumo = """ & Replace(CDbl(classPrincipal.ValidarCampo(rs.Fields("maior_consumo"), "")), ",", ".") & """, "
                 sql += "dias_consumo = """ & Replace(CDbl(classPrincipal.ValidarCampo(rs.Fields("dias_consumo"), "")), ",", ".") & """, "
                 ' Billed quantity per day, for example 300 over 30 days gives 10. When
-                ' dias_consumo is 0, Double division gives Infinity or NaN instead of raising an
-                ' error, and that text is what goes into the statement.
-                sql += "media_consumo_diario = """ & Replace(CDbl(classPrincipal.ValidarCampo(rs.Fields("consumo_faturado_qtdade"), "")) / CDbl(classPrincipal.ValidarCampo(rs.Fields("dias_consumo"), "")), ",", ".") & """, "
+                ' dias_consumo is 0, NULL is written instead of a quotient.
+                sql += "media_consumo_diario = " & If(CDbl(classPrincipal.ValidarCampo(rs.Fields("dias_consumo"), "")) = 0, "NULL", """" & Replace(CDbl(classPrincipal.ValidarCampo(rs.Fields("consumo_faturado_qtdade"), "")) / CDbl(classPrincipal.ValidarCampo(rs.Fields("dias_consumo"), "")), ",", ".") & """") & ", "
                 ' Billed value per day, for example 150.00 over 30 days gives 5.
-                sql += "valor_diario = """ & Replace(CDbl(classPrincipal.ValidarCampo(rs.Fields("consumo_faturado_valor"), "")) / CDbl(classPrincipal.ValidarCampo(rs.Fields("dias_consumo"), "")), ",", ".") & """, "
+                sql += "valor_diario = " & If(CDbl(classPrincipal.ValidarCampo(rs.Fields("dias_consumo"), "")) = 0, "NULL", """" & Replace(CDbl(classPrincipal.ValidarCampo(rs.Fields("consumo_faturado_valor"), "")) / CDbl(classPrincipal.ValidarCampo(rs.Fields("dias_consumo"), "")), ",", ".") & """") & ", "
                 sql += "ocorrencia = """ & EscaparSql(classPrincipal.ValidarCampo(rs.Fields("ocorrencia"), "")) & """, "
                 sql += "leitura_kvarh_anterior = """ & classPrincipal.ValidarCampo(rs.Fields("leitura_anterior_reativo"), "") & """, "
                 sql += "leitura_kvarh_atual = """ & classPrincipal.ValidarCampo(rs.Fields("leitura_atual_reativo"), "") & """, "
@@ -264,8 +266,8 @@ Partial Public Class frmTestes
                 MsgBox("Fatura não encontrada", vbExclamation, "Mensagem do Sistema")
             End If
         Else
-            ' Same outcome as a missing bill: the temporary table stays empty and the report is
-            ' not shown.
+            ' Same outcome as a missing bill: no row for this workstation is written and the
+            ' report is not shown.
             MsgBox("Erro ao consultar!", vbExclamation, "Mensagem do Sistema")
         End If
         ' rs is closed here so it can be reused for the select on the temporary table.
@@ -285,6 +287,7 @@ Partial Public Class frmTestes
         sql += "numero_medidor, constante_medidor, fase, tensao, dec_meta, dec_realizado, fec_meta, fec_realizado, dmic_meta, dmic_realizado, "
         sql += "dic_meta, dic_realizado, fic_meta, fic_realizado, mes_ano_referencia "
         sql += "FROM tmp_impressao_nf "
+        sql += "WHERE nome_maquina = """ & EscaparSql(Environment.MachineName) & """ "
         If Consultar(sql, rs) Then
             If rs.RecordCount > 0 Then
                 Try
@@ -294,6 +297,8 @@ Partial Public Class frmTestes
                     rpt.Load(My.Application.Info.DirectoryPath & "\rel\" & "FaturaSelritraGrupoB.rpt")
                 Catch ex As Exception
                     MsgBox("Não foi possível localizar o arquivo `FaturaSelritraGrupoB.rpt`!", MsgBoxStyle.Critical)
+                    If rs.State = 1 Then rs.Close()
+                    rpt.Dispose()
                     Exit Sub
                 End Try
                 ' The report is bound directly to the open ADODB recordset of the temporary table.
@@ -304,6 +309,9 @@ Partial Public Class frmTestes
                 ' The viewer is shown non-modally with this form as its owner, so the method
                 ' returns while the bill is still on screen.
                 exibir.Show(Me)
+            Else
+                If rs.State = 1 Then rs.Close()
+                rpt.Dispose()
             End If
         End If
 
