@@ -82,6 +82,7 @@ Partial Public Class frmTestes
         sSQL &= "WHERE unid_id=" & Val(txtCodigoUC.Text)
 
         classMySQL.Consultar(sSQL, rsDados, True, True)
+        Try
 
         If rsDados.RecordCount > 0 Then
             While Not rsDados.EOF
@@ -105,6 +106,7 @@ Partial Public Class frmTestes
                 sequencia = IIf(String.IsNullOrEmpty(rsDados.Fields("sequencia").Value.ToString), 0, rsDados.Fields("sequencia").Value.ToString)
                 id_banco = IIf(String.IsNullOrEmpty(rsDados.Fields("banco").Value.ToString), "", rsDados.Fields("banco").Value.ToString)
                 nome_banco = ""
+                id_banco_integer = 0
                 agencia = IIf(String.IsNullOrEmpty(rsDados.Fields("agenc").Value.ToString), "", rsDados.Fields("agenc").Value.ToString)
                 conta_corrente = IIf(String.IsNullOrEmpty(rsDados.Fields("cc").Value.ToString), "", rsDados.Fields("cc").Value.ToString)
                 classe = IIf(String.IsNullOrEmpty(rsDados.Fields("clas").Value.ToString), "", rsDados.Fields("clas").Value.ToString)
@@ -277,7 +279,7 @@ Partial Public Class frmTestes
                 ' Under PRITAVEX vencimento_prox_mes is always "", so it is stored as 1.
                 ap_saude = IIf(ap_saude = "N", 0, 1)
                 pagto_governo = IIf(pagto_governo = "N", 0, 1)
-                auto_declarante = IIf(pagto_governo = "N", 0, 1)
+                auto_declarante = IIf(auto_declarante = "N", 0, 1)
                 VIP_comercial = IIf(VIP_comercial = "N", 0, 1)
                 VIP_tecnico = IIf(VIP_tecnico = "N", 0, 1)
                 isento = IIf(isento = "N", 0, 1)
@@ -413,6 +415,9 @@ Partial Public Class frmTestes
                 rsDados.MoveNext()
             End While
         End If
+        Finally
+            If rsDados.State = 1 Then rsDados.Close()
+        End Try
         MsgBox("Fim!")
     End Sub
 
