@@ -31,7 +31,7 @@ Partial Public Class frmTestes
 
     Private Sub Button22_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button22.Click
 
-        OpenFileDialog1.ShowDialog(Me)
+        If OpenFileDialog1.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
         Dim strArquivo As String = OpenFileDialog1.FileName
 
         Dim xls As New ExcelFile
@@ -89,10 +89,11 @@ Partial Public Class frmTestes
             .FileName = "*.xlsx"
 
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
+                Dim oAguarde As Apoio.UI.frmAguarde = Nothing
                 Try
                     arquivo.LoadXlsx(abrir.FileName)
 
-                    Dim oAguarde As New Apoio.UI.frmAguarde
+                    oAguarde = New Apoio.UI.frmAguarde
                     oAguarde.Show(Me)
 
                     'Apagando os cadastro anteirores
@@ -107,10 +108,10 @@ Partial Public Class frmTestes
                     strSql = "OPTIMIZE TABLE " & classPrincipal.strBD_Medicao & ".medidor "
                     classMySQL.Executar(strSql, True, True, 0)
 
-                    ' Row index 0 is the header. Data rows must end with "FIM" in column A,
-                    ' because that marker is the only loop exit.
+                    ' Row index 0 is the header. Data rows end with "FIM" in column A, or the
+                    ' loop stops after the last row of the sheet.
                     Dim i As Integer = 1
-                    Do While arquivo.Worksheets(0).Cells(i, 0).Value <> "FIM"
+                    Do While i < arquivo.Worksheets(0).Rows.Count AndAlso arquivo.Worksheets(0).Cells(i, 0).Value <> "FIM"
                         ' A number already in medidor is skipped and counted as ignored. This
                         ' includes a number inserted from an earlier row of this same sheet.
                         strSql = "SELECT COUNT(numero) AS qtde FROM " & classPrincipal.strBD_Medicao & ".medidor WHERE numero = '" & SqlTexto(arquivo.Worksheets(0).Cells(i, 2).Value) & "' "
@@ -265,6 +266,7 @@ Partial Public Class frmTestes
                 Catch ex As Exception
                     ' An exception ends the import partway. The earlier DELETE and any rows
                     ' already inserted stay in the database.
+                    If oAguarde IsNot Nothing Then oAguarde.Close()
                     MsgBox("Ocorreu um erro!" & vbNewLine & vbNewLine & ex.Message, MsgBoxStyle.Exclamation)
                 End Try
             End If
