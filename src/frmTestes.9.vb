@@ -335,7 +335,7 @@ Partial Public Class frmTestes
                                                 ' the connection date. A sentinel installation date
                                                 ' is earlier than any real connection date, so it is
                                                 ' kept and is written as NULL.
-                                                If (m_data_instalacao > oc_data_ligacao) Then m_data_instalacao = oc_data_ligacao
+                                                If (m_data_instalacao > oc_data_ligacao) And (oc_data_ligacao <> CDate("01/01/1951")) Then m_data_instalacao = oc_data_ligacao
                                             End If
 
                                             .Close()
@@ -449,7 +449,9 @@ Partial Public Class frmTestes
             MsgBox(ex.Message)
 
         Finally
-            ' Releases the recordset references.
+            ' Closes the recordsets and releases the references.
+            If (rs1 IsNot Nothing) AndAlso (rs1.State = ADODB.ObjectStateEnum.adStateOpen) Then rs1.Close()
+            If (rs IsNot Nothing) AndAlso (rs.State = ADODB.ObjectStateEnum.adStateOpen) Then rs.Close()
             rs1 = Nothing
             rs = Nothing
 
