@@ -143,7 +143,7 @@ Partial Public Class frmTransfLigacao
         sql &= " `telefone` = '" & SetStringMySql(txtTelefone.Text, False) & "', "
         sql &= " `fax` = '" & SetStringMySql(txtFax.Text, False) & "', "
         sql &= " `celular` = '" & SetStringMySql(txtCelular.Text, False) & "', "
-        If txtCodigoEnderecoEntrega.Text <> "" Then sql &= " `id_endereco_entrega` = " & codigoEnderecoEntrega & ","
+        If txtCodigoEnderecoEntrega.Text <> "" Then sql &= " `id_endereco_entrega` = " & codigoEnderecoEntrega & "," Else sql &= " `id_endereco_entrega` = NULL,"
         sql &= " `endereco_entrega` = '" & SetStringMySql(txtEnderecoEntrega.Text, False) & "', "
         sql &= " `cidade_entrega` = '" & SetStringMySql(txtMunicipioEntrega.Text, False) & "', "
         sql &= " `uf_entrega` = '" & SetStringMySql(txtUFentrega.Text, False) & "', "
