@@ -73,9 +73,12 @@ Partial Public Class frmTransfLigacao
                 End If
 
 
+                ' FindString matches by prefix, so "Grupo B" selects the first item that starts
+                ' with it. No match sets -1, which means no selection.
+                cmbGrupo.SelectedIndex = cmbGrupo.FindString("Grupo " & objRs.Fields.Item("grupo").Value)
                 'classe
                 If Not IsDBNull(objRs.Fields.Item("id_classe").Value) Then
-                    cmbClasse.SelectedIndex = cmbClasse.FindString(String.Format(objRs.Fields.Item("id_classe").Value, "0000") & " - ")
+                    cmbClasse.SelectedIndex = cmbClasse.FindString(Format(objRs.Fields.Item("id_classe").Value, "0000") & " - ")
                 Else
                     cmbClasse.SelectedIndex = -1
                 End If
@@ -91,13 +94,10 @@ Partial Public Class frmTransfLigacao
                     End If
                 End If
                 'consumidor
-                txtCodConsAtual.Text = objRs.Fields.Item("id_consumidor").Value
+                txtCodConsAtual.Text = objRs.Fields.Item("id_consumidor").Value.ToString()
                 txtNomeConsAtual.Text = objRs.Fields.Item("nome").Value.ToString()
                 txtCPFConsAtual.Text = objRs.Fields.Item("cpf_cnpj").Value.ToString()
                 txtRgConsAtual.Text = objRs.Fields.Item("rg").Value.ToString()
-                ' FindString matches by prefix, so "Grupo B" selects the first item that starts
-                ' with it. No match sets -1, which means no selection.
-                cmbGrupo.SelectedIndex = cmbGrupo.FindString("Grupo " & objRs.Fields.Item("grupo").Value)
                 ' Splits zlc into 3-2-6 groups, e.g. "12345678901" becomes "123-45-678901". The
                 ' dashes are always added, so an empty zlc shows "--".
                 txtZlc.Text = Mid(objRs.Fields.Item("zlc").Value.ToString(), 1, 3) & "-" & Mid(objRs.Fields.Item("zlc").Value.ToString(), 4, 2) & "-" & Mid(objRs.Fields.Item("zlc").Value.ToString(), 6, 6)
@@ -305,8 +305,8 @@ Partial Public Class frmTransfLigacao
         txtRegImovel.Text = ""
     End Sub
     ''' <summary>
-    ''' Callback target named in btLocalizaEnderecoEntrega_Click. It fills the unit address fields
-    ''' and txtcodPrincipalEnd from logra_rua.
+    ''' Callback target named in btLocalizaEnderecoEntrega_Click. It fills the delivery address fields
+    ''' and txtCodPrincipalEndEntrega from logra_rua.
     ''' </summary>
     Public Sub LocalizarEndereco(ByVal pId As Integer)
         Dim strSQL As String = ""
@@ -318,14 +318,14 @@ Partial Public Class frmTransfLigacao
 
         If classMySQL.Consultar(strSQL, objRs, True, True) Then
             If objRs.RecordCount > 0 Then
-                txtCodEndUC.Text = pId
-                txtcodPrincipalEnd.Text = txtCodEndUC.Text
-                txtEndUC.Text = objRs.Fields.Item("descricao").Value.ToString()
-                txtcepUC.Text = objRs.Fields.Item("cep").Value.ToString()
-                txtBairroUC.Text = objRs.Fields.Item("descricao_bairro").Value.ToString()
-                txtDistritoUC.Text = objRs.Fields.Item("descricao_distrito").Value.ToString()
-                txtMunicipioUC.Text = objRs.Fields.Item("descricao_municipio").Value.ToString()
-                txtUfUc.Text = objRs.Fields.Item("descricao_uf").Value.ToString()
+                txtCodigoEnderecoEntrega.Text = pId
+                txtCodPrincipalEndEntrega.Text = txtCodigoEnderecoEntrega.Text
+                txtEnderecoEntrega.Text = objRs.Fields.Item("descricao").Value.ToString()
+                txtCepEntrega.Text = objRs.Fields.Item("cep").Value.ToString()
+                txtBairroEntrega.Text = objRs.Fields.Item("descricao_bairro").Value.ToString()
+                txtDistritoEntrega.Text = objRs.Fields.Item("descricao_distrito").Value.ToString()
+                txtMunicipioEntrega.Text = objRs.Fields.Item("descricao_municipio").Value.ToString()
+                txtUFentrega.Text = objRs.Fields.Item("descricao_uf").Value.ToString()
             End If
         End If
 
