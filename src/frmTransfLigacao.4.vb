@@ -115,6 +115,7 @@ Partial Public Class frmTransfLigacao
                     rst.MoveNext()
                 Loop
             End If
+            rst.Close()
         End If
         txtQtdeDivida.Text = dContaQtdeDivida
         ' "Standard" format adds thousands grouping and two decimals, e.g. 1234.5 shows as
@@ -192,15 +193,15 @@ Partial Public Class frmTransfLigacao
     End Sub
 
     Private Sub cmbClasse_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbClasse.SelectedIndexChanged
-        ' With this, a missing group selection or a non-numeric class prefix is ignored and the
-        ' tariff field keeps its old text.
+        ' With this, a non-numeric class prefix is ignored and the tariff field is left empty.
         On Error Resume Next
 
         If cmbClasse.SelectedIndex < 0 Then
             txtClasseTarifaria.Clear()
         Else
+            txtClasseTarifaria.Clear()
             ' The tariff class is filled only for groups whose name ends in "B".
-            If Microsoft.VisualBasic.Right(cmbGrupo.SelectedItem.ToString, 1) = "B" Then
+            If cmbGrupo.SelectedIndex >= 0 AndAlso Microsoft.VisualBasic.Right(cmbGrupo.SelectedItem.ToString, 1) = "B" Then
                 ' The first four characters of the class item are read as its code, e.g. "0101..."
                 ' gives 101.
                 txtClasseTarifaria.Text = GetClasseTarifaria(CInt(Microsoft.VisualBasic.Left(cmbClasse.SelectedItem.ToString, 4)))
