@@ -119,7 +119,7 @@ Module modFatwin
             strSQL = "SELECT `flgst`, `mesano_ref`, `mesano`, `datavenc`, `valortot`, `valorliq`, `datapag`, `banarrec`, `banident`, `numnf`, `cons_id`, `dataprazo`, `zona`, `livro`, `conta`, `grupo`, `anomes_fat` "
             strSQL = strSQL & "  FROM " & banco_de_dados & ".`nf` "
             strSQL = strSQL & " WHERE `cons_id` = " & pintConsId
-            strSQL = strSQL & "   AND `grupo` = '" & TratarTextoSql(pstrGrupo.Trim) & "' "
+            If Not pstrGrupo.Trim = "" Then strSQL = strSQL & "   AND `grupo` = '" & TratarTextoSql(pstrGrupo.Trim) & "' "
 
             strSQL = strSQL & "   AND `unid_id` <> " & pintUnidId
             strSQL = strSQL & "   AND `flgst` = '' "
@@ -319,6 +319,8 @@ Module modFatwin
         pdblValorAbertoOutras = Format(dblValorAbertoOutras, "#,##0.00")
         If plsvFaturasAbertasOutrasUC.Items.Count = 0 Then pstrVencMaiorOutras = "" Else pstrVencMaiorOutras = Format(dtmMaxVencOutras, "dd/MM/yyyy")
 
+        pintQtdeAbertoReserva = plsvFaturasReserva.Items.Count
+
     End Sub
 
     ' *****************************************************************************************************************
@@ -411,9 +413,9 @@ Module modFatwin
                             dblLeituraAtual = BuscaValorItem(strServicos, "0302040008")
                             dblLeituraAnterior = BuscaValorItem(strServicos, "0302040007")
 
-                            If Mid(strModalidade, 3, 2) = "A4" Then
+                            If strModalidade = "A4" Then
                                 dblConsumoGrandeza_P = CDbl(FormatNumber(BuscaValorItem(strServicos, "0302010009"), 0))
-                                dblConsumoNGrandeza_P = ""
+                                dblConsumoNGrandeza_P = 0
                                 dblConsumoGrandeza_FP = CDbl(FormatNumber((BuscaValorItem(strServicos, "0302010017") + BuscaValorItem(strServicos, "0302010018")), 0))
                                 dblConsumoNGrandeza_FP = ""
                             Else
@@ -472,6 +474,7 @@ Module modFatwin
                     rsFaturas.MoveNext()
                 Loop 'Fim do Loop for faturas
             End If
+            rsFaturas.Close()
         End If
 
         consumoMedia = IIf(plvconsumos.Items.Count = 0, CStr(0), CStr(System.Math.Round(dblSomaGeral / plvconsumos.Items.Count)))
@@ -709,6 +712,7 @@ Module modFatwin
                     rs.MoveNext()
                 Loop
             End If
+            rs.Close()
         End If
 
     End Sub
@@ -786,7 +790,7 @@ Module modFatwin
 
         ' O medidor só tem permissão para realizar a alteração de sua situação de 1, 6 e 7. A situação 1 e 7 são alterados para 
         ' os valores 2 e 4, respectivamente, a situação 6 pode ser alterada somente no caso de estorno, não sendo o caso aqui...
-        If alngMedidorSituacao = 1 Or alngMedidorSituacao = 6 Or alngMedidorSituacao = 7 Then
+        If alngMedidorSituacao = 1 Or alngMedidorSituacao = 7 Then
             Dim strInsert As String = ""
 
             strInsert = strInsert & "UPDATE " & strBD_FatWin & ".medidores "
