@@ -45,7 +45,7 @@ Partial Module modImpressaoFatwin
                     lintFator = lintFator + 1 : lintNumListIni = CInt(lintNumListIni + (Mid(lstrNumNfCodBar, lintComp, 1) * lintFator))
                     If lintFator >= 9 Then lintFator = 1
                 Next
-                lintNumListIni = lintNumListIni - CInt(lintNumListIni / 11) * 11
+                lintNumListIni = lintNumListIni - (lintNumListIni \ 11) * 11
                 ' Only 1 to 9 are kept as the digit; anything else becomes 0.
                 If lintNumListIni >= 10 Or lintNumListIni <= 0 Then lintNumListIni = 0
                 lstrNumNfCodBar = lstrNumNfCodBar & lintNumListIni
@@ -377,6 +377,7 @@ Partial Module modImpressaoFatwin
         With lrecADO
             If .State = ADODB.ObjectStateEnum.adStateOpen Then
                 If .RecordCount > 0 Then llngTipoBandeira = CType(IIf(String.IsNullOrEmpty(.Fields("idtipo_bandeira").Value.ToString()), 0, .Fields("idtipo_bandeira").Value.ToString()), Long)
+                .Close()
             End If
         End With
         lrecADO = Nothing
