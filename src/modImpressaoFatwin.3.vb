@@ -451,6 +451,7 @@ Partial Module modImpressaoFatwin
                             End Select
                         Catch ex As Exception
                             MsgBox("Não foi possível localizar o arquivo rpt!", MsgBoxStyle.Critical)
+                            rptFatura.Dispose()
                             Exit Sub
                         End Try
                         rptFatura.SetDataSource(rs)
@@ -460,7 +461,7 @@ Partial Module modImpressaoFatwin
                             strPacRev = GetValorCampoTabela("conjuge", "consumidor", "consreg_fatwin=" & lngCons, "", True)
                             Dim vUnid As Long, vContaConjFat As Integer
                             vUnid = GetValorCampoTabela("unid_id", strBD_FatWin & ".nf", "mesano = '" & EscaparTextoSql(rs.Fields("mesano").Value) & "'  AND numnf = " & rs.Fields("numnf").Value & " ", 0, True)
-                            vContaConjFat = GetValorCampoTabela("conjuge_fatura", "uc", "unid_id_fatwin =" & vUnid, "", True)
+                            vContaConjFat = GetValorCampoTabela("conjuge_fatura", "uc", "unid_id_fatwin =" & vUnid, 0, True)
                             If vContaConjFat = 0 Then
                                 strPacRev = ""
                             End If
@@ -477,6 +478,8 @@ Partial Module modImpressaoFatwin
                 End If
             End If
         End If
+
+        If frmRel Is Nothing Then rptFatura.Dispose()
 
     End Sub
 
