@@ -90,13 +90,14 @@ Partial Module modImpressaoFatwin
             ' Exactly one matching row is required. A missing or duplicated parameter, or a failed
             ' query, returns "-1", the same as a stored "-1".
             If rs.RecordCount = 1 Then
-                Return (rs.Fields("valorpar").Value.ToString)
+                LeConfig = rs.Fields("valorpar").Value.ToString
             Else
-                Return ("-1")
+                LeConfig = "-1"
             End If
         Else
-            Return ("-1")
+            LeConfig = "-1"
         End If
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
 
     End Function
 
@@ -138,10 +139,9 @@ Partial Module modImpressaoFatwin
 
         classMySQL.Consultar(lstrSQL, rs, True, True)
         If rs.RecordCount > 0 Then
+            ' The list items are cleared once, so after the loop it holds the items of every row.
+            amfgAux.Items.Clear()
             While Not rs.EOF
-                ' The list is cleared for every invoice row, so after the loop it holds only the
-                ' last row's items.
-                amfgAux.Clear()
 
                 lstrItensServ = Trim(IIf(IsDBNull(rs.Fields("itensserv").Value), "", rs.Fields("itensserv").Value))
                 lstrItensImp = Trim(IIf(IsDBNull(rs.Fields("itensimp").Value), "", rs.Fields("itensimp").Value))
@@ -149,6 +149,7 @@ Partial Module modImpressaoFatwin
                 If lstrItensImp = "" Then
                     With amfgAux
                         For lintCont = 1 To Len(lstrItensServ)
+                            If InStr(CInt(lintCont), lstrItensServ, "?", CompareMethod.Binary) = 0 Then Exit For
                             BuscaCodItem(lintCont, lstrItensServ)
 
                             'montar grid.
@@ -242,14 +243,16 @@ Partial Module modImpressaoFatwin
                                 amfgAux.Items(amfgAux.Items.Count - 1).SubItems.Add(Format((Replace(VlrCodServ, ".", ",")), "Standard"))
                             End If
 
+                            lintCont = InStr(InStr(CInt(lintCont), lstrItensServ, "?", CompareMethod.Binary), lstrItensServ, ";", CompareMethod.Binary)
+                            If lintCont = 0 Then Exit For
                         Next
                     End With
 
                     ' A non-empty value is written to itensImp, so later calls with type 1 skip
                     ' this invoice.
                     lstrSQL = ""
-                    lstrSQL &= "UPDATE " & NomeTabelaSql(astrTipoNf) & " "
-                    lstrSQL &= "   SET " & classPrincipal.strBD_FatWin & ".itensImp = " & Chr(34) & "teste" & Chr(34)
+                    lstrSQL &= "UPDATE " & classPrincipal.strBD_FatWin & "." & NomeTabelaSql(astrTipoNf) & " "
+                    lstrSQL &= "   SET itensImp = " & Chr(34) & "teste" & Chr(34)
                     lstrSQL &= " WHERE numnf = " & adblNumNf & " "
                     If gstrEmpresa_Modelo2 = "S" Then
                         lstrSQL &= "   AND mesano_ref = " & CLng(Right(astrMesAno, 4) & Left(astrMesAno, 2)) & " "
@@ -390,7 +393,8 @@ Partial Module modImpressaoFatwin
                 lstr = "UPDATE " & classPrincipal.strBD_FatWin & ".temp_fatura SET " & _
                         "  ordimp = " & CStr(intOrdem) & _
                         " WHERE numnf = " & rs.Fields.Item("numnf").Value & " " & _
-                        " AND mesano =  '" & EscapaSql(rs.Fields.Item("mesano").Value & "") & "'"
+                        " AND mesano =  '" & EscapaSql(rs.Fields.Item("mesano").Value & "") & "'" & _
+                        " AND TRIM(nomemaquina) = """ & EscapaSql(Trim(nomeMaquina)) & """"
                 classMySQL.Executar(lstr, True, True, 0)
 
                 i = i + 1
