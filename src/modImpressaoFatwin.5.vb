@@ -36,7 +36,7 @@ Partial Module modImpressaoFatwin
 
 		pNomeTabela = "nf"
 
-		anomesFAT = CLng(Right(mesano, 4) & Left(mesano, 2))
+		If mesano <> "" Then anomesFAT = CLng(Right(mesano, 4) & Left(mesano, 2))
 
 		If mesano <> "" Then
 			Call VerificaCriaTempItemFatura(numnf.Replace(".", ""), mesano, pNomeTabela)
@@ -261,7 +261,7 @@ Partial Module modImpressaoFatwin
 		strSQL = strSQL & "     0 comp_encargos_setoriais, " & vbCrLf
 		strSQL = strSQL & " (SELECT conjunto.nome FROM " & strBD_FatWin & ".conjunto WHERE conjunto.id_conjunto = unida.circuito) as conjunto, " & vbCrLf
 		strSQL = strSQL & " CONCAT( "
-		strSQL = strSQL & " IF(`faturas`.`nsu` > 0, CONCAT('NSU: ', RIGHT(CONCAT(LPAD(0, 10, 0), `faturas`.`nsu`, '" & Chr(13) & Chr(10) & "'),10)),''), "
+		strSQL = strSQL & " IF(`faturas`.`nsu` > 0, CONCAT('NSU: ', RIGHT(CONCAT(LPAD(0, 10, 0), `faturas`.`nsu`),10), '" & Chr(13) & Chr(10) & "'),''), "
 		strSQL = strSQL & "'" & IIf(CDbl(segvia) = 1, "SEGUNDA VIA", IIf(CDbl(segvia) = 2, "DEMONSTRATIVO DA FATURA", mstrMensagem)) & "'"
 		strSQL = strSQL & ") " & vbCrLf
 		strSQL = strSQL & ", faturas.codbarra, faturas.dvcodbarra " & vbCrLf
