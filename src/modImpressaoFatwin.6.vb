@@ -66,6 +66,7 @@ Partial Module modImpressaoFatwin
                     atualizaHistoricoFatwin(codUc, Mid(grupo, 1, 1), Historico)
                 End If
             End If
+            rs.Close()
         End If
     End Sub
 
@@ -201,6 +202,7 @@ Partial Module modImpressaoFatwin
             If rsProt.RecordCount > 0 Then
                 ' Orders whose uc_nova_ligacao value tests true are not charged by this routine.
                 If ValidarCampo(rsProt.Fields("uc_nova_ligacao"), "") Then
+                    rsProt.Close()
                     Exit Sub
                 End If
                 ' If the protocol is not found, the id stays 0 and the following lookups find
@@ -235,7 +237,7 @@ Partial Module modImpressaoFatwin
             Case "A"
                 intGrupoFaturamento = 4
             Case "B"
-                Select Case mstrTipoFase
+                Select Case strTipoFase_FatWin
                     Case "M"
                         intGrupoFaturamento = 1
                     Case "B"
