@@ -199,6 +199,7 @@ Partial Module modImpressaoFatwin
         If aintSegVia > 0 Then
             cmensa = astrMesAno
         Else
+            cmensa = astrMesAno
         End If
         '-----------------------------------------------------------------
 
@@ -595,9 +596,9 @@ Partial Module modImpressaoFatwin
 
                         cDias = DateDiff("d", cDataLeitAnt, cDataLeit)
 
-                        cConsumoMedia = Arredondar(cVlrAdic_Band / cDias, 2)
+                        cConsumoMedia = If(cDias <> 0, Arredondar(cVlrAdic_Band / cDias, 2), 0)
 
-                        cConsumoMediaDiario = Arredondar(cConsumoFat / cDias, 0)
+                        cConsumoMediaDiario = If(cDias <> 0, Arredondar(cConsumoFat / cDias, 0), 0)
 
                         Call MaiorMenorMediaConsumos(cUnid_id, cCons_id, cConsumoFatAtiva, cMaiorConsumo, cMenorConsumo, cMediaConsumo3Mes, cMesMaiorConsumo, cMesMenorConsumo)
 
@@ -799,9 +800,7 @@ Partial Module modImpressaoFatwin
                    " AND temp_fatura.zona = consumos.zona  " & _
                    " AND temp_fatura.livro = consumos.livro  " & _
                    " AND temp_fatura.conta = consumos.conta  " & _
-                   " AND temp_fatura.mesano = '" & TextoSql(cMesAno2) & "'  " & _
-                   " AND temp_fatura.mesanoref = '" & cMesAno_Ref & "'  " & _
-                   " AND temp_fatura.numnf = " & cNumnf & "  " & _
+                   " AND temp_fatura.nomemaquina = '" & TextoSql(pNomeMaq) & "'  " & _
                    " AND temp_fatura.mesano <> consumos.mesano" & vContMes & "; "
 
             Executar(sSQL)
@@ -837,6 +836,8 @@ Partial Module modImpressaoFatwin
                     rptOrigem.Load(My.Application.Info.DirectoryPath & "\rel\" & lValor)
                 Catch ex As Exception
                     MsgBox("Não foi possível localizar o arquivo `" & lValor & "!", MsgBoxStyle.Critical)
+                    cRs.Close()
+                    rptOrigem.Dispose()
                     Exit Sub
                 End Try
 
@@ -854,13 +855,13 @@ Partial Module modImpressaoFatwin
                     If Consultar(sSQL3, aRs) Then
                         If aRs.RecordCount > 0 Then
                             rptOrigem.Subreports("consumoPritavex").SetDataSource(aRs)
-                            If cConjuge_Fatura = 0 Then
-                                cConjuge = ""
-                            End If
-                            rptOrigem.SetParameterValue("pConjuge", cConjuge)
-                            rptOrigem.SetParameterValue("pConjuge_fatura", cConjuge_Fatura)
                         End If
                     End If
+                    If cConjuge_Fatura = 0 Then
+                        cConjuge = ""
+                    End If
+                    rptOrigem.SetParameterValue("pConjuge", cConjuge)
+                    rptOrigem.SetParameterValue("pConjuge_fatura", cConjuge_Fatura)
 
                 End If
 
