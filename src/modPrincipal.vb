@@ -19,8 +19,8 @@ Module modPrincipal
                 WebRequestObject.Proxy = myProxy
             End If
 
-            Dim WebResponseObject As HttpWebResponse = DirectCast(WebRequestObject.GetResponse(), HttpWebResponse)
-            Dim WebStream As Stream = WebResponseObject.GetResponseStream()
+            Using WebResponseObject As HttpWebResponse = DirectCast(WebRequestObject.GetResponse(), HttpWebResponse)
+            Using WebStream As Stream = WebResponseObject.GetResponseStream()
             WebStream.ReadTimeout = 10000
             Dim Buffer(CInt(WebResponseObject.ContentLength)) As Byte
             MaxBytes = Buffer.Length
@@ -60,10 +60,21 @@ Module modPrincipal
                 Application.DoEvents()
             Loop
 
-            Dim TheFile As FileStream = New FileStream(pArquivoDestino, FileMode.Create, FileAccess.Write)
+            If WebResponseObject.ContentLength < 0 Then
+                Using ms As New MemoryStream()
+                    WebStream.CopyTo(ms)
+                    Buffer = ms.ToArray()
+                End Using
+                MinBytes = Buffer.Length
+            End If
+
+            Using TheFile As FileStream = New FileStream(pArquivoDestino, FileMode.Create, FileAccess.Write)
             TheFile.Write(Buffer, 0, MinBytes)
             WebStream.Close()
             TheFile.Close()
+            End Using
+            End Using
+            End Using
 
             DownloadFile = ""
 
