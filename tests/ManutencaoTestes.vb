@@ -48,6 +48,10 @@ Public Class ManutencaoTestes
         Return c.Controls.OfType(Of Button).Concat(c.Controls.Cast(Of Control).SelectMany(Function(f) Botoes(f)))
     End Function
 
+    Private Shared Function Controles(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(f) {f}.Concat(Controles(f)))
+    End Function
+
     Private Function Valor(sql As String, Optional banco As String = Nothing) As String
         Return Ambiente.Sql(sql, If(banco, amb.Esquema)).Replace(ControlChars.Tab, "|")
     End Function
@@ -248,6 +252,92 @@ Public Class ManutencaoTestes
         Assert.Equal({"OK"}, tela.Mensagens)
         Assert.Equal("9961|Trifásico|Ligado|9962|MED-T|2018-05-01|FABRICANTE T|Eletrônica|Imobilizado",
                      amb.Valor("SELECT CONCAT_WS('|', `u_id`, `u_tipo_fase`, `u_situacao`, `m_id`, `m_numero`, `m_data_instalacao`, `m_descricao_fabricante`, `m_tipo_medicao`, `m_situacao`) FROM `medidor_marcos`"))
+    End Sub
+
+    '// Imprime a fatura 20 de 06/2012 (Button2, a segunda via do grupo B) e devolve a linha do relatório mostrado
+    Private Function FaturaGrupoB(Optional tela As Tela = Nothing) As DataRow
+        tela = If(tela, New Tela)
+        Dim linhas As DataRow() = Nothing
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Dim frm = Tela.Mostrar(New frmTestes)
+                          CType(Tela.Campo(frm, "Button2"), Button).Enabled = True
+                          Tela.Clicar(frm, "Button2")
+                          linhas = Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio)().Where(Function(f) f.Visible).Single().cryRpt.Data.Tables(0).Rows.Cast(Of DataRow).ToArray()
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
+        Return linhas.Single()
+    End Function
+
+    <Fact>
+    Public Sub FaturaGrupoBReimpressaTiraAMediaEOMaiorConsumoDosMesesAnteriores()
+        ' A fatura de 06/2012 com só dois meses antes dela e um depois, já faturado.
+        amb.Valor("DELETE FROM `nf` WHERE `id_uc` = 7601 OR `numero_nf` = 20; DELETE FROM `nf_itens` WHERE `id_nf` BETWEEN 7601 AND 7604;" &
+                  "INSERT INTO `nf` (`id`, `numero_nf`, `ano_mes`, `id_uc`, `nome`, `data_leitura_anterior`, `data_leitura_atual`, `data_vencimento`, `valor_total`) VALUES " &
+                  "(7601, 20, 201206, 7601, 'CLIENTE DA FATURA', '2012-05-10', '2012-06-09', '2012-06-25', 150), (7602, 18, 201204, 7601, 'CLIENTE DA FATURA', '2012-03-10', '2012-04-09', '2012-04-25', 150), " &
+                  "(7603, 19, 201205, 7601, 'CLIENTE DA FATURA', '2012-04-09', '2012-05-10', '2012-05-25', 120), (7604, 21, 201207, 7601, 'CLIENTE DA FATURA', '2012-06-09', '2012-07-10', '2012-07-25', 450);" &
+                  "INSERT INTO `nf_itens` (`id_nf`, `consumo_faturado_qtdade`, `consumo_faturado_valor`) VALUES (7601, 300, 150), (7602, 300, 150), (7603, 240, 120), (7604, 900, 450)")
+        Dim linha = FaturaGrupoB()
+        Assert.Equal({"CLIENTE DA FATURA", "270", "300"}, {Convert.ToString(linha("nome")), Convert.ToString(linha("media_consumo_3_meses")), Convert.ToString(linha("maior_consumo"))})
+    End Sub
+
+    <Fact>
+    Public Sub FaturaGrupoBComLeiturasNoMesmoDiaSaiSemMediasDiarias()
+        amb.Valor("DELETE FROM `nf` WHERE `id_uc` = 7611 OR `numero_nf` = 20; DELETE FROM `nf_itens` WHERE `id_nf` = 7611;" &
+                  "INSERT INTO `nf` (`id`, `numero_nf`, `ano_mes`, `id_uc`, `nome`, `data_leitura_anterior`, `data_leitura_atual`, `data_vencimento`, `valor_total`) VALUES " &
+                  "(7611, 20, 201206, 7611, 'CLIENTE DO MESMO DIA', '2012-06-09', '2012-06-09', '2012-06-25', 150);" &
+                  "INSERT INTO `nf_itens` (`id_nf`, `consumo_faturado_qtdade`, `consumo_faturado_valor`) VALUES (7611, 300, 150)")
+        Dim linha = FaturaGrupoB()
+        Assert.Equal({"CLIENTE DO MESMO DIA", "0", "", ""}, {Convert.ToString(linha("nome")), Convert.ToString(linha("dias_consumo")), Convert.ToString(linha("media_consumo_diario")), Convert.ToString(linha("valor_diario"))})
+    End Sub
+
+    <Fact>
+    Public Sub MedidoresVsUcSemDataDeLigacaoGuardaAInstalacaoDoMedidor()
+        Ambiente.Sql("DELETE FROM `medicao`.`medidor` WHERE `id` = 9972;" &
+                     "INSERT INTO `medicao`.`medidor` (`id`, `numero`, `data_instalacao`, `situacao`) VALUES (9972, 'MED-S', '2018-05-01', 'I')")
+        amb.Valor("DELETE FROM `uc`; INSERT INTO `uc` (`id`, `zlc`, `nome`, `data_ligacao`, `situacao`, `id_medidor`) VALUES (9971, '00107000971', 'UNIDADE SEM LIGACAO', NULL, 'L', 9972)")
+        Dim tela As New Tela
+        Try
+            tela.Executar(Sub()
+                              amb.UsarEmpresa()
+                              Dim frm = Tela.Mostrar(New frmTestes)
+                              Tela.Clicar(frm, "btnMedidoresUnidadesConsumidoras")
+                          End Sub)
+        Finally
+            Ambiente.Sql("DELETE FROM `medicao`.`medidor` WHERE `id` = 9972")
+        End Try
+        Assert.Equal({"OK"}, tela.Mensagens)
+        Assert.Equal("9971|9972|2018-05-01", amb.Valor("SELECT CONCAT_WS('|', `u_id`, `u_data_ligacao`, `m_id`, `m_data_instalacao`) FROM `medidor_marcos`"))
+    End Sub
+
+    <Fact>
+    Public Sub PlanilhaDeUnidadesCanceladaNaoAbreNada()
+        ' A Tela cancela o diálogo de abrir arquivo.
+        Dim tela = Clicar("Button22")
+        Assert.Empty(tela.Mensagens)
+    End Sub
+
+    <Fact>
+    Public Sub ImportarMedidoresParaNaUltimaLinhaSemFim()
+        ' A planilha com o cabeçalho e um medidor, sem a linha "FIM".
+        Dim arquivo = Path.Combine(pasta, "medidores.xlsx")
+        Dim xls As New GemBox.Spreadsheet.ExcelFile
+        Dim ws = xls.Worksheets.Add("Medidores")
+        ws.Cells(0, 0).Value = "ID"
+        ws.Cells(0, 2).Value = "NUMERO"
+        ws.Cells(1, 0).Value = "1"
+        ws.Cells(1, 2).Value = "IMP-7701"
+        ws.Cells(1, 30).Value = "I"
+        xls.SaveXlsx(arquivo)
+        Dim tela As New Tela
+        ' No diálogo de abrir, o nome do arquivo e Open.
+        tela.AoAbrir("", Sub(f)
+                             Controles(f).OfType(Of ComboBox).Single(Function(c) c.Text = "*.xlsx").Text = arquivo
+                             Botoes(f).Single(Function(b) b.Text = "Open").PerformClick()
+                         End Sub)
+        Clicar("Button23", Nothing, tela)
+        Assert.Equal({"Concluído!" & vbCrLf & vbCrLf & "Importados: 1" & vbCrLf & "Ignorados: 0"}, tela.Mensagens)
+        Assert.Equal("IMP-7701|I", Valor("SELECT CONCAT_WS('|', `numero`, `situacao`) FROM `medidor` WHERE `modelo` = 'Importado'", amb.Banco("medicao")))
     End Sub
 
 End Class
