@@ -340,4 +340,22 @@ Public Class ManutencaoTestes
         Assert.Equal("IMP-7701|I", Valor("SELECT CONCAT_WS('|', `numero`, `situacao`) FROM `medidor` WHERE `modelo` = 'Importado'", amb.Banco("medicao")))
     End Sub
 
+    <Fact>
+    Public Sub ImpUcNaoLevaOBancoDaLinhaAnteriorDoFatwin()
+        ' Duas linhas da unidade 7501 no FatWin entregue (o banco que a rotina lê pelo nome): a segunda com um banco sem cadastro.
+        Ambiente.Sql("DELETE FROM `unidb` WHERE `unid_id` = 7501; DELETE FROM `unidade_consumidora` WHERE `unid_id` = 7501;" &
+                     "INSERT INTO `unidb` (`unid_id`, `nome`, `zona`, `livro`, `conta`, `rota`, `banco`, `agenc`, `cc`, `clas`, `ta`) VALUES " &
+                     "(7501, 'UNIDADE DO BANCO', '001', '07', '501', '01070001', '1', '0001', '123', '9000', 'B1B'), (7501, 'UNIDADE DO BANCO', '001', '07', '501', '01070001', '999', '', '', '9000', 'B1B');" &
+                     "INSERT INTO `unidade_consumidora` (`unid_id`, `zona`, `livro`, `conta`, `grupo`) VALUES (7501, '001', '07', '501', 'B')", "fatwin")
+        amb.Valor("DELETE FROM `uc` WHERE `unid_id_fatwin` = '7501'; DELETE FROM `banco` WHERE `id` = 75; INSERT INTO `banco` (`id`, `id_fatwin`, `descricao`) VALUES (75, 1, 'BANCO DO TESTE')")
+        Dim tela As Tela
+        Try
+            tela = Clicar("Button11", Sub(frm) CType(Tela.Campo(frm, "txtCodigoUC"), TextBox).Text = "7501")
+        Finally
+            Ambiente.Sql("DELETE FROM `unidb` WHERE `unid_id` = 7501; DELETE FROM `unidade_consumidora` WHERE `unid_id` = 7501", "fatwin")
+        End Try
+        Assert.Equal({"Fim!"}, tela.Mensagens)
+        Assert.Equal("75|BANCO DO TESTE" & vbLf & "0|", amb.Valor("SELECT CONCAT_WS('|', `id_banco`, `descricao_banco`) FROM `uc` WHERE `unid_id_fatwin` = '7501' ORDER BY `id`"))
+    End Sub
+
 End Class
