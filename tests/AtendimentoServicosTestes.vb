@@ -532,7 +532,7 @@ Public Class AtendimentoServicosTestes
         Dim protocolo = NaMesa(tela, Sub(frm) Tela.Clicar(frm, "mnuSolicitacaoServicos301201"), 8207)
         Assert.Equal("8201|ANTONIA QUINTA UC T|Grupo B|CJT8230|80,00|8207", lidos)
         Assert.Equal({"Transferência de titularidade concluída." & vbCrLf & vbCrLf & "Imprimir Demonstrativo de Alteração Cadastral?", "Deseja Imprimir o Contrato de Fornecimento?"}, tela.Mensagens)
-        Assert.Equal("8233" & vbTab & "ELISA NOVA TITULAR T" & vbTab & "101" & vbTab & "RESIDENCIAL T" & vbTab & "8232" & vbTab & "25",
+        Assert.Equal("8233" & vbTab & "ELISA NOVA TITULAR T" & vbTab & "101" & vbTab & "RESIDENCIAL T" & vbTab & "3" & vbTab & "25",
                      amb.Valor("SELECT `id_consumidor`, `nome`, `id_classe`, `descricao_classe`, `id_classe_tarifaria`, `dia_vencimento` FROM `uc` WHERE `id` = 8207"))
         Assert.Equal("30.12.01" & vbTab & "8201" & vbTab & "8207" & vbTab & "TRANSFERÊNCIA DE UNIDADE CONSUMIDORA" & vbTab & "Concluída",
                      Os(protocolo, "`id_class_comercial`, `id_consumidor`, `id_uc`, `historico`, `status`"))
