@@ -115,4 +115,88 @@ Public Class ExtratoTransferenciaTestes
         Assert.Equal(destino & " BETO DESTINO TRANSF T 001-02-000002", depois)
     End Sub
 
+    ''' <summary>Uma UC de grupo B com os campos que a transferência lê, mais estes; devolve o id.</summary>
+    Private Function NovaUc(colunas As String, valores As String) As Integer
+        Return amb.Inserir("INSERT INTO `uc` (`nome`, `grupo`, `zlc`, `endereco`, `numero`, `tipo_fase`, `tipo_ligacao`, `regiao`, `vip_comercial`, `qh`, `pagamento_governo`, `vip_tecnico`, `vencimento_prox_mes`, `aliquota_diferente`, " &
+                           "`demanda_contratada`, `demanda_contratada_fp`, `demanda_contratada_ponta`" & colunas & ") " &
+                           "VALUES ('UC DA TRANSFERENCIA T', 'B', '00102000003', 'RUA DA UC T', '10', 'M', 'A', 'U', 0, 0, 0, 0, 0, 0, 0, 0, 0" & valores & ")")
+    End Function
+
+    ''' <summary>Abre frmTransfLigacao na UC como o atendimento comercial a abre, faz nela a ação e a fecha; devolve a Tela.</summary>
+    Private Function Transferencia(uc As Integer, acao As Action(Of Form)) As Tela
+        Dim tela As New Tela
+        tela.AoAbrir("frmTransfLigacao", Sub(f)
+                                             acao(f)
+                                             f.Close()
+                                         End Sub)
+        tela.Executar(Sub()
+                          UsarEmpresa()
+                          Tela.Mostrar(New frmTransfLigacao("2024000003", "30.12.01", uc), True)
+                      End Sub)
+        Return tela
+    End Function
+
+    <Fact>
+    Public Sub TransferenciaMostraAClasseDaUnidade()
+        Ambiente.Sql("INSERT INTO `classe` (`codigo`, `descricao`) VALUES ('101', 'RESIDENCIAL T')", fatwin)
+        Dim uc = NovaUc(", `id_classe`", ", 101")
+        Dim classe As String = ""
+        Transferencia(uc, Sub(f) classe = Tela.Campo(f, "cmbClasse").Text)
+        Assert.Equal("0101 - RESIDENCIAL T", classe)
+    End Sub
+
+    <Fact>
+    Public Sub TransferenciaAbreUnidadeSemTitular()
+        Dim uc = NovaUc("", "")
+        Dim lidos As String = ""
+        Dim janela = Transferencia(uc, Sub(f) lidos = Tela.Texto(f, "txtCodUC", "txtEndUC", "txtCodConsAtual"))
+        Assert.Empty(janela.Mensagens)
+        Assert.Equal(uc & "|RUA DA UC T|", lidos)
+    End Sub
+
+    <Fact>
+    Public Sub EnderecoDeEntregaPesquisadoVaiParaAEntrega()
+        Dim ruaUc = amb.Inserir("INSERT INTO `logra_rua` (`descricao`) VALUES ('RUA DA UC T')")
+        Dim rua = amb.Inserir("INSERT INTO `logra_rua` (`descricao`, `cep`, `descricao_bairro`, `descricao_distrito`, `descricao_municipio`, `descricao_uf`) " &
+                              "VALUES ('RUA DA ENTREGA TRANSF T', '78000-000', 'BAIRRO E T', 'DISTRITO E T', 'CIDADE E T', 'MT')")
+        Dim uc = NovaUc(", `id_endereco`", ", " & ruaUc)
+        Dim linhas As Integer = -1, entrega As String = "", unidade As String = ""
+        Transferencia(uc, Sub(f)
+                              CType(Tela.Campo(f, "tabunid"), TabControl).SelectedTab = Tela.Campo(f, "TabDados")
+                              Tela.Clicar(f, "btLocalizaEnderecoEntrega")
+                              linhas = Tela.Pesquisar("ENTREGA TRANSF T", 0).Length
+                              Tela.Escolher(0)
+                              entrega = Tela.Texto(f, "txtCodigoEnderecoEntrega", "txtEnderecoEntrega", "txtBairroEntrega", "txtMunicipioEntrega", "txtUFentrega")
+                              unidade = Tela.Texto(f, "txtCodEndUC", "txtEndUC")
+                          End Sub)
+        Assert.Equal(1, linhas)
+        Assert.Equal(rua & "|RUA DA ENTREGA TRANSF T|BAIRRO E T|CIDADE E T|MT", entrega)
+        Assert.Equal(ruaUc & "|RUA DA UC T", unidade)
+    End Sub
+
+    <Fact>
+    Public Sub TransferenciaGravaAEntregaLimpaSemCodigoEATarifaDaClasse()
+        Ambiente.Sql("INSERT INTO `classe` (`codigo`, `descricao`) VALUES ('102', 'COMERCIAL T')", fatwin)
+        amb.Valor("DELETE FROM `conjunto` WHERE `id` = 8601; INSERT INTO `conjunto` (`id`, `codigo`) VALUES (8601, 'CJT8601');" &
+                  "DELETE FROM `dia_vencimento` WHERE `id` = 8602; INSERT INTO `dia_vencimento` (`id`, `dia`) VALUES (8602, 25);" &
+                  "DELETE FROM `tarifa_classe` WHERE `id_classe` = 102; INSERT INTO `tarifa_classe` (`id`, `codigo_sub_classe`, `descricao_sub_classe`, `id_classe`) VALUES (8603, 'B3', 'COMERCIAL T', 102);" &
+                  "DELETE FROM `classificacao_comercial` WHERE `id` = '30.12.01';" &
+                  "INSERT INTO `classificacao_comercial` (`id`, `descricao`, `consumidor`, `ligado`) VALUES ('30.12.01', 'TRANSFERENCIA DE TITULARIDADE', 1, 1)")
+        Dim atual = amb.Inserir("INSERT INTO `consumidor` (`nome`, `tipo`) VALUES ('CARLA ATUAL T', 'F')")
+        Dim novo = amb.Inserir("INSERT INTO `consumidor` (`nome`, `cpf_cnpj`, `tipo`) VALUES ('DAVI NOVO T', '529.982.247-25', 'F')")
+        ' Sem classe tarifária, como a importação do FatWin a deixa quando a subclasse não está cadastrada.
+        Dim uc = NovaUc(", `id_consumidor`, `id_classe`, `conjunto`, `dia_vencimento`, `unid_id_fatwin`, `id_endereco`, `id_endereco_entrega`, `endereco_entrega`",
+                        ", " & atual & ", 102, 'CJT8601', '25', 8604, 8605, 8606, 'RUA ANTIGA DE ENTREGA T'")
+        Dim janela = Transferencia(uc, Sub(f)
+                                         Tela.Campo(f, "txtCodConsNovo").Text = CStr(novo)
+                                         CallByName(f, "LocalizarConsumidor", CallType.Method, novo)
+                                         CType(Tela.Campo(f, "tabunid"), TabControl).SelectedTab = Tela.Campo(f, "TabDados")
+                                         Tela.Clicar(f, "btLimpaEnderecoEntrega")
+                                         Tela.Clicar(f, "btSalvar")
+                                     End Sub)
+        Assert.Equal({"Transferência de titularidade concluída." & vbCrLf & vbCrLf & "Imprimir Demonstrativo de Alteração Cadastral?", "Deseja Imprimir o Contrato de Fornecimento?"}, janela.Mensagens)
+        Assert.Equal(novo & vbTab & "NULL" & vbTab & "8603",
+                     amb.Valor("SELECT `id_consumidor`, `id_endereco_entrega`, `id_classe_tarifaria` FROM `uc` WHERE `id` = " & uc))
+    End Sub
+
 End Class
