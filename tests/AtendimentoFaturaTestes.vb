@@ -178,6 +178,59 @@ Public Class AtendimentoFaturaTestes
         Assert.Equal({"0302020008 ENERGIA T 12.5000"}, Linhas(rpt.Subreports("repItem"), "{0} {1} {2}", "coditem", "descricao", "valor"))
     End Sub
 
+    <Fact>
+    Public Sub InformacaoDeFaturasContaAsDaReservaNaQuantidadeTotal()
+        ' A fatura de dezembro está em reserva; a de janeiro, em aberto.
+        Ambiente.Sql("INSERT INTO `nf` (`cons_id`, `unid_id`, `grupo`, `zona`, `livro`, `conta`, `numnf`, `mesano`, `mesano_ref`, `anomes_fat`, `datavenc`, `valorliq`, `valortot`, `flgst`, `dataleit`, `dias`, `itensserv`) VALUES " &
+                     "(7801, 5802, 'B', '001', '03', '000456', 1000, '12/2023', 202312, 202312, '2024-01-10', 55, 55, 'R', '2023-12-05', '30', '')", fatwin)
+        Dim tela As New Tela
+        Dim quantidades As String = ""
+        tela.AoAbrir("frmAtendimentoFatura", Sub(f)
+                                                 quantidades = Tela.Texto(f, "txtQuantFatAberto", "txtQuantFatAbertoOutrasReserva")
+                                                 f.Close()
+                                             End Sub)
+        NaMesa(tela, Sub(frm) Tela.Clicar(frm, "mnuInformacao1007"))
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal("1|2", quantidades)
+    End Sub
+
+    <Fact>
+    Public Sub InformacaoDeFaturasDeUnidadeSemGrupoMostraAsAbertasDasOutrasUnidades()
+        ' A unidade sem grupo no cadastro; o consumidor tem outra unidade, com uma fatura em aberto.
+        amb.Valor("UPDATE `uc` SET `grupo` = NULL WHERE `id` = 8302")
+        Ambiente.Sql("INSERT INTO `nf` (`cons_id`, `unid_id`, `grupo`, `zona`, `livro`, `conta`, `numnf`, `mesano`, `mesano_ref`, `anomes_fat`, `datavenc`, `valorliq`, `valortot`, `flgst`, `dataleit`, `dias`, `itensserv`) VALUES " &
+                     "(7801, 5803, 'B', '001', '03', '000457', 1003, '01/2024', 202401, 202401, '2024-02-10', 40, 40, '', '2024-01-05', '30', '')", fatwin)
+        Dim tela As New Tela
+        Dim abertas, outras As String()
+        abertas = Nothing : outras = Nothing
+        tela.AoAbrir("frmAtendimentoFatura", Sub(f)
+                                                 abertas = Itens(Tela.Campo(f, "lvFaturasAberto"), 0, 3)
+                                                 outras = Itens(Tela.Campo(f, "lvFaturasAbertoOutrasUC"), 0, 3, 5)
+                                                 f.Close()
+                                             End Sub)
+        NaMesa(tela, Sub(frm) Tela.Clicar(frm, "mnuInformacao1007"))
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal({"01/2024|1.001"}, abertas)
+        Assert.Equal({"01/2024|1.003|001.03.000457"}, outras)
+    End Sub
+
+    <Fact>
+    Public Sub ConsumosDoGrupoANaTarifaA4MostramOsItensDaA4()
+        ' A unidade do grupo A, faturada na tarifa A4 (a modalidade é o 3º e o 4º caractere de `ta`).
+        amb.Valor("UPDATE `uc` SET `grupo` = 'A' WHERE `id` = 8302")
+        Ambiente.Sql("UPDATE `nf` SET `grupo` = 'A', `ta` = '01A400', `itensserv` = '0302010009?140;0302010017?300;0302010018?20;' WHERE `numnf` = 1001;" &
+                     "UPDATE `nf` SET `grupo` = 'A', `ta` = '01A400', `itensserv` = '0302010009?155;0302010017?310;0302010018?25;' WHERE `numnf` = 1002", fatwin)
+        Dim tela As New Tela
+        Dim consumos As String() = Nothing
+        tela.AoAbrir("frmAtendimentoFatura", Sub(f)
+                                                 consumos = Itens(Tela.Campo(f, "lvConsumos"), 0, 1, 3)
+                                                 f.Close()
+                                             End Sub)
+        NaMesa(tela, Sub(frm) Tela.Clicar(frm, "mnuInformacao1007"))
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal({"02/2024|155|335", "01/2024|140|320"}, consumos)
+    End Sub
+
     '// As linhas dadas ao relatório, com as colunas no formato
     Private Shared Function Linhas(rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument, formato As String, ParamArray colunas() As String) As String()
         Return rpt.Data.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) String.Format(Globalization.CultureInfo.InvariantCulture, formato, colunas.Select(Function(c) If(IsDBNull(r(c)), "", r(c))).ToArray())).ToArray()
