@@ -148,15 +148,44 @@ Public Class AtualizacaoTestes
         Assert.Equal({False, False, False}, sobras)
     End Sub
 
+    <Fact>
+    Public Sub VerificacaoPelaInternetLeOUpdateDatServidoSemTamanho()
+        ' O servidor manda os arquivos em partes (chunked), sem Content-Length.
+        Dim livre As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        livre.Start()
+        Dim porta = CType(livre.LocalEndpoint, IPEndPoint).Port
+        livre.Stop()
+        Dim servidor As New HttpListener
+        servidor.Prefixes.Add("http://localhost:" & porta & "/")
+        servidor.Start()
+        Dim atendimento As New Thread(Sub() Servir(servidor, True)) With {.IsBackground = True}
+        atendimento.Start()
+
+        Dim tela As New Tela
+        Dim resultado As String = ""
+        Dim erro As String = ""
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Configurar("autoUpdate.urlRepositorio", "http://localhost:" & porta & "/")
+                          AutoUpdate.modUpdate.MontaUpdateDat("update.dat;version.dat", repositorio)
+                          PublicarVersaoNova()
+                          resultado = Verificar(TipoUpdate.tpINTERNET)
+                          erro = AutoUpdate.modUpdate.strMensagemErro
+                      End Sub)
+        servidor.Stop()
+        Assert.Equal("", erro)
+        Assert.Equal("S", resultado)
+    End Sub
+
     '// serve os arquivos do repositório por HTTP
-    Private Sub Servir(servidor As HttpListener)
+    Private Sub Servir(servidor As HttpListener, Optional emPartes As Boolean = False)
         Try
             While servidor.IsListening
                 Dim contexto = servidor.GetContext()
                 Dim arquivo = Path.Combine(repositorio, Uri.UnescapeDataString(contexto.Request.Url.AbsolutePath.TrimStart("/"c)))
                 If File.Exists(arquivo) Then
                     Dim dados = File.ReadAllBytes(arquivo)
-                    contexto.Response.ContentLength64 = dados.Length
+                    If emPartes Then contexto.Response.SendChunked = True Else contexto.Response.ContentLength64 = dados.Length
                     contexto.Response.OutputStream.Write(dados, 0, dados.Length)
                 Else
                     contexto.Response.StatusCode = 404
