@@ -158,6 +158,29 @@ Public Class ParcelamentoTestes
         Assert.Equal({"001|03|000041|02/2024|01/2024|12/2023"}, historico)
     End Sub
 
+    <Fact>
+    Public Sub ParcelamentoDeDuasFaturasDoGrupoAImprimeSemErro()
+        ' A unidade e as duas faturas no grupo A: a impressão vai por critério, sem mês.
+        Ambiente.Sql("UPDATE `nf` SET `grupo` = 'A4', `ta` = '01A4'", fatwin)
+        amb.Valor("UPDATE `uc` SET `grupo` = 'A4' WHERE `id` = 61402")
+        Dim tela As New Tela
+        Dim confirmacoes As New List(Of String)
+        tela.AoAbrir("frmOrdemServicoParcelamento", Sub(f)
+                                                        Digitar(f, "txtValorEntrada", "30")
+                                                        Digitar(f, "txtQuantParcela", "3")
+                                                        Tela.ResponderSim(confirmacoes, 2)
+                                                        Tela.Clicar(f, "tsb_Salvar")
+                                                        If Not f.IsDisposed Then f.Close()
+                                                    End Sub)
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Tela.Mostrar(New frmOrdemServicoParcelamento("2024614005", "61402"), True)
+                      End Sub)
+        Assert.Equal(2, confirmacoes.Count)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal("8801|01/2024" & vbLf & "8802|02/2024", Valor("SELECT `numnf`, `mesano` FROM `temp_fatura_a` ORDER BY `numnf`", fatwin))
+    End Sub
+
     '// Um parcelamento gravado (como frmOrdemServicoParcelamento grava) na OS aberta do protocolo, com as faturas do
     '// FatWin e três parcelas; devolve o id
     Private Function Parcelamento(protocolo As Long, tipo As String, Optional status As String = "Incluída", Optional referencia As String = "NULL") As String
