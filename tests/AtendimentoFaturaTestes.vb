@@ -231,6 +231,58 @@ Public Class AtendimentoFaturaTestes
         Assert.Equal({"02/2024|155|335", "01/2024|140|320"}, consumos)
     End Sub
 
+    <Fact>
+    Public Sub DemonstrativoDoGrupoAMostraONsuComDezDigitos()
+        ' A fatura paga, no grupo A, com um NSU de sete dígitos.
+        amb.Valor("UPDATE `configuracoes` SET `valor` = '' WHERE `nome` = 'integracao.bd.fatwin'; UPDATE `uc` SET `grupo` = 'A4' WHERE `id` = 8302")
+        Ambiente.Sql("UPDATE `nf` SET `grupo` = 'A4', `itensserv` = '0302010009?155;0302020008?12,5;', `nsu` = 1234567 WHERE `numnf` = 1002", fatwin)
+        Dim tela As New Tela
+        Dim rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        tela.AoAbrir("frmAtendimentoFatura", Sub(f)
+                                                 CType(Tela.Campo(f, "TabFaturas"), TabControl).SelectedTab = Tela.Campo(f, "tabUltimasFaturasPagas")
+                                                 CType(Tela.Campo(f, "lvFaturasPagas"), ListView).Items(0).Selected = True
+                                                 Tela.Clicar(f, "btDemonstrativo")
+                                                 rpt = Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Single(Function(r) r.Visible).cryRpt
+                                                 f.Close()
+                                             End Sub)
+        Dim empresa = classPrincipal.intIdEmpresa
+        classPrincipal.intIdEmpresa = 302
+        Try
+            NaMesa(tela, Sub(frm) Tela.Clicar(frm, "mnuInformacao1007"))
+        Finally
+            classPrincipal.intIdEmpresa = empresa
+        End Try
+        Assert.Equal({"NSU: 0001234567" & vbCrLf & "DEMONSTRATIVO DA FATURA"}, Linhas(rpt, "{0}", "mensagem"))
+    End Sub
+
+    <Fact>
+    Public Sub DemonstrativoDaEmpresa204ComAsLeiturasNoMesmoDiaMostraAFatura()
+        ' No leiaute da empresa 204, a fatura paga com a leitura anterior no mesmo dia da atual: zero dias.
+        amb.Valor("UPDATE `configuracoes` SET `valor` = '' WHERE `nome` = 'integracao.bd.fatwin'")
+        Ambiente.Sql("INSERT INTO `config` (`nomepar`, `valorpar`) VALUES ('FATURA_MODELO_GRUPOB', 'FaturaSelritraGrupoB.rpt');" &
+                     "INSERT INTO `unidb` (`unid_id`, `cons_id`, `zona`, `livro`, `conta`, `nome`, `end`) VALUES (5802, 7801, '001', '03', '000456', 'CARLOS FATURA T', 'RUA DA FATURA');" &
+                     "INSERT INTO `consum` (`consreg`, `nome`) VALUES (7801, 'CARLOS FATURA T');" &
+                     "UPDATE `nf` SET `dataleitant` = `dataleit`, `codbarra` = '83600000001002000000000000000000000000000', `dvcodbarra` = '1'", fatwin)
+        Dim tela As New Tela
+        Dim rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        tela.AoAbrir("frmAtendimentoFatura", Sub(f)
+                                                 CType(Tela.Campo(f, "TabFaturas"), TabControl).SelectedTab = Tela.Campo(f, "tabUltimasFaturasPagas")
+                                                 CType(Tela.Campo(f, "lvFaturasPagas"), ListView).Items(0).Selected = True
+                                                 Tela.Clicar(f, "btDemonstrativo")
+                                                 rpt = Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).SingleOrDefault(Function(r) r.Visible)?.cryRpt
+                                                 f.Close()
+                                             End Sub)
+        Dim empresa = classPrincipal.intIdEmpresa
+        classPrincipal.intIdEmpresa = 204
+        Try
+            NaMesa(tela, Sub(frm) Tela.Clicar(frm, "mnuInformacao1007"))
+        Finally
+            classPrincipal.intIdEmpresa = empresa
+        End Try
+        Assert.Equal("FaturaSelritraGrupoB.rpt", rpt?.Name)
+        Assert.Equal({"1002 02/2024 0 0.0000 0.0000"}, Linhas(rpt, "{0} {1} {2} {3} {4}", "numnf", "mesano", "diasconsumo", "vlrdiario", "mediaconsumodiario"))
+    End Sub
+
     '// As linhas dadas ao relatório, com as colunas no formato
     Private Shared Function Linhas(rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument, formato As String, ParamArray colunas() As String) As String()
         Return rpt.Data.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) String.Format(Globalization.CultureInfo.InvariantCulture, formato, colunas.Select(Function(c) If(IsDBNull(r(c)), "", r(c))).ToArray())).ToArray()
