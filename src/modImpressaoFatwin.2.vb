@@ -442,6 +442,7 @@ Partial Module modImpressaoFatwin
 
                     ' This workstation's rows stay in temp_fatura until its next print clears
                     ' them.
+                    mrelFaturaA4.Dispose()
                     Exit Sub
 
                 End Try
@@ -458,6 +459,8 @@ Partial Module modImpressaoFatwin
 
             End If
         End If
+
+        If frmNovo Is Nothing Then mrelFaturaA4.Dispose()
     End Sub
 
 #End Region
