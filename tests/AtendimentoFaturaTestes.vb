@@ -283,6 +283,26 @@ Public Class AtendimentoFaturaTestes
         Assert.Equal({"1002 02/2024 0 0.0000 0.0000"}, Linhas(rpt, "{0} {1} {2} {3} {4}", "numnf", "mesano", "diasconsumo", "vlrdiario", "mediaconsumodiario"))
     End Sub
 
+    <Fact>
+    Public Sub DemonstrativoDaUnidadeAindaSemCodigoNoFatwinImprimeAFatura()
+        ' A unidade ainda sem unid_id_fatwin: a mesa lista as faturas do consumidor e o demonstrativo imprime, sem cônjuge.
+        amb.Valor("UPDATE `configuracoes` SET `valor` = '' WHERE `nome` = 'integracao.bd.fatwin'; UPDATE `uc` SET `unid_id_fatwin` = NULL WHERE `id` = 8302")
+        Ambiente.Sql("INSERT INTO `unidb` (`unid_id`, `zona`, `livro`, `conta`, `nome`, `end`) VALUES (5802, '001', '03', '000456', 'CARLOS FATURA T', 'RUA DA FATURA');" &
+                     "INSERT INTO `consum` (`consreg`, `nome`) VALUES (7801, 'CARLOS FATURA T'); INSERT INTO `classe` (`codigo`, `descricao`) VALUES ('101', 'RESIDENCIAL T');" &
+                     "UPDATE `nf` SET `codclas` = '101'", fatwin)
+        Dim tela As New Tela
+        Dim relatorios As New List(Of String)
+        tela.AoAbrir("frmAtendimentoFatura", Sub(f)
+                                                 CType(Tela.Campo(f, "lvFaturasAberto"), ListView).Items(0).Checked = True
+                                                 Tela.Clicar(f, "btDemonstrativo")
+                                                 relatorios.AddRange(Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Where(Function(r) r.Visible).Select(Function(r) r.cryRpt.Name & ": " & r.cryRpt.Data.Tables(0).Rows(0)("numnf").ToString & " " & r.cryRpt.Parameters("pConjuge_fatura").ToString))
+                                                 f.Close()
+                                             End Sub)
+        NaMesa(tela, Sub(frm) Tela.Clicar(frm, "mnuInformacao1007"))
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal({"FaturaSelritraGrupoBvelha.rpt: 1001 0"}, relatorios)
+    End Sub
+
     '// As linhas dadas ao relatório, com as colunas no formato
     Private Shared Function Linhas(rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument, formato As String, ParamArray colunas() As String) As String()
         Return rpt.Data.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) String.Format(Globalization.CultureInfo.InvariantCulture, formato, colunas.Select(Function(c) If(IsDBNull(r(c)), "", r(c))).ToArray())).ToArray()
