@@ -192,9 +192,9 @@ Partial Module modImpressaoFatwin
                     If lintQtdMeses <= 3 Then lvalMedia = lvalMedia + ldblConsumoApurado
                     .MoveNext()
                 Loop
-                ' Only the three newest bills are summed and the divisor is fixed at 3, e.g. a
-                ' single bill of 30 gives 10.
-                adblMedia = Arredondar(lvalMedia / 3, 0)
+                ' Only the three newest bills are summed and divided by their number, e.g. a
+                ' single bill of 30 gives 30.
+                adblMedia = Arredondar(lvalMedia / IIf(lintQtdMeses < 3, lintQtdMeses, 3), 0)
             End If
             If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
         End With

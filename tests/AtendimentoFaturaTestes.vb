@@ -257,12 +257,13 @@ Public Class AtendimentoFaturaTestes
 
     <Fact>
     Public Sub DemonstrativoDaEmpresa204ComAsLeiturasNoMesmoDiaMostraAFatura()
-        ' No leiaute da empresa 204, a fatura paga com a leitura anterior no mesmo dia da atual: zero dias.
+        ' No leiaute da empresa 204, a fatura paga com a leitura anterior no mesmo dia da atual: zero dias; a média
+        ' dos três meses, só com as duas faturas da unidade, é a das duas.
         amb.Valor("UPDATE `configuracoes` SET `valor` = '' WHERE `nome` = 'integracao.bd.fatwin'")
         Ambiente.Sql("INSERT INTO `config` (`nomepar`, `valorpar`) VALUES ('FATURA_MODELO_GRUPOB', 'FaturaSelritraGrupoB.rpt');" &
                      "INSERT INTO `unidb` (`unid_id`, `cons_id`, `zona`, `livro`, `conta`, `nome`, `end`) VALUES (5802, 7801, '001', '03', '000456', 'CARLOS FATURA T', 'RUA DA FATURA');" &
                      "INSERT INTO `consum` (`consreg`, `nome`) VALUES (7801, 'CARLOS FATURA T');" &
-                     "UPDATE `nf` SET `dataleitant` = `dataleit`, `codbarra` = '83600000001002000000000000000000000000000', `dvcodbarra` = '1'", fatwin)
+                     "UPDATE `nf` SET `ta` = '01B100', `dataleitant` = `dataleit`, `codbarra` = '83600000001002000000000000000000000000000', `dvcodbarra` = '1'", fatwin)
         Dim tela As New Tela
         Dim rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
         tela.AoAbrir("frmAtendimentoFatura", Sub(f)
@@ -280,7 +281,7 @@ Public Class AtendimentoFaturaTestes
             classPrincipal.intIdEmpresa = empresa
         End Try
         Assert.Equal("FaturaSelritraGrupoB.rpt", rpt?.Name)
-        Assert.Equal({"1002 02/2024 0 0.0000 0.0000"}, Linhas(rpt, "{0} {1} {2} {3} {4}", "numnf", "mesano", "diasconsumo", "vlrdiario", "mediaconsumodiario"))
+        Assert.Equal({"1002 02/2024 0 0.0000 0.0000 155.0000"}, Linhas(rpt, "{0} {1} {2} {3} {4} {5}", "numnf", "mesano", "diasconsumo", "vlrdiario", "mediaconsumodiario", "mediaconsumo3meses"))
     End Sub
 
     <Fact>
