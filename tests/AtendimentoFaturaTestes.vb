@@ -280,8 +280,9 @@ Public Class AtendimentoFaturaTestes
         Finally
             classPrincipal.intIdEmpresa = empresa
         End Try
+        Assert.Empty(tela.Mensagens)
         Assert.Equal("FaturaSelritraGrupoB.rpt", rpt?.Name)
-        Assert.Equal({"1002 02/2024 0 0.0000 0.0000 155.0000"}, Linhas(rpt, "{0} {1} {2} {3} {4} {5}", "numnf", "mesano", "diasconsumo", "vlrdiario", "mediaconsumodiario", "mediaconsumo3meses"))
+        Assert.Equal({"1002 02/2024 0 0.0000 0.0000 155.0000 100.5000 1"}, Linhas(rpt, "{0} {1} {2} {3} {4} {5} {6} {7}", "numnf", "mesano", "diasconsumo", "vlrdiario", "mediaconsumodiario", "mediaconsumo3meses", "valorpend", "totalpend"))
     End Sub
 
     <Fact>
