@@ -153,29 +153,17 @@ Public Class AtendimentoFaturaTestes
         ' leiaute é o da empresa 302.
         amb.Valor("UPDATE `configuracoes` SET `valor` = '' WHERE `nome` = 'integracao.bd.fatwin'; UPDATE `uc` SET `grupo` = 'A4' WHERE `id` = 8302")
         Ambiente.Sql("UPDATE `nf` SET `grupo` = 'A4', `itensserv` = '0302010009?140;' WHERE `numnf` = 1001;" &
-                     "UPDATE `nf` SET `grupo` = 'A4', `itensserv` = '0302010009?155;0302020008?12,5;' WHERE `numnf` = 1002;" &
+                     "UPDATE `nf` SET `grupo` = 'A4', `itensserv` = '0302010009?155;0302020008?12,5;', `nsu` = 1234567 WHERE `numnf` = 1002;" &
                      "INSERT INTO `codigos` (`num`, `descri`) VALUES ('0302020008', 'ENERGIA T')", fatwin)
         Dim tela As New Tela
-        Dim rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
-        tela.AoAbrir("frmAtendimentoFatura", Sub(f)
-                                                 CType(Tela.Campo(f, "TabFaturas"), TabControl).SelectedTab = Tela.Campo(f, "tabUltimasFaturasPagas")
-                                                 CType(Tela.Campo(f, "lvFaturasPagas"), ListView).Items(0).Selected = True
-                                                 Tela.Clicar(f, "btDemonstrativo")
-                                                 rpt = Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Single(Function(r) r.Visible).cryRpt
-                                                 f.Close()
-                                             End Sub)
-        Dim empresa = classPrincipal.intIdEmpresa
-        classPrincipal.intIdEmpresa = 302
-        Try
-            NaMesa(tela, Sub(frm) Tela.Clicar(frm, "mnuInformacao1007"))
-        Finally
-            classPrincipal.intIdEmpresa = empresa
-        End Try
+        Dim rpt = Demonstrativo(tela, 302)
         Assert.Empty(tela.Mensagens)
         Assert.Equal("FaturaSelritraGrupoAConvencionalVelha.rpt", rpt.Name)
         Assert.Equal({"1002 02/2024 155.0000 2024-03-10 2024-03-05", "1002 01/2024 140.0000 2024-02-10 "},
                      Linhas(rpt.Subreports("repHistorico"), "{0} {1} {2} {3:yyyy-MM-dd} {4:yyyy-MM-dd}", "numnf", "mesano", "consumo", "datavenc", "datapag"))
         Assert.Equal({"0302020008 ENERGIA T 12.5000"}, Linhas(rpt.Subreports("repItem"), "{0} {1} {2}", "coditem", "descricao", "valor"))
+        ' O NSU, com os dez dígitos, antes do título.
+        Assert.Equal({"NSU: 0001234567" & vbCrLf & "DEMONSTRATIVO DA FATURA"}, Linhas(rpt, "{0}", "mensagem"))
     End Sub
 
     <Fact>
@@ -232,30 +220,6 @@ Public Class AtendimentoFaturaTestes
     End Sub
 
     <Fact>
-    Public Sub DemonstrativoDoGrupoAMostraONsuComDezDigitos()
-        ' A fatura paga, no grupo A, com um NSU de sete dígitos.
-        amb.Valor("UPDATE `configuracoes` SET `valor` = '' WHERE `nome` = 'integracao.bd.fatwin'; UPDATE `uc` SET `grupo` = 'A4' WHERE `id` = 8302")
-        Ambiente.Sql("UPDATE `nf` SET `grupo` = 'A4', `itensserv` = '0302010009?155;0302020008?12,5;', `nsu` = 1234567 WHERE `numnf` = 1002", fatwin)
-        Dim tela As New Tela
-        Dim rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
-        tela.AoAbrir("frmAtendimentoFatura", Sub(f)
-                                                 CType(Tela.Campo(f, "TabFaturas"), TabControl).SelectedTab = Tela.Campo(f, "tabUltimasFaturasPagas")
-                                                 CType(Tela.Campo(f, "lvFaturasPagas"), ListView).Items(0).Selected = True
-                                                 Tela.Clicar(f, "btDemonstrativo")
-                                                 rpt = Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Single(Function(r) r.Visible).cryRpt
-                                                 f.Close()
-                                             End Sub)
-        Dim empresa = classPrincipal.intIdEmpresa
-        classPrincipal.intIdEmpresa = 302
-        Try
-            NaMesa(tela, Sub(frm) Tela.Clicar(frm, "mnuInformacao1007"))
-        Finally
-            classPrincipal.intIdEmpresa = empresa
-        End Try
-        Assert.Equal({"NSU: 0001234567" & vbCrLf & "DEMONSTRATIVO DA FATURA"}, Linhas(rpt, "{0}", "mensagem"))
-    End Sub
-
-    <Fact>
     Public Sub DemonstrativoDaEmpresa204ComAsLeiturasNoMesmoDiaMostraAFatura()
         ' No leiaute da empresa 204, a fatura paga com a leitura anterior no mesmo dia da atual: zero dias; a média
         ' dos três meses, só com as duas faturas da unidade, é a das duas.
@@ -265,21 +229,7 @@ Public Class AtendimentoFaturaTestes
                      "INSERT INTO `consum` (`consreg`, `nome`) VALUES (7801, 'CARLOS FATURA T');" &
                      "UPDATE `nf` SET `ta` = '01B100', `dataleitant` = `dataleit`, `codbarra` = '83600000001002000000000000000000000000000', `dvcodbarra` = '1'", fatwin)
         Dim tela As New Tela
-        Dim rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
-        tela.AoAbrir("frmAtendimentoFatura", Sub(f)
-                                                 CType(Tela.Campo(f, "TabFaturas"), TabControl).SelectedTab = Tela.Campo(f, "tabUltimasFaturasPagas")
-                                                 CType(Tela.Campo(f, "lvFaturasPagas"), ListView).Items(0).Selected = True
-                                                 Tela.Clicar(f, "btDemonstrativo")
-                                                 rpt = Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).SingleOrDefault(Function(r) r.Visible)?.cryRpt
-                                                 f.Close()
-                                             End Sub)
-        Dim empresa = classPrincipal.intIdEmpresa
-        classPrincipal.intIdEmpresa = 204
-        Try
-            NaMesa(tela, Sub(frm) Tela.Clicar(frm, "mnuInformacao1007"))
-        Finally
-            classPrincipal.intIdEmpresa = empresa
-        End Try
+        Dim rpt = Demonstrativo(tela, 204)
         Assert.Empty(tela.Mensagens)
         Assert.Equal("FaturaSelritraGrupoB.rpt", rpt?.Name)
         Assert.Equal({"1002 02/2024 0 0.0000 0.0000 155.0000 100.5000 1"}, Linhas(rpt, "{0} {1} {2} {3} {4} {5} {6} {7}", "numnf", "mesano", "diasconsumo", "vlrdiario", "mediaconsumodiario", "mediaconsumo3meses", "valorpend", "totalpend"))
@@ -304,6 +254,26 @@ Public Class AtendimentoFaturaTestes
         Assert.Empty(tela.Mensagens)
         Assert.Equal({"FaturaSelritraGrupoBvelha.rpt: 1001 0"}, relatorios)
     End Sub
+
+    '// o demonstrativo da fatura paga de fevereiro, pela mesa, no leiaute da empresa dada; devolve o relatório mostrado
+    Private Function Demonstrativo(tela As Tela, empresa As Integer) As CrystalDecisions.CrystalReports.Engine.ReportDocument
+        Dim rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        tela.AoAbrir("frmAtendimentoFatura", Sub(f)
+                                                 CType(Tela.Campo(f, "TabFaturas"), TabControl).SelectedTab = Tela.Campo(f, "tabUltimasFaturasPagas")
+                                                 CType(Tela.Campo(f, "lvFaturasPagas"), ListView).Items(0).Selected = True
+                                                 Tela.Clicar(f, "btDemonstrativo")
+                                                 rpt = Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).SingleOrDefault(Function(r) r.Visible)?.cryRpt
+                                                 f.Close()
+                                             End Sub)
+        Dim atual = classPrincipal.intIdEmpresa
+        classPrincipal.intIdEmpresa = empresa
+        Try
+            NaMesa(tela, Sub(frm) Tela.Clicar(frm, "mnuInformacao1007"))
+        Finally
+            classPrincipal.intIdEmpresa = atual
+        End Try
+        Return rpt
+    End Function
 
     '// As linhas dadas ao relatório, com as colunas no formato
     Private Shared Function Linhas(rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument, formato As String, ParamArray colunas() As String) As String()

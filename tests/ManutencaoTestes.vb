@@ -235,10 +235,12 @@ Public Class ManutencaoTestes
 
     <Fact>
     Public Sub MedidoresVsUcGravaOMedidorDeCadaUnidadeDoBancoDeMedicao()
-        ' medicao_pritavex, o banco que a rotina lê pelo nome, mostra os medidores do banco medicao entregue.
-        Ambiente.Sql("DELETE FROM `medicao`.`medidor` WHERE `id` = 9962;" &
-                     "INSERT INTO `medicao`.`medidor` (`id`, `numero`, `data_instalacao`, `descricao_fabricante`, `tipo_medicao`, `situacao`) VALUES (9962, 'MED-T', '2018-05-01', 'FABRICANTE T', 'E', 'I')")
-        amb.Valor("DELETE FROM `uc`; INSERT INTO `uc` (`id`, `zlc`, `nome`, `data_ligacao`, `situacao`, `id_medidor`, `tipo_fase`) VALUES (9961, '00107000961', 'UNIDADE MEDIDA T', '2018-05-10', 'L', 9962, 'T')")
+        ' medicao_pritavex, o banco que a rotina lê pelo nome, mostra os medidores do banco medicao entregue. A
+        ' segunda unidade não tem data de ligação.
+        Ambiente.Sql("DELETE FROM `medicao`.`medidor` WHERE `id` IN (9962, 9972);" &
+                     "INSERT INTO `medicao`.`medidor` (`id`, `numero`, `data_instalacao`, `descricao_fabricante`, `tipo_medicao`, `situacao`) VALUES (9962, 'MED-T', '2018-05-01', 'FABRICANTE T', 'E', 'I'), (9972, 'MED-S', '2018-05-01', NULL, NULL, 'I')")
+        amb.Valor("DELETE FROM `uc`; INSERT INTO `uc` (`id`, `zlc`, `nome`, `data_ligacao`, `situacao`, `id_medidor`, `tipo_fase`) VALUES " &
+                  "(9961, '00107000961', 'UNIDADE MEDIDA T', '2018-05-10', 'L', 9962, 'T'), (9971, '00107000971', 'UNIDADE SEM LIGACAO', NULL, 'L', 9972, NULL)")
         Dim tela As New Tela
         Try
             tela.Executar(Sub()
@@ -247,11 +249,13 @@ Public Class ManutencaoTestes
                               Tela.Clicar(frm, "btnMedidoresUnidadesConsumidoras")
                           End Sub)
         Finally
-            Ambiente.Sql("DELETE FROM `medicao`.`medidor` WHERE `id` = 9962")
+            Ambiente.Sql("DELETE FROM `medicao`.`medidor` WHERE `id` IN (9962, 9972)")
         End Try
         Assert.Equal({"OK"}, tela.Mensagens)
         Assert.Equal("9961|Trifásico|Ligado|9962|MED-T|2018-05-01|FABRICANTE T|Eletrônica|Imobilizado",
-                     amb.Valor("SELECT CONCAT_WS('|', `u_id`, `u_tipo_fase`, `u_situacao`, `m_id`, `m_numero`, `m_data_instalacao`, `m_descricao_fabricante`, `m_tipo_medicao`, `m_situacao`) FROM `medidor_marcos`"))
+                     amb.Valor("SELECT CONCAT_WS('|', `u_id`, `u_tipo_fase`, `u_situacao`, `m_id`, `m_numero`, `m_data_instalacao`, `m_descricao_fabricante`, `m_tipo_medicao`, `m_situacao`) FROM `medidor_marcos` WHERE `u_id` = 9961"))
+        ' Sem data de ligação, a data de instalação do medidor fica.
+        Assert.Equal("9972|2018-05-01", amb.Valor("SELECT CONCAT_WS('|', `u_data_ligacao`, `m_id`, `m_data_instalacao`) FROM `medidor_marcos` WHERE `u_id` = 9971"))
     End Sub
 
     '// Imprime a fatura 20 de 06/2012 (Button2, a segunda via do grupo B) e devolve a linha do relatório mostrado
@@ -289,25 +293,6 @@ Public Class ManutencaoTestes
                   "INSERT INTO `nf_itens` (`id_nf`, `consumo_faturado_qtdade`, `consumo_faturado_valor`) VALUES (7611, 300, 150)")
         Dim linha = FaturaGrupoB()
         Assert.Equal({"CLIENTE DO MESMO DIA", "0", "", ""}, {Convert.ToString(linha("nome")), Convert.ToString(linha("dias_consumo")), Convert.ToString(linha("media_consumo_diario")), Convert.ToString(linha("valor_diario"))})
-    End Sub
-
-    <Fact>
-    Public Sub MedidoresVsUcSemDataDeLigacaoGuardaAInstalacaoDoMedidor()
-        Ambiente.Sql("DELETE FROM `medicao`.`medidor` WHERE `id` = 9972;" &
-                     "INSERT INTO `medicao`.`medidor` (`id`, `numero`, `data_instalacao`, `situacao`) VALUES (9972, 'MED-S', '2018-05-01', 'I')")
-        amb.Valor("DELETE FROM `uc`; INSERT INTO `uc` (`id`, `zlc`, `nome`, `data_ligacao`, `situacao`, `id_medidor`) VALUES (9971, '00107000971', 'UNIDADE SEM LIGACAO', NULL, 'L', 9972)")
-        Dim tela As New Tela
-        Try
-            tela.Executar(Sub()
-                              amb.UsarEmpresa()
-                              Dim frm = Tela.Mostrar(New frmTestes)
-                              Tela.Clicar(frm, "btnMedidoresUnidadesConsumidoras")
-                          End Sub)
-        Finally
-            Ambiente.Sql("DELETE FROM `medicao`.`medidor` WHERE `id` = 9972")
-        End Try
-        Assert.Equal({"OK"}, tela.Mensagens)
-        Assert.Equal("9971|9972|2018-05-01", amb.Valor("SELECT CONCAT_WS('|', `u_id`, `u_data_ligacao`, `m_id`, `m_data_instalacao`) FROM `medidor_marcos`"))
     End Sub
 
     <Fact>
