@@ -101,16 +101,7 @@ Public Class AtualizacaoTestes
 
     <Fact>
     Public Sub AtualizacaoPelaInternetBaixaParaUPDATEEOLoginApagaAsSobras()
-        Dim porta As Integer
-        Dim livre As New Sockets.TcpListener(IPAddress.Loopback, 0)
-        livre.Start()
-        porta = CType(livre.LocalEndpoint, IPEndPoint).Port
-        livre.Stop()
-        Dim servidor As New HttpListener
-        servidor.Prefixes.Add("http://localhost:" & porta & "/")
-        servidor.Start()
-        Dim atendimento As New Thread(Sub() Servir(servidor)) With {.IsBackground = True}
-        atendimento.Start()
+        Dim servidor = IniciarServidor()
 
         Dim pastaUpdate = Path.Combine(pastaPrograma, "UPDATE")
         Dim tela As New Tela
@@ -119,7 +110,7 @@ Public Class AtualizacaoTestes
         Dim sobras As New List(Of Boolean)
         tela.Executar(Sub()
                           amb.UsarEmpresa()
-                          Configurar("autoUpdate.urlRepositorio", "http://localhost:" & porta & "/")
+                          Configurar("autoUpdate.urlRepositorio", servidor.Prefixes.First())
                           AutoUpdate.modUpdate.MontaUpdateDat("update.dat;version.dat", repositorio)
                           PublicarVersaoNova()
                           resultado = Verificar(TipoUpdate.tpINTERNET)
@@ -151,22 +142,14 @@ Public Class AtualizacaoTestes
     <Fact>
     Public Sub VerificacaoPelaInternetLeOUpdateDatServidoSemTamanho()
         ' O servidor manda os arquivos em partes (chunked), sem Content-Length.
-        Dim livre As New Sockets.TcpListener(IPAddress.Loopback, 0)
-        livre.Start()
-        Dim porta = CType(livre.LocalEndpoint, IPEndPoint).Port
-        livre.Stop()
-        Dim servidor As New HttpListener
-        servidor.Prefixes.Add("http://localhost:" & porta & "/")
-        servidor.Start()
-        Dim atendimento As New Thread(Sub() Servir(servidor, True)) With {.IsBackground = True}
-        atendimento.Start()
+        Dim servidor = IniciarServidor(True)
 
         Dim tela As New Tela
         Dim resultado As String = ""
         Dim erro As String = ""
         tela.Executar(Sub()
                           amb.UsarEmpresa()
-                          Configurar("autoUpdate.urlRepositorio", "http://localhost:" & porta & "/")
+                          Configurar("autoUpdate.urlRepositorio", servidor.Prefixes.First())
                           AutoUpdate.modUpdate.MontaUpdateDat("update.dat;version.dat", repositorio)
                           PublicarVersaoNova()
                           resultado = Verificar(TipoUpdate.tpINTERNET)
@@ -176,6 +159,20 @@ Public Class AtualizacaoTestes
         Assert.Equal("", erro)
         Assert.Equal("S", resultado)
     End Sub
+
+    '// um servidor HTTP dos arquivos do repositório, numa porta livre; em partes (chunked), sem Content-Length, se pedido
+    Private Function IniciarServidor(Optional emPartes As Boolean = False) As HttpListener
+        Dim livre As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        livre.Start()
+        Dim porta = CType(livre.LocalEndpoint, IPEndPoint).Port
+        livre.Stop()
+        Dim servidor As New HttpListener
+        servidor.Prefixes.Add("http://localhost:" & porta & "/")
+        servidor.Start()
+        Dim atendimento As New Thread(Sub() Servir(servidor, emPartes)) With {.IsBackground = True}
+        atendimento.Start()
+        Return servidor
+    End Function
 
     '// serve os arquivos do repositório por HTTP
     Private Sub Servir(servidor As HttpListener, Optional emPartes As Boolean = False)

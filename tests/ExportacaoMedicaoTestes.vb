@@ -24,20 +24,6 @@ Public Class ExportacaoMedicaoTestes
         Directory.Delete(pasta, True)
     End Sub
 
-    '// Responde ao diálogo comum aberto (no Mono, um formulário sem nome que guarda o diálogo em "owner"): no de
-    '// arquivo, digita o caminho e clica em Salvar; no de pasta, escolhe a pasta e clica em OK.
-    Private Shared Sub Escolher(f As Form, caminho As String)
-        Dim privado = BindingFlags.NonPublic Or BindingFlags.Instance
-        Dim dialogo As CommonDialog = f.GetType().GetField("owner", privado).GetValue(f)
-        If TypeOf dialogo Is FileDialog Then
-            CType(GetType(FileDialog).GetField("fileNameComboBox", privado).GetValue(dialogo), ComboBox).Text = caminho
-            CType(GetType(FileDialog).GetField("openSaveButton", privado).GetValue(dialogo), Button).PerformClick()
-        Else
-            CType(dialogo, FolderBrowserDialog).SelectedPath = caminho
-            CType(GetType(FolderBrowserDialog).GetField("okButton", privado).GetValue(dialogo), Button).PerformClick()
-        End If
-    End Sub
-
     <Fact>
     Public Sub EspelhoDaTabelaMedidorGravaOsMedidoresDasUCsNaPastaEscolhida()
         Dim medicao = amb.Integracao("medicao")
@@ -51,7 +37,7 @@ Public Class ExportacaoMedicaoTestes
         tela.Executar(Sub()
                           amb.UsarEmpresa()
                           Dim espelho = Tela.Mostrar(New frmEspelhoTabelaMedidor)
-                          tela.AoAbrir("", Sub(f) Escolher(f, pasta))
+                          tela.AoAbrir("", Sub(f) Tela.Escolher(f, pasta))
                           Tela.Clicar(espelho, "tsbExportar")
                       End Sub)
         Assert.Equal({"Arquivo XLS gerado com sucesso!"}, tela.Mensagens)
@@ -94,7 +80,7 @@ Public Class ExportacaoMedicaoTestes
                               CType(Tela.Campo(pesquisa, "dtpDataInicial"), DateTimePicker).Value = #3/1/2024#
                               CType(Tela.Campo(pesquisa, "dtpDataFinal"), DateTimePicker).Value = #3/31/2024#
                               Tela.Clicar(pesquisa, "btPesquisa")
-                              tela.AoAbrir("", Sub(f) Escolher(f, arquivo))
+                              tela.AoAbrir("", Sub(f) Tela.Escolher(f, arquivo))
                               Tela.Clicar(pesquisa, "btExportar")
                               Assert.True(pesquisa.Enabled)
                           End Sub)

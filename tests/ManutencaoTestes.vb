@@ -48,10 +48,6 @@ Public Class ManutencaoTestes
         Return c.Controls.OfType(Of Button).Concat(c.Controls.Cast(Of Control).SelectMany(Function(f) Botoes(f)))
     End Function
 
-    Private Shared Function Controles(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(f) {f}.Concat(Controles(f)))
-    End Function
-
     Private Function Valor(sql As String, Optional banco As String = Nothing) As String
         Return Ambiente.Sql(sql, If(banco, amb.Esquema)).Replace(ControlChars.Tab, "|")
     End Function
@@ -259,8 +255,8 @@ Public Class ManutencaoTestes
     End Sub
 
     '// Imprime a fatura 20 de 06/2012 (Button2, a segunda via do grupo B) e devolve a linha do relatório mostrado
-    Private Function FaturaGrupoB(Optional tela As Tela = Nothing) As DataRow
-        tela = If(tela, New Tela)
+    Private Function FaturaGrupoB() As DataRow
+        Dim tela As New Tela
         Dim linhas As DataRow() = Nothing
         tela.Executar(Sub()
                           amb.UsarEmpresa()
@@ -315,11 +311,7 @@ Public Class ManutencaoTestes
         ws.Cells(1, 30).Value = "I"
         xls.SaveXlsx(arquivo)
         Dim tela As New Tela
-        ' No diálogo de abrir, o nome do arquivo e Open.
-        tela.AoAbrir("", Sub(f)
-                             Controles(f).OfType(Of ComboBox).Single(Function(c) c.Text = "*.xlsx").Text = arquivo
-                             Botoes(f).Single(Function(b) b.Text = "Open").PerformClick()
-                         End Sub)
+        tela.AoAbrir("", Sub(f) Tela.Escolher(f, arquivo))
         Clicar("Button23", Nothing, tela)
         Assert.Equal({"Concluído!" & vbCrLf & vbCrLf & "Importados: 1" & vbCrLf & "Ignorados: 0"}, tela.Mensagens)
         Assert.Equal("IMP-7701|I", Valor("SELECT CONCAT_WS('|', `numero`, `situacao`) FROM `medidor` WHERE `modelo` = 'Importado'", amb.Banco("medicao")))

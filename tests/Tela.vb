@@ -197,6 +197,22 @@ Public Class Tela
         Assert.Null(Aberto("frmPesquisaSimples"))
     End Sub
 
+    ''' <summary>
+    ''' Responde ao diálogo comum aberto (no Mono, um formulário sem nome que guarda o diálogo em "owner"): no de
+    ''' arquivo, digita o caminho e clica em Abrir ou Salvar; no de pasta, escolhe a pasta e clica em OK.
+    ''' </summary>
+    Public Shared Sub Escolher(f As Form, caminho As String)
+        Dim privado = BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim dialogo As CommonDialog = f.GetType().GetField("owner", privado).GetValue(f)
+        If TypeOf dialogo Is FileDialog Then
+            CType(GetType(FileDialog).GetField("fileNameComboBox", privado).GetValue(dialogo), ComboBox).Text = caminho
+            CType(GetType(FileDialog).GetField("openSaveButton", privado).GetValue(dialogo), Button).PerformClick()
+        Else
+            CType(dialogo, FolderBrowserDialog).SelectedPath = caminho
+            CType(GetType(FolderBrowserDialog).GetField("okButton", privado).GetValue(dialogo), Button).PerformClick()
+        End If
+    End Sub
+
     ''' <summary>A instância padrão (My.Forms) de um formulário do programa.</summary>
     Public Shared Function Padrao(nome As String) As Form
         Dim projeto = GetType(frmLogin).Assembly.GetType("MelreLia.My.MyProject")
