@@ -33,6 +33,8 @@ Partial Public Class frmTestes
         Dim total_pendente As Double = 0
         Dim valor_pendente As Double = 0
         Dim meses_consumo As Integer = 0
+        Dim dias_consumo As Double = 0
+        Dim nome_maquina As String = EscaparSql(Environment.MachineName)
 
         ' Only digits are kept because AnoMes goes into the first query without quotes. Slashes or
         ' dashes typed between year and month are removed, so it compares as a plain number
@@ -41,7 +43,7 @@ Partial Public Class frmTestes
 
         ' Rows of this workstation are cleared for every print, so the select at the end only sees
         ' the bill being printed now.
-        sql = "DELETE FROM tmp_impressao_nf WHERE nome_maquina = """ & EscaparSql(Environment.MachineName) & """"
+        sql = "DELETE FROM tmp_impressao_nf WHERE nome_maquina = """ & nome_maquina & """"
         Call Executar(sql)
 
         ' Column names here must match the names written by the INSERT and read by the final
@@ -191,7 +193,7 @@ Partial Public Class frmTestes
                 ' Numbers are sent inside quotes too, and MySQL converts them to the numeric
                 ' column types.
                 sql = "INSERT INTO tmp_impressao_nf SET "
-                sql += "nome_maquina = """ & EscaparSql(Environment.MachineName) & """, "
+                sql += "nome_maquina = """ & nome_maquina & """, "
                 sql += "numero_nf = " & classPrincipal.ValidarCampo(rs.Fields("numero_nf"), "") & ", "
                 sql += "cfop = """ & EscaparSql(classPrincipal.ValidarCampo(rs.Fields("cfop"), "")) & """, "
                 sql += "nome = """ & EscaparSql(classPrincipal.ValidarCampo(rs.Fields("nome"), "")) & """, "
@@ -230,12 +232,13 @@ Partial Public Class frmTestes
                 ' months gives 270.
                 sql += "media_consumo_3_meses = """ & Replace(CStr(If(meses_consumo > 0, consumo_3_meses / meses_consumo, 0)), ",", ".") & """, "
                 sql += "maior_consumo = """ & Replace(CDbl(classPrincipal.ValidarCampo(rs.Fields("maior_consumo"), "")), ",", ".") & """, "
-                sql += "dias_consumo = """ & Replace(CDbl(classPrincipal.ValidarCampo(rs.Fields("dias_consumo"), "")), ",", ".") & """, "
+                dias_consumo = CDbl(classPrincipal.ValidarCampo(rs.Fields("dias_consumo"), ""))
+                sql += "dias_consumo = """ & Replace(dias_consumo, ",", ".") & """, "
                 ' Billed quantity per day, for example 300 over 30 days gives 10. When
                 ' dias_consumo is 0, NULL is written instead of a quotient.
-                sql += "media_consumo_diario = " & If(CDbl(classPrincipal.ValidarCampo(rs.Fields("dias_consumo"), "")) = 0, "NULL", """" & Replace(CDbl(classPrincipal.ValidarCampo(rs.Fields("consumo_faturado_qtdade"), "")) / CDbl(classPrincipal.ValidarCampo(rs.Fields("dias_consumo"), "")), ",", ".") & """") & ", "
+                sql += "media_consumo_diario = " & If(dias_consumo = 0, "NULL", """" & Replace(CDbl(classPrincipal.ValidarCampo(rs.Fields("consumo_faturado_qtdade"), "")) / dias_consumo, ",", ".") & """") & ", "
                 ' Billed value per day, for example 150.00 over 30 days gives 5.
-                sql += "valor_diario = " & If(CDbl(classPrincipal.ValidarCampo(rs.Fields("dias_consumo"), "")) = 0, "NULL", """" & Replace(CDbl(classPrincipal.ValidarCampo(rs.Fields("consumo_faturado_valor"), "")) / CDbl(classPrincipal.ValidarCampo(rs.Fields("dias_consumo"), "")), ",", ".") & """") & ", "
+                sql += "valor_diario = " & If(dias_consumo = 0, "NULL", """" & Replace(CDbl(classPrincipal.ValidarCampo(rs.Fields("consumo_faturado_valor"), "")) / dias_consumo, ",", ".") & """") & ", "
                 sql += "ocorrencia = """ & EscaparSql(classPrincipal.ValidarCampo(rs.Fields("ocorrencia"), "")) & """, "
                 sql += "leitura_kvarh_anterior = """ & classPrincipal.ValidarCampo(rs.Fields("leitura_anterior_reativo"), "") & """, "
                 sql += "leitura_kvarh_atual = """ & classPrincipal.ValidarCampo(rs.Fields("leitura_atual_reativo"), "") & """, "
@@ -287,7 +290,7 @@ Partial Public Class frmTestes
         sql += "numero_medidor, constante_medidor, fase, tensao, dec_meta, dec_realizado, fec_meta, fec_realizado, dmic_meta, dmic_realizado, "
         sql += "dic_meta, dic_realizado, fic_meta, fic_realizado, mes_ano_referencia "
         sql += "FROM tmp_impressao_nf "
-        sql += "WHERE nome_maquina = """ & EscaparSql(Environment.MachineName) & """ "
+        sql += "WHERE nome_maquina = """ & nome_maquina & """ "
         If Consultar(sql, rs) Then
             If rs.RecordCount > 0 Then
                 Try
