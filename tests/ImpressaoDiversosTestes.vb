@@ -65,7 +65,7 @@ Public Class ImpressaoDiversosTestes
     <Fact>
     Public Sub ContratoDeParcelamentoTrazAUnidadeAsParcelasEAsFaturas()
         Parcelamento()
-        ' Como 30.12.09_Ordem_de_Servico logo após gravar o parcelamento.
+        ' Como frmOrdemServicoParcelamento logo após gravar o parcelamento.
         Dim rpt = Mostrado(Sub(dono) modImpressao.ImprimirContratoParcelamento(41.0, dono, True))
         Assert.Empty(mensagens)
         Assert.Equal("relParcelamentoContrato.rpt", rpt.Name)
