@@ -25,7 +25,7 @@ Public Class ConclusaoOS2Testes
         Return Ambiente.Sql(sql, If(banco, amb.Esquema)).Replace(ControlChars.Tab, "|")
     End Function
 
-    ' ---- 126: frmReligacaoAutomatica ----
+    ' ---- frmReligacaoAutomatica ----
 
     <Fact>
     Public Sub ReligacaoAutomaticaAbreAOSDasCortadasQuePagaram()
@@ -61,7 +61,7 @@ Public Class ConclusaoOS2Testes
                      Valor("SELECT `historico` FROM `os_historico` WHERE `id_uc` = 12601 AND `historico` LIKE '%Automática.'"))
     End Sub
 
-    ' ---- 127: frmLevantamentoCarga ----
+    ' ---- frmLevantamentoCarga ----
 
     <Fact>
     Public Sub LevantamentoDeCargaGravaOsEquipamentosDaUnidadeEOsRelê()

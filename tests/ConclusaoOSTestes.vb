@@ -79,7 +79,7 @@ Public Class ConclusaoOSTestes
         Return Linhas("SELECT `historico` FROM `os_historico` WHERE `id_atendimento` = " & protocolo & " ORDER BY `id`")
     End Function
 
-    ' ---- 107: frmOrdemServicoConclusao ----
+    ' ---- frmOrdemServicoConclusao ----
 
     <Fact>
     Public Sub ConclusaoGenericaCortaAUnidadeAquiENoFatwin()
@@ -130,7 +130,7 @@ Public Class ConclusaoOSTestes
         Assert.Equal("L", Valor("SELECT `situacao` FROM `uc` WHERE `id` = 10701"))
     End Sub
 
-    ' ---- 109: frmOrdemServicoConclusaoVistoria (+ frmOrdemServicoConclusaoMotivoReprovacao) ----
+    ' ---- frmOrdemServicoConclusaoVistoria (+ frmOrdemServicoConclusaoMotivoReprovacao) ----
 
     <Fact>
     Public Sub VistoriaAprovadaCobraATaxaDaSegundaVistoriaNoFatwin()
@@ -194,7 +194,7 @@ Public Class ConclusaoOSTestes
         Assert.Equal("9040000011", Valor("SELECT `codigo` FROM `taxas`", fatwin))
     End Sub
 
-    ' ---- 110: frmOrdemServicoConclusaoReligacao ----
+    ' ---- frmOrdemServicoConclusaoReligacao ----
 
     <Fact>
     Public Sub ReligacaoLigaAUnidadeGravaALeituraEOsColaboradoresECobraATaxa()
@@ -232,7 +232,7 @@ Public Class ConclusaoOSTestes
         Assert.Equal("9040000041|12.3000", Valor("SELECT `codigo`, `valor` FROM `taxas`", fatwin))
     End Sub
 
-    ' ---- 111: frmDesligamentoPedidoConclusao ----
+    ' ---- frmDesligamentoPedidoConclusao ----
 
     <Fact>
     Public Sub DesligamentoAPedidoRetiraMedidorERamalEDesativaAUnidade()
@@ -293,7 +293,7 @@ Public Class ConclusaoOSTestes
         Assert.Equal("L", Valor("SELECT `situacao` FROM `unidb`", fatwin))
     End Sub
 
-    ' ---- 112: frmOrdemServicoConclusaoVerifLeitura ----
+    ' ---- frmOrdemServicoConclusaoVerifLeitura ----
 
     <Fact>
     Public Sub VerificacaoDeLeituraGravaAConferenciaDoMedidorNaOS()
@@ -336,7 +336,7 @@ Public Class ConclusaoOSTestes
         Assert.Equal("NULL|NULL|123.0000", Valor("SELECT `id_medidor`, `medidor_constante`, `medidor_leitura_kwh` FROM `os_conclusao` WHERE `id` = 2024112002"))
     End Sub
 
-    ' ---- 113: frmOrdemServicoConclusaoAfericao ----
+    ' ---- frmOrdemServicoConclusaoAfericao ----
 
     <Fact>
     Public Sub AfericaoImprocedenteGravaAInstalacaoNoLaudoECobraATaxa()
@@ -378,7 +378,7 @@ Public Class ConclusaoOSTestes
         Assert.Equal("9040000021|40.0000", Valor("SELECT `codigo`, `valor` FROM `taxas`", fatwin))
     End Sub
 
-    ' ---- 115: frmOrdemServicoConclusaoTrocaMedidor ----
+    ' ---- frmOrdemServicoConclusaoTrocaMedidor ----
 
     <Fact>
     Public Sub TrocaDeMedidorInstalaOVagoEDevolveOAntigo()
@@ -407,7 +407,7 @@ Public Class ConclusaoOSTestes
         Assert.Equal({"{2024115001-1} 30.10-TROCA DE MEDIDOR: Novo Medidor: MED-10712 Leitura Kwh: 7,0000.", "{2024115001-1} 30.10-TROCA DE MEDIDOR: CONLUÍDA."}, Historico(2024115001))
     End Sub
 
-    ' ---- 116: frmOrdemServicoConclusaoRetiradaRamal ----
+    ' ---- frmOrdemServicoConclusaoRetiradaRamal ----
 
     <Fact>
     Public Sub RetiradaDeRamalDesativaRamalEUnidadeAquiENoFatwin()
@@ -436,7 +436,7 @@ Public Class ConclusaoOSTestes
         Assert.Equal("I|2024-05-06||0.0000|[06/05/2024]: DESATIVADO: 2024116001/1", Valor("SELECT `situacao`, `data_desligamento`, `num`, `idmedidor`, `historico` FROM `unidb` WHERE `unid_id` = 5001", fatwin))
     End Sub
 
-    ' ---- 117: frmOrdemServicoConclusaoSubstRamal ----
+    ' ---- frmOrdemServicoConclusaoSubstRamal ----
 
     <Fact>
     Public Sub SubstituicaoDeRamalLigaONovoEDesativaOAntigo()
@@ -483,7 +483,7 @@ Public Class ConclusaoOSTestes
         Assert.Equal("CASA FECHADA|CLIENTE AUSENTE|0", Valor("SELECT `historico`, `justificativa`, `procedente` FROM `os_conclusao` WHERE `id` = 2024117002"))
     End Sub
 
-    ' ---- 118: frmOrdemServicoConclusaoDesligProgramado ----
+    ' ---- frmOrdemServicoConclusaoDesligProgramado ----
 
     <Fact>
     Public Sub DesligamentoProgramadoRetiraMedidorERamalEDesligaAUnidade()
@@ -516,7 +516,7 @@ Public Class ConclusaoOSTestes
         Assert.Equal("4|10711|10701|1|2024118001", Valor("SELECT `idsituacao`, `idmedidor`, `idunidade_consumidora`, `os_id`, `os_protocolo` FROM `medidores_unidade_consumidora`", fatwin))
     End Sub
 
-    ' ---- 119: frmOrdemServicoConclusaoReligProgramada ----
+    ' ---- frmOrdemServicoConclusaoReligProgramada ----
 
     <Fact>
     Public Sub ReligacaoProgramadaInstalaMedidorERamalDepoisDaTrocaDePadrao()
@@ -557,7 +557,7 @@ Public Class ConclusaoOSTestes
         Assert.Equal("1|10712|10701|2", Valor("SELECT `idsituacao`, `idmedidor`, `idunidade_consumidora`, `os_id` FROM `medidores_unidade_consumidora`", fatwin))
     End Sub
 
-    ' ---- 108: frmOrdemServicoConclusaoNovaLigacao ----
+    ' ---- frmOrdemServicoConclusaoNovaLigacao ----
 
     ''' <summary>
     ''' O pedido de ligação 2024108001 do reclamante 10800 para a unidade em ligação 10801, com a vistoria (sub-OS 2)
