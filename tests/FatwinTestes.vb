@@ -206,8 +206,7 @@ Public Class FatwinTestes
                           fechada = New frmConveniosTaxasDiversos("2024613003", "30.12.02", "61301", "61303").IsDisposed
                       End Sub)
         Assert.True(fechada)
-        Dim aviso = nova.Mensagens
-        Assert.Equal({"A unidade consumidora selecionada ainda não foi exportada para o Fatwin!" & vbCrLf & vbCrLf & "Faça a exportação das ligações novas para o Fatwin e tente novamente."}, aviso)
+        Assert.Equal({"A unidade consumidora selecionada ainda não foi exportada para o Fatwin!" & vbCrLf & vbCrLf & "Faça a exportação das ligações novas para o Fatwin e tente novamente."}, nova.Mensagens)
     End Sub
 
     '// Clica na célula da grade, como o usuário (o evento Click da grade)
@@ -381,8 +380,7 @@ Public Class FatwinTestes
                           Tela.Clicar(req, "btAddMaterial")
                           itens = CType(Tela.Campo(req, "lvMaterial"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))).ToArray()
                           Tela.Clicar(req, "btImprimir")
-                          Dim rel = Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio)().Single(Function(f) f.Visible)
-                          rpt = rel.cryRpt
+                          rpt = Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio)().Single(Function(f) f.Visible).cryRpt
                       End Sub)
         Assert.Equal("2024613020|1|LUIZA|ATENDENTE T613|ATENDENTE T613", campos)
         Assert.Equal(2, tela.Mensagens.Count)
