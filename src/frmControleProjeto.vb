@@ -290,13 +290,13 @@ Public Class frmControleProjeto
         For Each dtg As DataGridViewRow In dtgResultado.Rows
             If dtg.Displayed And String.IsNullOrEmpty(dtg.Cells("P").Value.ToString) Then
 
-                lstrInicio = IIf(String.IsNullOrEmpty(dtg.Cells("Inicio").Value.ToString), "", CStr(dtg.Cells("Inicio").Value.ToString))
-                lstrLimite = IIf(String.IsNullOrEmpty(dtg.Cells("Limite").Value.ToString), "", CStr(dtg.Cells("Limite").Value.ToString))
-                lstrConclusao = IIf(String.IsNullOrEmpty(dtg.Cells("Conclusão").Value.ToString), "", CStr(dtg.Cells("Conclusão").Value.ToString))
-                lstrCancelado = IIf(String.IsNullOrEmpty(dtg.Cells("Cancelado").Value.ToString), "", CStr(dtg.Cells("Cancelado").Value.ToString))
-                lstrStatus = IIf(String.IsNullOrEmpty(dtg.Cells("Situação").Value.ToString), "PE", CStr(dtg.Cells("Situação").Value.ToString))
+                lstrInicio = IIf(String.IsNullOrEmpty(dtg.Cells("Inicio").Value.ToString), "", dtg.Cells("Inicio").Value.ToString)
+                lstrLimite = IIf(String.IsNullOrEmpty(dtg.Cells("Limite").Value.ToString), "", dtg.Cells("Limite").Value.ToString)
+                lstrConclusao = IIf(String.IsNullOrEmpty(dtg.Cells("Conclusão").Value.ToString), "", dtg.Cells("Conclusão").Value.ToString)
+                lstrCancelado = IIf(String.IsNullOrEmpty(dtg.Cells("Cancelado").Value.ToString), "", dtg.Cells("Cancelado").Value.ToString)
+                lstrStatus = IIf(String.IsNullOrEmpty(dtg.Cells("Situação").Value.ToString), "PE", dtg.Cells("Situação").Value.ToString)
 
-                lstrZlc = IIf(String.IsNullOrEmpty(dtg.Cells("Cód UC").Value.ToString), "", CStr(dtg.Cells("Cód UC").Value.ToString))
+                lstrZlc = IIf(String.IsNullOrEmpty(dtg.Cells("Cód UC").Value.ToString), "", dtg.Cells("Cód UC").Value.ToString)
 
                 mdatDataAtual = IIf(IsDate(dtg.Cells("Solicitado").Value), dtg.Cells("Solicitado").Value, "01/01/1900")
                 ldatInicio = IIf(IsDate(lstrInicio), lstrInicio, mdatDataAtual)

@@ -373,11 +373,11 @@ Public Class frmOrdemServicoConclusaoReligProgramada
 
                 classPrincipal.SalvarAuditoria("uc", id_uc, "U", protocolo, sub_protocolo, txtCodigoComercial.Text)
 
-                classFatWin.FW_AtualizaHistoricoUnidade(CLng(txtCodigoVar.Text), "[" & CStr(Format(dtpConclusao.Value, "dd/MM/yyyy")) & "]: RELIGADO: " & protocolo & "/" & CStr(sub_protocolo))
+                classFatWin.FW_AtualizaHistoricoUnidade(CLng(txtCodigoVar.Text), "[" & Format(dtpConclusao.Value, "dd/MM/yyyy") & "]: RELIGADO: " & protocolo & "/" & CStr(sub_protocolo))
 
                 If chkTrocaMedidor.Checked = True Then
                     modFatwin.FW_AtualizaMedidor(CLng(txtCodigoMedidor.Text), 1)
-                    modFatwin.FW_AtualizaMedidorUnidadeConsumidora(CLng(txtCodigoMedidor.Text), CLng(txtCodigoVar.Text), 1, protocolo, sub_protocolo, "[" & CStr(Format(dtpConclusao.Value, "dd/MM/yyyy")) & "]: RELIGADO: " & protocolo & "/" & CStr(sub_protocolo))
+                    modFatwin.FW_AtualizaMedidorUnidadeConsumidora(CLng(txtCodigoMedidor.Text), CLng(txtCodigoVar.Text), 1, protocolo, sub_protocolo, "[" & Format(dtpConclusao.Value, "dd/MM/yyyy") & "]: RELIGADO: " & protocolo & "/" & CStr(sub_protocolo))
                 End If
             Else 'mostrar motivo da reprovacao
                 str_sql = "INSERT "
@@ -531,7 +531,7 @@ Public Class frmOrdemServicoConclusaoReligProgramada
                     txtFaseLigacaoRamal.Text = txtFaseLigacaoRamal.Text & "N"
                 End If
 
-                If CStr(rst.Fields("tipo_ligacao").Value.ToString) = "A" Then
+                If rst.Fields("tipo_ligacao").Value.ToString = "A" Then
                     txtTipoLigacaoRamal.Text = "Aérea"
                 Else
                     txtTipoLigacaoRamal.Text = "Subterrânea"

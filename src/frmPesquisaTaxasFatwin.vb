@@ -161,7 +161,7 @@ Public Class frmPesquisaTaxasFatwin
 
         If classMySQL.Consultar(sql, rs, True, True) Then
             If rs.RecordCount > 0 Then
-                get_id_consumidor_fatwin = CStr((rs.Fields("consreg_fatwin").Value).ToString)
+                get_id_consumidor_fatwin = (rs.Fields("consreg_fatwin").Value).ToString
             End If
             rs.Close()
         End If
@@ -327,7 +327,7 @@ Public Class frmPesquisaTaxasFatwin
                 If rs.RecordCount > 0 Then
                     ' A missing code row sets the value to 0, so that row is never listed under
                     ' the value rule.
-                    Valor = CStr((rs.Fields("valor").Value).ToString)
+                    Valor = (rs.Fields("valor").Value).ToString
                 Else
                     Valor = 0
                 End If
@@ -352,7 +352,7 @@ Public Class frmPesquisaTaxasFatwin
 
         If classMySQL.Consultar(sql, rs, True, True) Then
             If rs.RecordCount > 0 Then
-                quantidade = CStr((rs.Fields("quant").Value).ToString)
+                quantidade = (rs.Fields("quant").Value).ToString
             End If
             rs.Close()
         End If

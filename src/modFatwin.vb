@@ -86,7 +86,7 @@ Module modFatwin
                             dblValorAberto += dblValor
 
                             With plsvFaturasAberto.Items
-                                .Add(CStr(Microsoft.VisualBasic.Right(lngAnomes, 2)) & "/" & Microsoft.VisualBasic.Left(lngAnomes, 4))
+                                .Add(Microsoft.VisualBasic.Right(lngAnomes, 2) & "/" & Microsoft.VisualBasic.Left(lngAnomes, 4))
                                 With .Item(.Count - 1).SubItems
                                     .Add(Format(dtmVencimento, "dd/MM/yyyy"))
                                     .Add(Format(dblValor, "#,##0.00"))
@@ -153,7 +153,7 @@ Module modFatwin
                                 dblValorAbertoOutras += dblValor
 
                                 With plsvFaturasAbertasOutrasUC.Items
-                                    .Add(CStr(Microsoft.VisualBasic.Right(lngAnomes, 2)) & "/" & Microsoft.VisualBasic.Left(lngAnomes, 4))
+                                    .Add(Microsoft.VisualBasic.Right(lngAnomes, 2) & "/" & Microsoft.VisualBasic.Left(lngAnomes, 4))
                                     With .Item(.Count - 1).SubItems
                                         .Add(Format(dtmVencimento, "dd/MM/yyyy"))
                                         .Add(Format(dblValor, "#,##0.00"))
@@ -220,7 +220,7 @@ Module modFatwin
                             strGrupo = IIf(IsDBNull(.Fields("grupo").Value), "B", .Fields("grupo").Value)
 
                             With plsvFaturasPagas.Items
-                                .Add(CStr(Microsoft.VisualBasic.Right(lngAnomes, 2)) & "/" & Microsoft.VisualBasic.Left(lngAnomes, 4))
+                                .Add(Microsoft.VisualBasic.Right(lngAnomes, 2) & "/" & Microsoft.VisualBasic.Left(lngAnomes, 4))
                                 With .Item(.Count - 1).SubItems
                                     .Add(Format(dtmVencimento, "dd/MM/yyyy"))
                                     .Add(Format(dblValor, "#,##0.00"))
@@ -282,7 +282,7 @@ Module modFatwin
 
                             ' PREENCHER DADOS
                             With plsvFaturasReserva.Items
-                                .Add(CStr(Microsoft.VisualBasic.Right(lngAnomes, 2)) & "/" & Microsoft.VisualBasic.Left(lngAnomes, 4))
+                                .Add(Microsoft.VisualBasic.Right(lngAnomes, 2) & "/" & Microsoft.VisualBasic.Left(lngAnomes, 4))
                                 With .Item(.Count - 1).SubItems
                                     .Add(Format(dtmVencimento, "dd/MM/yyyy"))
                                     .Add(Format(dblValor, "#,##0.00"))

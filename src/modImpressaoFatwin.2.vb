@@ -144,7 +144,7 @@ Partial Module modImpressaoFatwin
                 lstrValorItem = Left(lstrItem, lintPos3 - 1)
                 If Left(lstrValorItem, Len(astrBusca)) = astrBusca Then
                     If lintPos2 > 0 Then
-                        lstrValor = CStr(Mid(lstrItem, lintPos2 + 1, lintPos1 - 1 - lintPos3))
+                        lstrValor = Mid(lstrItem, lintPos2 + 1, lintPos1 - 1 - lintPos3)
                     Else
                         lstrValor = ""
                     End If
@@ -415,7 +415,7 @@ Partial Module modImpressaoFatwin
         lstrSQL_Insert = lstrSQL_Insert & "codbarra,dvcodbarra,valorliq,1,'" & pnomemaquina & "' from " & strBD_FatWin & ".nf where CONCAT(numnf,mesano) in ("
 
         ' An empty array makes the comma cut below get length -1 and raise an error.
-        For lintI = 0 To CInt(UBound(numnf))
+        For lintI = 0 To UBound(numnf)
             lstrSQL_Comple = lstrSQL_Comple & "'" & EscaparValorSql(numnf(lintI)) & "',"
         Next
 
