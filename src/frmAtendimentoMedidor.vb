@@ -307,7 +307,7 @@ Public Class frmAtendimentoMedidor
 
         Dim strRetorno As String = TestarCampos(New Control() {txtSolicitante})
         If strRetorno.Length > 0 Then
-            MsgBox(strRetorno, 48, "Informação requerida")
+            MsgBox(strRetorno, MsgBoxStyle.Exclamation, "Informação requerida")
             Exit Sub
         End If
 

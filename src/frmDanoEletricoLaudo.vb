@@ -778,7 +778,7 @@ Public Class frmDanoEletricoLaudo
                         If .RecordCount = 1 Then
                             Dim streamEletr As New ADODB.Stream
                             Try
-                                streamEletr.Type = 1 '  adTypeBinary
+                                streamEletr.Type = ADODB.StreamTypeEnum.adTypeBinary
                                 streamEletr.Open()
                                 streamEletr.LoadFromFile(Me.txtArquivo.Text)
 

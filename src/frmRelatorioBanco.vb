@@ -94,7 +94,7 @@ Public Class frmRelatorioBanco
                     ' Exit Sub skips the shared cleanup at the end, so it is repeated here.
                     relatorio.Load(My.Application.Info.DirectoryPath & "\rel\banco.rpt")
                 Catch ex As Exception
-                    MsgBox("Não foi possível localizar o arquivo `banco.rpt`!", 16)
+                    MsgBox("Não foi possível localizar o arquivo `banco.rpt`!", MsgBoxStyle.Critical)
                     relatorio.Dispose()
                     fValida.Close()
                     Me.Enabled = True
@@ -110,11 +110,11 @@ Public Class frmRelatorioBanco
                 fRel.cryRpt = relatorio
                 fRel.Show(Me)
             Else
-                MsgBox("Sem registros para imprimir!", 48)
+                MsgBox("Sem registros para imprimir!", MsgBoxStyle.Exclamation)
                 relatorio.Dispose()
             End If
         Else
-            MsgBox("Erro ao consultar!", 16)
+            MsgBox("Erro ao consultar!", MsgBoxStyle.Critical)
             relatorio.Dispose()
         End If
 
