@@ -127,9 +127,8 @@ Public Class classNotificacaoOuvidoria
 
         If Modulos.classMySQL.Consultar(yMySQL, yRsConsulta, True, True) Then
             With yRsConsulta
-                ' 1 is the ADODB open state. The fields are only read, and the recordset only
-                ' closed, when it is open.
-                If .State = 1 Then
+                ' The fields are only read, and the recordset only closed, when it is open.
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
 
                     If .RecordCount > 0 Then
                         Do While Not .EOF

@@ -79,9 +79,8 @@ Public Class frmAneelGerarAtendimentos
             ' twice.
             If Consultar(strFiltroCid, rsTemp, True, True) Then
                 With rsTemp
-                    ' State 1 is adStateOpen; a recordset that failed to open is skipped and not
-                    ' closed.
-                    If .State = 1 Then
+                    ' A recordset that failed to open is skipped and not closed.
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Call BarraProgresso(pgb, tsslblPerc, tsslblInfo, 0, .RecordCount)
                             Do While Not (.EOF)
@@ -199,7 +198,7 @@ Public Class frmAneelGerarAtendimentos
             ' orders in March gives 1 here and 3 in the next block.
             If Consultar(strFiltroCid, rsTemp, True, True) Then
                 With rsTemp
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Call BarraProgresso(pgb, tsslblPerc, tsslblInfo, 0, .RecordCount)
                             Do While Not (.EOF)
@@ -232,7 +231,7 @@ Public Class frmAneelGerarAtendimentos
 
             If Consultar(strFiltroCid, rsTemp, True, True) Then
                 With rsTemp
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Call BarraProgresso(pgb, tsslblPerc, tsslblInfo, 0, .RecordCount)
                             Do While Not (.EOF)
@@ -280,7 +279,7 @@ Public Class frmAneelGerarAtendimentos
             ' next adds to two different rows.
             If Consultar(strFiltroCid, rsTemp, True, True) Then
                 With rsTemp
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Call BarraProgresso(pgb, tsslblPerc, tsslblInfo, 0, .RecordCount)
                             Do While Not (.EOF)
@@ -331,7 +330,7 @@ Public Class frmAneelGerarAtendimentos
 
             If Consultar(strFiltroCid, rsTemp, True, True) Then
                 With rsTemp
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Call BarraProgresso(pgb, tsslblPerc, tsslblInfo, 0, .RecordCount)
                             Do While Not (.EOF)
@@ -617,7 +616,7 @@ Public Class frmAneelGerarAtendimentos
             ' and id_sub, so each sub-order gets its own.
             If Consultar(strComp, rsTemp, True, True) Then
                 With rsTemp
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Call BarraProgresso(pgb, tsslblPerc, tsslblInfo, 0, .RecordCount)
                             Do While Not (.EOF)
@@ -894,7 +893,7 @@ Public Class frmAneelGerarAtendimentos
 
             If Consultar(strSql, rsTemp, True, True) Then
                 With rsTemp
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Call BarraProgresso(pgb, tsslblPerc, tsslblInfo, 0, .RecordCount)
 
@@ -1119,7 +1118,7 @@ Public Class frmAneelGerarAtendimentos
 
             If Consultar(strSql, rsTemp, True, True) Then
                 With rsTemp
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Call BarraProgresso(pgb, tsslblPerc, tsslblInfo, 0, .RecordCount)
 
@@ -1208,7 +1207,7 @@ Public Class frmAneelGerarAtendimentos
 
             If Consultar(strSql, rsTemp, True, True) Then
                 With rsTemp
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Call BarraProgresso(pgb, tsslblPerc, tsslblInfo, 0, .RecordCount)
 

@@ -92,8 +92,8 @@ Partial Public Class frmAtendimentoComercial
                 Loop
             End If
 
-            ' 1 is the open state; closing only an open recordset avoids an error on a closed one.
-            If rSubMenu.State = 1 Then rSubMenu.Close()
+            ' Closing only an open recordset avoids an error on a closed one.
+            If rSubMenu.State = ADODB.ObjectStateEnum.adStateOpen Then rSubMenu.Close()
         End If
     End Sub
     Private Sub AbrirFormSubMenu(sender As Object, e As EventArgs)

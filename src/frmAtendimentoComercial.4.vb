@@ -107,7 +107,7 @@ Partial Public Class frmAtendimentoComercial
             Else
                 MsgBox("Ocorreu um erro ao consultar a unidade consumidora!", MsgBoxStyle.Critical)
             End If
-            If objRs.State = 1 Then objRs.Close()
+            If objRs.State = ADODB.ObjectStateEnum.adStateOpen Then objRs.Close()
         End If
 
     End Sub
@@ -216,7 +216,7 @@ Partial Public Class frmAtendimentoComercial
                 txtObservacao.Text += objRs.Fields("observacao").Value.ToString
             End If
         End If
-        If objRs.State = 1 Then objRs.Close()
+        If objRs.State = ADODB.ObjectStateEnum.adStateOpen Then objRs.Close()
 
     End Sub
 
@@ -240,8 +240,8 @@ Partial Public Class frmAtendimentoComercial
 
         If Consultar(strSql, objRs, True, True) Then
             With objRs
-                ' 1 is adStateOpen. The recordset is closed only when it was opened.
-                If .State = 1 Then
+                ' The recordset is closed only when it was opened.
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         txtObservacao.Text = "Local Votação: " _
                                            & IIf(

@@ -35,7 +35,7 @@ Partial Public Class frmAtendimentoComercial
         TextoSQL &= " WHERE `id` = '" & Replace(Replace(CodigoComercial, "\", "\\"), "'", "''") & "' "
         If classMySQL.Consultar(TextoSQL, Rs, True, True) = True Then
             Rs_mySQL = Rs
-            If Rs_mySQL.State = 1 Then
+            If Rs_mySQL.State = ADODB.ObjectStateEnum.adStateOpen Then
                 If Rs_mySQL.RecordCount > 0 Then
                     ' A null column counts as 0, so a permission is granted only when the column
                     ' holds exactly 1.
@@ -108,7 +108,7 @@ Partial Public Class frmAtendimentoComercial
                     TextoSQL &= " WHERE `id` = " & IdUC & " "
                     If classMySQL.Consultar(TextoSQL, Rs, True, True) Then
                         Rs_mySQL = Rs
-                        If Rs_mySQL.State = 1 Then
+                        If Rs_mySQL.State = ADODB.ObjectStateEnum.adStateOpen Then
                             If Rs_mySQL.RecordCount > 0 Then
                                 Situacao = IIf(IsDBNull(Rs_mySQL.Fields("situacao").Value), "", Rs_mySQL.Fields("situacao").Value)
                             End If
@@ -152,7 +152,7 @@ Partial Public Class frmAtendimentoComercial
                     End If
                     If classMySQL.Consultar(TextoSQL, Rs, True, True) Then
                         Rs_mySQL = Rs
-                        If Rs_mySQL.State = 1 Then
+                        If Rs_mySQL.State = ADODB.ObjectStateEnum.adStateOpen Then
                             If Rs_mySQL.RecordCount > 0 Then
                                 Mensagem = ""
                                 Do While Rs_mySQL.EOF = False

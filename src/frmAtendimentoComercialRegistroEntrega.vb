@@ -107,7 +107,7 @@ Public Class frmAtendimentoComercialRegistroEntrega
         If classMySQL.Consultar(lstrSQL, lrstDados, True, True) Then
             With lrstDados
 
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         txtNome.Text = IIf(IsDBNull(.Fields("nome").Value), "", .Fields("nome").Value)
                         dtpCadastro.Value = CDate(IIf(IsDBNull(.Fields("data_cadastro").Value), ldteNow, .Fields("data_cadastro").Value)).Date

@@ -71,9 +71,9 @@ Partial Public Class frmAtendimentoFatura
 
         If Consultar(strCoalizo, tabela) Then
             With tabela
-                ' State 1 is ADODB's open state; the recordset is closed only when it was opened,
-                ' so it can be reused for the next query.
-                If .State = 1 Then
+                ' The recordset is closed only when it was opened, so it can be reused for the
+                ' next query.
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         Me.grupo = ValidarCampo(tabela.Fields("grupo"), "")
                         Me.sub_classe = ValidarCampo(tabela.Fields("descricao_classe"), "")
@@ -94,7 +94,7 @@ Partial Public Class frmAtendimentoFatura
 
         If Consultar(strCoalizo, tabela) Then
             With tabela
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         cons_id = CInt(Val(tabela.Fields("consreg_fatwin").Value.ToString))
                     End If

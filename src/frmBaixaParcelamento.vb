@@ -198,7 +198,7 @@ Public Class frmBaixaParcelamento
                       "   AND `os`.`id_class_comercial` = '30.12.09'"
             If Consultar(str_Sql, rst, True, True) Then
                 With rst
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Me.txt_OS_Protocolo.Text = IIf(IsDBNull(.Fields("protocolo").Value), 0, .Fields("protocolo").Value)
                             Me.txt_OS_Sub_Protocolo.Text = IIf(IsDBNull(.Fields("sub_protocolo").Value), 0, .Fields("sub_protocolo").Value)

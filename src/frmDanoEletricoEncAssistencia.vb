@@ -157,7 +157,7 @@ Public Class frmDanoEletricoEncAssistencia
         sql += "AND `id_sub` = " & os_id_sub & " "
 
         If Consultar(sql, rs) Then
-            If (rs.State = 1) Then
+            If (rs.State = ADODB.ObjectStateEnum.adStateOpen) Then
                 If (rs.RecordCount > 0) Then
                     ' Later queries and the save build their SQL from these boxes, so the boxes
                     ' stay empty when the order is not found.
@@ -178,7 +178,7 @@ Public Class frmDanoEletricoEncAssistencia
         sql = "select id_equipamento,descricao_equipamento,marca,modelo,descricao,id from reclamacao_equipamento where protocolo=" & os_id & " and sub_protocolo=" & os_id_sub & " and id_fornecedor=0"
 
         If Consultar(sql, rs2) Then
-            If (rs2.State = 1) Then
+            If (rs2.State = ADODB.ObjectStateEnum.adStateOpen) Then
                 If (rs2.RecordCount > 0) Then
 
                     While Not rs2.EOF
@@ -214,7 +214,7 @@ Public Class frmDanoEletricoEncAssistencia
         sql = "select responsavel,id from comunicacao where protocolo=" & os_id & " and protocolo_sub=" & os_id_sub & " and tipo_origem='ENCAMINHAMENTO_AVALIACAO'"
 
         If (Consultar(sql, rs3)) Then
-            If (rs3.State = 1) Then
+            If (rs3.State = ADODB.ObjectStateEnum.adStateOpen) Then
 
                 If (rs3.RecordCount > 0) Then
                     ' The code is shown zero-padded, e.g. 17 as "00017". The update's where clause

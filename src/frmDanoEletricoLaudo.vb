@@ -101,7 +101,7 @@ Public Class frmDanoEletricoLaudo
         Try
             If classMySQL.Consultar(strSQLConsulta, rstConsulta, True, True) Then
                 With rstConsulta
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             txtCodigo.Text = id_protocolo
                             txtSubCodigo.Text = id_sub
@@ -166,7 +166,7 @@ Public Class frmDanoEletricoLaudo
             txtCodigoLaudo.Text = "0"
             If classMySQL.Consultar(strSQLConsulta, rstConsulta, True, True) Then
                 With rstConsulta
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             txtCodigoLaudo.Text = IIf(IsDBNull(.Fields("id").Value), 0, .Fields("id").Value)
                             txtCodigo.Text = Me.protocolo
@@ -238,7 +238,7 @@ Public Class frmDanoEletricoLaudo
             cmb.Items.Clear()
             If classMySQL.Consultar(strSQLConsulta, rstConsulta, True, True) Then
                 With rstConsulta
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             ' Index 0 is this blank item, so index 1 below is the first supplier.
                             cmb.Items.Add("")
@@ -478,7 +478,7 @@ Public Class frmDanoEletricoLaudo
                           " ORDER BY `descricao_equipamento` ASC"
             If classMySQL.Consultar(sqlConsulta, rstConsulta, True, True) Then
                 With rstConsulta
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
 
                             While Not .EOF
@@ -685,7 +685,7 @@ Public Class frmDanoEletricoLaudo
         Try
             If classMySQL.Consultar(sqlConsulta, rstConsulta, True, True) Then
                 With rstConsulta
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount = 1 Then
                             ' Each viewer process deletes the file it was started with when it
                             ' exits.
@@ -773,7 +773,7 @@ Public Class frmDanoEletricoLaudo
 
             If classMySQL.Consultar(sqlArquivar, rstConsulta, False, True) Then
                 With rstConsulta
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         ' The bytes are written only when exactly one row matches.
                         If .RecordCount = 1 Then
                             Dim streamEletr As New ADODB.Stream

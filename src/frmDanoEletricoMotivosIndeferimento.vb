@@ -107,7 +107,7 @@ Public Class frmDanoEletricoMotivosIndeferimento
 
             If classMySQL.Consultar(strSQL, rs, True, True) = True Then
                 With rs
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If (.RecordCount > 0) Then
 
                             txtCodigo.Text = id_protocolo
@@ -254,7 +254,7 @@ Public Class frmDanoEletricoMotivosIndeferimento
 
             If classMySQL.Consultar(strSQL, rs, True, True) = True Then
                 With rs
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If (.RecordCount > 0) Then
                             ' Overwrites the protocol and sub held by the form with the values
                             ' from the found row.
@@ -388,7 +388,7 @@ Public Class frmDanoEletricoMotivosIndeferimento
 
                 With rs
 
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If (.RecordCount > 0) Then
 
                             txtIdMotivoIndeferimento.Text = IIf(IsDBNull(.Fields("id").Value), 0, .Fields("id").Value)

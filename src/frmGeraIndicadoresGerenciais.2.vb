@@ -199,7 +199,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
 
         If classMySQL.Consultar(Sql_Aux, rs1, True, True) = True Then
             With rs1
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         ' Existing rows are cleared only when the query returns columns. With no
                         ' result, the rows from the last call stay.
@@ -252,7 +252,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
 
         If classMySQL.Consultar(strSQL, rs1, True, True) = True Then
             With rs1
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         ' If several rows share the zona, the first one returned is used.
                         BuscaCodigoIbgeMunicipio = IIf(IsDBNull(.Fields("ibge").Value) = True, 0, .Fields("ibge").Value)

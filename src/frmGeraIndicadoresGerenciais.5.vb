@@ -27,8 +27,8 @@ Partial Public Class frmGeraIndicadoresGerenciais
                     & "GROUP BY `tipo_procedencia` "
         If Consultar(strSQLWhr, rsTra, True, True) Then
             With rsTra
-                ' State 1 is adStateOpen, and the recordset is closed only when it was opened.
-                If .State = 1 Then
+                ' The recordset is closed only when it was opened.
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         strTipoProcedencia = IIf(IsDBNull(.Fields("tipo_procedencia").Value), _
                                             "", .Fields("tipo_procedencia").Value)
@@ -155,7 +155,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
                                    & Format(dtDataFinal.Date, "yyyy-MM-dd") & "')) "
         If Consultar(strSQL, rsFW, True, True) Then
             With rsFW
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         ' txtAte shows the total row count and txtDe the running position.
                         ' DoEvents lets the form repaint during a long loop, and it also processes

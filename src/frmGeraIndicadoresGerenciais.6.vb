@@ -23,7 +23,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
 
         If Consultar(strSQL, rst, True, True) Then
             With rst
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         Do While Not .EOF
                             'varre a tabela lida do sistema de acidentes, vendo os campos coincidentes e passando os dados para o atual
@@ -181,7 +181,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
         End If
         If Consultar(strSql, rst, True, True) Then
             With rst
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         txtAte.Text = .RecordCount
                         Application.DoEvents()

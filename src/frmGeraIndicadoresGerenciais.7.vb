@@ -125,7 +125,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
                 With ladoqry
                     ' Nothing is counted when the recordset is not open or has no rows. The grid
                     ' pass below still runs and adds zeros.
-                    If (.State = 1) Then ' If Objeto aberto, fechado = 0 ou Aberto = 1
+                    If (.State = ADODB.ObjectStateEnum.adStateOpen) Then ' If Objeto aberto, fechado = 0 ou Aberto = 1
                         If (.RecordCount > 0) Then
                             ' txtAte shows the total number of rows and txtDe the number processed
                             ' so far. DoEvents lets the form repaint these values during the loop.
@@ -482,7 +482,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
-            If ladoqry.State = 1 Then ladoqry.Close()
+            If ladoqry.State = ADODB.ObjectStateEnum.adStateOpen Then ladoqry.Close()
         End Try
 
 

@@ -39,7 +39,7 @@ Public Class frmHistorico
 
         If Consultar(strSQL, rs, True, True) Then
             With rs
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         ' Both sources are appended with no separator, so the box shows the main
                         ' text followed by the billing text, and saving writes that combined text
@@ -59,7 +59,7 @@ Public Class frmHistorico
 
         If Consultar(strSQL, rs, True, True) Then
             With rs
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If rs.RecordCount > 0 Then
                         historico_original &= IIf(IsDBNull(.Fields("historico").Value), "", .Fields("historico").Value)
                         iblnFatwin = True

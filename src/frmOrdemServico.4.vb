@@ -49,7 +49,7 @@ Partial Public Class frmOrdemServico
             Loop
 
         End If
-        If rsMenu.State = 1 Then rsMenu.Close()
+        If rsMenu.State = ADODB.ObjectStateEnum.adStateOpen Then rsMenu.Close()
     End Sub
 
     ''' <summary>
@@ -88,9 +88,8 @@ Partial Public Class frmOrdemServico
                 rs.MoveNext()
             Loop
         End If
-        ' The same recordset is reused for the complaint query, so it is closed first. State 1 is
-        ' adStateOpen.
-        If rs.State = 1 Then rs.Close()
+        ' The same recordset is reused for the complaint query, so it is closed first.
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
 
         ' The separator and "Fechar Menu" are appended after the categories. The check-all
         ' handlers skip the separator by type and "Fechar Menu" by its text prefix.
@@ -117,7 +116,7 @@ Partial Public Class frmOrdemServico
                 rs.MoveNext()
             Loop
         End If
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
 
         mnuReclamacao.DropDownItems.Add(New ToolStripSeparator)
 

@@ -72,7 +72,7 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
             ' without quotes.
             If classMySQL.Consultar(strSQL, rstOS, True, True) Then
                 With rstOS
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
 
                             id_uc = IIf(IsDBNull(.Fields("id_uc").Value), 0, .Fields("id_uc").Value)
@@ -147,7 +147,7 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
 
                                 If classMySQL.Consultar(strSQL, rstUC, True, True) Then
                                     With rstUC
-                                        If .State = 1 Then
+                                        If .State = ADODB.ObjectStateEnum.adStateOpen Then
                                             If .RecordCount > 0 Then
                                                 id_medidor = IIf(IsDBNull(.Fields("id_medidor").Value), 0, .Fields("id_medidor").Value)
                                                 tag = IIf(IsDBNull(.Fields("tipo_fase").Value), "", .Fields("tipo_fase").Value)
@@ -159,8 +159,8 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
                                                 txtUC_Tipo_Fase.Text = IIf(tag = "M", "Monofásico", IIf(tag = "B", "Bifásico", IIf(tag = "T", "Trifásico", "")))
                                                 txtUC_Tensao.Text = tensao
                                             End If
-                                            ' A recordset is closed only when it is open (State
-                                            ' 1), including when it returned no rows.
+                                            ' A recordset is closed only when it is open,
+                                            ' including when it returned no rows.
                                             .Close()
                                         End If
                                     End With

@@ -47,9 +47,9 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
 
             If classMySQL.Consultar(strSQL, tsRegistros, True, True) Then
                 With tsRegistros
-                    ' 1 is the ADODB open state. If the recordset is not open, or the query fails,
-                    ' nothing is shown and the fields keep their previous values.
-                    If .State = 1 Then
+                    ' If the recordset is not open, or the query fails, nothing is shown and the
+                    ' fields keep their previous values.
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         ' Only the first row is read.
                         If .RecordCount > 0 Then
 
@@ -244,7 +244,7 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
             MsgBox("Erro: " & ex.Message, MsgBoxStyle.Exclamation, strTituloMensagem)
 
         Finally
-            If Not tsRegistros Is Nothing AndAlso tsRegistros.State = 1 Then tsRegistros.Close()
+            If Not tsRegistros Is Nothing AndAlso tsRegistros.State = ADODB.ObjectStateEnum.adStateOpen Then tsRegistros.Close()
             tsRegistros = Nothing
 
         End Try

@@ -320,9 +320,8 @@ Partial Public Class frmOrdemServicoConclusaoNovaLigacao
 
             If classMySQL.Consultar(strSQL, rst, True, True) Then
                 With rst
-                    ' 1 is the ADO open state. A closed recordset is skipped and the message stays
-                    ' empty.
-                    If .State = 1 Then
+                    ' A closed recordset is skipped and the message stays empty.
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
 
                         If .RecordCount > 0 Then
 

@@ -44,7 +44,7 @@ Partial Public Class frmOrdemServicoConclusaoNovaLigacao
                 ' fails.
                 If classMySQL.Consultar("DESC `uc` ", rst, True, True) Then
                     With rst
-                        If .State = 1 Then
+                        If .State = ADODB.ObjectStateEnum.adStateOpen Then
                             If .RecordCount > 0 Then
                                 Do While Not .EOF
                                     ' id is left out so uc assigns a new key. That key is then
@@ -137,7 +137,7 @@ Partial Public Class frmOrdemServicoConclusaoNovaLigacao
                 ' Every consumidor column except id must exist in reclamante under the same name.
                 If classMySQL.Consultar("DESC `consumidor` ", rst, True, True) Then
                     With rst
-                        If .State = 1 Then
+                        If .State = ADODB.ObjectStateEnum.adStateOpen Then
                             If .RecordCount > 0 Then
                                 Do While Not .EOF
                                     If .Fields(0).Value.ToString <> "id" Then

@@ -146,8 +146,8 @@ Partial Public Class frmOrdemServicoConclusaoNovaLigacao
 
         If Consultar(sql_fields, rst, True, True) Then
             With rst
-                ' 1 is the ADODB open state; the recordset is only read and closed when open.
-                If (.State = 1) Then
+                ' The recordset is only read and closed when open.
+                If (.State = ADODB.ObjectStateEnum.adStateOpen) Then
                     If (.RecordCount > 0) Then
                         While Not .EOF
                             ' A null status shows as "Incluída", the only status the double-click

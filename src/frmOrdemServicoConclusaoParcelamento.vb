@@ -240,7 +240,7 @@ Public Class frmOrdemServicoConclusaoParcelamento
         If classMySQL.Consultar(str_SQL, rst_Recordset, True, True) _
             Then
             With rst_Recordset
-                If (.State = 1) Then
+                If (.State = ADODB.ObjectStateEnum.adStateOpen) Then
                     If (.RecordCount > 0) Then
                         txtCodigo.Text = pdbl_Id_Protocolo
                         txtSubCodigo.Text = pint_Id_Sub_Protocolo
@@ -323,7 +323,7 @@ Public Class frmOrdemServicoConclusaoParcelamento
             If classMySQL.Consultar(str_SQL, rst_Recordset, True, True) _
                 Then
                 With rst_Recordset
-                    If (.State = 1) Then
+                    If (.State = ADODB.ObjectStateEnum.adStateOpen) Then
                         If (.RecordCount > 0) Then
                             While Not .EOF
                                 dbl_id_Parcela_det = CType(IIf(IsDBNull(.Fields("id").Value) _
@@ -370,7 +370,7 @@ Public Class frmOrdemServicoConclusaoParcelamento
             If classMySQL.Consultar(str_SQL, rst_Recordset, True, True) _
              Then
                 With rst_Recordset
-                    If (.State = 1) Then
+                    If (.State = ADODB.ObjectStateEnum.adStateOpen) Then
                         If (.RecordCount > 0) Then
                             While Not .EOF
                                 dbl_NumNf = IIf(IsDBNull(.Fields("numero_nf").Value) _
@@ -477,7 +477,7 @@ Public Class frmOrdemServicoConclusaoParcelamento
                         & "   AND `grupo` = '" & classPrincipal.SetStringMySql(txtGrupo.Text, False) & "'"
                 If classMySQL.Consultar(str_sql, rst_Recordset, True, True) Then
                     With rst_Recordset
-                        If (.State = 1) Then
+                        If (.State = ADODB.ObjectStateEnum.adStateOpen) Then
                             If (.RecordCount > 0) Then
 
                                 str_Zona = IIf(IsDBNull(.Fields("zona").Value), "", .Fields("zona").Value)

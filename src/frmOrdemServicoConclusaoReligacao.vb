@@ -79,7 +79,7 @@ Public Class frmOrdemServicoConclusaoReligacao
                 End If
             End If
 
-            If rstMedidor.State = 1 Then rstMedidor.Close()
+            If rstMedidor.State = ADODB.ObjectStateEnum.adStateOpen Then rstMedidor.Close()
         End If
 
         txtCodigoMedidor.Select()
@@ -127,7 +127,7 @@ Public Class frmOrdemServicoConclusaoReligacao
                 End If
             End If
 
-            If rst.State = 1 Then rst.Close()
+            If rst.State = ADODB.ObjectStateEnum.adStateOpen Then rst.Close()
         End If
         rst = Nothing
     End Sub
@@ -186,7 +186,7 @@ Public Class frmOrdemServicoConclusaoReligacao
                 rst.MoveNext()
             End While
 
-            If rst.State = 1 Then rst.Close()
+            If rst.State = ADODB.ObjectStateEnum.adStateOpen Then rst.Close()
         End If
 
     End Sub
@@ -365,7 +365,7 @@ Public Class frmOrdemServicoConclusaoReligacao
                 End While
             End If
 
-            If rstDisjuntor.State = 1 Then rstDisjuntor.Close()
+            If rstDisjuntor.State = ADODB.ObjectStateEnum.adStateOpen Then rstDisjuntor.Close()
 
         End If
 
@@ -384,7 +384,7 @@ Public Class frmOrdemServicoConclusaoReligacao
                     rstTipoPadraoMedicao.MoveNext()
                 End While
             End If
-            If rstTipoPadraoMedicao.State = 1 Then rstTipoPadraoMedicao.Close()
+            If rstTipoPadraoMedicao.State = ADODB.ObjectStateEnum.adStateOpen Then rstTipoPadraoMedicao.Close()
         End If
         rstTipoPadraoMedicao = Nothing
     End Sub

@@ -49,7 +49,7 @@ Public Class frmOrdemServicoParcelamento
 
                 If Consultar(strAdicional, rsResultado, True, True) Then
                     With rsResultado
-                        If .State = 1 Then
+                        If .State = ADODB.ObjectStateEnum.adStateOpen Then
                             If .RecordCount > 0 Then
                                 ' A unit with no group is treated as group B, the same default
                                 ' Localizar uses.
@@ -258,7 +258,7 @@ Public Class frmOrdemServicoParcelamento
             strSQL = "SELECT `zlc`, `nome`, `grupo`, `id_consumidor` FROM `uc` WHERE `id` = " & idbl_Id_Unidade_Consumidora
             If Consultar(strSQL, rsLocaliza, True, True) Then
                 With rsLocaliza
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Me.txtCodigoUC.Text = idbl_Id_Unidade_Consumidora
                             Me.txtDescricaoUC.Text = IIf(IsDBNull(.Fields("nome").Value), "", .Fields("nome").Value)
@@ -341,7 +341,7 @@ Public Class frmOrdemServicoParcelamento
 
                 If Consultar(strSQL, rsExecutarSQL, True, True) Then
                     With rsExecutarSQL
-                        If .State = 1 Then
+                        If .State = ADODB.ObjectStateEnum.adStateOpen Then
                             If .RecordCount > 0 Then
                                 While Not .EOF
                                     strItensServFatWin = IIf(IsDBNull(.Fields("itensserv").Value), "", .Fields("itensserv").Value)
@@ -516,7 +516,7 @@ Public Class frmOrdemServicoParcelamento
             strSQL = "SELECT `zlc`, `nome`, `grupo` FROM `uc` WHERE `id` = " & pCodigo_Unidade_Consumidora
             If Consultar(strSQL, rsExecutarSQL, True, True) Then
                 With rsExecutarSQL
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Me.txtCodigoUCVinculada.Text = pCodigo_Unidade_Consumidora
                             Me.txtZLCUCVinculada.Text = IIf(IsDBNull(.Fields("zlc").Value), "", .Fields("zlc").Value)
@@ -671,7 +671,7 @@ Public Class frmOrdemServicoParcelamento
             strSQL = "SELECT * FROM `os_parcela_nf` WHERE `id_parcela` = " & CStr(pId_Os_Parcela)
             If Consultar(strSQL, rsLocaliza, True, True) Then
                 With rsLocaliza
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 1 Then
                             While Not .EOF
                                 dblNumeroNF = CDbl(IIf(IsDBNull(.Fields("numero_nf").Value), 0, .Fields("numero_nf").Value))

@@ -174,7 +174,7 @@ Public Class frmOrdemServicoProjetoLiberar
 
         If Consultar(sSQL, rsAux, True, True) Then
             With rsAux
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         txtProtocolo.Text = IIf(IsDBNull(.Fields("id").Value) = True, 0, .Fields("id").Value)
                         txtSubProtocolo.Text = IIf(IsDBNull(.Fields("id_sub").Value) = True, 0, .Fields("id_sub").Value)
@@ -254,7 +254,7 @@ Public Class frmOrdemServicoProjetoLiberar
 
         If Consultar(sSQL, rsAux, True, True) Then
             With rsAux
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         Do While Not .EOF
                             dDataHora = IIf(IsDBNull(.Fields("data").Value) = True, "01/01/1900 00:00:00", .Fields("data").Value)

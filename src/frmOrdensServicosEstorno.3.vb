@@ -44,9 +44,9 @@ Partial Public Class frmOrdensServicosEstorno
 
             If Consultar(strSQL, rst, True, True) Then
                 With rst
-                    ' State 1 is ADODB's adStateOpen. When the recordset is not open nothing on
-                    ' the form is filled or cleared, and the previous order stays on screen.
-                    If .State = 1 Then
+                    ' When the recordset is not open nothing on the form is filled or cleared,
+                    ' and the previous order stays on screen.
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
 
                         ' When no order matches, the group box is cleared and neither the
                         ' completion data nor the sub-order grid is loaded.
@@ -173,7 +173,7 @@ Partial Public Class frmOrdensServicosEstorno
 
             If Consultar(strSQL, rst, True, True) Then
                 With rst
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
 
                             ilngIdMedidorOS = IIf(IsDBNull(.Fields("id_medidor").Value), 0, .Fields("id_medidor").Value)
@@ -242,7 +242,7 @@ Partial Public Class frmOrdensServicosEstorno
 
             If Consultar(strSQL, rst, True, True) Then
                 With rst
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
 
                             istrUcFaseLigacaoAnt = IIf(IsDBNull(.Fields("fase_ligacao").Value), "", .Fields("fase_ligacao").Value)

@@ -103,8 +103,8 @@ Partial Public Class frmOrdensServicosEstorno
             If Consultar(strSQL, rs, True, True) Then
 
                 With rs
-                    ' State 1 is adStateOpen. With no rows, no ALTER is sent.
-                    If .State = 1 Then
+                    ' With no rows, no ALTER is sent.
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
 
                             ' All missing columns go into a single ALTER TABLE with

@@ -384,9 +384,8 @@ Partial Public Class frmPrincipal
 
             If Consultar(sSQL, rsAux, True, True) Then
                 With rsAux
-                    ' 1 is ADODB's open state. The recordset is read and closed only when it
-                    ' actually opened.
-                    If .State = 1 Then
+                    ' The recordset is read and closed only when it actually opened.
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             ' An open notification is only brought forward when the held form has
                             ' that Name. Any other form held here leads to a new notification

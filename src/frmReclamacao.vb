@@ -49,7 +49,7 @@ Public Class frmReclamacao
                     txtCelular.Text = ValidarCampo(rs!celular, "")
                 End If
             End If
-            If rs.State = 1 Then rs.Close()
+            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         End If
         If tipo_registro = "U" OrElse tipo_registro = "C" Then
             txtSolicitante.Text = GetValorCampoTabela("`nome`", "`consumidor`", "`id` = " & id_consumidor, "", True)

@@ -21,8 +21,8 @@ Partial Public Class frmReclamacaoOuvidoria
         strSQL += " WHERE `sequencia_os` = " & pId
         If classMySQL.Consultar(strSQL, objRst, True, True) Then
             With objRst
-                ' State 1 is adStateOpen, and a recordset that did not open is skipped.
-                If .State = 1 Then
+                ' A recordset that did not open is skipped.
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         txtOSSequencia.Text = IIf(IsDBNull(.Fields("sequencia_os").Value), 0, .Fields("sequencia_os").Value)
                         ' Protocol and sub-protocol default to 0 because they are placed straight
@@ -91,7 +91,7 @@ Partial Public Class frmReclamacaoOuvidoria
             strSQL += "ORDER BY `id` DESC "
             If classMySQL.Consultar(strSQL, objRst, True, True) Then
                 With objRst
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             ' A NULL `procedente` gives a blank result. A value of 1 gives
                             ' PROCEDENTE and any other value gives IMPROCEDENTE.
@@ -123,7 +123,7 @@ Partial Public Class frmReclamacaoOuvidoria
             strSQL += "ORDER BY `id` DESC "
             If classMySQL.Consultar(strSQL, objRst, True, True) Then
                 With objRst
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             txtOSMotivoCanceladoReprovado.Text = IIf(IsDBNull(.Fields("motivo").Value), "", .Fields("motivo").Value)
                             txtOSUsuarioCanceladoReprovado.Text = "Usuário: " & classPrincipal.GetNomeCompletoUsuario(IIf(IsDBNull(.Fields("id_usuario").Value), 0, .Fields("id_usuario").Value))
@@ -142,7 +142,7 @@ Partial Public Class frmReclamacaoOuvidoria
             strSQL += "ORDER BY `id` DESC "
             If classMySQL.Consultar(strSQL, objRst, True, True) Then
                 With objRst
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             txtOSMotivoCanceladoReprovado.Text = IIf(IsDBNull(.Fields("motivo").Value), "", .Fields("motivo").Value)
                             txtOSUsuarioCanceladoReprovado.Text = "Usuário: " & classPrincipal.GetNomeCompletoUsuario(IIf(IsDBNull(.Fields("id_usuario").Value), 0, .Fields("id_usuario").Value))

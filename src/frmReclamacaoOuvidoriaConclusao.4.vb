@@ -24,7 +24,7 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
 
         If classMySQL.Consultar(strSQL, rsOuvidoria, True, True) Then
             With rsOuvidoria
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         txtOSSequencia.Text = IIf(IsDBNull(.Fields("sequencia_os").Value), 0, .Fields("sequencia_os").Value)
                         txtOSProtocolo.Text = IIf(IsDBNull(.Fields("id").Value), 0, .Fields("id").Value)
@@ -100,7 +100,7 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
 
             If classMySQL.Consultar(strSQL, rsOuvidoria, True, True) Then
                 With rsOuvidoria
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             If IsDBNull(.Fields("procedente").Value) Then
                                 strProcede = ""
@@ -135,7 +135,7 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
 
             If classMySQL.Consultar(strSQL, rsOuvidoria, True, True) Then
                 With rsOuvidoria
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             txtOSMotivoCanceladoReprovado.Text = IIf(IsDBNull(.Fields("motivo").Value), "", .Fields("motivo").Value)
                             txtOSUsuarioCanceladoReprovado.Text = "Usuário: " & classPrincipal.GetNomeCompletoUsuario(IIf(IsDBNull(.Fields("id_usuario").Value), 0, .Fields("id_usuario").Value))
@@ -156,7 +156,7 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
 
                 If classMySQL.Consultar(strSQL, rsOuvidoria, True, True) Then
                     With rsOuvidoria
-                        If .State = 1 Then
+                        If .State = ADODB.ObjectStateEnum.adStateOpen Then
                             If .RecordCount > 0 Then
                                 txtOSMotivoCanceladoReprovado.Text = IIf(IsDBNull(.Fields("motivo").Value), "", .Fields("motivo").Value)
                                 txtOSUsuarioCanceladoReprovado.Text = "Usuário: " & classPrincipal.GetNomeCompletoUsuario(IIf(IsDBNull(.Fields("id_usuario").Value), 0, .Fields("id_usuario").Value))

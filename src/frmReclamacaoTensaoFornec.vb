@@ -66,7 +66,7 @@ Public Class frmReclamacaoTensaoFornec
 
                 End If
 
-                If rsReclamante.State = 1 Then
+                If rsReclamante.State = ADODB.ObjectStateEnum.adStateOpen Then
                     rsReclamante.Close()
                 End If
 

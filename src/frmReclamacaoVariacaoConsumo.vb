@@ -61,9 +61,8 @@ Public Class frmReclamacaoVariacaoConsumo
                         txtCelular.Text = ValidarCampo(rs!celular, "")
                     End If
                 End If
-                ' State 1 is the ADO open state. The recordset is closed only when the query left
-                ' it open.
-                If rs.State = 1 Then
+                ' The recordset is closed only when the query left it open.
+                If rs.State = ADODB.ObjectStateEnum.adStateOpen Then
                     rs.Close()
                 End If
         End Select
@@ -118,7 +117,7 @@ Public Class frmReclamacaoVariacaoConsumo
                     If Not IsDBNull(rs!sub.Value) Then sub_atendimento = rs!sub.Value
                 End If
             End If
-            If rs.State = 1 Then
+            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then
                 rs.Close()
             End If
             SQL = "INSERT INTO `os` SET "
@@ -253,7 +252,7 @@ Public Class frmReclamacaoVariacaoConsumo
                 sub_atendimento = rs!sub.Value
             End If
         End If
-        If rs.State = 1 Then
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then
             rs.Close()
         End If
         SQL = "insert into os set "

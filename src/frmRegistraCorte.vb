@@ -90,7 +90,7 @@ Public Class frmRegistraCorte
 
             If Consultar(strSQL, rec, True, True) Then
                 With rec
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             'do banco
                             txtId.Text = pIdUc

@@ -181,7 +181,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
                             strSql &= "WHERE `id` = " & recOs.Fields("id_uc").Value & " "
                             If Consultar(strSql, recUc, True, True) Then
                                 With recUc
-                                    If .State = 1 Then
+                                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                                         If .RecordCount > 0 Then
                                             'Calcula o CM
                                             dblCm = CalcCM(Format(ValidarCampo(recOs.Fields("data_conclusao"), ""), "MMyyyy"), Strings.Left(ValidarCampo(recUc.Fields("zlc"), ""), 3), Mid(ValidarCampo(recUc.Fields("zlc"), ""), 4, 2), Strings.Right(ValidarCampo(recUc.Fields("zlc"), ""), 6), ValidarCampo(recUc.Fields("grupo"), ""), 1, 6, 12, 1, ValidarCampo(recUc.Fields("unid_id_fatwin"), ""), GetValorCampoTabela("consreg_fatwin", "consumidor", "id = " & ValidarCampo(recUc.Fields("id_consumidor"), ""), 0, True))
@@ -217,7 +217,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
                             strSql &= "LIMIT 0, 1 "
                             If Consultar(strSql, recUc, True, True) Then
                                 With recUc
-                                    If .State = 1 Then
+                                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                                         ' Inserts only when no row exists for this month,
                                         ' consumer, unit and order sequence, and only when the
                                         ' rounded amount is positive. Rerunning the report

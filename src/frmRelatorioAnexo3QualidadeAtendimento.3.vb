@@ -46,9 +46,8 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
 
             If Consultar(vSQL, vRst, True, True) Then
                 With vRst
-                    ' A State of 1 is adStateOpen. The recordset is closed only when it was
-                    ' opened.
-                    If .State = 1 Then
+                    ' The recordset is closed only when it was opened.
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             'imprimir direto
                             cryRpt.Load(My.Application.Info.DirectoryPath & "\rel\" & "RelQualidadeAtendimento.rpt")
@@ -95,7 +94,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
 
         If Consultar(Sql, rst, True, True) Then
             With rst
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
 
                         ' exc_arq must hold a workbook with a "Plan1" sheet before the loop.

@@ -218,7 +218,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
             If Consultar(strSQL, objRs, True, True) Then
 
                 With objRs
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
 
                         If .RecordCount > 0 Then
 

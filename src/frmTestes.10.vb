@@ -160,10 +160,10 @@ Partial Public Class frmTestes
 "   AND `u`.`rota` = 40" & _
 " ORDER BY `u`.`grupo` ASC, `u`.`rota` ASC, `u`.`sequencia` ASC"
 
-            ' The book is built only when the query succeeds, the recordset is open (State 1) and
+            ' The book is built only when the query succeeds, the recordset is open and
             ' it has rows. Otherwise the string stays empty.
             If Consultar(strSQL, rs_uc, True, True) Then
-                If rs_uc.State = 1 Then
+                If rs_uc.State = ADODB.ObjectStateEnum.adStateOpen Then
                     If rs_uc.RecordCount > 0 Then
 
                         ' The bar is set from 0 to the row count and is advanced by one for each
@@ -470,7 +470,7 @@ Partial Public Class frmTestes
                         ' because this block sits inside that branch. An empty occurrence table
                         ' leaves out tipos_ocorrencias entirely.
                         If Consultar(strSQL, rs_ocorrencias, True, True) Then
-                            If rs_ocorrencias.State = 1 Then
+                            If rs_ocorrencias.State = ADODB.ObjectStateEnum.adStateOpen Then
                                 If rs_ocorrencias.RecordCount > 0 Then
                                     xmlArquivoTexto &= strTAB & "<tipos_ocorrencias>" & vbNewLine
                                     Do While Not rs_ocorrencias.EOF

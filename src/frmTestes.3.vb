@@ -173,7 +173,7 @@ Partial Public Class frmTestes
                         Loop
                     End If
                 End If
-                If rs_aux.State = 1 Then rs_aux.Close()
+                If rs_aux.State = ADODB.ObjectStateEnum.adStateOpen Then rs_aux.Close()
 
                 ' COUNT always returns one row. When nothing is unpaid, SUM is NULL. The bill
                 ' being printed is left out of the pending totals.
@@ -188,7 +188,7 @@ Partial Public Class frmTestes
                         valor_pendente = classPrincipal.ValidarCampo(rs_aux.Fields("valor_pendente"), "")
                     End If
                 End If
-                If rs_aux.State = 1 Then rs_aux.Close()
+                If rs_aux.State = ADODB.ObjectStateEnum.adStateOpen Then rs_aux.Close()
 
                 ' Numbers are sent inside quotes too, and MySQL converts them to the numeric
                 ' column types.
@@ -274,7 +274,7 @@ Partial Public Class frmTestes
             MsgBox("Erro ao consultar!", vbExclamation, "Mensagem do Sistema")
         End If
         ' rs is closed here so it can be reused for the select on the temporary table.
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
 
         ' The aliases and column list must match the field names the report file expects. Commas
         ' are taken out of cfop. ano_mes is turned from AAAAMM into MM/AAAA by SQL at read time,
@@ -300,7 +300,7 @@ Partial Public Class frmTestes
                     rpt.Load(My.Application.Info.DirectoryPath & "\rel\" & "FaturaSelritraGrupoB.rpt")
                 Catch ex As Exception
                     MsgBox("Não foi possível localizar o arquivo `FaturaSelritraGrupoB.rpt`!", MsgBoxStyle.Critical)
-                    If rs.State = 1 Then rs.Close()
+                    If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
                     rpt.Dispose()
                     Exit Sub
                 End Try
@@ -313,7 +313,7 @@ Partial Public Class frmTestes
                 ' returns while the bill is still on screen.
                 exibir.Show(Me)
             Else
-                If rs.State = 1 Then rs.Close()
+                If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
                 rpt.Dispose()
             End If
         End If

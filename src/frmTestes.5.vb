@@ -223,9 +223,8 @@ Partial Public Class frmTestes
                     cep = IIf(String.IsNullOrEmpty(rsTemp.Fields("cep").Value.ToString), "", rsTemp.Fields("cep").Value.ToString)
                     bairro = IIf(String.IsNullOrEmpty(rsTemp.Fields("descricao_bairro").Value.ToString), "", rsTemp.Fields("descricao_bairro").Value.ToString)
                 End If
-                ' rsTemp is reused by the next lookup, so it is closed only when open (State 1 is
-                ' adStateOpen).
-                If rsTemp.State = 1 Then rsTemp.Close()
+                ' rsTemp is reused by the next lookup, so it is closed only when open.
+                If rsTemp.State = ADODB.ObjectStateEnum.adStateOpen Then rsTemp.Close()
 
                 sSQL = "SELECT id, descricao, descricao_municipio, descricao_uf, cep, descricao_bairro "
                 sSQL &= "FROM logra_rua "
@@ -253,7 +252,7 @@ Partial Public Class frmTestes
                     If num_endereco_e.Trim.Length = 0 Then num_endereco_e = num_endereco
                     If complemento_e.Trim.Length = 0 Then complemento_e = complemento
                 End If
-                If rsTemp.State = 1 Then rsTemp.Close()
+                If rsTemp.State = ADODB.ObjectStateEnum.adStateOpen Then rsTemp.Close()
 
                 sSQL = "SELECT id, cpf_cnpj, ie, rg, tipo, telefone, fax, celular "
                 sSQL &= "FROM consumidor "
@@ -273,7 +272,7 @@ Partial Public Class frmTestes
                     fax = IIf(String.IsNullOrEmpty(rsTemp.Fields("fax").Value.ToString), "", rsTemp.Fields("fax").Value.ToString)
                     celular = IIf(String.IsNullOrEmpty(rsTemp.Fields("celular").Value.ToString), "", rsTemp.Fields("celular").Value.ToString)
                 End If
-                If rsTemp.State = 1 Then rsTemp.Close()
+                If rsTemp.State = ADODB.ObjectStateEnum.adStateOpen Then rsTemp.Close()
 
                 ' Only the exact value "N" maps to 0. A blank flag, or any other value, maps to 1.
                 ' Under PRITAVEX vencimento_prox_mes is always "", so it is stored as 1.
@@ -416,7 +415,7 @@ Partial Public Class frmTestes
             End While
         End If
         Finally
-            If rsDados.State = 1 Then rsDados.Close()
+            If rsDados.State = ADODB.ObjectStateEnum.adStateOpen Then rsDados.Close()
         End Try
         MsgBox("Fim!")
     End Sub

@@ -64,7 +64,7 @@ Partial Public Class frmTestes
 
         If classMySQL.Consultar(sSQL, rst_OS, True, True) Then
             With rst_OS
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         ' The bar's total is the row count, and it advances once per row after
                         ' MoveNext.
@@ -124,7 +124,7 @@ Partial Public Class frmTestes
 
             If classMySQL.Consultar(sSQL, rst_Consumidor, True, True) Then
                 With rst_Consumidor
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             bCobrarCapitalSocial = True
                         Else
@@ -279,7 +279,7 @@ Partial Public Class frmTestes
         Dim rst As New ADODB.Recordset
         If classMySQL.Consultar(sSQL, rst, True, True) Then
             With rst
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         vPrimeiraMatricula = IIf(IsDBNull(.Fields("matricula").Value), 0, .Fields("matricula").Value)
                     End If

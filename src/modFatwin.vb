@@ -59,7 +59,7 @@ Module modFatwin
 
         If Consultar(strSQL, rsFaturas, True, True) Then
             With rsFaturas
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         Do While Not .EOF
                             strMesano = IIf(IsDBNull(.Fields("mesano").Value), "", .Fields("mesano").Value)
@@ -127,7 +127,7 @@ Module modFatwin
 
             If Consultar(strSQL, rsFaturas, True, True) Then
                 With rsFaturas
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             Do While Not .EOF
                                 strMesano = IIf(IsDBNull(.Fields("mesano").Value), "", .Fields("mesano").Value)
@@ -201,7 +201,7 @@ Module modFatwin
 
         If Consultar(strSQL, rsFaturas, True, True) Then
             With rsFaturas
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         Do While Not .EOF
                             strMesano = IIf(IsDBNull(.Fields("mesano").Value), "", .Fields("mesano").Value)
@@ -255,7 +255,7 @@ Module modFatwin
 
         If Consultar(strSQL, rsFaturas, True, True) Then
             With rsFaturas
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         Do While Not .EOF
                             strMesano = IIf(IsDBNull(.Fields("mesano").Value), "", .Fields("mesano").Value)

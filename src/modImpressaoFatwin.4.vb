@@ -402,7 +402,7 @@ Partial Module modImpressaoFatwin
                 rs.MoveNext()
             Loop
         End If
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         rs = Nothing
     End Sub
 

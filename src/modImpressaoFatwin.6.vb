@@ -147,8 +147,7 @@ Partial Module modImpressaoFatwin
 
             If classMySQL.Consultar(strSql, rsPropertyFatwin, True, True) Then
                 With rsPropertyFatwin
-                    ' A State of 1 means the recordset is open.
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         ' Returns 0 when there is no row, the value is NULL, the query fails or an
                         ' exception is thrown. The fee row is then stored with cons_id 0 instead
                         ' of aborting.

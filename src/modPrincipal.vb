@@ -323,7 +323,7 @@ Module modPrincipal
                 strSQL = "SELECT COUNT(*) qtde FROM `" & classPrincipal.strBD_FatWin & "`.`parcelamento` WHERE `anomes_fat` IS NULL AND `cons_id` = " & pIdConsumidor
                 If classMySQL.Consultar(strSQL, rs, True, True) Then
                     With rs
-                        If .State = 1 Then
+                        If .State = ADODB.ObjectStateEnum.adStateOpen Then
                             If .RecordCount > 0 Then
                                 dblRetorno = IIf(IsDBNull(.Fields("qtde").Value), 0, .Fields("qtde").Value)
                             End If
@@ -434,7 +434,7 @@ Module modPrincipal
 
             If classMySQL.Consultar(strSQL, rs, True, True) = True Then
                 With rs
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             While .EOF = False
                                 strItensServ = Trim(IIf(IsDBNull(.Fields("itensserv").Value), "", .Fields("itensserv").Value))
@@ -545,7 +545,7 @@ Module modPrincipal
                         strSQL &= " ORDER BY STR_TO_DATE(`datanova`,'%d/%m/%Y') DESC, `num` ASC "
                         If classMySQL.Consultar(strSQL, rs, True, True) = True Then
                             With rs
-                                If .State = 1 Then
+                                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                                     If .RecordCount > 0 Then
                                         While .EOF = False
                                             If dblVlrCondoMin > 0 Then
@@ -638,7 +638,7 @@ Module modPrincipal
 
         If classMySQL.Consultar(strSQL, rs, True, True) = True Then
             With rs
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         dblTarifaVigente = IIf(IsDBNull(.Fields("valor").Value), 0, .Fields("valor").Value)
                         datTarifaVig = IIf(IsDBNull(.Fields("datanova").Value), "1951-01-01", .Fields("datanova").Value)
@@ -772,7 +772,7 @@ Module modPrincipal
 
             If classMySQL.Consultar(strSQL, rs, True, True) Then
                 With rs
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             blnRetorno = True
                         Else
