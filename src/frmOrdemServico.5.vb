@@ -24,8 +24,8 @@ Partial Public Class frmOrdemServico
     End Sub
 
     Private Sub txtCriterios_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCriterios.KeyDown
-        ' Key code 13 is Enter, so pressing Enter in the criteria box runs the search.
-        If e.KeyCode = 13 Then
+        ' Pressing Enter in the criteria box runs the search.
+        If e.KeyCode = Keys.Enter Then
             Pesquisar()
         End If
     End Sub

@@ -154,8 +154,7 @@ Public Class frmOrdemServicoParcelamento
         sender.SelectAll()
     End Sub
     Private Sub txtQuantParcela_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtQuantParcela.KeyDown
-        ' Key code 13 is Enter.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             ' Fewer than two instalments is raised to two.
             If CInt(IIf(IsNumeric(sender.Text), sender.Text, 0)) < 2 Then
                 txtQuantParcela.Text = 2
@@ -196,15 +195,15 @@ Public Class frmOrdemServicoParcelamento
         sender.SelectAll()
     End Sub
     Private Sub txtCodigoUCVinculada_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCodigoUCVinculada.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             If CDbl(IIf(IsNumeric(sender.Text), sender.Text, 0)) > 0 Then
                 e.SuppressKeyPress = True
                 Call LocalizarUC(CDbl(IIf(IsNumeric(sender.Text), sender.Text, 0)))
             End If
         End If
 
-        ' Key code 114 is F3; it opens the unit search with no filter.
-        If e.KeyCode = 114 Then
+        ' F3 opens the unit search with no filter.
+        If e.KeyCode = Keys.F3 Then
             e.SuppressKeyPress = True
             PesquisarUC(Me, "LocalizarUC", "")
         End If
@@ -217,7 +216,7 @@ Public Class frmOrdemServicoParcelamento
         sender.SelectAll()
     End Sub
     Private Sub txtValorEntrada_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtValorEntrada.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
             Me.txtValorEntrada.Text = Format(CDbl(IIf(IsNumeric(Me.txtValorEntrada.Text), Me.txtValorEntrada.Text, 0)), "#,##0.00")
             Call Parcelar(IIf(IsNumeric(Me.txtValorEntrada.Text), Me.txtValorEntrada.Text, 0))
