@@ -4,7 +4,7 @@ Imports System.Globalization.CultureInfo
 Imports System
 
 Imports GemBox.Spreadsheet
-Imports GemBox.Spreadsheet.WorksheetRowCollection
+Imports GemBox.Spreadsheet.ExcelRowCollection
 
 Imports Modulos.classPrincipal
 Imports Modulos.classMySQL

@@ -1,6 +1,6 @@
 Imports MelreLia.modImpressaoCTe
 Imports GemBox.Spreadsheet
-Imports GemBox.Spreadsheet.WorksheetCollection
+Imports GemBox.Spreadsheet.ExcelWorksheetCollection
 Imports System.Drawing
 Imports Modulos
 

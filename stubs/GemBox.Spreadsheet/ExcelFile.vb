@@ -13,7 +13,7 @@ Namespace GemBox.Spreadsheet
         ' A time of day alone is a DateTime on this day, as the ADODB stand-in gives TIME columns.
         Private Shared ReadOnly DataZero As New DateTime(1899, 12, 30)
 
-        Public ReadOnly Property Worksheets As New WorksheetCollection
+        Public ReadOnly Property Worksheets As New ExcelWorksheetCollection
 
         Public Property DefaultFontName As String = "Arial"
 

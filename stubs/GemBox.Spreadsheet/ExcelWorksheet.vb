@@ -2,7 +2,7 @@
 ' columns and cells, kept in memory until the workbook is saved. Rows and columns count from 0.
 Namespace GemBox.Spreadsheet
 
-    Public Class WorksheetCollection
+    Public Class ExcelWorksheetCollection
 
         Friend ReadOnly Lista As New List(Of ExcelWorksheet)
 
@@ -34,7 +34,7 @@ Namespace GemBox.Spreadsheet
         Friend ReadOnly Nome As String
         Friend ReadOnly Colunas As New SortedDictionary(Of Integer, ExcelColumn)
 
-        Public ReadOnly Property Rows As New WorksheetRowCollection
+        Public ReadOnly Property Rows As New ExcelRowCollection
 
         Friend Sub New(nome As String)
             Me.Nome = nome
@@ -78,7 +78,7 @@ Namespace GemBox.Spreadsheet
 
     End Class
 
-    Public Class WorksheetRowCollection
+    Public Class ExcelRowCollection
 
         Friend ReadOnly Linhas As New SortedDictionary(Of Integer, ExcelRow)
 
