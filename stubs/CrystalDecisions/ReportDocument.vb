@@ -14,7 +14,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Private mName As String = ""
         Private mParameters As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         Private mData As DataSet
-        Private mSubreports As New SubreportCollection()
+        Private mSubreports As New Subreports()
 
         Public Sub New()
         End Sub
@@ -51,7 +51,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
             End Get
         End Property
 
-        Public ReadOnly Property Subreports As SubreportCollection
+        Public ReadOnly Property Subreports As Subreports
             Get
                 Return mSubreports
             End Get
@@ -94,7 +94,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
             mName = ""
             mParameters.Clear()
             mData = Nothing
-            mSubreports = New SubreportCollection()
+            mSubreports = New Subreports()
         End Sub
 
         Public Sub Dispose()
@@ -201,7 +201,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
 
     ''' <summary>The sub-reports of a report, asked for by name or index. The layouts are not read, so a sub-report
     ''' comes into being the first time it is asked for.</summary>
-    Public Class SubreportCollection
+    Public Class Subreports
         Implements IEnumerable(Of ReportDocument)
 
         Private ReadOnly mItens As New List(Of ReportDocument)
