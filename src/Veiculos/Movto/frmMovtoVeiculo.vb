@@ -276,11 +276,12 @@ Namespace Global.Veiculos.Movto
         ''' ainda não voltou de outro movimento não sai de novo.
         ''' </summary>
         Private Sub GravarSaida()
-            Dim strSQL As String = classPrincipal.TestarCampos(txtCodigoVeiculo, txtCodigoOrdem, txtKmSaida)
+            Dim strMsg As String = classPrincipal.TestarCampos(txtCodigoVeiculo, txtCodigoOrdem, txtKmSaida)
+            Dim strSQL As String = ""
             Dim idMovto As Long
 
-            If strSQL <> "" Then
-                MsgBox(strSQL, MsgBoxStyle.Exclamation, classPrincipal.strTituloMensagem)
+            If strMsg <> "" Then
+                MsgBox(strMsg, MsgBoxStyle.Exclamation, classPrincipal.strTituloMensagem)
                 Exit Sub
             End If
             If lvColaborador.Items.Count = 0 Then
@@ -330,10 +331,11 @@ Namespace Global.Veiculos.Movto
         ''' Desaloca o plantão: a chegada e a km final do movimento; a OS recebe a desalocação e o fim do atendimento.
         ''' </summary>
         Private Sub GravarChegada()
-            Dim strSQL As String = classPrincipal.TestarCampos(txtKmChegada)
+            Dim strMsg As String = classPrincipal.TestarCampos(txtKmChegada)
+            Dim strSQL As String = ""
 
-            If strSQL <> "" Then
-                MsgBox(strSQL, MsgBoxStyle.Exclamation, classPrincipal.strTituloMensagem)
+            If strMsg <> "" Then
+                MsgBox(strMsg, MsgBoxStyle.Exclamation, classPrincipal.strTituloMensagem)
                 Exit Sub
             End If
             If CDbl(txtKmChegada.Text) < CDbl(txtKmSaida.Text) Then
