@@ -6,7 +6,7 @@ Imports Modulos
 ''' (ligada, medidor 7603); as conclusões de desligamento e de substituição de ramal, abertas como a lista de OS as abre.
 ''' </summary>
 <Collection("MelreLia")>
-Public Class CorrecoesTestes
+Public Class TrocasEConclusoesTestes
     Implements IDisposable
 
     Private ReadOnly amb As Ambiente
