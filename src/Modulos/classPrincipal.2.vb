@@ -201,7 +201,7 @@ Namespace Global.Modulos
 
         ''' <summary>
         ''' Rotina de atualização, chamada ao escolher a empresa: cria no banco da empresa e nos bancos de integração
-        ''' as tabelas e colunas que estes módulos usam, quando ainda faltam (mesmo conteúdo de ddl-h2a.sql).
+        ''' as tabelas e colunas que estes módulos usam, quando ainda faltam.
         ''' </summary>
         Public Sub AtualizaBancoDeDados()
             Dim comandos As New List(Of String)
