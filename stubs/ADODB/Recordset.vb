@@ -1,6 +1,5 @@
 ' Stand-in for ADODB written for this project: a Recordset read whole and kept disconnected.
 Imports MySqlConnector
-Imports MySqlConnector.Types
 
 Namespace ADODB
 
