@@ -40,7 +40,7 @@ Partial Public Class frmAtendimentoFatura
         InitializeComponent()
 
         Dim a As Apoio.UI.frmAguarde
-        Dim strCoalizo As String = ""
+        Dim strSQL As String = ""
         Dim tabela As New Recordset
 
         protocolo = pProtocolo
@@ -66,10 +66,10 @@ Partial Public Class frmAtendimentoFatura
         ' LocalizarFaturas.
         unid_id = 0
 
-        strCoalizo = "SELECT `nome`, `grupo`, `descricao_classe`, `tipo_fase`, `regiao`, `unid_id_fatwin` " + _
+        strSQL = "SELECT `nome`, `grupo`, `descricao_classe`, `tipo_fase`, `regiao`, `unid_id_fatwin` " + _
                      "FROM `uc` WHERE `id` = " & pIdUC
 
-        If Consultar(strCoalizo, tabela) Then
+        If Consultar(strSQL, tabela) Then
             With tabela
                 ' The recordset is closed only when it was opened, so it can be reused for the
                 ' next query.
@@ -90,9 +90,9 @@ Partial Public Class frmAtendimentoFatura
 
         ' As with unid_id, 0 stands for a consumer that was not found.
         cons_id = 0
-        strCoalizo = "SELECT `consreg_fatwin` FROM `consumidor` WHERE `id` = " & id_consumidor
+        strSQL = "SELECT `consreg_fatwin` FROM `consumidor` WHERE `id` = " & id_consumidor
 
-        If Consultar(strCoalizo, tabela) Then
+        If Consultar(strSQL, tabela) Then
             With tabela
                 If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
