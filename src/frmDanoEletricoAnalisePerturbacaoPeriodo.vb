@@ -252,7 +252,7 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
     'Entre com os parametros e aquele arquivo existente será copiado
     Public Sub GravaArquivoEletronico(ByVal pIdRegistro As Integer, ByVal pNomeTabela As String, ByVal pTipoDocumento As String, ByVal pTipoUpdate As String)
         Dim SQL As String = ""
-        Dim rstArka As New ADODB.Recordset
+        Dim rstDocumento As New ADODB.Recordset
         Dim id_documento As Integer = 0
         If pTipoUpdate = "U" Then
             SQL = "UPDATE "
@@ -283,10 +283,10 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
             Else
                 SQL &= "WHERE `id_registro` = " & pIdRegistro & " AND `nome_tabela` = '" & SetStringMySql(pNomeTabela, False) & "' "
             End If
-            If Consultar(SQL, rstArka) Then
+            If Consultar(SQL, rstDocumento) Then
                 ' The blob is written only when exactly one document row matches. Any other count
                 ' is reported and nothing is stored.
-                If rstArka.RecordCount = 1 Then
+                If rstDocumento.RecordCount = 1 Then
                     'Referencia: http://www.codeproject.com/KB/aspnet/aspnet_10_blob.aspx?msg=209316
                     Dim Strm As New ADODB.Stream
                     Strm.Type = ADODB.StreamTypeEnum.adTypeBinary
@@ -294,15 +294,15 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
                     Strm.LoadFromFile(txtArquivo.Text)
                     ' The whole file is read as binary and assigned to the imagem column, then
                     ' saved through the recordset.
-                    rstArka.Fields("imagem").Value = Strm.Read
-                    rstArka.Update()
+                    rstDocumento.Fields("imagem").Value = Strm.Read
+                    rstDocumento.Update()
                     Strm.Close()
                 Else
                     MsgBox("Houve um problema na consulta!" & vbNewLine & vbNewLine & _
-                           "Era esperada uma linha de retorno, mas retornaram " & rstArka.RecordCount & " linhas.", _
+                           "Era esperada uma linha de retorno, mas retornaram " & rstDocumento.RecordCount & " linhas.", _
                            vbExclamation + vbOKOnly)
                 End If
-                rstArka.Close()
+                rstDocumento.Close()
             Else
                 MsgBox("Ocorreu um erro ao consultar o registro inserido para adicionar a imagem e a miniatura!", _
                        vbExclamation + vbOKOnly)
@@ -315,20 +315,20 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
     'Abre a imagem digitalizada em um processo a parte, usando o programa padrão do Windows
     <MethodImpl(MethodImplOptions.NoInlining Or MethodImplOptions.NoOptimization)> Private Sub AbrirArquivoEletronico(ByVal pIdRegistro)
         Dim SQL As String = ""
-        Dim rstArka As New ADODB.Recordset
+        Dim rstDocumento As New ADODB.Recordset
 
         'Código abaixo extrai o programa que pode visualizar a imagem contida no BD
         SQL = "SELECT `id`, `imagem`, `tipo_documento` "
         SQL &= "FROM `" & strBD_ArquivamentoEletronico & "`.`documento` "
         SQL &= "WHERE `id_registro` = '" & SetStringMySql(CStr(pIdRegistro), False) & "' "
         SQL &= "AND `nome_tabela` = 'analise_perturbacao' "
-        If Consultar(SQL, rstArka) Then
+        If Consultar(SQL, rstDocumento) Then
             ' Opening requires exactly one archived row for this analysis id.
-            If rstArka.RecordCount = 1 Then
+            If rstDocumento.RecordCount = 1 Then
                 'Referencia de extração de binário: http://www.codeproject.com/KB/aspnet/aspnet_10_blob.aspx?msg=209316
-                pArquivoTemp = My.Application.Info.DirectoryPath & "\" & pIdRegistro & "." & rstArka.Fields("tipo_documento").Value
+                pArquivoTemp = My.Application.Info.DirectoryPath & "\" & pIdRegistro & "." & rstDocumento.Fields("tipo_documento").Value
                 Dim fs As New FileStream(pArquivoTemp, FileMode.Create, FileAccess.Write)
-                fs.Write(rstArka.Fields("imagem").Value, 0, rstArka.Fields("imagem").Value.Length)
+                fs.Write(rstDocumento.Fields("imagem").Value, 0, rstDocumento.Fields("imagem").Value.Length)
                 fs.Close()
                 'Referencia de chamada de executável do Windows: http://stackoverflow.com/a/5375831/3569421
                 If File.Exists(pArquivoTemp) Then
@@ -341,14 +341,14 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
                 End If
             Else
                 MsgBox("Houve um problema na consulta!" & vbNewLine & vbNewLine & _
-                       "Era esperada uma linha de retorno, mas retornaram " & rstArka.RecordCount & " linhas.", _
+                       "Era esperada uma linha de retorno, mas retornaram " & rstDocumento.RecordCount & " linhas.", _
                        vbExclamation + vbOKOnly)
             End If
         Else
             MsgBox("Ocorreu um erro ao consultar o registro!", vbExclamation + vbOKOnly)
         End If
         ' Closed on every path after the query, including when no row matched.
-        rstArka.Close()
+        rstDocumento.Close()
     End Sub
 
     Private Sub processoTerminou(ByVal sender As Object, ByVal e As EventArgs)
