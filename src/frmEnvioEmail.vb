@@ -67,8 +67,8 @@ Public Class frmEnvioEmail
 
 		Dim NovaMsg As New System.Net.Mail.MailMessage()
 		Dim smtp As New System.Net.Mail.SmtpClient(CStr(classPrincipal.GetConfig("email.ServidorSMTP", Nothing, "", "")), CInt(classPrincipal.GetConfig("email.ServidorPorta", Nothing, "", "")))
-		Dim objCredica As New System.Net.NetworkCredential(CStr(classPrincipal.GetConfig("email.Endereco", Nothing, "", "")), CStr(classPrincipal.GetConfig("email.Senha", Nothing, "", "")))
-		smtp.Credentials = objCredica
+		Dim objCredencial As New System.Net.NetworkCredential(CStr(classPrincipal.GetConfig("email.Endereco", Nothing, "", "")), CStr(classPrincipal.GetConfig("email.Senha", Nothing, "", "")))
+		smtp.Credentials = objCredencial
 		smtp.EnableSsl = CBool(classPrincipal.GetConfig("email.enableSsl", False, "", ""))
 
 		NovaMsg.From = New System.Net.Mail.MailAddress(CStr(classPrincipal.GetConfig("email.Endereco", Nothing, "", "")))
