@@ -157,10 +157,10 @@ Partial Public Class frmReclamacaoOuvidoria
     Private Sub dtpPrazo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpPrazo.GotFocus
         ' The date comes from the database server, not the local clock, so the suggestion does not
         ' depend on the workstation time.
-        Dim thePrazoAtu As DateTime = classPrincipal.GetDataHoraMySQL
+        Dim dtmDataAtual As DateTime = classPrincipal.GetDataHoraMySQL
         ' This runs on every focus and overwrites any date already picked. For example, a server
         ' date on day 20 of a 30-day month gives day 5 of the next month.
-        dtpPrazo.Value = DateAdd(DateInterval.Day, 15, thePrazoAtu)
+        dtpPrazo.Value = DateAdd(DateInterval.Day, 15, dtmDataAtual)
     End Sub
 
 End Class
