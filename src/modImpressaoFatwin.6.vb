@@ -168,7 +168,7 @@ Partial Module modImpressaoFatwin
         Dim mstrGrupo As String = ""
         Dim strDescServico As String = ""
         Dim mstrTipoFase As String = ""
-        Dim mintGrupId As Integer = 0
+        Dim mintIdUc As Integer = 0
         Dim rsProt As Recordset = New ADODB.Recordset
         Dim strTipoFase_FatWin As String = ""
         Dim mstrCodigo As String = ""
@@ -206,13 +206,13 @@ Partial Module modImpressaoFatwin
                 End If
                 ' If the protocol is not found, the id stays 0 and the following lookups find
                 ' nothing to charge.
-                mintGrupId = ValidarCampo(rsProt.Fields("id_uc"), "")
+                mintIdUc = ValidarCampo(rsProt.Fields("id_uc"), "")
                 mstrServico = ValidarCampo(rsProt.Fields("id_class_comercial"), "")
             End If
             rsProt.Close()
         End If
 
-        strSql = "SELECT id_consumidor, nome, grupo, descricao_classe as sub_classe, tipo_fase, zlc, unid_id_fatwin FROM uc WHERE id = " & mintGrupId
+        strSql = "SELECT id_consumidor, nome, grupo, descricao_classe as sub_classe, tipo_fase, zlc, unid_id_fatwin FROM uc WHERE id = " & mintIdUc
         If classMySQL.Consultar(strSql, rsProt, True, True) Then
             If rsProt.RecordCount > 0 Then
                 mstrGrupo = ValidarCampo(rsProt.Fields("grupo"), "")
