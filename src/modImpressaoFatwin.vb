@@ -143,7 +143,7 @@ Partial Module modImpressaoFatwin
         Dim bSQL As String = ""
         Dim cMsgPadrao As String
 
-        Dim cFilia As Double
+        Dim cCfop As Double
 
         Dim cDias As Long
 
@@ -451,7 +451,7 @@ Partial Module modImpressaoFatwin
                     Do While Not .EOF
 
                         cNumnf = IIf(String.IsNullOrEmpty(.Fields("faturas_numnf").Value.ToString), 0, .Fields("faturas_numnf").Value.ToString)
-                        cFilia = IIf(String.IsNullOrEmpty(.Fields("faturas_cfop").Value.ToString), 0, .Fields("faturas_cfop").Value.ToString)
+                        cCfop = IIf(String.IsNullOrEmpty(.Fields("faturas_cfop").Value.ToString), 0, .Fields("faturas_cfop").Value.ToString)
 
                         cZona = IIf(String.IsNullOrEmpty(.Fields("faturas_zona").Value.ToString), "0", .Fields("faturas_zona").Value.ToString)
                         cLivro = IIf(String.IsNullOrEmpty(.Fields("faturas_livro").Value.ToString), "0", .Fields("faturas_livro").Value.ToString)
@@ -653,7 +653,7 @@ Partial Module modImpressaoFatwin
                         bSQL = bSQL & aintSegVia & ", "
                         bSQL = bSQL & """" & pNomeMaq & """, "
                         bSQL = bSQL & Replace(cNumnf, ",", ".") & ", "
-                        bSQL = bSQL & Replace(cFilia, ",", ".") & ", "
+                        bSQL = bSQL & Replace(cCfop, ",", ".") & ", "
                         bSQL = bSQL & """" & TextoSql(cZona) & """, "
                         bSQL = bSQL & """" & TextoSql(cLivro) & """, "
                         bSQL = bSQL & """" & TextoSql(cConta) & """, "
