@@ -149,7 +149,7 @@ Partial Public Class frmTestes
 
     Private Function InserirTaxaSocio(id_uc As Double, protocolo As Double, sub_protocolo As Integer) As Boolean
         Dim sSQL As String
-        Dim vetorial_DataTerminoCobranca As Date
+        Dim dteDataTerminoCobranca As Date
         Dim bOk As Boolean = True
         Dim strCodigoCapitalSocialGeracao As String
         Dim strCodigoCapitalSocialDistribuicao As String
@@ -191,7 +191,7 @@ Partial Public Class frmTestes
 
         ' Each charge covers the month after the billing month, to its last day. For example,
         ' 03/2017 gives 2017-04-01 to 2017-04-30, and 11/2024 gives 2024-12-01 to 2024-12-31.
-        vetorial_DataTerminoCobranca = dteReferencia.AddMonths(1).AddDays(-1) 'fim do mes
+        dteDataTerminoCobranca = dteReferencia.AddMonths(1).AddDays(-1) 'fim do mes
 
         strReferencia = Format(dteReferencia, "MM/yyyy")
         '--------------------------------------------------------
@@ -208,7 +208,7 @@ Partial Public Class frmTestes
             sSQL &= "`referencia` = '" & strReferencia & "', "
             sSQL &= "`valor` = " & classPrincipal.SetDoubleMySql(dblValorTaxaSocioDistribuicao) & ", "
             sSQL &= "`data_inicio` = '" & Format(dteReferencia, "yyyy-MM-dd") & "', "
-            sSQL &= "`data_termino` = '" & Format(vetorial_DataTerminoCobranca, "yyyy-MM-dd") & "', "
+            sSQL &= "`data_termino` = '" & Format(dteDataTerminoCobranca, "yyyy-MM-dd") & "', "
             sSQL &= "`id_usuario` = " & classPrincipal.usuario.id & ","
             sSQL &= "`data_hora_usuario` = '" & Format(classPrincipal.GetDataHoraMySQL(), "yyyy-MM-dd HH:mm:ss") & "',"
             sSQL &= "`id_class_comercial`='30.01',"
@@ -230,7 +230,7 @@ Partial Public Class frmTestes
             sSQL &= "`referencia` = '" & strReferencia & "', "
             sSQL &= "`valor` = " & classPrincipal.SetDoubleMySql(dblValorTaxaSocioGeracao) & ", "
             sSQL &= "`data_inicio` = '" & Format(dteReferencia, "yyyy-MM-dd") & "', "
-            sSQL &= "`data_termino` = '" & Format(vetorial_DataTerminoCobranca, "yyyy-MM-dd") & "', "
+            sSQL &= "`data_termino` = '" & Format(dteDataTerminoCobranca, "yyyy-MM-dd") & "', "
             sSQL &= "`id_usuario` = " & classPrincipal.usuario.id & ","
             sSQL &= "`data_hora_usuario` = '" & Format(classPrincipal.GetDataHoraMySQL(), "yyyy-MM-dd HH:mm:ss") & "',"
             sSQL &= "`id_class_comercial`='30.01',"
