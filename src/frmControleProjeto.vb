@@ -264,16 +264,16 @@ Public Class frmControleProjeto
         Dim lstrDataOS As String = ""
         Dim ldatInicio As Date
         Dim ldatLimite As Date
-        Dim lstrDataConclusao As Date
-        Dim lstrDataCancelado As Date
+        Dim ldatDataConclusao As Date
+        Dim ldatDataCancelado As Date
         Dim lstrStatusOS As String
 
         'Defualt
         ldatInicio = DateValue("01/01/1900")
         ldatLimite = DateValue("01/01/1900")
         mdatDataPrazoLimite = DateValue("01/01/1900")
-        lstrDataConclusao = DateValue("01/01/1900")
-        lstrDataCancelado = DateValue("01/01/1900")
+        ldatDataConclusao = DateValue("01/01/1900")
+        ldatDataCancelado = DateValue("01/01/1900")
 
         Dim lstrInicio As String = ""
         Dim lstrLimite As String = ""
@@ -311,16 +311,16 @@ Public Class frmControleProjeto
 
                 mdatHoraSistema = ldatDataSistema
 
-                lstrDataConclusao = IIf(IsDate(lstrConclusao), lstrConclusao, "01/01/1900")
+                ldatDataConclusao = IIf(IsDate(lstrConclusao), lstrConclusao, "01/01/1900")
 
-                If lstrDataConclusao <> "01/01/1900" Then
-                    mdatHoraSistema = lstrDataConclusao
+                If ldatDataConclusao <> "01/01/1900" Then
+                    mdatHoraSistema = ldatDataConclusao
                 End If
 
-                lstrDataCancelado = IIf(IsDate(lstrCancelado), lstrCancelado, "01/01/1900")
+                ldatDataCancelado = IIf(IsDate(lstrCancelado), lstrCancelado, "01/01/1900")
 
-                If lstrDataCancelado <> "01/01/1900" Then
-                    mdatHoraSistema = lstrDataCancelado
+                If ldatDataCancelado <> "01/01/1900" Then
+                    mdatHoraSistema = ldatDataCancelado
                 End If
 
                 If ldatLimite < mdatHoraSistema Then
