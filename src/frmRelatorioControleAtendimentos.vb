@@ -1132,7 +1132,7 @@ Public Class frmRelatorioControleAtendimentos
         lvetDs(6) = "70"
         lvetDs(7) = "200"
         Dim lstrDs1040 As String = CStr(0)
-        Dim lstrIndice As Integer = 0
+        Dim lintIndice As Integer = 0
         Dim lvetQtdeReceb(7) As Long
         Dim lvetQtdeConc(7) As Long
         Dim lvetQtdeProc(7) As Long
@@ -1165,8 +1165,8 @@ Public Class frmRelatorioControleAtendimentos
                                 .Add("Improcedentes")
                             End With
                             'setando o tipo das series
-                            For lstrIndice = 0 To 3
-                                .Series(lstrIndice).ChartType = DataVisualization.Charting.SeriesChartType.Column
+                            For lintIndice = 0 To 3
+                                .Series(lintIndice).ChartType = DataVisualization.Charting.SeriesChartType.Column
                             Next
                             'formatacao
                             With .ChartAreas(0)
@@ -1193,12 +1193,12 @@ Public Class frmRelatorioControleAtendimentos
                             'colocando a paleta do estilo chart
                             .Palette = DataVisualization.Charting.ChartColorPalette.Fire
                             'associando legenda, area e cor das series
-                            For lstrIndice = 0 To 3
-                                .Series(lstrIndice).Legend = Me.chtGrafico.Legends(0).Name
-                                .Series(lstrIndice).ChartArea = Me.chtGrafico.ChartAreas(0).Name
+                            For lintIndice = 0 To 3
+                                .Series(lintIndice).Legend = Me.chtGrafico.Legends(0).Name
+                                .Series(lintIndice).ChartArea = Me.chtGrafico.ChartAreas(0).Name
                                 ' Colours follow the series index: received yellow, concluded
                                 ' blue, upheld green, not upheld red.
-                                .Series(lstrIndice).Color = IIf(lstrIndice = 0, Color.Yellow, IIf(lstrIndice = 1, Color.Blue, IIf(lstrIndice = 2, Color.Green, Color.Red)))
+                                .Series(lintIndice).Color = IIf(lintIndice = 0, Color.Yellow, IIf(lintIndice = 1, Color.Blue, IIf(lintIndice = 2, Color.Green, Color.Red)))
                             Next
                         End With
 
@@ -1210,29 +1210,29 @@ Public Class frmRelatorioControleAtendimentos
                             ' under its family label.
                             Select Case llng1040Base
                                 Case 10
-                                    lstrIndice = 0
+                                    lintIndice = 0
                                 Case 20
-                                    lstrIndice = 1
+                                    lintIndice = 1
                                 Case 30
-                                    lstrIndice = 2
+                                    lintIndice = 2
                                 Case 40
-                                    lstrIndice = 3
+                                    lintIndice = 3
                                 Case 50
-                                    lstrIndice = 4
+                                    lintIndice = 4
                                 Case 60
-                                    lstrIndice = 5
+                                    lintIndice = 5
                                 Case 70
-                                    lstrIndice = 6
+                                    lintIndice = 6
                                 Case 200
-                                    lstrIndice = 7
+                                    lintIndice = 7
                             End Select
 
                             lstrDs1040 = classPrincipal.GetValorCampoTabela("descricao", "classificacao_comercial", "id = " & Format(llng1040Base, "00") & " AND `id` NOT LIKE '%.%' ")
 
-                            lvetQtdeReceb(lstrIndice) = IIf(IsDBNull(.Fields("qtdrec").Value), 0, .Fields("qtdrec").Value)
-                            lvetQtdeConc(lstrIndice) = IIf(IsDBNull(.Fields("qtdcon").Value), 0, .Fields("qtdcon").Value)
-                            lvetQtdeProc(lstrIndice) = IIf(IsDBNull(.Fields("qtdpro").Value), 0, .Fields("qtdpro").Value)
-                            lvetQtdeImpo(lstrIndice) = IIf(IsDBNull(.Fields("qtdimp").Value), 0, .Fields("qtdimp").Value)
+                            lvetQtdeReceb(lintIndice) = IIf(IsDBNull(.Fields("qtdrec").Value), 0, .Fields("qtdrec").Value)
+                            lvetQtdeConc(lintIndice) = IIf(IsDBNull(.Fields("qtdcon").Value), 0, .Fields("qtdcon").Value)
+                            lvetQtdeProc(lintIndice) = IIf(IsDBNull(.Fields("qtdpro").Value), 0, .Fields("qtdpro").Value)
+                            lvetQtdeImpo(lintIndice) = IIf(IsDBNull(.Fields("qtdimp").Value), 0, .Fields("qtdimp").Value)
 
                             .MoveNext()
                         Loop
@@ -1243,9 +1243,9 @@ Public Class frmRelatorioControleAtendimentos
                             .Series(2).Points.DataBindXY(lvetDs, New System.Collections.IEnumerable() {lvetQtdeProc})
                             .Series(3).Points.DataBindXY(lvetDs, New System.Collections.IEnumerable() {lvetQtdeImpo})
 
-                            For lstrIndice = 0 To 3
-                                .Series(lstrIndice).IsValueShownAsLabel = True
-                                .Series(lstrIndice).Font = New Font("Segoe UI", 8, FontStyle.Regular)
+                            For lintIndice = 0 To 3
+                                .Series(lintIndice).IsValueShownAsLabel = True
+                                .Series(lintIndice).Font = New Font("Segoe UI", 8, FontStyle.Regular)
                             Next
 
                             .ChartAreas(0).Area3DStyle.Enable3D = False
