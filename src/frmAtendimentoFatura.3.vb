@@ -52,14 +52,14 @@ Partial Public Class frmAtendimentoFatura
             Dim Consumos(lvConsumos.Items.Count - 1) As Double
             Dim Demandas(lvConsumos.Items.Count - 1) As Double
 
-            Dim dtDados As Double = 0
+            Dim dblIndice As Double = 0
             For Each lv As ListViewItem In lvConsumos.Items
-                Datas(dtDados) = lv.SubItems(0).Text
+                Datas(dblIndice) = lv.SubItems(0).Text
                 ' Column 3 holds consumption and column 2 holds demand. The text is converted to
                 ' Double using the current culture, so non-numeric text throws.
-                Consumos(dtDados) = lv.SubItems(3).Text
-                Demandas(dtDados) = lv.SubItems(2).Text
-                dtDados += 1
+                Consumos(dblIndice) = lv.SubItems(3).Text
+                Demandas(dblIndice) = lv.SubItems(2).Text
+                dblIndice += 1
             Next
 
             ' The chart must define at least two series: series 0 is consumption and series 1 is
