@@ -53,7 +53,7 @@ Public Class frmRelatorioBanco
 #Region "Botões"
     Private Sub btImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btImprimir.Click
         Dim relatorio As New ReportDocument
-        Dim fValida As New Recordset
+        Dim rsBancos As New Recordset
         Dim tipoOrdem As String = ""
         Dim ordem As String = ""
         Dim sql As String = ""
@@ -86,8 +86,8 @@ Public Class frmRelatorioBanco
         sql &= "FROM banco "
         sql &= ordem & tipoOrdem
 
-        If classMySQL.Consultar(sql, fValida, True, True) Then
-            If fValida.RecordCount > 0 Then
+        If classMySQL.Consultar(sql, rsBancos, True, True) Then
+            If rsBancos.RecordCount > 0 Then
 
                 Try
                     ' The report file is read from the "rel" folder beside the executable. The
@@ -96,13 +96,13 @@ Public Class frmRelatorioBanco
                 Catch ex As Exception
                     MsgBox("Não foi possível localizar o arquivo `banco.rpt`!", MsgBoxStyle.Critical)
                     relatorio.Dispose()
-                    fValida.Close()
+                    rsBancos.Close()
                     Me.Enabled = True
                     fAguarde.Close()
                     Exit Sub
                 End Try
 
-                relatorio.SetDataSource(fValida)
+                relatorio.SetDataSource(rsBancos)
                 ' This name must match the subreport embedded in banco.rpt.
                 relatorio.Subreports("cab_retrato.rpt").SetDataSource(classPrincipal.GetCabecalhoRelatorio("Relatório de Bancos", "", ""))
                 Dim fRel As New frmRelatorio
@@ -118,7 +118,7 @@ Public Class frmRelatorioBanco
             relatorio.Dispose()
         End If
 
-        fValida.Close()
+        rsBancos.Close()
         Me.Enabled = True
         fAguarde.Close()
     End Sub
