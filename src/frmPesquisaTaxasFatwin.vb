@@ -18,8 +18,8 @@ Public Class frmPesquisaTaxasFatwin
         Dim get_quantidade As Long
         Dim get_protocolo As String
         Dim get_CodigoClassificacao As String
-        Dim get_ComplementoHistorico As String
         Dim get_CodigoFatwin As String
+        Dim get_ComplementoHistorico As String
 
         Dim get_Valor As Double
         Dim get_Fase As String
@@ -102,23 +102,23 @@ Public Class frmPesquisaTaxasFatwin
                     ' These are ByRef outputs that FuncaoBuscaCodFatwin writes only on a matching
                     ' branch, so without this reset one row's code, text and value would carry
                     ' over into the next row.
-                    get_ComplementoHistorico = ""
                     get_CodigoFatwin = ""
+                    get_ComplementoHistorico = ""
                     get_Valor = 0
 
-                    FuncaoBuscaCodFatwin(get_CodigoClassificacao, get_ComplementoHistorico, get_CodigoFatwin, get_Fase, get_Grupo, get_Valor)
+                    FuncaoBuscaCodFatwin(get_CodigoClassificacao, get_CodigoFatwin, get_ComplementoHistorico, get_Fase, get_Grupo, get_Valor)
 
                     ' A row is listed when its fee is above zero, except for 30.01.01, which is
                     ' listed when the count is at least 2 whatever its value.
                     If (get_Valor > 0 And get_CodigoClassificacao <> "30.01.01") Or (get_CodigoClassificacao = "30.01.01" And get_quantidade >= 2) Then
                         ' A failed query in VerificaCobranca also returns True, so the order is
                         ' counted as charged and left out of the list.
-                        If VerificaCobranca(get_id_consumidor_fatwin, get_unid_id_fatwin, get_ComplementoHistorico, get_dataconclusao) = False Then
+                        If VerificaCobranca(get_id_consumidor_fatwin, get_unid_id_fatwin, get_CodigoFatwin, get_dataconclusao) = False Then
                             lvDevTaxas.Items.Add((rs.Fields("id_class_comercial").Value).ToString)
                             lvDevTaxas.Items(lvDevTaxas.Items.Count - 1).SubItems.Add((rs.Fields("Descr_class_comercial").Value).ToString)
                             lvDevTaxas.Items(lvDevTaxas.Items.Count - 1).SubItems.Add(get_Fase)
-                            lvDevTaxas.Items(lvDevTaxas.Items.Count - 1).SubItems.Add(get_ComplementoHistorico)
                             lvDevTaxas.Items(lvDevTaxas.Items.Count - 1).SubItems.Add(get_CodigoFatwin)
+                            lvDevTaxas.Items(lvDevTaxas.Items.Count - 1).SubItems.Add(get_ComplementoHistorico)
                             ' The order of these SubItems.Add calls must match the designer
                             ' columns and the export header row, because ExportarExcel copies
                             ' SubItems by index.
