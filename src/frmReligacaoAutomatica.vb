@@ -15,7 +15,7 @@ Public Class frmReligacaoAutomatica
         Dim Rst As New Recordset
         Dim StrSql As String
         Dim dValorDivida As Double = 0
-        Dim dUnid_Id As Double = 0
+        Dim dIdUc As Double = 0
         Dim iOs As Double = 0
         Dim iContador As Double = 0
         Dim f As Apoio.UI.frmAguarde
@@ -37,14 +37,14 @@ Public Class frmReligacaoAutomatica
 
                         ' The zlc value is escaped for a MySQL string literal by doubling
                         ' backslashes and single quotes.
-                        dUnid_Id = classPrincipal.GetValorCampoTabela("id", "uc", "zlc='" & Replace(Replace(Convert.ToString(Rst.Fields("zlc").Value), "\", "\\"), "'", "''") & "'", 0, True)
+                        dIdUc = classPrincipal.GetValorCampoTabela("id", "uc", "zlc='" & Replace(Replace(Convert.ToString(Rst.Fields("zlc").Value), "\", "\\"), "'", "''") & "'", 0, True)
                         ' A unit is skipped while a reconnection order (class starting with 30.02)
                         ' is still open, meaning it is neither cancelled nor concluded.
-                        iOs = classPrincipal.GetValorCampoTabela("id", "os", "LEFT(id_class_comercial,5)='30.02' and id_uc=" & dUnid_Id & " and isnull(data_cancelamento) and isnull(data_conclusao)", 0, True)
-                        If iOs = 0 AndAlso dUnid_Id <> 0 Then
+                        iOs = classPrincipal.GetValorCampoTabela("id", "os", "LEFT(id_class_comercial,5)='30.02' and id_uc=" & dIdUc & " and isnull(data_cancelamento) and isnull(data_conclusao)", 0, True)
+                        If iOs = 0 AndAlso dIdUc <> 0 Then
                             ' Column 0 holds the id from the local uc table, found by zlc, and not
                             ' the unid_id from the billing table.
-                            itmX = lv.Items.Add(dUnid_Id)
+                            itmX = lv.Items.Add(dIdUc)
                             itmX.SubItems.Add(Rst.Fields("zlc").Value.ToString)
                             itmX.SubItems.Add(Rst.Fields("nome").Value.ToString)
                             If Not IsDBNull(Rst.Fields("data_ligacao").Value) Then
@@ -84,10 +84,10 @@ Public Class frmReligacaoAutomatica
                     dValorDivida = modPrincipal.GetDividaAtivaUC(Rst.Fields("unid_id").Value)
                     If dValorDivida <= 0 Then
 
-                        dUnid_Id = classPrincipal.GetValorCampoTabela("id", "uc", "zlc='" & Replace(Replace(Convert.ToString(Rst.Fields("zlc").Value), "\", "\\"), "'", "''") & "'", 0, True)
-                        iOs = classPrincipal.GetValorCampoTabela("id", "os", "LEFT(id_class_comercial,5)='30.02' and id_uc=" & dUnid_Id & " and isnull(data_cancelamento) and isnull(data_conclusao)", 0, True)
-                        If iOs = 0 AndAlso dUnid_Id <> 0 Then
-                            itmX = lv.Items.Add(dUnid_Id)
+                        dIdUc = classPrincipal.GetValorCampoTabela("id", "uc", "zlc='" & Replace(Replace(Convert.ToString(Rst.Fields("zlc").Value), "\", "\\"), "'", "''") & "'", 0, True)
+                        iOs = classPrincipal.GetValorCampoTabela("id", "os", "LEFT(id_class_comercial,5)='30.02' and id_uc=" & dIdUc & " and isnull(data_cancelamento) and isnull(data_conclusao)", 0, True)
+                        If iOs = 0 AndAlso dIdUc <> 0 Then
+                            itmX = lv.Items.Add(dIdUc)
                             itmX.SubItems.Add(Rst.Fields("zlc").Value.ToString)
                             itmX.SubItems.Add(Rst.Fields("nome").Value.ToString)
                             If Not IsDBNull(Rst.Fields("data_ligacao").Value) Then
