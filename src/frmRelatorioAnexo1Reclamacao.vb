@@ -295,7 +295,7 @@ Public Class frmRelatorioAnexo1Reclamacao
         Dim dblIdConsumidor As Double = 0
         Dim strZLC As String = ""
         Dim strGrupo As String = ""
-        Dim strTensao As String = ""
+        Dim strRegiao As String = ""
         Dim intRecebida As Integer = 0
         Dim intProcedenteReclamacao As Integer = 0
         Dim intImprocedente As Integer = 0
@@ -393,7 +393,7 @@ Public Class frmRelatorioAnexo1Reclamacao
                             strZLC = IIf(IsDBNull(r.Fields("zlc").Value), "", r.Fields("zlc").Value)
                             ' A null group defaults to "B" and a null region to "U".
                             strGrupo = IIf(IsDBNull(r.Fields("grupo").Value), "B", r.Fields("grupo").Value)
-                            strTensao = IIf(IsDBNull(r.Fields("regiao").Value), "U", r.Fields("regiao").Value)
+                            strRegiao = IIf(IsDBNull(r.Fields("regiao").Value), "U", r.Fields("regiao").Value)
                             intCalcDerFer = IIf(IsDBNull(r.Fields("calc_der_fer").Value), 0, r.Fields("calc_der_fer").Value)
                             ' Recebida only when the order was opened inside the month.
                             If (dteSolicitacao >= dteAnexoi_Ini And dteSolicitacao <= dteAnexoi_Fim) Then intRecebida = 1
@@ -430,7 +430,7 @@ Public Class frmRelatorioAnexo1Reclamacao
                                      ", `data_inicial` = '" & Format(dteSolicitacao, "yyyy/MM/dd HH:mm:ss") & "'" & _
                                      ", `data_termino` = '" & Format(dteEncaminhamento, "yyyy/MM/dd HH:mm:ss") & "'" & _
                                      ", `nome` = '" & SetStringMySql(strNome, False) & "'" & _
-                                     ", `ti` = '" & strTensao & "'" & _
+                                     ", `ti` = '" & strRegiao & "'" & _
                                      ", `id_uc` = " & dblIdUc & _
                                      ", `id_consumidor` = " & dblIdConsumidor & _
                                      ", `zona` = '" & Strings.Left(strZLC, 3) & "'" & _
