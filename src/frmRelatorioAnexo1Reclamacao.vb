@@ -288,9 +288,9 @@ Public Class frmRelatorioAnexo1Reclamacao
         Dim strNome As String = ""
         Dim intProcedente As Integer = 0
         Dim dteSolicitacao As DateTime
-        Dim dteEncaminhamento As DateTime
         Dim dteConclusao As DateTime
         Dim dteReprovacao As DateTime
+        Dim dteCancelamento As DateTime
         Dim dblIdUc As Double = 0
         Dim dblIdConsumidor As Double = 0
         Dim strZLC As String = ""
@@ -381,13 +381,11 @@ Public Class frmRelatorioAnexo1Reclamacao
                             ' A null date becomes 1900-01-01, which lies outside any reported
                             ' month, so that event is not counted.
                             dteSolicitacao = IIf(IsDBNull(r.Fields("data").Value), "1900-01-01", r.Fields("data").Value)
-                            ' The names are shifted against the fields. dteEncaminhamento holds
-                            ' os.data_conclusao and is the end date used for procedente, the prazo
-                            ' and data_termino. dteConclusao holds data_reprovacao. dteReprovacao
-                            ' holds data_cancelamento.
-                            dteEncaminhamento = IIf(IsDBNull(r.Fields("data_conclusao").Value), "1900-01-01", r.Fields("data_conclusao").Value)
-                            dteConclusao = IIf(IsDBNull(r.Fields("data_reprovacao").Value), "1900-01-01", r.Fields("data_reprovacao").Value)
-                            dteReprovacao = IIf(IsDBNull(r.Fields("data_cancelamento").Value), "1900-01-01", r.Fields("data_cancelamento").Value)
+                            ' dteConclusao (os.data_conclusao) is the end date used for procedente,
+                            ' the prazo and data_termino.
+                            dteConclusao = IIf(IsDBNull(r.Fields("data_conclusao").Value), "1900-01-01", r.Fields("data_conclusao").Value)
+                            dteReprovacao = IIf(IsDBNull(r.Fields("data_reprovacao").Value), "1900-01-01", r.Fields("data_reprovacao").Value)
+                            dteCancelamento = IIf(IsDBNull(r.Fields("data_cancelamento").Value), "1900-01-01", r.Fields("data_cancelamento").Value)
                             dblIdUc = IIf(IsDBNull(r.Fields("id_uc").Value), 0, r.Fields("id_uc").Value)
                             dblIdConsumidor = IIf(IsDBNull(r.Fields("id_consumidor").Value), 0, r.Fields("id_consumidor").Value)
                             strZLC = IIf(IsDBNull(r.Fields("zlc").Value), "", r.Fields("zlc").Value)
@@ -402,14 +400,14 @@ Public Class frmRelatorioAnexo1Reclamacao
                             ' concluded now is counted here but not as recebida. An order with no
                             ' os_conclusao row reads procedente 0 and, if concluded in the month,
                             ' counts as improcedente.
-                            If (dteEncaminhamento >= dteAnexoi_Ini And dteEncaminhamento <= dteAnexoi_Fim) Then
+                            If (dteConclusao >= dteAnexoi_Ini And dteConclusao <= dteAnexoi_Fim) Then
                                 If (intProcedente = 1) Then
                                     '// Para o cod. 20.08 verifica se existe data de atendimento e calcula
-                                    If (strCodigoClassificacaoComercial = "20.08") Then dteSolicitacao = z_Get_Data_Solicitacao_Dano_Eletrico_Registro_Equipamento(dblId, dteSolicitacao, dteEncaminhamento, intProcedente)
+                                    If (strCodigoClassificacaoComercial = "20.08") Then dteSolicitacao = z_Get_Data_Solicitacao_Dano_Eletrico_Registro_Equipamento(dblId, dteSolicitacao, dteConclusao, intProcedente)
                                     ' The prazo is in hours, rounded to 2 places. Opened at 08:00
                                     ' and concluded at 14:30 the next day is 109800 seconds / 3600
                                     ' = 30.50.
-                                    dblPrazo_Procedente = Math.Round(DateDiff(DateInterval.Second, dteSolicitacao, dteEncaminhamento) / 3600, 2)
+                                    dblPrazo_Procedente = Math.Round(DateDiff(DateInterval.Second, dteSolicitacao, dteConclusao) / 3600, 2)
                                     intProcedenteReclamacao = 1
                                 Else
                                     intImprocedente = 1
@@ -428,7 +426,7 @@ Public Class frmRelatorioAnexo1Reclamacao
                                      ", `protocolo` = " & dblId & _
                                      ", `protocolo_sub` = " & lngSubProtocolo & _
                                      ", `data_inicial` = '" & Format(dteSolicitacao, "yyyy/MM/dd HH:mm:ss") & "'" & _
-                                     ", `data_termino` = '" & Format(dteEncaminhamento, "yyyy/MM/dd HH:mm:ss") & "'" & _
+                                     ", `data_termino` = '" & Format(dteConclusao, "yyyy/MM/dd HH:mm:ss") & "'" & _
                                      ", `nome` = '" & SetStringMySql(strNome, False) & "'" & _
                                      ", `ti` = '" & strRegiao & "'" & _
                                      ", `id_uc` = " & dblIdUc & _
