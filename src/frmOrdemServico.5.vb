@@ -157,9 +157,9 @@ Partial Public Class frmOrdemServico
         Dim frm As frmComunicacaoTensaoFornecimento
 
         If dtgResultado.SelectedRows.Count = 1 Then
-            Dim uc As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
+            Dim protocolo As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
             Dim seq As Integer = dtgResultado("S", dtgResultado.CurrentRow.Index).Value
-            frm = New frmComunicacaoTensaoFornecimento(uc, seq)
+            frm = New frmComunicacaoTensaoFornecimento(protocolo, seq)
             frm.Show(Me)
         End If
     End Sub
@@ -170,12 +170,11 @@ Partial Public Class frmOrdemServico
         ' These actions run only when exactly one row is selected. The cell values are then read
         ' from CurrentRow.
         If dtgResultado.SelectedRows.Count = 1 Then
-            ' Despite its name, uc carries the Protocolo cell. The S cell becomes seq. Together
-            ' they identify the order for the opened form.
-            Dim uc As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
+            ' The Protocolo and S cells together identify the order for the opened form.
+            Dim protocolo As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
             Dim seq As Integer = dtgResultado("S", dtgResultado.CurrentRow.Index).Value
 
-            frm = New Veiculos.Movto.frmMovtoVeiculo(uc, seq)
+            frm = New Veiculos.Movto.frmMovtoVeiculo(protocolo, seq)
             frm.Show(Me)
         End If
     End Sub
@@ -184,11 +183,11 @@ Partial Public Class frmOrdemServico
         Dim frm As Veiculos.Movto.frmMovtoVeiculoInfo
 
         If dtgResultado.SelectedRows.Count = 1 Then
-            Dim uc As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
+            Dim protocolo As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
             Dim seq As Integer = dtgResultado("S", dtgResultado.CurrentRow.Index).Value
             ' Besides the order, this form receives the database names held in strBD_Veiculos and
             ' strBancoDados.
-            frm = New Veiculos.Movto.frmMovtoVeiculoInfo(uc, seq, strBD_Veiculos, strBancoDados)
+            frm = New Veiculos.Movto.frmMovtoVeiculoInfo(protocolo, seq, strBD_Veiculos, strBancoDados)
 
             frm.Show(Me)
         End If
@@ -204,10 +203,10 @@ Partial Public Class frmOrdemServico
     Private Sub PesquisaMovtoVeiculos(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim frm As Veiculos.Movto.frmMovtoVeiculo
 
-        Dim uc As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
+        Dim protocolo As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
         Dim seq As Integer = dtgResultado("S", dtgResultado.CurrentRow.Index).Value
 
-        frm = New Veiculos.Movto.frmMovtoVeiculo(CDbl(uc), CDbl(seq))
+        frm = New Veiculos.Movto.frmMovtoVeiculo(CDbl(protocolo), CDbl(seq))
 
         frm.Show(Me)
     End Sub
@@ -215,10 +214,10 @@ Partial Public Class frmOrdemServico
     Private Sub LaudoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LaudoToolStripMenuItem.Click
         Dim frm As frmDanoEletricoLaudo
         If dtgResultado.SelectedRows.Count = 1 Then
-            Dim uc As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
+            Dim protocolo As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
             Dim seq As Integer = dtgResultado("S", dtgResultado.CurrentRow.Index).Value
 
-            frm = New frmDanoEletricoLaudo(uc, seq)
+            frm = New frmDanoEletricoLaudo(protocolo, seq)
             frm.Show(Me)
         End If
     End Sub
@@ -226,10 +225,10 @@ Partial Public Class frmOrdemServico
     Private Sub AnáliseDePerturbaçãoNoPeríodoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AnáliseDePerturbaçãoNoPeríodoToolStripMenuItem.Click
         Dim frm As frmDanoEletricoAnalisePerturbacaoPeriodo
         If dtgResultado.SelectedRows.Count = 1 Then
-            Dim uc As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
+            Dim protocolo As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
             Dim seq As Integer = dtgResultado("S", dtgResultado.CurrentRow.Index).Value
 
-            frm = New frmDanoEletricoAnalisePerturbacaoPeriodo(uc, seq)
+            frm = New frmDanoEletricoAnalisePerturbacaoPeriodo(protocolo, seq)
             frm.Show(Me)
         End If
     End Sub
@@ -238,13 +237,13 @@ Partial Public Class frmOrdemServico
     Private Sub EnvioDeEquipParaAvaliaçãoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnvioDeEquipParaAvaliaçãoToolStripMenuItem.Click
         Dim frm As frmDanoEletricoEncAssistencia
         If dtgResultado.SelectedRows.Count = 1 Then
-            Dim uc As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
+            Dim protocolo As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
             Dim seq As Integer = dtgResultado("S", dtgResultado.CurrentRow.Index).Value
             ' Empty Cód Cons. and Cód UC cells are passed as 0.
             Dim idCons As Integer = (IIf(String.IsNullOrEmpty(dtgResultado("Cód Cons.", dtgResultado.CurrentRow.Index).Value.ToString), 0, dtgResultado("Cód Cons.", dtgResultado.CurrentRow.Index).Value.ToString))
             Dim idUC As Integer = (IIf(String.IsNullOrEmpty(dtgResultado("Cód UC", dtgResultado.CurrentRow.Index).Value.ToString), 0, dtgResultado("Cód UC", dtgResultado.CurrentRow.Index).Value.ToString))
 
-            frm = New frmDanoEletricoEncAssistencia(Me, uc, seq, idCons, idUC)
+            frm = New frmDanoEletricoEncAssistencia(Me, protocolo, seq, idCons, idUC)
             ' The form is shown modally and receives this form as well as the order keys.
             frm.ShowDialog(Me)
         End If
@@ -253,11 +252,11 @@ Partial Public Class frmOrdemServico
     Private Sub InfoRecebtoDeEquipPelaAssistênciaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InfoRecebtoDeEquipPelaAssistênciaToolStripMenuItem.Click
         Dim frm As frmDanoEletricoInfoEntrega
         If dtgResultado.SelectedRows.Count = 1 Then
-            Dim uc As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
+            Dim protocolo As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
             Dim seq As Integer = dtgResultado("S", dtgResultado.CurrentRow.Index).Value
 
 
-            frm = New frmDanoEletricoInfoEntrega(uc, seq)
+            frm = New frmDanoEletricoInfoEntrega(protocolo, seq)
             frm.ShowDialog(Me)
         End If
     End Sub
@@ -265,11 +264,11 @@ Partial Public Class frmOrdemServico
     Private Sub LaudoDeNívelDeTensãoToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim frm As frmReclamacaoTensaoFornecLaudo
         If dtgResultado.SelectedRows.Count = 1 Then
-            Dim uc As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
+            Dim protocolo As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
             Dim seq As Integer = dtgResultado("S", dtgResultado.CurrentRow.Index).Value
 
 
-            frm = New frmReclamacaoTensaoFornecLaudo(uc, seq)
+            frm = New frmReclamacaoTensaoFornecLaudo(protocolo, seq)
             frm.ShowDialog(Me)
         End If
     End Sub
@@ -277,11 +276,11 @@ Partial Public Class frmOrdemServico
     Private Sub mnuAfericaoMedidor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAfericaoMedidor.Click
         Dim frm As frmAfericaoMedidor
         If dtgResultado.SelectedRows.Count = 1 Then
-            Dim uc As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
+            Dim protocolo As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
             Dim seq As Integer = dtgResultado("S", dtgResultado.CurrentRow.Index).Value
 
 
-            frm = New frmAfericaoMedidor(uc, seq)
+            frm = New frmAfericaoMedidor(protocolo, seq)
             frm.Show(Me)
         End If
     End Sub
@@ -307,11 +306,11 @@ Partial Public Class frmOrdemServico
     Private Sub mnuLaudoNivelTensao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLaudoNivelTensao.Click
         Dim frm As frmReclamacaoTensaoFornecLaudo
         If dtgResultado.SelectedRows.Count = 1 Then
-            Dim uc As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
+            Dim protocolo As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
             Dim seq As Integer = dtgResultado("S", dtgResultado.CurrentRow.Index).Value
 
 
-            frm = New frmReclamacaoTensaoFornecLaudo(uc, seq)
+            frm = New frmReclamacaoTensaoFornecLaudo(protocolo, seq)
             frm.ShowDialog(Me)
         End If
     End Sub
@@ -321,9 +320,9 @@ Partial Public Class frmOrdemServico
         Dim frm As frmComunicacaoTensaoFornecimento
 
         If dtgResultado.SelectedRows.Count = 1 Then
-            Dim uc As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
+            Dim protocolo As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
             Dim seq As Integer = dtgResultado("S", dtgResultado.CurrentRow.Index).Value
-            frm = New frmComunicacaoTensaoFornecimento(uc, seq)
+            frm = New frmComunicacaoTensaoFornecimento(protocolo, seq)
             frm.Show(Me)
         End If
     End Sub
@@ -331,7 +330,7 @@ Partial Public Class frmOrdemServico
     Private Sub tsbRequisitar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbRequisitar.Click
         Dim frm As frmRequisicaoMaterial
         If dtgResultado.SelectedRows.Count = 1 Then
-            Dim uc As Double = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
+            Dim protocolo As Double = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
             Dim seq As Integer = dtgResultado("S", dtgResultado.CurrentRow.Index).Value
             Dim idUC As Integer = (IIf(String.IsNullOrEmpty(dtgResultado("Cód UC", dtgResultado.CurrentRow.Index).Value.ToString), 0, dtgResultado("Cód UC", dtgResultado.CurrentRow.Index).Value.ToString))
 
@@ -410,10 +409,10 @@ Partial Public Class frmOrdemServico
     Private Sub MotivoIndeferimentoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MotivoIndeferimentoToolStripMenuItem.Click
         Dim frm As frmDanoEletricoMotivosIndeferimento
         If dtgResultado.SelectedRows.Count = 1 Then
-            Dim uc As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
+            Dim protocolo As Long = dtgResultado("Protocolo", dtgResultado.CurrentRow.Index).Value
             Dim seq As Integer = dtgResultado("S", dtgResultado.CurrentRow.Index).Value
 
-            frm = New frmDanoEletricoMotivosIndeferimento(uc, seq)
+            frm = New frmDanoEletricoMotivosIndeferimento(protocolo, seq)
             frm.Show(Me)
         End If
     End Sub
