@@ -500,9 +500,9 @@ Public Class frmReclamacaoTensaoFornecLaudo
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this handler serves both the reading and the efficiency boxes.
+    ''' This handler serves both the reading and the efficiency boxes.
     ''' </summary>
-    Private Sub txtUltimaLeitura_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLeituraTensao.KeyPress, txtEficiencia.KeyPress
+    Private Sub txtLeituraTensao_txtEficiencia_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLeituraTensao.KeyPress, txtEficiencia.KeyPress
         SomenteDouble(e.KeyChar, sender, False)
     End Sub
 
