@@ -57,7 +57,7 @@ Public Class frmAfericaoMedidor
         End If
     End Sub
 
-    Private Sub txtCodigoFamilia_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtIdFornecedor.KeyDown
+    Private Sub txtIdFornecedor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtIdFornecedor.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Suppressing the key stops the Enter from reaching the text box.
             e.SuppressKeyPress = True
@@ -642,7 +642,7 @@ Public Class frmAfericaoMedidor
     ''' <summary>
     ''' Leaving the box also runs the lookup, as Enter does.
     ''' </summary>
-    Private Sub txtIdCnae_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIdFornecedor.LostFocus
+    Private Sub txtIdFornecedor_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIdFornecedor.LostFocus
         If txtIdFornecedor.Text = "" Then
             txtDescricaoFornecedor.Clear()
         Else

@@ -7,7 +7,7 @@ Partial Public Class frmAtendimentoNovaLigacao
     ''' This runs on a click of the not-accepted option. Every donation box is unchecked before
     ''' being disabled, so no donation stays selected.
     ''' </summary>
-    Private Sub rbDoacaoAceito_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbDoacaoNaoAceito.Click
+    Private Sub rbDoacaoNaoAceito_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbDoacaoNaoAceito.Click
         chkDoacaoKit.Checked = False
         chkDoacaoKit.Enabled = False
 

@@ -53,7 +53,7 @@ Public Class frmAtendimentoVistoria
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub btLigacaoNova_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btNovaOS.Click
+    Private Sub btNovaOS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btNovaOS.Click
         ' btNovaOS is hidden in the designer, so this runs only if the button is made visible.
         Dim form As New frmAtendimentoNovaLigacao(protocolo, id_uc, id_consumidor, id_reclamante, tipo_registro, IIf(situacao = "D", False, True), 0)
         form.ShowDialog(Me)
@@ -348,7 +348,7 @@ Public Class frmAtendimentoVistoria
     ''' <param name="sender">Objeto</param>
     ''' <param name="e">Evento</param>
     ''' <remarks></remarks>
-    Private Sub lvLigacaoNova_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lvOS.SelectedIndexChanged
+    Private Sub lvOS_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lvOS.SelectedIndexChanged
         ' A new inspection is enabled only when the last listed inspection has a conclusion date
         ' and also a rejection or cancellation date. An empty list, an open inspection, or a
         ' concluded one with neither date keeps the button disabled. The rule depends on the last

@@ -599,7 +599,7 @@ Public Class frmDanoEletricoLaudo
     ''' locks the reason at "-". The writes below raise this event again, but tipo has not changed,
     ''' so it settles after one pass.
     ''' </summary>
-    Private Sub dtgExtrato_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtgEquipamento.CellValueChanged
+    Private Sub dtgEquipamento_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtgEquipamento.CellValueChanged
         ' Mono raises this event while Rows.Add fills the row, before the tipo cell has a value.
         If dtgEquipamento.Rows.Count > 0 AndAlso dtgEquipamento.Item("tipo", e.RowIndex).Value IsNot Nothing Then
             If dtgEquipamento.Item(dtgEquipamento.Columns("tipo").Index, e.RowIndex).Value.ToString = "IMPROCEDENTE" Then

@@ -897,7 +897,7 @@ Public Class frmOrdemServicoAgenda
     ''' Their results are not checked, and the success message shows regardless. os.data_agendamento
     ''' and the order history are not touched.
     ''' </summary>
-    Private Sub btCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExcluir.Click
+    Private Sub btExcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExcluir.Click
         If Not txtCodigoPrincipal.Text = "" Then
             If MsgBox("Tem certeza de que deseja excluir o agendamento selecionado?", vbQuestion + vbYesNo) = vbYes Then
                 classMySQL.Executar("DELETE FROM os_agenda WHERE id = " & txtCodigoPrincipal.Text, True, True)

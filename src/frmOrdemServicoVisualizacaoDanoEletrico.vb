@@ -511,7 +511,7 @@ Public Class frmOrdemServicoVisualizacaoDanoEletrico
         End If
     End Sub
     '-----------------------------------------------------------------------
-    Private Sub btVeAvaliacao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btVeEncaminhamento.Click
+    Private Sub btVeEncaminhamento_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btVeEncaminhamento.Click
         ' The encaminhamento details open only after the equipment has a forwarding date.
         If txtDataEncaminhamento.Text.Length > 0 Then
 
