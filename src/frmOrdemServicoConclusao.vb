@@ -209,7 +209,7 @@ Public Class frmOrdemServicoConclusao
 
         Dim liga_up As Integer
         Dim desliga_up As String
-        Dim id_ramal_up As String
+        Dim ti_os As String
         Dim novo_protocolo As Integer
 
         Select Case txtCodigoComercial.Text
@@ -346,13 +346,13 @@ Public Class frmOrdemServicoConclusao
                                     desliga_up = rs.Fields("id_class_comercial_parent").Value.ToString
                                     If desliga_up = "30.12.08" Then
                                         'Obtem o TI da ordem de serviço
-                                        id_ramal_up = rs.Fields("ti").Value.ToString
+                                        ti_os = rs.Fields("ti").Value.ToString
 
                                         'Insere registro de abertura de ligação
                                         InserirRegistro(protocolo, "30.12.07", "I", 0, 0, "", 0, "", 0, "", "")
 
                                         'Obtem o numero da nova OS
-                                        novo_protocolo = AbrirOS(protocolo, idConsumidor, "30.12.07", txtNomeSolicitante.Text, txtOBS.Text, idUC, id_ramal_up, 0, "", 0, "", 0, 0)
+                                        novo_protocolo = AbrirOS(protocolo, idConsumidor, "30.12.07", txtNomeSolicitante.Text, txtOBS.Text, idUC, ti_os, 0, "", 0, "", 0, 0)
                                         GravarHistoricoOs("{" & protocolo & "-" & novo_protocolo & "} 30.12.07-RELIGAÇÃO PROGRAMADA: INCLUÍDA", idUC, idConsumidor, 0, protocolo, novo_protocolo, "0")
 
                                         'Insere registro de conclusão de ligação
