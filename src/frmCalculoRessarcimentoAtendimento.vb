@@ -94,7 +94,7 @@ Public Class frmCalculoRessarcimentoAtendimento
         Dim ValorUC As Double = 0
         Dim ValorRessarcimento As Double = 0
         Dim perecivel As Boolean = False
-        Dim QtdUCsNovas As Integer
+        Dim UnidIdFatwin As Integer
         Dim QuantidadeOSAtraso As Integer
         Dim Percentual As Double = 0
 
@@ -235,7 +235,7 @@ Public Class frmCalculoRessarcimentoAtendimento
 
                         ValorUC = 0
                         Percentual = 0
-                        QtdUCsNovas = 0
+                        UnidIdFatwin = 0
 
                         ' New-connection orders get no compensation value.
                         If Not rc.Fields("uc_nova_ligacao").Value Then
@@ -252,11 +252,10 @@ Public Class frmCalculoRessarcimentoAtendimento
 
                                 If rcUC.RecordCount > 0 Then
                                     If IsDBNull(rcUC.Fields("unid_id_fatwin").Value) Then
-                                        QtdUCsNovas = 0
+                                        UnidIdFatwin = 0
                                     Else
-                                        ' QtdUCsNovas holds unid_id_fatwin, which btProcessar
-                                        ' later uses as the FatWin unid_id.
-                                        QtdUCsNovas = rcUC.Fields("unid_id_fatwin").Value
+                                        ' btProcessar later uses this as the FatWin unid_id.
+                                        UnidIdFatwin = rcUC.Fields("unid_id_fatwin").Value
                                     End If
 
                                     ' The reference month comes from the conclusion date. zlc is
@@ -315,7 +314,7 @@ Public Class frmCalculoRessarcimentoAtendimento
                             ' classification, 13 unid_id_fatwin, 14 grupo. Keep this order when
                             ' adding columns.
                             lvResultado.Items(lvResultado.Items.Count - 1).SubItems.Add(pClassComercial)
-                            lvResultado.Items(lvResultado.Items.Count - 1).SubItems.Add(QtdUCsNovas)
+                            lvResultado.Items(lvResultado.Items.Count - 1).SubItems.Add(UnidIdFatwin)
                             lvResultado.Items(lvResultado.Items.Count - 1).SubItems.Add(rc.Fields("grupo").Value)
                         End If
                     End If
