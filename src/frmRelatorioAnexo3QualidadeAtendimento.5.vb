@@ -13,7 +13,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
     ''' </summary>
     Private Sub tsbRessarcir_Click(sender As System.Object, e As System.EventArgs) Handles tsbRessarcir.Click
         Dim strTipo As String = ""
-        Dim lngConsID As Long = 0
+        Dim lngAnoMes As Long = 0
         Dim dtDataInicio As Date
         Dim dtDataTermino As Date
 
@@ -49,7 +49,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
                             Executar("START TRANSACTION")
                             Do While Not .EOF
 
-                                lngConsID = ValidarCampo(.Fields("anomes"))
+                                lngAnoMes = ValidarCampo(.Fields("anomes"))
 
                                 strSql = "INSERT INTO `" & strBD_FatWin & "`.`convenios` SET "
                                 strSql &= "`zona` = '" & ValidarCampo(.Fields("zona")) & "', "
