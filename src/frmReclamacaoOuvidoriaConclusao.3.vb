@@ -23,7 +23,7 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
         Dim strOuvidoriaControleTipo As String = ""
         Dim strOuvidoriaText As String = ""
         Dim datOuvidoriaEncaminhamentoDataInicio As DateTime = CDate("01/01/1900 00:00:00")
-        Dim datInicio As DateTime = CDate("01/01/1900 00:00:00")
+        Dim datLimite As DateTime = CDate("01/01/1900 00:00:00")
         Dim datOuvidoriaEncaminhamentoDataTermino As DateTime = CDate("01/01/1900 00:00:00")
         Dim strOuvidoriaSetor As String = ""
         Dim strOuvidoriaUsuario As String = ""
@@ -154,7 +154,7 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
                                             ' even when the query returns several.
                                             lngOuvidoriaEncaminhamento = IIf(IsDBNull(.Fields("id").Value), 0, .Fields("id").Value)
                                             datOuvidoriaEncaminhamentoDataInicio = IIf(IsDBNull(.Fields("data_inicio").Value), "01/01/1900 00:00:00", .Fields("data_inicio").Value)
-                                            datInicio = IIf(IsDBNull(.Fields("data_limite").Value), "01/01/1900 00:00:00", .Fields("data_limite").Value)
+                                            datLimite = IIf(IsDBNull(.Fields("data_limite").Value), "01/01/1900 00:00:00", .Fields("data_limite").Value)
                                             datOuvidoriaEncaminhamentoDataTermino = IIf(IsDBNull(.Fields("data_termino").Value), "01/01/1900 00:00:00", .Fields("data_termino").Value)
                                             strOuvidoriaSetor = IIf(IsDBNull(.Fields("descricao_ouvidoria_setor").Value), "", .Fields("descricao_ouvidoria_setor").Value)
                                             strOuvidoriaUsuario = IIf(IsDBNull(.Fields("descricao_ouvidoria_usuario").Value), "", .Fields("descricao_ouvidoria_usuario").Value)
@@ -199,7 +199,7 @@ Partial Public Class frmReclamacaoOuvidoriaConclusao
                                     txtAnalise.Text &= vbCrLf & "=============" & vbCrLf
                                 End If
 
-                                txtAnalise.Text &= "Prazo: " & Format(datInicio, "dd/MM/yyyy HH:mm:ss") & _
+                                txtAnalise.Text &= "Prazo: " & Format(datLimite, "dd/MM/yyyy HH:mm:ss") & _
                                                    ". Finalizado: " & Format(datOuvidoriaEncaminhamentoDataTermino, "dd/MM/yyyy HH:mm:ss") & _
                                                    ". Tipo: " & strOuvidoriaControleTipo & "." & vbCrLf
                                 txtAnalise.Text &= "Texto: " & strOuvidoriaText
