@@ -62,7 +62,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
         Dim lintCodAuditCmAvindAtend As Integer = 0
         Dim llngIdFatwinUc As Long
         Dim llngIdFatwinUnid As Long
-        Dim lintCodMicroGerador As Integer
+        Dim lintPrazo As Integer
         Dim lstrGrupo As String
         Dim lstrClasseComercial As String
         Dim lblnMicroGerador As Boolean
@@ -99,7 +99,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
         llngIdFatwinUnid = 0
         lstrGrupo = ""
         lblnMicroGerador = False
-        lintCodMicroGerador = 0
+        lintPrazo = 0
         ldatAtendIndGer = CDate("01/01/1900 00:00:00")
         ldatConcIndGer = CDate("01/01/1900 00:00:00")
         lstrStatusSubIndGer = ""
@@ -152,7 +152,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
                                 ' A unit with a null grupo is passed to Valid_Micro_Gerador as
                                 ' group "B".
                                 lstrGrupo = CStr(IIf(IsDBNull(.Fields("uc_grupo").Value), "B", .Fields("uc_grupo").Value))
-                                lintCodMicroGerador = CInt(IIf(IsDBNull(.Fields("prazo").Value), 0, .Fields("prazo").Value))
+                                lintPrazo = CInt(IIf(IsDBNull(.Fields("prazo").Value), 0, .Fields("prazo").Value))
                                 ' A null date becomes 1900, which is always before the window, so
                                 ' that order adds nothing to the measure that depends on this
                                 ' date.
