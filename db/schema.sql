@@ -1323,7 +1323,7 @@ CREATE TABLE `unidb_lc_auditoria` (
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
 -- Item lists (nf.itensserv and the like) read "code?value$ref;" per item. These functions
--- follow BuscaVlrItem, BuscaValorItem and BuscaRefItem of modImpressaoFatwin.2 and modFatwin:
+-- follow BuscaVlrItem, BuscaValorItem and BuscaRefItem of modImpressaoFatwin.CodBarras and modFatwin:
 -- codes match by prefix; the first two sum the values, the last returns the last reference.
 DELIMITER //
 CREATE FUNCTION `buscavlritem`(p_itens TEXT, p_codigo VARCHAR(20)) RETURNS DECIMAL(18,4) DETERMINISTIC
@@ -1761,7 +1761,7 @@ CREATE TABLE `cad_ordem` (
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 
 -- medicao_pritavex: a metering database that the Testes form names inline ("medidores vs uc" in
--- frmTestes.9); its meters are those of medicao, through a view.
+-- frmTestes.MedidoresUnidadesConsumidoras); its meters are those of medicao, through a view.
 CREATE DATABASE `medicao_pritavex` DEFAULT CHARACTER SET latin1;
 USE `medicao_pritavex`;
 

@@ -256,7 +256,7 @@ Public Class AtendimentoNovaLigacaoTestes
         "INSERT INTO `cnae` (`id`, `codigo`, `controle`, `descricao`) VALUES (9501, '4711-3/02', 'Usuario', 'COMERCIO VAREJISTA T')"
 
     ''' <summary>
-    ''' Numa cooperativa que pede o local de votação, a mesa (frmAtendimentoComercial.6) recusa o 30.01 do consumidor com
+    ''' Numa cooperativa que pede o local de votação, a mesa (frmAtendimentoComercial.MenuReclamacaoServicos) recusa o 30.01 do consumidor com
     ''' dívida no FatWin até o atendente confirmar, pede o local de votação que ele não tem e abre a tela; preenchida e
     ''' salva, ela grava a unidade em ligação, o protocolo, a OS 30.01 com a sub-OS 30.01.01 de vistoria e a matrícula de
     ''' sócio, e imprime os documentos; a conclusão da ligação nova acha a unidade e a vistoria.

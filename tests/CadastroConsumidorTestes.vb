@@ -83,7 +83,7 @@ Public Class CadastroConsumidorTestes
         Dim tela As New Tela
         Dim nomeCarregado As String = ""
         tela.Executar(Sub()
-                          ' Como frmAtendimentoComercial.6: o código do consumidor vai como o texto da caixa.
+                          ' Como frmAtendimentoComercial.MenuReclamacaoServicos: o código do consumidor vai como o texto da caixa.
                           Abrir(tela, New Cadastro.UI.frmCadastroConsumidor("9811", Val("9821"), "30.04", "98000000000001"),
                                 Sub(f)
                                     nomeCarregado = Tela.Campo(f, "txtNome").Text
@@ -146,7 +146,7 @@ Public Class CadastroConsumidorTestes
     Public Sub LocalDeVotacaoDoConsumidorEDoReclamante()
         Dim tela As New Tela
         Dim localMostrado As String = ""
-        ' Como a ligação nova (frmAtendimentoComercial.6): consumidor no primeiro argumento, reclamante no segundo.
+        ' Como a ligação nova (frmAtendimentoComercial.MenuReclamacaoServicos): consumidor no primeiro argumento, reclamante no segundo.
         For Each c In {(Consumidor:="9811", Reclamante:="0", Local:="ESCOLA CENTRAL"), (Consumidor:="0", Reclamante:="9831", Local:="GINASIO MUNICIPAL"), (Consumidor:="9811", Reclamante:="0", Local:="GINASIO MUNICIPAL")}
             tela.Executar(Sub()
                               Abrir(tela, New Cadastro.UI.frmCadastroLocalVotacao(IIf(CInt(c.Consumidor) > 0, c.Consumidor, 0), IIf(CInt(c.Reclamante) > 0, c.Reclamante, 0)),
@@ -168,7 +168,7 @@ Public Class CadastroConsumidorTestes
     Public Sub LocalDeVotacaoRecusaCamposVaziosECodigoInexistente()
         Dim tela As New Tela
         tela.Executar(Sub()
-                          ' Do menu (frmPrincipal.3): (0, 0), sem modal; o código é digitado.
+                          ' Do menu (frmPrincipal.MenuRelatorios): (0, 0), sem modal; o código é digitado.
                           amb.UsarEmpresa()
                           Dim frm = Tela.Mostrar(New Cadastro.UI.frmCadastroLocalVotacao(0, 0))
                           Tela.Campo(frm, "cmbLocalVotacao").Text = "ESCOLA CENTRAL"
@@ -193,7 +193,7 @@ Public Class CadastroConsumidorTestes
         Dim mostrado As String = ""
         For Each c In {(Protocolo:="98000000000004", Tipo:=0, Numero:="12345678901"), (Protocolo:="98000000000005", Tipo:=1, Numero:="1234567890")}
             tela.Executar(Sub()
-                              ' Como frmAtendimentoComercial.7: códigos como o texto das caixas, o título dado depois.
+                              ' Como frmAtendimentoComercial.MenuAcoes: códigos como o texto das caixas, o título dado depois.
                               Dim frm = New Cadastro.UI.frmCadastroNis(c.Protocolo, "30.12.03", "001-01-000123", "9811", "9821", "U")
                               frm.Text = "30.12.03 Solicitação de Serviços: Cadastro do NIS"
                               Abrir(tela, frm,

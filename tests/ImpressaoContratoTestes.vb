@@ -74,7 +74,7 @@ Public Class ImpressaoContratoTestes
                      "INSERT INTO `uc_nova_ligacao` (`id`, `nome`, `grupo`, `id_consumidor`) VALUES (30, 'UC DA LIGACAO NOVA', 'B', 33);" &
                      "INSERT INTO `consumidor` (`id`, `nome`) VALUES (33, 'CONSUMIDOR ERRADO');" &
                      "INSERT INTO `reclamante` (`id`, `nome`, `cpf_cnpj`, `estado_civil`) VALUES (33, 'RITA RECLAMANTE', '99988877766', 'CASADA')", amb.Esquema)
-        ' Como frmAtendimentoNovaLigacao.5 ao fim do atendimento de uma unidade nova pedida por um reclamante.
+        ' Como frmAtendimentoNovaLigacao.Salvar ao fim do atendimento de uma unidade nova pedida por um reclamante.
         Dim rpt = Mostrado(Sub(dono) modImpressao.ImprimirContratoNovaLigacao(dono, True, "30", "uc_nova_ligacao", LCase("Reclamante")))
         Assert.Empty(mensagens)
         Assert.True(modal)
@@ -93,7 +93,7 @@ Public Class ImpressaoContratoTestes
     Public Sub AutorizacaoDeDebitoUsaORelatorioDaConfiguracaoComAContaDaUnidade()
         Ambiente.Sql("DELETE FROM `uc`; REPLACE INTO `configuracoes` (`nome`, `valor`) VALUES ('sistema.rpt.AutorizacaoDebitoCC', 'AutorizacaoDebito.rpt');" &
                      "INSERT INTO `uc` (`id`, `nome`, `zlc`, `descricao_banco`, `agencia`, `conta_corrente`) VALUES (34, 'BETO DEBITO', '001.02.000003', 'BANCO X', '1234', '56789-0')", amb.Esquema)
-        ' Como frmTransfLigacao.2 ao concluir a transferência de uma unidade com agência e conta.
+        ' Como frmTransfLigacao.Salvar ao concluir a transferência de uma unidade com agência e conta.
         Dim rpt = Mostrado(Sub(dono) modImpressao.ImprimirAutorizacaoDebito("uc", 34, dono, False))
         Assert.Empty(mensagens)
         Assert.False(modal)
@@ -111,7 +111,7 @@ Public Class ImpressaoContratoTestes
                      "INSERT INTO `consumidor` (`id`, `nome`) VALUES (36, 'ANTIGO TITULAR'), (37, 'NOVO TITULAR');" &
                      "INSERT INTO `uc` (`id`, `zlc`, `id_consumidor`) VALUES (35, '001.02.000035', 36);" &
                      "INSERT INTO `os` (`id`, `id_sub`, `id_uc`) VALUES (" & protocolo & ", 1, 35)", amb.Esquema)
-        ' A unidade muda de titular entre as auditorias antes ("O") e depois ("U"), como em frmTransfLigacao.2.
+        ' A unidade muda de titular entre as auditorias antes ("O") e depois ("U"), como em frmTransfLigacao.Salvar.
         Dim tela As New Tela
         tela.Executar(Sub()
                           amb.UsarEmpresa()
@@ -122,7 +122,7 @@ Public Class ImpressaoContratoTestes
                       End Sub)
         Assert.Empty(tela.Mensagens)
 
-        ' Como o botão de impressão da transferência de frmOrdemServicoVisualizacao.4.
+        ' Como o botão de impressão da transferência de frmOrdemServicoVisualizacao.Impressoes.
         Dim rpts = Mostrados(Sub(dono)
                                  modImpressao.ImprimirTranseferenciaTitularidade(protocolo, dono)
                                  modImpressao.ImprimirAutorizacaoTransferencia(classPrincipal.GetValorCampoTabela("id_uc", "os", "id='" & protocolo & "'", 0, True), protocolo, dono)

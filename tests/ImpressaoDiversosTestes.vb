@@ -22,7 +22,7 @@ Public Class ImpressaoDiversosTestes
                      "INSERT INTO `uc` (`id`, `nome`) VALUES (244, 'UC ANTIGA');" &
                      "INSERT INTO `uc_nova_ligacao` (`id`, `nome`, `rg`, `doacao_material`, `doacao_material_kit`) VALUES (244, 'ROSA DA LIGACAO NOVA', '1234567', 'A', 1);" &
                      "INSERT INTO `os` (`id`, `id_sub`, `uc_nova_ligacao`, `solicitante`) VALUES (2024000401, 1, 0, 'OUTRA SUB'), (2024000401, 2, 1, 'ROSA')", amb.Esquema)
-        ' Como frmAtendimentoNovaLigacao.5, com o layout de sistema.rpt.TermoDoacao.
+        ' Como frmAtendimentoNovaLigacao.Salvar, com o layout de sistema.rpt.TermoDoacao.
         Dim rpt = Mostrado(Sub(dono) modImpressao.ImprimirTermoDoacaoDeMateriais(dono, "2024000401", 2, "244", "TermoDoacao_PRITAVEX.rpt"))
         Assert.Empty(mensagens)
         Assert.Equal("TermoDoacao_PRITAVEX.rpt", rpt.Name)
@@ -99,7 +99,7 @@ Public Class ImpressaoDiversosTestes
         Ambiente.Sql("DELETE FROM `os` WHERE `id` = 2024000403; DELETE FROM `uc` WHERE `id` = 4722;" &
                      "INSERT INTO `uc` (`id`, `nome`, `zlc`, `id_medidor`) VALUES (4722, 'PAULO DO MEDIDOR', '040506', 9401);" &
                      "INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `solicitante`) VALUES (2024000403, 1, 4722, 'PAULO')", amb.Esquema)
-        ' Como o menu de frmPrincipal.2, que passa protocolo e sub como texto.
+        ' Como o menu de frmPrincipal.MenuCadastros, que passa protocolo e sub como texto.
         Dim rpt = Mostrado(Sub(dono) modImpressao.ImprimirRegistroDeAcompanhamentoDeServicoDeTrocaDeMedidor(dono, 4722, "2024000403", "1"))
         Assert.Empty(mensagens)
         Assert.Equal("relAcompanhamentoTrocaMedidor.rpt", rpt.Name)

@@ -32,7 +32,7 @@ Public Class ImpressaoOSTestes
     <Fact>
     Public Sub AtendimentoProtocoloMostraOComprovanteComOQueATelaPassa()
         classPrincipal.usuario.nome = "ATENDENTE DOS TESTES"
-        ' Como frmAtendimentoNovaLigacao.5 depois de registrar a ligação nova.
+        ' Como frmAtendimentoNovaLigacao.Salvar depois de registrar a ligação nova.
         Dim rpt = Mostrado(Sub(dono) modImpressao.AtendimentoProtocolo(dono, 2024071001, 1, "30.01", "SOLICITAÇÃO DE LIGAÇÃO DEFINITIVA DE ENERGIA ELÉTRICA", True,
                                                                       "JOSE SOLICITANTE", "123.456.789-00", "Unidade Consumidora: MARIA DAS DORES - Endereço: RUA DO CROQUI."))
         Assert.Empty(mensagens)
@@ -99,7 +99,7 @@ Public Class ImpressaoOSTestes
                      "INSERT INTO `carga` (`id`, `id_uc`, `responsavel`) VALUES (7105, 7103, 'CARGA DE OUTRA UNIDADE');" &
                      "INSERT INTO `carga_det` (`id`, `descricao`, `quantidade`, `potencia_unitario`, `potencia_total`) VALUES " &
                      "(7104, 'GELADEIRA', 1, 250, 250), (7104, 'CHUVEIRO', 2, 4400, 8800), (7105, 'FORNO', 1, 2000, 2000)", amb.Esquema)
-        ' Como frmAtendimentoNovaLigacao.5 (txtTipoSolicitante = "Consumidor", unidade ainda em uc_nova_ligacao).
+        ' Como frmAtendimentoNovaLigacao.Salvar (txtTipoSolicitante = "Consumidor", unidade ainda em uc_nova_ligacao).
         Dim rpt = Mostrado(Sub(dono) modImpressao.ImprimeCargaInstalada("2024071002", "7103", "SOLICITAÇÃO DE LIGAÇÃO DEFINITIVA DE ENERGIA ELÉTRICA",
                                                                         "30.01 - Ligação Nova", dono, True, "1", "Consumidor", "uc_nova_ligacao"))
         Assert.Empty(mensagens)

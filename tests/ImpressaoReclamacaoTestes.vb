@@ -25,7 +25,7 @@ Public Class ImpressaoReclamacaoTestes
                      "INSERT INTO `os` (`id`, `id_sub`, `solicitante`) VALUES (2024000201, 1, 'OUTRA SUB'), (2024000201, 2, 'MARIA');" &
                      "INSERT INTO `motivo_reprovacao` (`id`, `descricao`, `ativo`) VALUES (1, 'PADRAO FORA DA NORMA', 1), (2, 'SEM ATERRAMENTO', 1), (3, 'MOTIVO INATIVO', 0);" &
                      "INSERT INTO `os_reprovacao_motivo` (`protocolo`, `sub_protocolo`, `id_motivo`) VALUES (2024000201, 2, 2), (2024000201, 1, 1)", amb.Esquema)
-        ' Como frmAtendimentoNovaLigacao.5, logo após abrir o atendimento de uma unidade nova.
+        ' Como frmAtendimentoNovaLigacao.Salvar, logo após abrir o atendimento de uma unidade nova.
         Dim rpt = Mostrado(Sub(dono) modImpressao.ImprimeReprovacaoVistoriaNovaLigacao(2024000201L, "31", "Formulário de Vistoria de Unidade Consumidora", "30.01.01 Vistoria", dono, True, 2, "uc_nova_ligacao"))
         Assert.Empty(mensagens)
         Assert.Equal("ReprovacaoVistoriaNovaLigacao.rpt", rpt.Name)
@@ -64,7 +64,7 @@ Public Class ImpressaoReclamacaoTestes
                      "VALUES (2024000401, 3, '20.08', 'Danos Eletricos', 53, 51, 52, 'QUEIMOU A GELADEIRA');" &
                      "INSERT INTO `reclamacao_equipamento` (`protocolo`, `sub_protocolo`, `descricao_equipamento`, `marca`) VALUES " &
                      "(2024000401, 3, 'GELADEIRA', 'MARCA X'), (2024000401, 4, 'OUTRA SUB', '')", amb.Esquema)
-        ' Como frmOrdemServicoVisualizacao.3 (botão de impressão da reclamação).
+        ' Como frmOrdemServicoVisualizacao.LocalizarSolicitacao (botão de impressão da reclamação).
         Dim rpt = Mostrado(Sub(dono) modImpressao.ImprimirReclamacao(dono, 2024000401L, 3, False))
         Assert.Empty(mensagens)
         Assert.Equal("Reclamacao.rpt", rpt.Name)
@@ -85,7 +85,7 @@ Public Class ImpressaoReclamacaoTestes
                      "INSERT INTO `consumidor` (`id`, `nome`, `cpf_cnpj`) VALUES (61, 'CARLA', '55566677788');" &
                      "INSERT INTO `ouvidoria` (`id`, `id_consumidor`, `nome_consumidor`, `relato`, `protocolo`, `protocolo_sub`, `id_classificacao_comercial`, `descricao_classificacao_comercial`) " &
                      "VALUES (71, 61, 'CARLA', 'DEMORA NO ATENDIMENTO', 2024000501, 1, '50.01', 'Ouvidoria'), (72, 61, 'CARLA', 'OUTRA', 2024000502, 1, '50.01', 'Ouvidoria')", amb.Esquema)
-        ' Como frmReclamacaoOuvidoriaConclusao.5 (ilngIdOuvidoria As Long).
+        ' Como frmReclamacaoOuvidoriaConclusao.TextoEncerramento (ilngIdOuvidoria As Long).
         Dim rpt = Mostrado(Sub(dono) modImpressao.ImprimirReclamacaoOuvidoria(dono, 71L, False))
         Assert.Empty(mensagens)
         Assert.Equal("ReclamacaoOuvidoria.rpt", rpt.Name)
@@ -103,7 +103,7 @@ Public Class ImpressaoReclamacaoTestes
                      "(2024000601, 1, 91, 'GELADEIRA', 'PROCEDENTE', 350), (2024000601, 1, 91, 'TELEVISOR', 'IMPROCEDENTE', 0), (2024000601, 1, 0, 'SEM LAUDO', NULL, 0);" &
                      "INSERT INTO `comunicacao` (`id`, `id_origem`, `tipo_origem`, `protocolo`, `protocolo_sub`) VALUES " &
                      "(101, 91, 'LAUDO_DANO_ELETRICO', 2024000601, 1), (102, 91, 'ANALISE_PERTURBACAO', 2024000601, 1)", amb.Esquema)
-        ' Como frmOrdemServicoVisualizacao.4 (botão do laudo de dano elétrico).
+        ' Como frmOrdemServicoVisualizacao.Impressoes (botão do laudo de dano elétrico).
         Dim rpt = Mostrado(Sub(dono) modImpressao.ImprimeConclusaoEncaminhamento(dono, 2024000601L, 1, "LAUDO_DANO_ELETRICO"))
         Assert.Empty(mensagens)
         Assert.Equal("ConclusaoEncaminhamento.rpt", rpt.Name)

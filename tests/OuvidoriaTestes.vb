@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports Modulos
 
 ''' <summary>
-''' O controle de ouvidoria (frmControleOuvidoria, aberto como frmPrincipal.3 o abre: Show com dono) e as telas que os
+''' O controle de ouvidoria (frmControleOuvidoria, aberto como frmPrincipal.MenuRelatorios o abre: Show com dono) e as telas que os
 ''' botões dele abrem sobre a linha escolhida: o caso novo e a edição (frmReclamacaoOuvidoria), o encaminhamento, a
 ''' análise do setor, a abertura da reclamação de nível um, o adiamento, a conclusão com a carta e o relatório; e a
 ''' notificação dos encaminhamentos pendentes que o timer de frmPrincipal mostra.
@@ -64,7 +64,7 @@ Public Class OuvidoriaTestes
         classPrincipal.usuario = New classPrincipal.classUsuario With {.id = id, .nome = nome, .perfil_menus = perfil}
     End Sub
 
-    '// abre o controle como o menu de frmPrincipal.3 (Show com dono) e escolhe a linha do caso
+    '// abre o controle como o menu de frmPrincipal.MenuRelatorios (Show com dono) e escolhe a linha do caso
     Private Function AbrirPainel(Optional caso As Integer = 0) As Form
         amb.UsarEmpresa()
         Dim frm = Tela.Mostrar(New frmControleOuvidoria)

@@ -113,7 +113,7 @@ Public Class PesquisaCadastroTestes
                           amb.UsarEmpresa()
                           chamadora = New TelaChamadora
                           chamadora.Show()
-                          ' Como frmTransfLigacao.3 e frmTestes.7.
+                          ' Como frmTransfLigacao.LocalizarUC e frmTestes.ImportarPlanilhaMedidores.
                           Cadastro.UI.modPesquisaUnion.PesquisarConsumidorReclamante(chamadora, "LocalizarConsumidor", "consumidor", "reclamante", "", "", Nothing)
                           Assert.Equal({"601|ANA LIMA|C", "601|ANA LIMA PEREIRA|R"}, Tela.Pesquisar("lima", 0, 1, 12))
                           Tela.Escolher(1)
@@ -236,7 +236,7 @@ Public Class PesquisaCadastroTestes
                           amb.UsarEmpresa()
                           chamadora = New TelaChamadora
                           chamadora.Show()
-                          ' Como frmOrdemServicoConclusaoNovaLigacao.6.
+                          ' Como frmOrdemServicoConclusaoNovaLigacao.MedidorRamal.
                           Medicao.UI.modPesquisa.PesquisarRamal(chamadora, "LocalizarRamal", classPrincipal.strBD_Medicao, "`ativo` = 1")
                           Assert.Equal({"9641|RAMAL DA PESQUISA 10MM"}, Tela.Pesquisar("ramal pesquisa", 0, 2))
                           Tela.Escolher(0)

@@ -56,7 +56,7 @@ Public Class ReclamacaoTestes
                                       End Sub)
         tela.Executar(Sub()
                           amb.UsarEmpresa()
-                          ' Como mnuReclamacao20_Click (frmAtendimentoComercial.6) sobre a unidade da grade; a OS vinculada
+                          ' Como mnuReclamacao20_Click (frmAtendimentoComercial.MenuReclamacaoServicos) sobre a unidade da grade; a OS vinculada
                           ' (30.12.11) tem código de três partes.
                           Tela.Mostrar(New frmReclamacao("2024090101", Left("20.04 - ATENDIMENTO", 5), 9101, 9102, 0, "U", "U"), True)
                       End Sub)
@@ -84,7 +84,7 @@ Public Class ReclamacaoTestes
                                       End Sub)
         tela.Executar(Sub()
                           amb.UsarEmpresa()
-                          ' Como mnuUrgenciaEmergencia_Click (frmAtendimentoComercial.8) com um reclamante na grade.
+                          ' Como mnuUrgenciaEmergencia_Click (frmAtendimentoComercial.NovoReclamante) com um reclamante na grade.
                           Dim frm = Tela.Mostrar(New frmReclamacao("2024090102", Left("200.01 - FALTA DE ENERGIA", 6), 0, 0, 9103, "R", ""), True)
                           Assert.True(frm.IsDisposed)
                       End Sub)
@@ -112,7 +112,7 @@ Public Class ReclamacaoTestes
                                                        End Sub)
         tela.Executar(Sub()
                           amb.UsarEmpresa()
-                          ' Como mnuReclamacao20_Click (frmAtendimentoComercial.6), item 20.03.
+                          ' Como mnuReclamacao20_Click (frmAtendimentoComercial.MenuReclamacaoServicos), item 20.03.
                           Tela.Mostrar(New frmReclamacaoSuspensaoIndevida("2024090103", "20.03", 9101, 9102, 0, "U", "U"), True)
                       End Sub)
         ' A mais nova primeiro; paga 5 dias depois do prazo do reaviso.
@@ -133,7 +133,7 @@ Public Class ReclamacaoTestes
                                                        End Sub)
         tela.Executar(Sub()
                           amb.UsarEmpresa()
-                          ' Como mnuReclamacao20_Click (frmAtendimentoComercial.6), item 20.03.
+                          ' Como mnuReclamacao20_Click (frmAtendimentoComercial.MenuReclamacaoServicos), item 20.03.
                           Tela.Mostrar(New frmReclamacaoSuspensaoIndevida("2024090111", "20.03", 9101, 9102, 0, "U", "U"), True)
                       End Sub)
         Assert.Empty(tela.Mensagens)
@@ -157,7 +157,7 @@ Public Class ReclamacaoTestes
                                                   End Sub)
         tela.Executar(Sub()
                           amb.UsarEmpresa()
-                          ' Como mnuReclamacao20_Click (frmAtendimentoComercial.6), item 20.06.
+                          ' Como mnuReclamacao20_Click (frmAtendimentoComercial.MenuReclamacaoServicos), item 20.06.
                           Dim frm = Tela.Mostrar(New frmReclamacaoTensaoFornec("2024090104", "20.06", 9101, 9102, 0, "U", "U"), True)
                           Assert.True(frm.IsDisposed)
                       End Sub)
@@ -186,7 +186,7 @@ Public Class ReclamacaoTestes
         Try
             tela.Executar(Sub()
                               amb.UsarEmpresa()
-                              ' Como mnuReclamacao20_Click (frmAtendimentoComercial.6), item 20.11.
+                              ' Como mnuReclamacao20_Click (frmAtendimentoComercial.MenuReclamacaoServicos), item 20.11.
                               Tela.Mostrar(New frmReclamacaoVariacaoConsumo("2024090105", "20.11", 9101, 9102, 0, "U", "U"), True)
                           End Sub)
         Finally
@@ -200,7 +200,7 @@ Public Class ReclamacaoTestes
         Assert.Equal({"2 RECLAMAÇÃO 20.11 INCLUÍDA.", "3 RECLAMAÇÃO 20.11 AGENDAMENTO COM O CONSUMIDOR PARA " & agenda.ToString("dd/MM/yyyy HH:mm:ss") & "."}, Historico(2024090105))
     End Sub
 
-    '// abre a conclusão como frmOrdemServico.4 a abre (Show com dono) e conclui com os valores dados; devolve as mensagens
+    '// abre a conclusão como frmOrdemServico.MenusConclusao a abre (Show com dono) e conclui com os valores dados; devolve as mensagens
     Private Function Concluir(protocolo As Long, preencher As Action(Of Form), Optional relatorios As List(Of String) = Nothing) As List(Of String)
         Dim tela As New Tela
         tela.Executar(Sub()
@@ -272,7 +272,7 @@ Public Class ReclamacaoTestes
         Dim lidos As String = ""
         tela.Executar(Sub()
                           amb.UsarEmpresa()
-                          ' Como ctMenuReclamacaoAtualizarInformacoes_Click (frmOrdemServico.5).
+                          ' Como ctMenuReclamacaoAtualizarInformacoes_Click (frmOrdemServico.MenuReclamacao).
                           Dim frm = Tela.Mostrar(New frmReclamacaoEdit(2024090108, 1))
                           lidos = frm.Text & "|" & Tela.Texto(frm, "txtReclamacao", "txtSolicitante")
                           Tela.Clicar(frm, "btSalvar")
@@ -300,7 +300,7 @@ Public Class ReclamacaoTestes
         Dim relatorios As New List(Of String)
         tela.Executar(Sub()
                           amb.UsarEmpresa()
-                          ' Como mnuComunicacaoNivelTensao_Click (frmOrdemServico.5): Show com dono.
+                          ' Como mnuComunicacaoNivelTensao_Click (frmOrdemServico.MenuReclamacao): Show com dono.
                           Dim frm = Tela.Mostrar(New frmComunicacaoTensaoFornecimento(2024090109, 1))
                           Tela.Clicar(frm, "btSalvar")
                           CType(Tela.Campo(frm, "cmbResponsavel"), ComboBox).SelectedIndex = 0
@@ -357,7 +357,7 @@ Public Class ReclamacaoTestes
                                                        End Sub)
         tela.Executar(Sub()
                           amb.UsarEmpresa()
-                          ' Como mnuLaudoNivelTensao_Click (frmOrdemServico.5): ShowDialog com dono.
+                          ' Como mnuLaudoNivelTensao_Click (frmOrdemServico.MenuReclamacao): ShowDialog com dono.
                           Tela.Mostrar(New frmReclamacaoTensaoFornecLaudo(2024090110, 1), True)
                       End Sub)
         Assert.Equal({"ADEQUADA 202,0000 à 231,0000", "PRECARIA 191,0000 à 202,0000", "CRITICA Abaixo de 191,0000"}, faixas)

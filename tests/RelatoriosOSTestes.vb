@@ -67,7 +67,7 @@ Public Class RelatoriosOSTestes
         Dim tela As New Tela
         tela.Executar(Sub()
                           amb.UsarEmpresa()
-                          ' Como o duplo clique de frmRelatorioAnexo3QualidadeAtendimento.7: 414 sem chkModAneel, 1 com ele.
+                          ' Como o duplo clique de frmRelatorioAnexo3QualidadeAtendimento.InsereDados: 414 sem chkModAneel, 1 com ele.
                           Dim modelo414 As New frmRelatorioAnexo3OS(202403L, 2, 414)
                           modelo414.Show()
                           Assert.Equal({"2024000201|ANA", "2024000202|BIA"}, Linhas(modelo414, "Protocolo", "Nome"))

@@ -1,4 +1,0 @@
-Partial Class frmAtendimentoFatura
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmTransfLigacao
-    Inherits System.Windows.Forms.Form
-
-End Class
