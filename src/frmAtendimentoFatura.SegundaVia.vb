@@ -262,7 +262,7 @@ Partial Public Class frmAtendimentoFatura
     ''' <summary>
     ''' Mandar imprimir as faturas com codigo de barras
     ''' </summary>
-    Private Sub SegundaViaToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuCodigoBarras.Click, btCodBarras.Click
+    Private Sub MenuCodigoBarras_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuCodigoBarras.Click, btCodBarras.Click
         ' The open-invoice list is accepted when it has either a selected or a checked row. The
         ' reserve list is used only when the open list has neither.
         If lvFaturasAberto.SelectedItems.Count > 0 Or lvFaturasAberto.CheckedItems.Count > 0 Then
@@ -379,7 +379,7 @@ Partial Public Class frmAtendimentoFatura
 
 #Region " Menu "
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFechar.Click
+    Private Sub btFechar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFechar.Click
         Me.Close()
     End Sub
 

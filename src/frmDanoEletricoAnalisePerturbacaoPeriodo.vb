@@ -144,7 +144,7 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
         Me.Close()
     End Sub
 
-    Private Sub btConcluir_Click(sender As Object, e As EventArgs) Handles btSalvar.Click
+    Private Sub btSalvar_Click(sender As Object, e As EventArgs) Handles btSalvar.Click
         Salvar()
     End Sub
 

@@ -274,7 +274,7 @@ Public Class frmDanoEletricoLaudo
         End Try
     End Sub
 
-    Private Sub btConcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSalvar.Click
+    Private Sub btSalvar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSalvar.Click
         ' Moving focus off the grid ends any cell still in edit, so CellEndEdit formats the value
         ' before Salvar reads the rows.
         txtCodigo.Focus()

@@ -182,7 +182,7 @@ Public Class frmDanoEletricoMotivosIndeferimento
 
     End Sub
 
-    Private Sub btConcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSalvar.Click
+    Private Sub btSalvar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSalvar.Click
         Call Salvar()
     End Sub
 

@@ -6,7 +6,7 @@ Imports ADODB
 Partial Public Class frmOrdemServico
     Inherits System.Windows.Forms.Form
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btLimparPesquisa.Click
+    Private Sub btLimparPesquisa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btLimparPesquisa.Click
         ' The server clock is used instead of the local one, so the default range follows the
         ' database's current month.
         Dim dhServer As Date = GetDataHoraMySQL()

@@ -152,7 +152,7 @@ Public Class frmOrdemServicoAgenda
         ListarHistorico()
     End Sub
 
-    Private Sub txtLimparEquipe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btLimparEquipe.Click
+    Private Sub btLimparEquipe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btLimparEquipe.Click
         txtCodigoEquipe.Clear()
         txtDescrEquipe.Clear()
         txtCodigoEquipe.Select()

@@ -24,7 +24,7 @@ Public Class frmOrdemServicoProjeto
         form_origem = pForm_Origem
     End Sub 'New
 
-    Private Sub btFechar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCancelar.Click
+    Private Sub btCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCancelar.Click
         Me.Close()
     End Sub
 

@@ -243,7 +243,7 @@ Partial Public Class frmOrdemServicoVisualizacao
         HistoricoCompletoOS(Me, os_id, os_id_sub, "HISTORICO_OS")
         frmAguarde.Close()
     End Sub
-    Private Sub btConcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSalvar.Click
+    Private Sub btSalvar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSalvar.Click
         Dim strSQL As String = ""
 
         ' The conclusion is located by the id and sub-id typed in the protocol boxes, not by os_id

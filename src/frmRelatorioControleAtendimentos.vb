@@ -1288,7 +1288,7 @@ Public Class frmRelatorioControleAtendimentos
         Me.Close()
     End Sub
 
-    Private Sub rbtAtendimentos_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtFiltroAtendimentos.CheckedChanged
+    Private Sub rbtFiltroAtendimentos_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtFiltroAtendimentos.CheckedChanged
         If Me.rbtFiltroAtendimentos.Checked Then
             CarregaListaTiposAtendimento()
         End If
