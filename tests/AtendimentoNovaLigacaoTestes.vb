@@ -66,7 +66,8 @@ Public Class AtendimentoNovaLigacaoTestes
         Return tela
     End Function
 
-    Private Shared Function C(frm As Form, nome As String) As Object
+    ''' <summary>Tela.Campo, para os lambdas em que a variável tela encobre a classe Tela.</summary>
+    Private Shared Function Campo(frm As Form, nome As String) As Object
         Return Tela.Campo(frm, nome)
     End Function
 
@@ -115,49 +116,49 @@ Public Class AtendimentoNovaLigacaoTestes
                      "(777, '1001', '01/2024', 100.50, '', '2024-02-10'), (777, '1002', '02/2024', 50.25, 'R', '2024-03-10'), " &
                      "(777, '1003', '03/2024', 80, 'P', '2024-04-10'), (777, '1004', '04/2099', 90, '', '2099-05-10'), (778, '2001', '01/2024', 10, '', '2024-02-10')", fatwin)
         Dim tela = Abrir(Sub(frm)
-                             Assert.Equal("2024000001", C(frm, "txtProtocolo").Text)
-                             Assert.Equal("Consumidor", C(frm, "txtTipoSolicitante").Text)
-                             Assert.Equal(CStr(consumidor), C(frm, "txtCodigoConsumidor").Text)
-                             Assert.Equal("MARIA DA SILVA T", C(frm, "txtNomeSolicitante").Text)
-                             Assert.Equal("MARIA DA SILVA T", C(frm, "txtNomeUC").Text)
-                             Assert.Equal("Casado", C(frm, "cmbEstadoCivil").Text)
-                             Assert.Equal("09501 - BRASILEIRA T", C(frm, "cmbNacionalidade").Text)
-                             Assert.Equal("ANA T", C(frm, "txtNomeMae").Text)
+                             Assert.Equal("2024000001", Campo(frm, "txtProtocolo").Text)
+                             Assert.Equal("Consumidor", Campo(frm, "txtTipoSolicitante").Text)
+                             Assert.Equal(CStr(consumidor), Campo(frm, "txtCodigoConsumidor").Text)
+                             Assert.Equal("MARIA DA SILVA T", Campo(frm, "txtNomeSolicitante").Text)
+                             Assert.Equal("MARIA DA SILVA T", Campo(frm, "txtNomeUC").Text)
+                             Assert.Equal("Casado", Campo(frm, "cmbEstadoCivil").Text)
+                             Assert.Equal("09501 - BRASILEIRA T", Campo(frm, "cmbNacionalidade").Text)
+                             Assert.Equal("ANA T", Campo(frm, "txtNomeMae").Text)
                              ' CPF: RG e órgão emissor à vista, IE escondida; o endereço do consumidor só vale para reclamante.
-                             Assert.True(C(frm, "txtRg").Visible)
-                             Assert.True(C(frm, "txtEmissorRG").Visible)
-                             Assert.False(C(frm, "txtIe").Visible)
-                             Assert.False(C(frm, "grpEndereco").Visible)
+                             Assert.True(Campo(frm, "txtRg").Visible)
+                             Assert.True(Campo(frm, "txtEmissorRG").Visible)
+                             Assert.False(Campo(frm, "txtIe").Visible)
+                             Assert.False(Campo(frm, "grpEndereco").Visible)
 
-                             Dim faturas As ListView = C(frm, "lvFaturaAberto")
+                             Dim faturas As ListView = Campo(frm, "lvFaturaAberto")
                              Assert.Equal({"1001|01/2024|" & Format(100.5, "#,##0.00"), "1002|02/2024|" & Format(50.25, "#,##0.00")},
                                           faturas.Items.Cast(Of ListViewItem).Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))))
-                             Assert.Equal("2", C(frm, "txtQtdeFaturasAberto").Text)
-                             Assert.Equal(Format(150.75, "#,##0.00"), C(frm, "txtTotalFaturaAberto").Text)
-                             Assert.True(C(frm, "btPesquisarDivida").Enabled)
+                             Assert.Equal("2", Campo(frm, "txtQtdeFaturasAberto").Text)
+                             Assert.Equal(Format(150.75, "#,##0.00"), Campo(frm, "txtTotalFaturaAberto").Text)
+                             Assert.True(Campo(frm, "btPesquisarDivida").Enabled)
                              ' A pesquisa das dívidas lista as notas do mesmo consumidor do Fatwin.
-                             CType(C(frm, "btPesquisarDivida"), ToolStripButton).PerformClick()
+                             CType(Campo(frm, "btPesquisarDivida"), ToolStripButton).PerformClick()
                              Dim dividas = Application.OpenForms.OfType(Of Apoio.UI.frmResultado).Single()
-                             Dim grade = CType(CType(C(dividas, "tabResultado"), TabControl).TabPages(0).Controls(0), DataGridView)
+                             Dim grade = CType(CType(Campo(dividas, "tabResultado"), TabControl).TabPages(0).Controls(0), DataGridView)
                              Assert.Equal({"1001"}, grade.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("N.º NF").Value.ToString))
                              dividas.Close()
 
-                             Dim carga As ListView = C(frm, "lvCarga")
+                             Dim carga As ListView = Campo(frm, "lvCarga")
                              Assert.Equal({"00042", "00007"}, carga.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
-                             Assert.Equal("450", C(frm, "txtTotalCarga").Text)
+                             Assert.Equal("450", Campo(frm, "txtTotalCarga").Text)
 
-                             Assert.Equal({"CJT"}, Textos(C(frm, "cmbConjunto")))
-                             Assert.Contains("09501 - ROTA T", Textos(C(frm, "cbAgrupamentos")))
-                             Assert.DoesNotContain("09502 - CORREIO T", Textos(C(frm, "cbAgrupamentos")))
-                             Assert.Equal("09502 - BANCO PADRAO T (341)", C(frm, "cbBancos").Text)
-                             Assert.DoesNotContain("09503 - BANCO EMPRESA T (2)", Textos(C(frm, "cbBancos")))
-                             Assert.Equal({"0101 - RESIDENCIAL T", "0902 - PODER PUBLICO T"}, Textos(C(frm, "cbClasse")))
-                             Assert.Equal("0101 - RESIDENCIAL T", C(frm, "cbClasse").Text)
-                             Assert.Equal("09501 / B1 - RESIDENCIAL T", C(frm, "txtClasseTarifaria").Text)
-                             Assert.Contains("220/380 T", Textos(C(frm, "cbTensao")))
-                             Assert.Contains("20", Textos(C(frm, "cbDataVencimento")))
-                             Assert.Equal(0, C(frm, "cbTipoLigacao").SelectedIndex)
-                             Assert.True(C(frm, "chkUsarEnderecoUc").Checked)
+                             Assert.Equal({"CJT"}, Textos(Campo(frm, "cmbConjunto")))
+                             Assert.Contains("09501 - ROTA T", Textos(Campo(frm, "cbAgrupamentos")))
+                             Assert.DoesNotContain("09502 - CORREIO T", Textos(Campo(frm, "cbAgrupamentos")))
+                             Assert.Equal("09502 - BANCO PADRAO T (341)", Campo(frm, "cbBancos").Text)
+                             Assert.DoesNotContain("09503 - BANCO EMPRESA T (2)", Textos(Campo(frm, "cbBancos")))
+                             Assert.Equal({"0101 - RESIDENCIAL T", "0902 - PODER PUBLICO T"}, Textos(Campo(frm, "cbClasse")))
+                             Assert.Equal("0101 - RESIDENCIAL T", Campo(frm, "cbClasse").Text)
+                             Assert.Equal("09501 / B1 - RESIDENCIAL T", Campo(frm, "txtClasseTarifaria").Text)
+                             Assert.Contains("220/380 T", Textos(Campo(frm, "cbTensao")))
+                             Assert.Contains("20", Textos(Campo(frm, "cbDataVencimento")))
+                             Assert.Equal(0, Campo(frm, "cbTipoLigacao").SelectedIndex)
+                             Assert.True(Campo(frm, "chkUsarEnderecoUc").Checked)
 
                              ' As abas em que btSalvar procura cada campo que falta, e os grupos que LocalizarEndereco limpa.
                              For Each par In {({"TabPageConsumidor", "rbDoacaoNaoAplica cmbEstadoCivil txtRg txtEmissorRG cmbNacionalidade"}),
@@ -168,7 +169,7 @@ Public Class AtendimentoNovaLigacaoTestes
                                               ({"GroupBox13", "txtCodigoEnderecoEntrega txtLogradouroEntrega txtNumeroEntrega txtCepEntrega txtUfEntrega"}),
                                               ({"grpEndereco", "txtCodigoEnderecoC txtLogradouroC txtNumeroC txtCepC txtUfC"})}
                                  For Each nome In par(1).Split(" "c)
-                                     Assert.True(Dentro(C(frm, nome), par(0)), nome & " fora de " & par(0))
+                                     Assert.True(Dentro(Campo(frm, nome), par(0)), nome & " fora de " & par(0))
                                  Next
                              Next
                              Assert.Empty(ForaDoLugar(frm))
@@ -185,35 +186,35 @@ Public Class AtendimentoNovaLigacaoTestes
                          "9501, '123', 9501, '123', 'R', 'B', '220/380 T', '20', 9501, '0001', 9501, 1)")
         InserirCarga("id_uc", uc)
         Dim tela = Abrir(Sub(frm)
-                             Assert.Equal(CStr(uc), C(frm, "txtCodigoUC").Text)
-                             Assert.Equal("UC DESLIGADA T", C(frm, "txtNomeUC").Text)
-                             Assert.Equal({"001", "12", "000345"}, {C(frm, "txtZona").Text, C(frm, "txtLivro").Text, C(frm, "txtConta").Text})
-                             Assert.False(C(frm, "txtZona").Enabled)
-                             Assert.False(C(frm, "txtConta").Enabled)
-                             Assert.False(C(frm, "btPesqZLC").Enabled)
-                             Assert.False(C(frm, "btPesqUCProxima").Enabled)
-                             Assert.True(C(frm, "rbGrupoB").Checked)
-                             Assert.Equal("0101 - RESIDENCIAL T", C(frm, "cbClasse").Text)
-                             Assert.Equal("00003 / B1 RESIDENCIAL", C(frm, "txtClasseTarifaria").Text)
+                             Assert.Equal(CStr(uc), Campo(frm, "txtCodigoUC").Text)
+                             Assert.Equal("UC DESLIGADA T", Campo(frm, "txtNomeUC").Text)
+                             Assert.Equal({"001", "12", "000345"}, {Campo(frm, "txtZona").Text, Campo(frm, "txtLivro").Text, Campo(frm, "txtConta").Text})
+                             Assert.False(Campo(frm, "txtZona").Enabled)
+                             Assert.False(Campo(frm, "txtConta").Enabled)
+                             Assert.False(Campo(frm, "btPesqZLC").Enabled)
+                             Assert.False(Campo(frm, "btPesqUCProxima").Enabled)
+                             Assert.True(Campo(frm, "rbGrupoB").Checked)
+                             Assert.Equal("0101 - RESIDENCIAL T", Campo(frm, "cbClasse").Text)
+                             Assert.Equal("00003 / B1 RESIDENCIAL", Campo(frm, "txtClasseTarifaria").Text)
                              Assert.Equal({"9501", "RUA DAS FLORES T", "123", "88000000", "CENTRO T", "SC"},
-                                          {C(frm, "txtCodigoEnderecoUc").Text, C(frm, "txtLogradouroUc").Text, C(frm, "txtNumeroUc").Text,
-                                           C(frm, "txtCepUc").Text, C(frm, "txtBairroUc").Text, C(frm, "txtUfUc").Text})
-                             Assert.Equal("Rural", C(frm, "cbRegiao").Text)
-                             Assert.Equal("Bifásico", C(frm, "cbFase").Text)
-                             Assert.Equal("220/380 T", C(frm, "cbTensao").Text)
-                             Assert.Equal("20", C(frm, "cbDataVencimento").Text)
-                             Assert.Equal("09501 - BANCO T (1)", C(frm, "cbBancos").Text)
-                             Assert.Equal("0001", C(frm, "txtAgencia").Text)
-                             Assert.Equal("09501 - ROTA T", C(frm, "cbAgrupamentos").Text)
-                             Assert.True(C(frm, "chkAparelhoSaude").Checked)
+                                          {Campo(frm, "txtCodigoEnderecoUc").Text, Campo(frm, "txtLogradouroUc").Text, Campo(frm, "txtNumeroUc").Text,
+                                           Campo(frm, "txtCepUc").Text, Campo(frm, "txtBairroUc").Text, Campo(frm, "txtUfUc").Text})
+                             Assert.Equal("Rural", Campo(frm, "cbRegiao").Text)
+                             Assert.Equal("Bifásico", Campo(frm, "cbFase").Text)
+                             Assert.Equal("220/380 T", Campo(frm, "cbTensao").Text)
+                             Assert.Equal("20", Campo(frm, "cbDataVencimento").Text)
+                             Assert.Equal("09501 - BANCO T (1)", Campo(frm, "cbBancos").Text)
+                             Assert.Equal("0001", Campo(frm, "txtAgencia").Text)
+                             Assert.Equal("09501 - ROTA T", Campo(frm, "cbAgrupamentos").Text)
+                             Assert.True(Campo(frm, "chkAparelhoSaude").Checked)
                              ' Entrega no mesmo endereço da UC: a caixa fica marcada.
-                             Assert.True(C(frm, "chkUsarEnderecoUc").Checked)
-                             Assert.Equal("RUA DAS FLORES T", C(frm, "txtLogradouroEntrega").Text)
-                             Assert.Equal(2, DirectCast(C(frm, "lvCarga"), ListView).Items.Count)
+                             Assert.True(Campo(frm, "chkUsarEnderecoUc").Checked)
+                             Assert.Equal("RUA DAS FLORES T", Campo(frm, "txtLogradouroEntrega").Text)
+                             Assert.Equal(2, DirectCast(Campo(frm, "lvCarga"), ListView).Items.Count)
                              ' CNPJ: IE à vista, RG e órgão emissor escondidos.
-                             Assert.True(C(frm, "txtIe").Visible)
-                             Assert.False(C(frm, "txtRg").Visible)
-                             Assert.False(C(frm, "txtEmissorRG").Visible)
+                             Assert.True(Campo(frm, "txtIe").Visible)
+                             Assert.False(Campo(frm, "txtRg").Visible)
+                             Assert.False(Campo(frm, "txtEmissorRG").Visible)
                          End Sub, "2024000002", uc, consumidor, 0, "U", False, 0)
         Assert.Empty(tela.Mensagens)
     End Sub
@@ -224,23 +225,23 @@ Public Class AtendimentoNovaLigacaoTestes
                                  "VALUES ('JOAO RECLAMANTE T', '98765432100', 'Solteiro', 9501, 'RUA DAS FLORES T', '77', '88000000', 'CENTRO T', 'MUNICIPIO T', 'SC')")
         InserirCarga("id_reclamante", reclamante)
         Dim tela = Abrir(Sub(frm)
-                             Assert.Equal("Reclamante", C(frm, "txtTipoSolicitante").Text)
-                             Assert.Equal(CStr(reclamante), C(frm, "txtCodigoConsumidor").Text)
-                             Assert.Equal("Solteiro", C(frm, "cmbEstadoCivil").Text)
-                             Assert.True(C(frm, "grpEndereco").Visible)
-                             Assert.Equal({"9501", "RUA DAS FLORES T", "77"}, {C(frm, "txtCodigoEnderecoC").Text, C(frm, "txtLogradouroC").Text, C(frm, "txtNumeroC").Text})
-                             Assert.Equal({"9501", "RUA DAS FLORES T", "77"}, {C(frm, "txtCodigoEnderecoUc").Text, C(frm, "txtLogradouroUc").Text, C(frm, "txtNumeroUc").Text})
+                             Assert.Equal("Reclamante", Campo(frm, "txtTipoSolicitante").Text)
+                             Assert.Equal(CStr(reclamante), Campo(frm, "txtCodigoConsumidor").Text)
+                             Assert.Equal("Solteiro", Campo(frm, "cmbEstadoCivil").Text)
+                             Assert.True(Campo(frm, "grpEndereco").Visible)
+                             Assert.Equal({"9501", "RUA DAS FLORES T", "77"}, {Campo(frm, "txtCodigoEnderecoC").Text, Campo(frm, "txtLogradouroC").Text, Campo(frm, "txtNumeroC").Text})
+                             Assert.Equal({"9501", "RUA DAS FLORES T", "77"}, {Campo(frm, "txtCodigoEnderecoUc").Text, Campo(frm, "txtLogradouroUc").Text, Campo(frm, "txtNumeroUc").Text})
                              ' A entrega ainda vazia difere do endereço da UC: a caixa fica desmarcada.
-                             Assert.False(C(frm, "chkUsarEnderecoUc").Checked)
-                             Assert.Equal(2, DirectCast(C(frm, "lvCarga"), ListView).Items.Count)
-                             Assert.False(C(frm, "btPesquisarDivida").Enabled)
+                             Assert.False(Campo(frm, "chkUsarEnderecoUc").Checked)
+                             Assert.Equal(2, DirectCast(Campo(frm, "lvCarga"), ListView).Items.Count)
+                             Assert.False(Campo(frm, "btPesquisarDivida").Enabled)
                          End Sub, "2024000003", 0, 0, reclamante, "R", True, 0)
         Assert.Empty(tela.Mensagens)
     End Sub
 
     ''' <summary>Escolhe no combo da tela o item com este texto, como o usuário.</summary>
     Private Shared Sub Escolher(frm As Form, nome As String, texto As String)
-        Dim combo As ComboBox = C(frm, nome)
+        Dim combo As ComboBox = Campo(frm, nome)
         combo.SelectedIndex = combo.FindStringExact(texto)
         Assert.NotEqual(-1, combo.SelectedIndex)
     End Sub
@@ -281,28 +282,28 @@ Public Class AtendimentoNovaLigacaoTestes
                                                 End Sub)
         tela.AoAbrir("frmAtendimentoNovaLigacao", Sub(f)
                                                        Tela.Clicar(f, "rbDoacaoAceito")
-                                                       C(f, "txtZona").Text = "1"
-                                                       C(f, "txtLivro").Text = "5"
-                                                       C(f, "txtConta").Text = "777"
+                                                       Campo(f, "txtZona").Text = "1"
+                                                       Campo(f, "txtLivro").Text = "5"
+                                                       Campo(f, "txtConta").Text = "777"
                                                        Escolher(f, "cbDataVencimento", "10")
-                                                       CType(C(f, "TabControl1"), TabControl).SelectedTab = C(f, "TabPageUC")
+                                                       CType(Campo(f, "TabControl1"), TabControl).SelectedTab = Campo(f, "TabPageUC")
                                                        PesquisarEEscolher(f, "btPesqEnderecoUc", "RUA DAS FLORES T")
-                                                       C(f, "txtNumeroUc").Text = "55"
+                                                       Campo(f, "txtNumeroUc").Text = "55"
                                                        ' A entrega no endereço da UC: a caixa, marcada ao abrir, é desmarcada e marcada de novo.
-                                                       CType(C(f, "chkUsarEnderecoUc"), CheckBox).Checked = False
-                                                       CType(C(f, "chkUsarEnderecoUc"), CheckBox).Checked = True
+                                                       CType(Campo(f, "chkUsarEnderecoUc"), CheckBox).Checked = False
+                                                       CType(Campo(f, "chkUsarEnderecoUc"), CheckBox).Checked = True
                                                        PesquisarEEscolher(f, "btPesquisarCnae", "COMERCIO VAREJISTA")
                                                        Escolher(f, "cbTensao", "220")
                                                        ' Trifásico tem uma só fase de ligação, já escolhida.
                                                        Escolher(f, "cbFase", "Trifásico")
                                                        Escolher(f, "cmbConjunto", "CJT")
-                                                       C(f, "txtAgencia").Text = "0001"
-                                                       C(f, "txtContaCorrente").Text = "12345-6"
+                                                       Campo(f, "txtAgencia").Text = "0001"
+                                                       Campo(f, "txtContaCorrente").Text = "12345-6"
                                                        Tela.Clicar(f, "btSalvar")
                                                        ' O termo de doação abre sem ShowDialog.
                                                        termo = Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio)().Where(Function(r) r.Visible).Select(Function(r) r.cryRpt.Name).ToList()
-                                                       uc = C(f, "txtCodigoUC").Text
-                                                       Assert.False(C(f, "btSalvar").Enabled)
+                                                       uc = Campo(f, "txtCodigoUC").Text
+                                                       Assert.False(Campo(f, "btSalvar").Enabled)
                                                        f.Close()
                                                    End Sub)
         classPrincipal.cooperativa = True
@@ -368,28 +369,28 @@ Public Class AtendimentoNovaLigacaoTestes
         Dim recusas = Abrir(Sub(f)
                              Dim salvar = Sub() Tela.Clicar(f, "btSalvar")
                              salvar()
-                             C(f, "txtZona").Text = "1"
-                             C(f, "txtLivro").Text = "6"
-                             C(f, "txtConta").Text = "888"
+                             Campo(f, "txtZona").Text = "1"
+                             Campo(f, "txtLivro").Text = "6"
+                             Campo(f, "txtConta").Text = "888"
                              Escolher(f, "cbRegiao", "Rural")
-                             Dim abas As TabControl = C(f, "TabControl1")
-                             abas.SelectedTab = C(f, "TabPageUC")
+                             Dim abas As TabControl = Campo(f, "TabControl1")
+                             abas.SelectedTab = Campo(f, "TabPageUC")
                              Tela.ResponderSim(perguntas)
                              salvar()
-                             Assert.Same(C(f, "TabPageConsumidor"), abas.SelectedTab)
+                             Assert.Same(Campo(f, "TabPageConsumidor"), abas.SelectedTab)
                              Tela.Clicar(f, "rbDoacaoNaoAceito")
                              salvar()
                              Escolher(f, "cmbEstadoCivil", "Solteiro")
                              salvar()
-                             C(f, "txtRg").Text = "1234"
+                             Campo(f, "txtRg").Text = "1234"
                              salvar()
-                             C(f, "txtEmissorRG").Text = "SSP"
+                             Campo(f, "txtEmissorRG").Text = "SSP"
                              salvar()
                              Escolher(f, "cmbNacionalidade", "09501 - BRASILEIRA T")
                              salvar()
-                             C(f, "txtConta").Text = "889"
+                             Campo(f, "txtConta").Text = "889"
                              salvar()
-                             C(f, "txtConta").Text = "890"
+                             Campo(f, "txtConta").Text = "890"
                              salvar()
                              Escolher(f, "cbDataVencimento", "20")
                              ' Sem endereço, o salvar abre a pesquisa de logradouros.
@@ -406,13 +407,13 @@ Public Class AtendimentoNovaLigacaoTestes
                              Escolher(f, "cbFaseLigacao", "BN")
                              ' A caixa marcada ao abrir copiou a entrega ainda vazia.
                              salvar()
-                             CType(C(f, "chkUsarEnderecoUc"), CheckBox).Checked = False
-                             CType(C(f, "chkUsarEnderecoUc"), CheckBox).Checked = True
+                             CType(Campo(f, "chkUsarEnderecoUc"), CheckBox).Checked = False
+                             CType(Campo(f, "chkUsarEnderecoUc"), CheckBox).Checked = True
                              salvar()
                              ' A carga cadastrada volta pela rotina que frmLevantamentoCarga chama pelo nome.
                              InserirCarga("id_consumidor", consumidor)
                              CallByName(f, "AtualizaCarga", CallType.Method)
-                             Assert.Equal(2, CType(C(f, "lvCarga"), ListView).Items.Count)
+                             Assert.Equal(2, CType(Campo(f, "lvCarga"), ListView).Items.Count)
                          End Sub, "2024000004", 0, consumidor, 0, "C", True, 0)
         Dim emUso = "O Zona-Livro-Conta informado já está em uso por outra UC"
         Assert.Equal({"Atenção:" & vbCrLf & vbCrLf & "Essa ligação pode optar pela doação de materiais através da Res. 488/12." & vbCrLf & vbCrLf & "Deseja rever a opção?"}, perguntas)
