@@ -51,7 +51,7 @@ Public Class frmConsultaSolicitacaoServicos
 
         SQL = "SELECT id "
         SQL = SQL & "FROM os "
-        SQL = SQL & "WHERE id_consumidor = " & Me.Id & " "
+        SQL = SQL & "WHERE " & IIf(isConsumidor, "id_consumidor", "id_reclamante") & " = " & Me.Id & " "
         SQL = SQL & "GROUP BY id "
         SQL = SQL & "ORDER BY id "
 

@@ -197,6 +197,26 @@ Public Class AtendimentoServicosTestes
     End Sub
 
     <Fact>
+    Public Sub ConsultaDeSolicitacoesDoReclamanteMostraAsOSDoReclamante()
+        amb.Valor("DELETE FROM `reclamante` WHERE `id` = 8211; DELETE FROM `os` WHERE `id` = 20240102030406;" &
+                  "INSERT INTO `reclamante` (`id`, `nome`) VALUES (8211, 'ROSA RECLAMANTE T');" &
+                  "INSERT INTO `os` (`id`, `id_sub`, `data`, `id_consumidor`, `id_reclamante`, `id_class_comercial`, `solicitante`, `status`) VALUES " &
+                  "(20240102030406, 1, '2024-01-02 03:04:06', 0, 8211, '30.06', 'ROSA', 'Incluída')")
+        Dim tela As New Tela
+        Dim nos As String = ""
+        tela.AoAbrir("frmConsultaSolicitacaoServicos", Sub(f)
+                                                           nos = Tela.Texto(f, "txtCodigo", "txtNome") & "|" & String.Join(",", CType(Tela.Campo(f, "tvOS"), TreeView).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+                                                           f.Close()
+                                                       End Sub)
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Tela.Mostrar(New frmConsultaSolicitacaoServicos(8211, False), True)
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal("008211|ROSA RECLAMANTE T|20240102030406", nos)
+    End Sub
+
+    <Fact>
     Public Sub PedidosDoMedidorListamOsMotivosDoServicoEAbremAOSAgendada()
         Dim tela As New Tela
         Dim motivos As New List(Of String)
