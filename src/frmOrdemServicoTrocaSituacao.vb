@@ -46,8 +46,8 @@ Public Class frmOrdemServicoTrocaSituacao
                 gpbContato.Enabled = False
         End Select
 
-        ' Writes the "I" record for this protocol as soon as the form is built. Save and Cancel
-        ' write the matching "F" record for the same protocol and classification.
+        ' Writes the "I" record for this protocol as soon as the form is built. Save, Cancel and
+        ' Load's refusal write the matching "F" record for the same protocol and classification.
         InserirRegistro(protocolo, codigo_classificacao_comercial, "I", 0, 0, "", 0, "", 0, "", "")
     End Sub
 
@@ -76,6 +76,7 @@ Public Class frmOrdemServicoTrocaSituacao
             ' Posted to run in ShowDialog's loop: closed during Load, the form would be disposed before that loop (Mono).
             BeginInvoke(New MethodInvoker(Sub()
                                               MsgBox("Não pode ser executado a " & descricao_classificacao_comercial & ", há outras O.S. abertas para esta unidade consumidora.", MsgBoxStyle.Exclamation, strTituloMensagem)
+                                              InserirRegistro(protocolo, codigo_classificacao_comercial, "F", 0, 0, "", 0, "", 0, "", "")
                                               ' Set before Close so FormClosing lets this refusal close the form.
                                               salvo = True
                                               Me.Close()

@@ -482,6 +482,20 @@ Public Class AtendimentoServicosTestes
     End Sub
 
     <Fact>
+    Public Sub TrocaDeSituacaoRecusadaComOutraOSAbertaFechaOAtendimentoDoServico()
+        amb.Valor("DELETE FROM `os` WHERE `id` = 20240102030407; INSERT INTO `os` (`id`, `id_sub`, `data`, `id_consumidor`, `id_uc`, `id_class_comercial`, `status`) VALUES (20240102030407, 1, NOW(), 8201, 8204, '30.03', 'Incluída')")
+        Dim tela As New Tela
+        Dim protocolo As String
+        Try
+            protocolo = NaMesa(tela, Sub(frm) Tela.Clicar(frm, "mnuSolicitacaoServicos301214"), 8204)
+        Finally
+            amb.Valor("DELETE FROM `os` WHERE `id` = 20240102030407")
+        End Try
+        Assert.Equal({"Não pode ser executado a TROCA DE SITUACAO, há outras O.S. abertas para esta unidade consumidora."}, tela.Mensagens)
+        Assert.Equal({":I", "30.12.14:I", "30.12.14:F", ":F"}, Eventos(protocolo))
+    End Sub
+
+    <Fact>
     Public Sub RegistroDeEntregaCadastraOConsumidorGravaOsDocumentosEImprimeOProtocolo()
         amb.Valor("DELETE FROM `tipo_documento` WHERE `id` = 8220; INSERT INTO `tipo_documento` (`id`, `descricao`) VALUES (8220, 'CONTA DE AGUA T');" &
                   "DELETE FROM `consumidor` WHERE `nome` = 'DORA ENTREGA T'")
