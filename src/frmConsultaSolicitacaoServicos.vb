@@ -28,8 +28,7 @@ Public Class frmConsultaSolicitacaoServicos
 
         If Modulos.classMySQL.Consultar(strSQL, rs, True, True) Then
             If rs.RecordCount > 0 Then
-                ' For example, 42 is shown as "000042". This padded text is what the sketch print
-                ' receives.
+                ' For example, 42 is shown as "000042".
                 txtCodigo.Text = Format((CInt(rs.Fields("id").Value.ToString)), "000000")
                 txtNome.Text = rs.Fields("nome").Value.ToString
             End If
@@ -249,7 +248,7 @@ Public Class frmConsultaSolicitacaoServicos
                     ImprimeCroquiOSSelritra(idOs, idSubOs, Me, False)
 
                 Case Else
-                    ImprimeCroquiOS(idOs, idSubOs, txtCodigo.Text, Me, False, "uc")
+                    ImprimeCroquiOS(idOs, idSubOs, GetValorCampoTabela("id_uc", "os", "id = '" & idOs & "' AND id_sub = '" & idSubOs & "'", "", True), Me, False, "uc")
 
             End Select
 

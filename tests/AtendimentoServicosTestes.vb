@@ -217,6 +217,28 @@ Public Class AtendimentoServicosTestes
     End Sub
 
     <Fact>
+    Public Sub ConsultaDeSolicitacoesImprimeOCroquiComAUnidadeDaOS()
+        amb.Valor("DELETE FROM `os` WHERE `id` = 20240102030408;" &
+                  "INSERT INTO `os` (`id`, `id_sub`, `data`, `id_consumidor`, `id_uc`, `id_class_comercial`, `solicitante`, `status`) VALUES " &
+                  "(20240102030408, 1, '2024-01-02 03:04:08', 8201, 8202, '30.06', 'ANTONIA', 'Incluída')")
+        Dim tela As New Tela
+        Dim croqui As String = ""
+        tela.AoAbrir("frmConsultaSolicitacaoServicos", Sub(f)
+                                                           Dim arvore As TreeView = Tela.Campo(f, "tvOS")
+                                                           arvore.SelectedNode = arvore.Nodes("20240102030408").Nodes(0)
+                                                           Tela.Clicar(f, "btImprimirCocri")
+                                                           croqui = String.Join(",", Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Select(Function(r) r.cryRpt.Name & " " & Convert.ToString(r.cryRpt.Data.Tables(0).Rows(0)("nome"))))
+                                                           f.Close()
+                                                       End Sub)
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Tela.Mostrar(New frmConsultaSolicitacaoServicos(8201, True), True)
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal("croquiOS.rpt.rpt ANTONIA SERVICOS T", croqui)
+    End Sub
+
+    <Fact>
     Public Sub PedidosDoMedidorListamOsMotivosDoServicoEAbremAOSAgendada()
         Dim tela As New Tela
         Dim motivos As New List(Of String)
