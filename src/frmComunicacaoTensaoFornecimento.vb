@@ -87,6 +87,8 @@ Public Class frmComunicacaoTensaoFornecimento
                     txtCodigoComunicacao.Text = Format(id, "00000")
                     txtProtocolo.Text = rst.Fields("protocolo").Value
                     txtSubProtocolo.Text = rst.Fields("protocolo_sub").Value
+                    Protocolo = rst.Fields("protocolo").Value
+                    SubProtocolo = rst.Fields("protocolo_sub").Value
 
                     txtDataSolicitacao.Text = Format(rst.Fields("data_solicitacao").Value, "dd/MM/yyyy")
                     txtNomeSolicitante.Text = rst.Fields("nome_solicitante").Value & ""

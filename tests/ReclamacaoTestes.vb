@@ -326,6 +326,33 @@ Public Class ReclamacaoTestes
     End Sub
 
     <Fact>
+    Public Sub ComunicacaoAbertaPelaPesquisaAgendaAOSDelaENaoADaTela()
+        NovaOS(2024090121, 1, "20.06")
+        NovaOS(2024090122, 1, "20.06")
+        amb.Valor("INSERT INTO `comunicacao` (`protocolo`, `protocolo_sub`, `data_solicitacao`, `id_uc`, `nome_uc`, `id_colaborador`, `data`, `data_variavel`, `agendamento`) " &
+                  "VALUES (2024090122, 1, NOW() - INTERVAL 2 DAY, 9102, 'ANA RECLAMA', 7, NOW() - INTERVAL 1 DAY, NOW(), 0)")
+        Dim medicao = Date.Today.AddDays(6).AddHours(9)
+        Dim tela As New Tela
+        Dim achados As String() = Nothing
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Dim frm = Tela.Mostrar(New frmComunicacaoTensaoFornecimento(2024090121, 1))
+                          Tela.Clicar(frm, "btPesquisar")
+                          achados = Tela.Pesquisar("2024090122", 1)
+                          Tela.Escolher(0)
+                          CType(Tela.Campo(frm, "dtpDataMedicao"), DateTimePicker).Value = medicao
+                          CType(Tela.Campo(frm, "chkAgenda"), CheckBox).Checked = True
+                          Tela.Clicar(frm, "btSalvar")
+                      End Sub)
+        Assert.Equal({"2024090122"}, achados)
+        Assert.Equal({"Comunicação gravada com sucesso."}, tela.Mensagens)
+        Dim dia = medicao.ToString("yyyy-MM-dd HH:mm:ss")
+        Assert.Equal("2024090122" & vbTab & "1" & vbTab & dia, amb.Valor("SELECT `protocolo`, `sub_protocolo`, `data_hora` FROM `os_agenda`"))
+        Assert.Equal("2024090121" & vbTab & "NULL" & vbLf & "2024090122" & vbTab & dia,
+                     amb.Valor("SELECT `id`, IFNULL(`data_agendamento`, 'NULL') FROM `os` WHERE `id` IN (2024090121, 2024090122) ORDER BY `id`"))
+    End Sub
+
+    <Fact>
     Public Sub LaudoDaTensaoGravaAsLeiturasDoPadraoEImprime()
         NovaOS(2024090110, 1, "20.06")
         amb.Valor("INSERT INTO `laudo_tensao_padrao` (`id`, `descricao`, `minimo`, `maximo`, `leitura`, `eficiencia`) VALUES " &
