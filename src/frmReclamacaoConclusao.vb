@@ -44,8 +44,8 @@ Public Class frmReclamacaoConclusao
                 Case "frmOrdemServico"
                     CallByName(Owner, "Pesquisar", CallType.Method)
             End Select
+            Owner.BringToFront()
         End If
-        Owner.BringToFront()
         Me.Dispose()
 
     End Sub
@@ -214,7 +214,7 @@ Public Class frmReclamacaoConclusao
         If Me.btReprovar.Text = "&Fechar" Then
             Me.Close()
         Else
-            Owner.BringToFront()
+            If Not Owner Is Nothing Then Owner.BringToFront()
             Me.Dispose()
         End If
 

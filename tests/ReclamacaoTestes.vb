@@ -265,6 +265,25 @@ Public Class ReclamacaoTestes
     End Sub
 
     <Fact>
+    Public Sub ConclusaoSemDonoFechaECancela()
+        NovaOS(2024090123, 1, "20.06")
+        Dim tela As New Tela
+        Dim abertas As Boolean = True
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Dim fechada As New frmReclamacaoConclusao(2024090123, 1)
+                          fechada.Show()
+                          fechada.Close()
+                          Dim cancelada As New frmReclamacaoConclusao(2024090123, 1)
+                          cancelada.Show()
+                          Tela.Clicar(cancelada, "btReprovar")
+                          abertas = Not fechada.IsDisposed OrElse Not cancelada.IsDisposed
+                      End Sub)
+        Assert.False(abertas)
+        Assert.Equal("Incluída", amb.Valor("SELECT `status` FROM `os` WHERE `id` = 2024090123"))
+    End Sub
+
+    <Fact>
     Public Sub AtualizarInformacoesGravaAReclamacaoEExigeOsCampos()
         NovaOS(2024090108, 1, "20.04", "RELATO ANTIGO")
         Dim agenda = Date.Today.AddDays(1).AddHours(14)
