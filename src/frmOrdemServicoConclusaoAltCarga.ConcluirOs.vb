@@ -381,7 +381,7 @@ Partial Public Class frmOrdemServicoConclusaoAltCarga
 
         Finally
 
-            Me.Close()
+            If ok Then Me.Close()
 
         End Try
 

@@ -112,6 +112,27 @@ Public Class ConclusaoAltCargaTestes
     End Sub
 
     <Fact>
+    Public Sub DataDeConclusaoRecusadaDeixaATelaAbertaParaCorrigir()
+        Valor("INSERT INTO `os` (`id`, `id_sub`, `data`, `id_uc`, `id_class_comercial`, `status`, `status_sub`, `data_conclusao`, `id_sub_parent`) VALUES " &
+              "(2024088002, 2, '2024-05-05 09:30:00', 8801, '30.01.01', 'Concluída', 'Aprovada', '2024-05-03 10:00:00', 1)")
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          Dim frm = Abrir(2024088002)
+                          Preencher(frm, "Monofásico", "001 - 127/220", False)
+                          Tela.Campo(frm, "txtOBS").Text = "CARGA AUMENTADA"
+                          ' Amanhã: recusada, e a tela fica com o que se digitou para corrigir a data.
+                          CType(Tela.Campo(frm, "dtpConclusao"), DateTimePicker).Value = Date.Now.AddDays(1)
+                          Tela.Campo(frm, "btConcluir").PerformClick()
+                          Assert.False(frm.IsDisposed)
+                          CType(Tela.Campo(frm, "dtpConclusao"), DateTimePicker).Value = Date.Now.AddMinutes(-5)
+                          Tela.Campo(frm, "btConcluir").PerformClick()
+                          Assert.True(frm.IsDisposed)
+                      End Sub)
+        Assert.Equal({"Você não pode concluir ou reprovar com data maior que a data atual!", "Ordem de serviço concluída com sucesso!"}, tela.Mensagens)
+        Assert.Equal("CARGA AUMENTADA", Valor("SELECT `historico` FROM `os_conclusao` WHERE `id` = 2024088002"))
+    End Sub
+
+    <Fact>
     Public Sub RecusaFasesQueNaoCabemNoMedidorEVistoriaFaltandoOuAberta()
         Dim tela As New Tela
         tela.Executar(Sub()
@@ -124,7 +145,7 @@ Public Class ConclusaoAltCargaTestes
                           ' Com a fase certa, falta a vistoria aprovada.
                           CType(Tela.Campo(frm, "chkFaseB"), CheckBox).Checked = False
                           Tela.Campo(frm, "btConcluir").PerformClick()
-                          Assert.True(frm.IsDisposed)
+                          Assert.False(frm.IsDisposed)
                           ' Com a vistoria em aberto.
                           Valor("INSERT INTO `os` (`id`, `id_sub`, `data`, `id_uc`, `id_class_comercial`, `status`, `id_sub_parent`) VALUES (2024088002, 2, NOW(), 8801, '30.01.01', 'Incluída', 1)")
                           frm = Abrir(2024088002)
