@@ -190,15 +190,16 @@ Public Class frmOrdemServicoConclusaoVistoria
             ' Only a numeric prazo other than "0" starts the count. Otherwise intPrazo stays 0.
             If IsNumeric(txtPrazo.Text) And txtPrazo.Text <> "0" Then
 
-                intPrazo = txtPrazo.Text
-                dtData = Me.dtpConclusao.Value.Date
+                intPrazo = DateDiff(DateInterval.Day, Convert.ToDateTime(txtDataSolicitacao.Text).Date, Me.dtpConclusao.Value.Date)
+                dtData = Convert.ToDateTime(txtDataSolicitacao.Text).Date.AddDays(1)
                 iTotalDiasUteis = 0
 
-                ' The range runs inclusively from the conclusion date to the conclusion date plus
-                ' prazo. Sundays, Saturdays and days flagged by VerificaFeriado are counted.
-                ' Example: prazo 5 with a Friday conclusion covers Fri through Wed, counts Sat and
-                ' Sun as 2, and leaves intPrazo at 3.
-                Do While dtData <= Me.dtpConclusao.Value.Date.AddDays(txtPrazo.Text)
+                ' The range runs from the day after the request to the conclusion date, both
+                ' included. Sundays, Saturdays and days flagged by VerificaFeriado are counted and
+                ' taken off the days elapsed, so intPrazo is the working days the order took.
+                ' Example: a Friday request concluded on the next Wednesday covers Sat through Wed,
+                ' counts Sat and Sun as 2, and leaves intPrazo at 3.
+                Do While dtData <= Me.dtpConclusao.Value.Date
                     If Weekday(dtData.Date, FirstDayOfWeek.Sunday) = 1 Then
                         iTotalDiasUteis += 1
                     ElseIf Weekday(dtData.Date, FirstDayOfWeek.Sunday) = 7 Then
@@ -211,7 +212,7 @@ Public Class frmOrdemServicoConclusaoVistoria
                     dtData = dtData.AddDays(1)
                 Loop
 
-                ' The result is clamped at 0 when the counted days exceed prazo.
+                ' The result is clamped at 0 when the counted days exceed the days elapsed.
                 intPrazo -= iTotalDiasUteis
                 If intPrazo < 0 Then
                     intPrazo = 0
@@ -219,8 +220,8 @@ Public Class frmOrdemServicoConclusaoVistoria
             End If
 
 
-            ' The warning prompt appears only when intPrazo is greater than the number in
-            ' txtPrazo.
+            ' The warning prompt appears only when the working days taken (intPrazo) are more
+            ' than the number in txtPrazo.
             If IsNumeric(Me.txtPrazo.Text) AndAlso intPrazo > Me.txtPrazo.Text Then
                 ' DefaultButton2 makes "No" the default, so pressing Enter cancels.
                 bPermitirConcluir = MsgBox("A data de conclusão ultrapassa o prazo. Tem certeza que deseja concluir com esta data?", MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, strTituloMensagem) = MsgBoxResult.Yes
@@ -254,12 +255,12 @@ Public Class frmOrdemServicoConclusaoVistoria
                 Dim iTotalDiasUteis As Integer = 0
                 If IsNumeric(txtPrazo.Text) And txtPrazo.Text <> "0" Then
 
-                    intPrazo = txtPrazo.Text
-                    dtData = Me.dtpConclusao.Value.Date
+                    intPrazo = DateDiff(DateInterval.Day, Convert.ToDateTime(txtDataSolicitacao.Text).Date, Me.dtpConclusao.Value.Date)
+                    dtData = Convert.ToDateTime(txtDataSolicitacao.Text).Date.AddDays(1)
                     iTotalDiasUteis = 0
 
                     ' Same counting as in btConcluir_Click. Keep both in step.
-                    Do While dtData <= Me.dtpConclusao.Value.Date.AddDays(txtPrazo.Text)
+                    Do While dtData <= Me.dtpConclusao.Value.Date
                         If Weekday(dtData.Date, FirstDayOfWeek.Sunday) = 1 Then
                             iTotalDiasUteis += 1
                         ElseIf Weekday(dtData.Date, FirstDayOfWeek.Sunday) = 7 Then

@@ -160,6 +160,28 @@ Public Class ConclusaoOSTestes
     End Sub
 
     <Fact>
+    Public Sub VistoriaForaDoPrazoPerguntaAntesDeConcluir()
+        ' Pedida num domingo, com prazo de 2 dias úteis.
+        NovaOS(2024109003, 1, "30.01.01")
+        amb.Valor("UPDATE `os` SET `prazo` = 2 WHERE `id` = 2024109003")
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          Dim frm = Abrir(Function() New frmOrdemServicoConclusaoVistoria(2024109003, 1))
+                          ' Na sexta, 5 dias úteis depois: a pergunta não é confirmada e nada se conclui.
+                          Data(frm, "dtpConclusao", #5/10/2024 10:00:00 AM#)
+                          Tela.Clicar(frm, "btConcluir")
+                          Assert.False(frm.IsDisposed)
+                          ' Na terça, no segundo dia útil: sem pergunta.
+                          Data(frm, "dtpConclusao", #5/7/2024 10:00:00 AM#)
+                          Tela.Clicar(frm, "btConcluir")
+                          Assert.True(frm.IsDisposed)
+                      End Sub)
+        Assert.Equal({"A data de conclusão ultrapassa o prazo. Tem certeza que deseja concluir com esta data?"}, tela.Mensagens)
+        Assert.Equal("Concluída|Aprovada", Os(2024109003, 1))
+        Assert.Equal("2024-05-07 10:00:00", Valor("SELECT `data` FROM `os_conclusao` WHERE `id` = 2024109003"))
+    End Sub
+
+    <Fact>
     Public Sub VistoriaReprovadaPedeAObservacaoEOsMotivos()
         NovaOS(2024109002, 1, "30.01.01")
         Dim tela As New Tela
