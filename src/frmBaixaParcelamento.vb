@@ -333,7 +333,8 @@ Public Class frmBaixaParcelamento
                         linha.Cells("V").ToolTipText = "Parcela a vencer"
                     End If
                 Else
-                    If Dt_Referencia <= Dt_Pagto Then
+                    ' A paid instalment is on time when paid by the end of its reference month.
+                    If Dt_Pagto < Dt_Referencia.AddMonths(1) Then
                         linha.Cells("V").Value = imglistStatus.Images(3)
                         linha.Cells("V").ToolTipText = "Parcela paga no prazo"
                     Else

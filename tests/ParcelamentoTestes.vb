@@ -298,4 +298,34 @@ Public Class ParcelamentoTestes
                      Valor("SELECT `numero_parcela`, `id_banco`, `descricao_banco`, `valor_pago`, `data_pagamento` FROM `os_parcela_det` WHERE `id_parcela` = " & cartao & " ORDER BY `numero_parcela`").Replace("NULL", ""))
     End Sub
 
+    <Fact>
+    Public Sub BaixaMostraComoNoPrazoAParcelaPagaAteOMesDaReferenciaEComoForaDoPrazoAPagaDepois()
+        Dim cartao = Parcelamento(2024614003, "C", "Concluída", "'2024-03-01'")
+        ' A primeira paga antes do mês da referência, a segunda dois meses depois e a terceira dentro do mês.
+        Ambiente.Sql("UPDATE `os_parcela_det` SET `valor_pago` = 50, `data_referencia_faturamento` = CASE `numero_parcela` WHEN 1 THEN '2024-03-01' WHEN 2 THEN '2024-04-01' ELSE '2024-05-01' END," &
+                     " `data_pagamento` = CASE `numero_parcela` WHEN 1 THEN '2024-02-20' WHEN 2 THEN '2024-06-15' ELSE '2024-05-10' END WHERE `id_parcela` = " & cartao, amb.Esquema)
+        Dim tela As New Tela
+        Dim situacoes As String() = Nothing
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Dim frm = Tela.Mostrar(New frmControleParcelamento)
+                          Tela.Campo(frm, "txtCriterios").Text = "T614"
+                          For Each item As ListViewItem In CType(Tela.Campo(frm, "lvFiltro"), ListView).Items
+                              item.Checked = item.Text = "Cartão encerradas"
+                          Next
+                          Tela.Clicar(frm, "tsbPesquisa")
+                          Dim grade As DataGridView = Tela.Campo(frm, "dtgResultado")
+                          grade.CurrentCell = grade.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                          Tela.Clicar(frm, "tsbBaixar")
+                          Dim bx = Tela.Aberto("frmBaixaParcelamento")
+                          ' Como o timer da tela, que só pinta com ela ativa e as linhas já à vista.
+                          Application.DoEvents()
+                          bx.GetType().GetMethod("PintaPrazos", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bx, Nothing)
+                          Dim det As DataGridView = Tela.Campo(bx, "dtgResultado")
+                          situacoes = det.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("V").ToolTipText).ToArray()
+                          Tela.Clicar(bx, "tsbFechar")
+                      End Sub)
+        Assert.Equal({"Parcela paga no prazo", "Parcela paga fora do prazo", "Parcela paga no prazo"}, situacoes)
+    End Sub
+
 End Class
