@@ -164,12 +164,13 @@ Partial Public Class frmGeraIndicadoresGerenciais
                         Application.DoEvents()
 
                         Do While Not .EOF
-                            ' dtDataEncerramento is built from data_soli and hora_soli, and
-                            ' dtDataSolicitacao below from datasolu and horasolu. Every month test
-                            ' and deadline below uses them in exactly that sense. A null date
-                            ' becomes 01/01/1900 and a null time becomes 00:00:00. The field value
-                            ' goes through text into DateValue, TimeValue and CDate, so a
-                            ' day-first current culture is assumed here too.
+                            ' dtDataEncerramento is built from data_soli and hora_soli (the request),
+                            ' and dtDataSolicitacao below from datasolu and horasolu (the solution).
+                            ' Every month test below uses them in exactly that sense, and each deadline
+                            ' runs from the first to the second. A null date becomes 01/01/1900 and a
+                            ' null time becomes 00:00:00. The field value goes through text into
+                            ' DateValue, TimeValue and CDate, so a day-first current culture is assumed
+                            ' here too.
                             dtDataEncerramento = CDate(DateValue(IIf(IsDBNull(.Fields("data_soli").Value), _
                                                             "01/01/1900", _
                                                             .Fields("data_soli").Value)) & " " & _
@@ -221,13 +222,13 @@ Partial Public Class frmGeraIndicadoresGerenciais
                                                     dblAtendimentosPrimario = dblAtendimentosPrimario + 1
                                                 End If
 
-                                                ' DateDiff subtracts dtDataSolicitacao from
-                                                ' dtDataEncerramento and counts calendar-day
+                                                ' DateDiff subtracts dtDataEncerramento from
+                                                ' dtDataSolicitacao and counts calendar-day
                                                 ' boundaries, not 24-hour spans, so 23:00 on the 3rd
-                                                ' to 01:00 on the 4th gives 1. A negative result
-                                                ' passes the test. A null datasolu (01/01/1900)
-                                                ' gives a huge value that fails it.
-                                                If DateDiff(DateInterval.Day, dtDataSolicitacao, dtDataEncerramento) <= 5 Then
+                                                ' to 01:00 on the 4th gives 1. A null datasolu
+                                                ' (01/01/1900) gives a negative result that passes
+                                                ' the test, but the month test then leaves it out.
+                                                If DateDiff(DateInterval.Day, dtDataEncerramento, dtDataSolicitacao) <= 5 Then
                                                     If dtDataSolicitacao >= dtDataInicio And _
                                                                         dtDataSolicitacao <= dtDataFinal Then
 
@@ -244,7 +245,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
                                                 ' Deadlines for item 9050000002 are 5 days for zone
                                                 ' R, 2 days for other zones, and 7 days for unit
                                                 ' type "A".
-                                                If DateDiff(DateInterval.Day, dtDataSolicitacao, dtDataEncerramento) <= 2 Then
+                                                If DateDiff(DateInterval.Day, dtDataEncerramento, dtDataSolicitacao) <= 2 Then
                                                     If dtDataSolicitacao >= dtDataInicio And _
                                                                         dtDataSolicitacao <= dtDataFinal Then
 
@@ -259,7 +260,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
                                                 dblAtendimentosGarantia = dblAtendimentosGarantia + 1
                                             End If
 
-                                            If DateDiff(DateInterval.Day, dtDataSolicitacao, dtDataEncerramento) <= 7 Then
+                                            If DateDiff(DateInterval.Day, dtDataEncerramento, dtDataSolicitacao) <= 7 Then
                                                 If dtDataSolicitacao >= dtDataInicio And _
                                                                         dtDataSolicitacao <= dtDataFinal Then
 
@@ -289,7 +290,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
 
                                             ' Deadlines for 904000001 are 5 days for zone R and 3
                                             ' days for other zones.
-                                            If DateDiff(DateInterval.Day, dtDataSolicitacao, dtDataEncerramento) <= 5 Then
+                                            If DateDiff(DateInterval.Day, dtDataEncerramento, dtDataSolicitacao) <= 5 Then
                                                 If dtDataSolicitacao >= dtDataInicio And _
                                                                     dtDataSolicitacao <= dtDataFinal Then
 
@@ -303,7 +304,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
                                                 dblAtendimentosSimEmbarcado = dblAtendimentosSimEmbarcado + 1
                                             End If
 
-                                            If DateDiff(DateInterval.Day, dtDataSolicitacao, dtDataEncerramento) <= 3 Then
+                                            If DateDiff(DateInterval.Day, dtDataEncerramento, dtDataSolicitacao) <= 3 Then
                                                 If dtDataSolicitacao >= dtDataInicio And _
                                                                     dtDataSolicitacao <= dtDataFinal Then
 
@@ -326,7 +327,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
                                             ' 10:59 to 11:00 gives 1 and 10:00 to 10:59 gives 0.
                                             ' The limit is 48 hours for zone R and 24 hours for
                                             ' the rest.
-                                            If DateDiff(DateInterval.Hour, dtDataSolicitacao, dtDataEncerramento) <= 48 Then
+                                            If DateDiff(DateInterval.Hour, dtDataEncerramento, dtDataSolicitacao) <= 48 Then
                                                 If dtDataSolicitacao >= dtDataInicio And _
                                                                     dtDataSolicitacao <= dtDataFinal Then
 
@@ -340,7 +341,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
                                                 dblHorasNaoSimEmbarcadoPrimarioSecundario = dblHorasNaoSimEmbarcadoPrimarioSecundario + 1
                                             End If
 
-                                            If DateDiff(DateInterval.Hour, dtDataSolicitacao, dtDataEncerramento) <= 24 Then
+                                            If DateDiff(DateInterval.Hour, dtDataEncerramento, dtDataSolicitacao) <= 24 Then
                                                 If dtDataSolicitacao >= dtDataInicio And _
                                                                     dtDataSolicitacao <= dtDataFinal Then
 
@@ -361,7 +362,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
 
                                             ' Deadlines for 904000006 are 8 hours for zone R and 4
                                             ' hours for other zones.
-                                            If DateDiff(DateInterval.Hour, dtDataSolicitacao, dtDataEncerramento) <= 8 Then
+                                            If DateDiff(DateInterval.Hour, dtDataEncerramento, dtDataSolicitacao) <= 8 Then
                                                 If dtDataSolicitacao >= dtDataInicio And _
                                                             dtDataSolicitacao <= dtDataFinal Then
 
@@ -375,7 +376,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
                                                 dblHorasNaoSimSecundario = dblHorasNaoSimSecundario + 1
                                             End If
 
-                                            If DateDiff(DateInterval.Hour, dtDataSolicitacao, dtDataEncerramento) <= 4 Then
+                                            If DateDiff(DateInterval.Hour, dtDataEncerramento, dtDataSolicitacao) <= 4 Then
                                                 If dtDataSolicitacao >= dtDataInicio And _
                                                             dtDataSolicitacao <= dtDataFinal Then
 
@@ -392,7 +393,7 @@ Partial Public Class frmGeraIndicadoresGerenciais
                                     End If
                                     ' This item is checked without regard to unit type or zone,
                                     ' against a 30-hour limit.
-                                    If DateDiff(DateInterval.Hour, dtDataSolicitacao, dtDataEncerramento) <= 30 Then
+                                    If DateDiff(DateInterval.Hour, dtDataEncerramento, dtDataSolicitacao) <= 30 Then
                                         If dtDataSolicitacao >= dtDataInicio And _
                                                     dtDataSolicitacao <= dtDataFinal Then
                                             dblNEA = dblNEA + 1

@@ -256,6 +256,34 @@ Public Class ExportacaoAneelTestes
         Assert.Equal("202402:0,202403:1", Ambiente.Sql("SELECT GROUP_CONCAT(`ano_mes`, ':', `recl_005` ORDER BY `ano_mes`) FROM `indger_tom_sub`", amb.Esquema))
     End Sub
 
+    <Fact>
+    Public Sub IndicadoresGerenciaisContaNoPrazoSoOsServicosDoFatwinSolucionadosDentroDele()
+        Dim fatwin = amb.Integracao("fatwin")
+        ' Dois serviços 904000002 (prazo de 30 horas) pedidos em 04/03: um solucionado em 26 horas, o outro em 4 dias.
+        Ambiente.Sql("INSERT INTO `munic` (`nome`, `ibge`, `zona`) VALUES ('CIDADE DOS TESTES', 3550308, 48);" &
+                     "INSERT INTO `solserv` (`itensserv`, `zlc`, `sit`, `unid_id`, `unid`, `zona_solic`, `data_soli`, `hora_soli`, `datasolu`, `horasolu`) VALUES " &
+                     "('9040000020', '04801000001', 'F', 1, 'B', 'U', '2024-03-04', '08:00:00', '2024-03-05', '10:00:00')," &
+                     "('9040000020', '04801000002', 'F', 2, 'B', 'U', '2024-03-04', '08:00:00', '2024-03-08', '08:00:00')", fatwin)
+        ' Os indicadores NSA (solicitados) e NEA (executados no prazo) como colunas do Indger, entre as cinco que a tela
+        ' preenche e uma última, que a grade do Mono não mostra.
+        Ambiente.Sql("DELETE FROM `indger`; ALTER TABLE `indger` ADD `MUN` bigint, ADD `DIST` bigint, ADD `NSA` bigint, ADD `NEA` bigint, ADD `FIM` bigint", amb.Esquema)
+        Try
+            Dim tela As New Tela
+            tela.Executar(Sub()
+                              amb.UsarEmpresa()
+                              Dim frm = Tela.Mostrar(New frmGeraIndicadoresGerenciais())
+                              CType(Tela.Campo(frm, "dtpDataInicial"), DateTimePicker).Value = New Date(2024, 3, 1)
+                              CType(Tela.Campo(frm, "dtpDataFinal"), DateTimePicker).Value = New Date(2024, 3, 1)
+                              CType(Tela.Campo(frm, "Rbt_Indger"), RadioButton).Checked = True
+                              Tela.Clicar(frm, "tsbProcessar")
+                          End Sub)
+            Assert.Empty(tela.Mensagens)
+            Assert.Equal("2" & vbTab & "1", Ambiente.Sql("SELECT `NSA`, `NEA` FROM `indger`", amb.Esquema))
+        Finally
+            Ambiente.Sql("DELETE FROM `indger`; ALTER TABLE `indger` DROP `MUN`, DROP `DIST`, DROP `NSA`, DROP `NEA`, DROP `FIM`", amb.Esquema)
+        End Try
+    End Sub
+
     ''' <summary>As linhas 1 e 11 do modelo da ANEEL (e a 16 do outro) e as OS que o processamento gravou em 12/2024 e 01/2025.</summary>
     Private Sub Anexo3Processado()
         Ambiente.Sql("DELETE FROM `uc`; DELETE FROM `anexoiii`; DELETE FROM `anexoiii_os`; DELETE FROM `anexoiii_ressarcimento`;" &
