@@ -460,6 +460,7 @@ Public Class frmRelatorioControleAtendimentos
                                         lsngValorDer = 0
                                         lsngValorFer = 0
                                         lsngPrazoMedioProcedente = 0
+                                        lsngPrazoMedioProcedenteTotal = 0
                                     End If
                                 Loop
                             End If

@@ -323,6 +323,29 @@ Public Class RelatoriosTestes
     End Sub
 
     <Fact>
+    Public Sub ControleDeAtendimentosSomaAsHorasDeCadaClassificacaoSoNoDerDela()
+        ReclamacoesDeMarco()
+        ' Duas classificações com Der: 10.01 concluída em 1,5 hora e 10.02 em 2 horas.
+        Ambiente.Sql("UPDATE `classificacao_comercial` SET `calc_der_fer` = 1 WHERE `id` = '10.01';" &
+                     "INSERT INTO `classificacao_comercial` (`id`, `descricao`, `anexoi`, `calc_der_fer`, `prazo_urbano`) VALUES ('10.02', 'SEGUNDA VIA', 0, 1, 0);" &
+                     "INSERT INTO `atendimento_comercial` (`protocolo`, `sub_protocolo`, `codigo_classificacao_comercial`, `evento`, `data_hora`) VALUES " &
+                     "(2024030107, 1, '10.02', 'I', '2024-03-06 10:00:00'), (2024030107, 2, '10.02', 'F', '2024-03-06 12:00:00')", amb.Esquema)
+        Dim tela As New Tela
+        Dim resultado As String() = Nothing
+        tela.Executar(Sub()
+                          Dim rel = Abrir(New frmRelatorioControleAtendimentos(False))
+                          CType(Tela.Campo(rel, "dtpMesAno"), DateTimePicker).Value = New Date(2024, 3, 1)
+                          CType(Tela.Campo(rel, "rbtFiltroAtendimentos"), RadioButton).Checked = True
+                          Tela.Clicar(rel, "tsbProcessar")
+                          resultado = CType(Tela.Campo(rel, "dtgResultado"), DataGridView).Rows.Cast(Of DataGridViewRow) _
+                                          .Where(Function(r) Convert.ToString(r.Cells("Código").Value).StartsWith("10.")) _
+                                          .Select(Function(r) Convert.ToString(r.Cells("Código").Value) & "|" & Convert.ToString(r.Cells("Der").Value)).ToArray()
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal({"10.01|1,50", "10.02|2,00"}, resultado)
+    End Sub
+
+    <Fact>
     Public Sub ExportacaoAneelGravaUmArquivoPorCodigoComOsAtendimentosDoAno()
         Dim fatwin = amb.Integracao("fatwin")
         Ambiente.Sql("INSERT INTO `munic` (`nome`, `ibge`) VALUES ('CIDADE DOS TESTES', 3550308)", fatwin)
