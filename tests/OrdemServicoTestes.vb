@@ -15,9 +15,9 @@ Public Class OrdemServicoTestes
     Private ReadOnly amb As Ambiente
     Private ReadOnly veiculos As String
     Private ReadOnly almox As String
-    Private Const Protocolos As String = "2024106001, 2024106002, 2024106003, 2024106004, 2024106005, 2024106006, 2024106007"
+    Private Const Protocolos As String = "2024106001, 2024106002, 2024106003, 2024106004, 2024106005, 2024106006, 2024106007, 2024106008"
     Private Const Classes As String = "'30.01', '20.08', '30.12.09', '30.12.01', '30.01.01', '30.10', '30.12.11', '30.95'"
-    Private Const Configuracoes As String = "'atendimento.Codigo.Poda', 'sistema.rpt.os.imprimirCargaInstalada', 'atendimento.ImprimeProtocolo', 'sistema.rpt.croqui.SubImpressao'"
+    Private Const Configuracoes As String = "'atendimento.Codigo.Poda', 'sistema.rpt.os.imprimirCargaInstalada', 'atendimento.ImprimeProtocolo', 'sistema.rpt.croqui.SubImpressao', 'atendimento.30.01.AcrescimoPrazo488'"
 
     Public Sub New(amb As Ambiente)
         Me.amb = amb
@@ -164,6 +164,40 @@ Public Class OrdemServicoTestes
                           Assert.All({"P", "A", "R", "J", "V", "O"}, Sub(c) Assert.IsAssignableFrom(Of Drawing.Image)(grade.Rows(0).Cells(c).Value))
                       End Sub)
         Assert.Empty(tela.Mensagens)
+    End Sub
+
+    <Fact>
+    Public Sub PrazoDaLigacaoNovaComDoacaoContaOAcrescimoDaVistoria()
+        ' A ligação nova 2024106008 da unidade nova 10605, com doação aceita, vistoriada há 20 dias; o prazo de 5 dias
+        ' conta do fim da vistoria mais o acréscimo de 60 dias, e assim ainda corre.
+        amb.Valor("INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('atendimento.30.01.AcrescimoPrazo488', '60');" &
+                  "DELETE FROM `uc_nova_ligacao` WHERE `id` = 10605; INSERT INTO `uc_nova_ligacao` (`id`, `nome`, `doacao_material`) VALUES (10605, 'EVA T106', 'A');" &
+                  "INSERT INTO `os` (`id`, `id_sub`, `data`, `id_class_comercial`, `id_consumidor`, `id_uc`, `nome`, `prazo`, `status`, `uc_nova_ligacao`, `data_conclusao`, `id_sub_parent`) VALUES " &
+                  "(2024106008, 1, NOW() - INTERVAL 30 DAY, '30.01', 10601, 10605, 'EVA T106', 5, 'Incluída', 1, NULL, 0)," &
+                  "(2024106008, 2, NOW() - INTERVAL 25 DAY, '30.01.01', 10601, 10605, 'EVA T106', 2, 'Concluída', 1, NOW() - INTERVAL 20 DAY, 1)")
+        Dim tela As New Tela
+        Dim cores = {Drawing.Color.Lime, Drawing.Color.Yellow, Drawing.Color.Red, Drawing.Color.White, Drawing.Color.Black, Drawing.Color.Blue}
+        Dim prazo As Integer = -1
+        tela.Executar(Sub()
+                          Dim lista = AbrirLista("EVA T106")
+                          Dim grade As DataGridView = Tela.Campo(lista, "dtgResultado")
+                          grade.Refresh()
+                          Application.DoEvents()
+                          ' Sob o Mono os ícones da lista saem iguais; cada um ganha uma cor só, para se saber qual foi pintado.
+                          Dim icones As ImageList = Tela.Campo(lista, "imglistStatus")
+                          icones.Images.Clear()
+                          For Each c In cores
+                              Dim b As New Drawing.Bitmap(16, 16)
+                              Drawing.Graphics.FromImage(b).Clear(c)
+                              icones.Images.Add(b)
+                          Next
+                          lista.GetType().GetMethod("PintaPrazos", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lista, Nothing)
+                          Dim cor = CType(grade.Rows(0).Cells("P").Value, Drawing.Bitmap).GetPixel(8, 8).ToArgb()
+                          prazo = Array.FindIndex(cores, Function(c) c.ToArgb() = cor)
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
+        ' O ícone 0, no prazo; sem o acréscimo seria o 2, atrasada.
+        Assert.Equal(0, prazo)
     End Sub
 
     <Fact>
