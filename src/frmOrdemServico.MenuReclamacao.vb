@@ -54,12 +54,12 @@ Partial Public Class frmOrdemServico
         Sql &= " uc.uf, uc.tipo_fase, uc.zlc, uc.complemento, uc.rg, uc.numero,"
         ' The class label comes from the first character of id_classe. Adding +0 makes MySQL
         ' compare it as a number. For example, '3' gives INDUSTRIAL, '4' gives COMERCIAL, '6'
-        ' gives PODER PÚBLICO, '9' gives RESIDENCIAL, and '5' falls through to OUTROS.
+        ' gives PODER PÚBLICO, '9' gives RESIDENCIAL, '5' gives RURAL, and '7' falls through to OUTROS.
         Sql &= " if(left(uc.id_classe,1)+0<4,'INDUSTRIAL', "
         Sql &= " if(left(uc.id_classe,1)+0=4,'COMERCIAL', "
         Sql &= " if(left(uc.id_classe,1)+0=6,'PODER PÚBLICO', "
         Sql &= " if(left(uc.id_classe,1)+0=9,'RESIDENCIAL', "
-        Sql &= " if(left(uc.id_classe,1)+0=9,'RURAL', 'OUTROS'))))) as classe,"
+        Sql &= " if(left(uc.id_classe,1)+0=5,'RURAL', 'OUTROS'))))) as classe,"
         Sql &= "logotipo, id"
         Sql &= " FROM uc, empresa"
         Sql &= " WHERE `id` = " & idUC & " "

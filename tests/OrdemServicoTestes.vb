@@ -348,6 +348,21 @@ Public Class OrdemServicoTestes
     End Sub
 
     <Fact>
+    Public Sub ListaImprimeOTOIDeUnidadeRuralComAClasseRural()
+        amb.Valor("UPDATE `uc` SET `id_classe` = '501' WHERE `id` = 10602")
+        Dim tela As New Tela
+        Dim toi As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        tela.Executar(Sub()
+                          Dim lista = AbrirLista()
+                          Selecionar(lista, 2024106001)
+                          Tela.Clicar(lista, "btImprimir")
+                          toi = Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Single(Function(r) r.Visible).cryRpt
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal("RURAL", toi.Data.Tables(0).Rows(0)("classe").ToString)
+    End Sub
+
+    <Fact>
     Public Sub CancelamentoGravaOMotivoETiraAOSDasAbertas()
         Dim tela As New Tela
         Dim campos As String() = Nothing, restantes As String() = Nothing, bloqueada As Boolean = False
