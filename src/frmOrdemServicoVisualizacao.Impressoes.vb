@@ -317,7 +317,7 @@ Partial Public Class frmOrdemServicoVisualizacao
         strSql &= " if(left(uc.id_classe,1)+0=4,'COMERCIAL', "
         strSql &= " if(left(uc.id_classe,1)+0=6,'PODER PÚBLICO', "
         strSql &= " if(left(uc.id_classe,1)+0=9,'RESIDENCIAL', "
-        strSql &= " if(left(uc.id_classe,1)+0=9,'RURAL', 'OUTROS'))))) as classe,"
+        strSql &= " if(left(uc.id_classe,1)+0=5,'RURAL', 'OUTROS'))))) as classe,"
         strSql &= "logotipo, id"
         ' Listing uc and empresa with no join condition pairs each uc row with every empresa row;
         ' logotipo is read from empresa that way.

@@ -296,6 +296,24 @@ Public Class OrdemServicoTestes
     End Sub
 
     <Fact>
+    Public Sub TermoDeInspecaoDaVisualizacaoDeUnidadeRuralMostraAClasseRural()
+        amb.Valor("UPDATE `uc` SET `id_classe` = '501' WHERE `id` = 10602")
+        Dim tela As New Tela
+        Dim toi As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        tela.AoAbrir("frmOrdemServicoVisualizacao", Sub(f)
+                                                        Tela.Clicar(f, "btImpTermoInspencao")
+                                                        toi = Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Single(Function(r) r.Visible).cryRpt
+                                                        f.Close()
+                                                    End Sub)
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Tela.Mostrar(New frmOrdemServicoVisualizacao(2024106001, 1), True)
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal("RURAL", toi.Data.Tables(0).Rows(0)("classe").ToString)
+    End Sub
+
+    <Fact>
     Public Sub ReimpressaoDaSolicitacaoDoReclamanteImprimeOProtocoloComCpfEEnderecoDele()
         amb.Valor("INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('atendimento.ImprimeProtocolo', 'S');" &
                   "UPDATE `classificacao_comercial` SET `imprimir_servico` = 1 WHERE `id` = '20.08';" &
