@@ -179,6 +179,7 @@ Public Class frmNovoDanoEletrico_ControlePrincipal
         Dim lintAuxiliar As Integer = 1 'auxiliar para a impressão dos objetos na tela
         Dim lstrSQL As String = ""
         Dim lrsRegistro As New ADODB.Recordset
+        Dim lcolSlot As New Dictionary(Of Integer, Integer) 'slot de cada id já desenhado
 
         Try
             lstrSQL = "SELECT `fdec`.`id` "
@@ -192,6 +193,7 @@ Public Class frmNovoDanoEletrico_ControlePrincipal
             lstrSQL &= " WHERE `fdep`.`id_fx_dan_ele_controle` = `fdec`.`id`"
             lstrSQL &= "   AND `fdep`.`ativo` = 1"
             lstrSQL &= "   AND `fdec`.`ativo` = 1"
+            lstrSQL &= " ORDER BY `fdec`.`id`"
 
             If classMySQL.Consultar(lstrSQL, lrsRegistro, True, True) Then
                 With lrsRegistro
@@ -205,11 +207,12 @@ Public Class frmNovoDanoEletrico_ControlePrincipal
                                 lintIdParent = IIf(IsDBNull(.Fields("id_pai_fx_dan_ele_controle").Value), 0, .Fields("id_pai_fx_dan_ele_controle").Value)
                                 lstrQuestion = IIf(IsDBNull(.Fields("question").Value), "", .Fields("question").Value)
 
-                                ' The stored parent value is used directly as an index into these
-                                ' arrays. A parent's value must therefore equal the slot its own
-                                ' row received here, and its row must come earlier in the result.
-                                ' The query has no ORDER BY, so the row order is whatever MySQL
-                                ' returns.
+                                ' The stored parent is a controle id; it is turned into the slot
+                                ' its own row received here, so its row must come earlier in the
+                                ' result. Rows come by controle id, so a parent needs a lower id
+                                ' than its children.
+                                If lintIdParent <> 0 Then lintIdParent = lcolSlot(lintIdParent)
+                                lcolSlot(lintId) = lintAuxiliar
                                 InicializaObjetosBotoes(lintAuxiliar, lintMargemTop, lintMargemEsquerda, lintLarguraBtn_Acao, lintAlturaBtn_Acao, lintSentido, lintIdParent, lstrQuestion, lintId)
 
                                 .MoveNext()

@@ -333,6 +333,29 @@ Public Class DanoEletricoTestes
         Assert.False(procedente)
     End Sub
 
+    <Fact>
+    Public Sub ControlePrincipalDesenhaOPassoFilhoAbaixoDoPaiPeloIdDoControle()
+        ' Dois passos, 7701 e o filho 7702 abaixo dele (sentido 2), com ids que não começam em 1.
+        amb.Valor("DELETE FROM `fx_dan_ele_controle`; DELETE FROM `fx_dan_ele_processo`;" &
+                  "INSERT INTO `fx_dan_ele_controle` (`id`, `ativo`, `descricao_acao`, `descricao_informacao`) VALUES (7701, 1, 'RECEBER', 'AJUDA R'), (7702, 1, 'ANALISAR', 'AJUDA A');" &
+                  "INSERT INTO `fx_dan_ele_processo` (`ativo`, `id_fx_dan_ele_controle`, `id_pai_fx_dan_ele_controle`, `question`, `sentido`) VALUES (1, 7701, NULL, NULL, NULL), (1, 7702, 7701, NULL, '2')")
+        Dim tela As New Tela
+        Dim passos As String() = Nothing
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Dim f = Tela.Mostrar(New frmNovoDanoEletrico_ControlePrincipal)
+                          Dim painel As Panel = Tela.Campo(f, "pnlPrincipal")
+                          passos = painel.Controls.OfType(Of Button).Where(Function(b) b.Name.EndsWith("_btn_Acao")).Select(Function(b) b.Text & "@" & b.Left & "," & b.Top).ToArray()
+                          f.Close()
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal(2, passos.Length)
+        Dim pai = passos(0).Split("@"c, ","c), filho = passos(1).Split("@"c, ","c)
+        Assert.Equal({"RECEBER", "ANALISAR"}, {pai(0), filho(0)})
+        Assert.Equal(pai(1), filho(1))
+        Assert.True(CInt(filho(2)) > CInt(pai(2)))
+    End Sub
+
     '// a OS concluída, com laudo, análise e os equipamentos encaminhados, e os prazos do 20.08
     Private Sub ConcluirOs()
         amb.Valor("UPDATE `os` SET `status` = 'Concluída', `data_conclusao` = '2024-06-20 10:00:00' WHERE `id` = " & Os & ";" &
