@@ -654,7 +654,14 @@ Public Class frmOrdemServicoVisualizacaoDanoEletrico
                 ' chosen by that stored value.
                 pArquivoTemp = My.Application.Info.DirectoryPath & "\" & pIdRegistro & "." & rst.Fields("tipo_documento").Value
 
-                fs = New FileStream(pArquivoTemp, FileMode.Create, FileAccess.Write)
+                Try
+                    fs = New FileStream(pArquivoTemp, FileMode.Create, FileAccess.Write)
+                Catch ex As IOException
+                    ' The viewer of an earlier click may still hold the file open.
+                    MsgBox("Erro Abrir Anexo: " & ex.Message, MsgBoxStyle.Exclamation)
+                    rst.Close()
+                    Exit Sub
+                End Try
                 ' The imagem column is written as a byte array of its full length.
                 fs.Write(rst.Fields("imagem").Value, 0, rst.Fields("imagem").Value.Length)
                 fs.Close()

@@ -407,6 +407,31 @@ Public Class DanoEletricoTestes
     End Sub
 
     <Fact>
+    Public Sub PdfDaAnaliseAindaAbertoNoVisualizadorAvisaEmVezDeFecharATela()
+        ConcluirOs()
+        Dim analise = amb.Valor("SELECT `id` FROM `analise_perturbacao` WHERE `protocolo` = " & Os)
+        Ambiente.Sql("INSERT INTO `documento` (`id_registro`, `nome_tabela`, `tipo_documento`, `imagem`) VALUES (" & analise & ", 'analise_perturbacao', 'PDF', '%PDF-1.4 ANALISE')", amb.Banco("arquivamento"))
+        ' O visualizador do primeiro clique ainda com o arquivo aberto.
+        Dim arquivo = Path.Combine(Path.GetDirectoryName(GetType(frmOrdemServicoVisualizacaoDanoEletrico).Assembly.Location), analise & ".PDF")
+        Dim tela As New Tela
+        tela.AoAbrir("frmOrdemServicoVisualizacaoDanoEletrico", Sub(f)
+                                                                    Tela.Clicar(f, "btnPdf")
+                                                                    f.Close()
+                                                                End Sub)
+        Try
+            Using aberto As New FileStream(arquivo, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
+                tela.Executar(Sub()
+                                  amb.UsarEmpresa()
+                                  Tela.Mostrar(New frmOrdemServicoVisualizacaoDanoEletrico(CLng(Os), 1), True)
+                              End Sub)
+            End Using
+        Finally
+            File.Delete(arquivo)
+        End Try
+        Assert.StartsWith("Erro Abrir Anexo: ", Assert.Single(tela.Mensagens))
+    End Sub
+
+    <Fact>
     Public Sub MenuDeReimpressaoDaVisualizacaoMostraCadaDocumentoDaReclamacao()
         Dim tela As New Tela
         Dim antes As New List(Of String), depois As New List(Of String)
