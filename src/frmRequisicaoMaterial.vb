@@ -444,6 +444,8 @@ Public Class frmRequisicaoMaterial
                     MsgBox("Foram encontrados problemas ao salvar." & vbCrLf & vbCrLf & "Verifique antes de continuar.", vbExclamation, "Atenção")
                     Exit Sub
                 End If
+            Else
+                Exit Sub
             End If
         End If
         Dim cam(1) As Control

@@ -394,6 +394,30 @@ Public Class FatwinTestes
     End Sub
 
     <Fact>
+    Public Sub MaterialNumaRequisicaoNaoSalvaSemOSimNaoGravaNada()
+        Dim almox = amb.Integracao("almox")
+        Ambiente.Sql("INSERT INTO `material` (`id`, `almox`, `regional`, `descricao`, `saldo_fisico`, `uc`, `unidade`) VALUES (61371, 'OB', 1, 'POSTE 9M', 40, 2, 'UN');" &
+                     "INSERT INTO `material_detalhe` (`id`) VALUES (61371)", almox)
+        Dim sequencia = amb.Inserir("DELETE FROM `os` WHERE `id` = 2024613022;" &
+                                    "INSERT INTO `os` (`id`, `id_sub`, `data`, `id_class_comercial`, `id_consumidor`, `id_uc`, `nome`, `solicitante`, `prazo`, `status`, `id_sub_parent`) VALUES " &
+                                    "(2024613022, 1, '2024-06-10 09:00:00', '30.96', 61301, 61302, 'LUIZA T613', 'LUIZA', 5, 'Incluída', 0)")
+        Dim tela As New Tela
+        Dim itens As Integer = -1
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          ' A pergunta de salvar a requisição antes do material, respondida sem Sim.
+                          Dim req = Tela.Mostrar(New frmRequisicaoMaterial(sequencia))
+                          req.LocalizarMaterial(61371)
+                          Tela.Campo(req, "txtQuantRequisitada").Text = "3"
+                          Tela.Clicar(req, "btAddMaterial")
+                          itens = CType(Tela.Campo(req, "lvMaterial"), ListView).Items.Count
+                      End Sub)
+        Assert.Equal({"É necessário salvar a Requisição antes de inserir os materiais." & vbCrLf & vbCrLf & "Deseja salvar agora?"}, tela.Mensagens)
+        Assert.Equal(0, itens)
+        Assert.Equal("0|0", Valor("SELECT (SELECT COUNT(*) FROM `saida`), (SELECT COUNT(*) FROM `saida_det`)", almox))
+    End Sub
+
+    <Fact>
     Public Sub SolicitarEnviaARequisicaoEmPdfAosColaboradoresPeloServidorSmtpDaEmpresa()
         Ambiente.Sql("INSERT INTO `setor` (`id`, `descricao`) VALUES (61451, 'OBRAS T614'); INSERT INTO `centro_custo` (`id`, `descricao`, `id_setor`) VALUES (9, 'REDES', 61451);" &
                      "INSERT INTO `saida` (`id`, `protocolo`, `sub_protocolo`, `id_setor`, `id_centro_custo`, `beneficiado`, `ordem`, `subordem`, `data_requisicao`) VALUES " &
