@@ -303,17 +303,17 @@ Partial Public Class frmTestes
                             xmlArquivoTexto &= StrDup(2, strTAB) & "<grupo>" & strUC_GRUPO & "</grupo>" & vbNewLine
                             xmlArquivoTexto &= StrDup(2, strTAB) & "<situacao>" & strUC_SITUACAO & "</situacao>" & vbNewLine
                             xmlArquivoTexto &= StrDup(2, strTAB) & "<classe>" & strClasse & "</classe>" & vbNewLine
-                            xmlArquivoTexto &= StrDup(2, strTAB) & "<sub_classe>" & strSubClasse & "</sub_classe>" & vbNewLine
-                            xmlArquivoTexto &= StrDup(2, strTAB) & "<nome>" & strNOME & "</nome>" & vbNewLine
+                            xmlArquivoTexto &= StrDup(2, strTAB) & "<sub_classe>" & System.Security.SecurityElement.Escape(strSubClasse) & "</sub_classe>" & vbNewLine
+                            xmlArquivoTexto &= StrDup(2, strTAB) & "<nome>" & System.Security.SecurityElement.Escape(strNOME) & "</nome>" & vbNewLine
                             xmlArquivoTexto &= StrDup(2, strTAB) & "<dados_logradouro>" & vbNewLine
                             xmlArquivoTexto &= StrDup(3, strTAB) & "<cep>" & strCEP & "</cep>" & vbNewLine
-                            xmlArquivoTexto &= StrDup(3, strTAB) & "<uf>" & strUF & "</uf>" & vbNewLine
-                            xmlArquivoTexto &= StrDup(3, strTAB) & "<cidade>" & strCIDADE & "</cidade>" & vbNewLine
-                            xmlArquivoTexto &= StrDup(3, strTAB) & "<distrito>" & strDISTRITO & "</distrito>" & vbNewLine
-                            xmlArquivoTexto &= StrDup(3, strTAB) & "<bairro>" & strBAIRRO & "</bairro>" & vbNewLine
-                            xmlArquivoTexto &= StrDup(3, strTAB) & "<endereco>" & strENDERECO & "</endereco>" & vbNewLine
-                            xmlArquivoTexto &= StrDup(3, strTAB) & "<numero>" & strNUMERO & "</numero>" & vbNewLine
-                            xmlArquivoTexto &= StrDup(3, strTAB) & "<complemento>" & strCOMPLEMENTO & "</complemento>" & vbNewLine
+                            xmlArquivoTexto &= StrDup(3, strTAB) & "<uf>" & System.Security.SecurityElement.Escape(strUF) & "</uf>" & vbNewLine
+                            xmlArquivoTexto &= StrDup(3, strTAB) & "<cidade>" & System.Security.SecurityElement.Escape(strCIDADE) & "</cidade>" & vbNewLine
+                            xmlArquivoTexto &= StrDup(3, strTAB) & "<distrito>" & System.Security.SecurityElement.Escape(strDISTRITO) & "</distrito>" & vbNewLine
+                            xmlArquivoTexto &= StrDup(3, strTAB) & "<bairro>" & System.Security.SecurityElement.Escape(strBAIRRO) & "</bairro>" & vbNewLine
+                            xmlArquivoTexto &= StrDup(3, strTAB) & "<endereco>" & System.Security.SecurityElement.Escape(strENDERECO) & "</endereco>" & vbNewLine
+                            xmlArquivoTexto &= StrDup(3, strTAB) & "<numero>" & System.Security.SecurityElement.Escape(strNUMERO) & "</numero>" & vbNewLine
+                            xmlArquivoTexto &= StrDup(3, strTAB) & "<complemento>" & System.Security.SecurityElement.Escape(strCOMPLEMENTO) & "</complemento>" & vbNewLine
                             ' A photo is required when any of the three flags is set. This test
                             ' uses the sum, so any nonzero flag counts, while the cod_ and
                             ' leitura_ choices below test for exactly 1.
@@ -321,12 +321,12 @@ Partial Public Class frmTestes
                             xmlArquivoTexto &= StrDup(2, strTAB) & "</dados_logradouro>" & vbNewLine
 
                             xmlArquivoTexto &= StrDup(2, strTAB) & "<dados_medidor>" & vbNewLine
-                            xmlArquivoTexto &= StrDup(3, strTAB) & "<medidor_numero>" & strMEDIDOR_NUMERO & "</medidor_numero>" & vbNewLine
-                            xmlArquivoTexto &= StrDup(3, strTAB) & "<medidor_modelo>" & strMEDIDOR_MODELO & "</medidor_modelo>" & vbNewLine
-                            xmlArquivoTexto &= StrDup(3, strTAB) & "<tipo_medidor>" & strMEDIDOR_TIPO & "</tipo_medidor>" & vbNewLine
-                            xmlArquivoTexto &= StrDup(3, strTAB) & "<transformador>" & strMEDIDOR_TRANSFORMADOR_TIPO & "</transformador>" & vbNewLine
-                            xmlArquivoTexto &= StrDup(3, strTAB) & "<tipo_padrao_medicao>" & strMEDIDOR_TIPO_PADRAO_MEDICAO & "</tipo_padrao_medicao>" & vbNewLine
-                            xmlArquivoTexto &= StrDup(3, strTAB) & "<fabricante>" & strMEDIDOR_FABRICANTE & "</fabricante>" & vbNewLine
+                            xmlArquivoTexto &= StrDup(3, strTAB) & "<medidor_numero>" & System.Security.SecurityElement.Escape(strMEDIDOR_NUMERO) & "</medidor_numero>" & vbNewLine
+                            xmlArquivoTexto &= StrDup(3, strTAB) & "<medidor_modelo>" & System.Security.SecurityElement.Escape(strMEDIDOR_MODELO) & "</medidor_modelo>" & vbNewLine
+                            xmlArquivoTexto &= StrDup(3, strTAB) & "<tipo_medidor>" & System.Security.SecurityElement.Escape(strMEDIDOR_TIPO) & "</tipo_medidor>" & vbNewLine
+                            xmlArquivoTexto &= StrDup(3, strTAB) & "<transformador>" & System.Security.SecurityElement.Escape(strMEDIDOR_TRANSFORMADOR_TIPO) & "</transformador>" & vbNewLine
+                            xmlArquivoTexto &= StrDup(3, strTAB) & "<tipo_padrao_medicao>" & System.Security.SecurityElement.Escape(strMEDIDOR_TIPO_PADRAO_MEDICAO) & "</tipo_padrao_medicao>" & vbNewLine
+                            xmlArquivoTexto &= StrDup(3, strTAB) & "<fabricante>" & System.Security.SecurityElement.Escape(strMEDIDOR_FABRICANTE) & "</fabricante>" & vbNewLine
 
                             ' cod_003 is always Sim. cod_004, cod_006 and cod_008 are Sim only for
                             ' irrigação/aquicultura or tarifa branca. cod_103 to cod_108
@@ -480,8 +480,8 @@ Partial Public Class frmTestes
                                         ' A media value of 1 means Sim; null or any other value
                                         ' means Não.
                                         int_calc_media = IIf(IsDBNull(rs_ocorrencias.Fields("media").Value), 0, rs_ocorrencias.Fields("media").Value)
-                                        xmlArquivoTexto &= StrDup(2, strTAB) & "<codigo_ocorrencia>" & strOCOR_COD & "</codigo_ocorrencia>" & vbNewLine
-                                        xmlArquivoTexto &= StrDup(2, strTAB) & "<descricao_ocorrencia>" & strOCOR_DESC & "</descricao_ocorrencia>" & vbNewLine
+                                        xmlArquivoTexto &= StrDup(2, strTAB) & "<codigo_ocorrencia>" & System.Security.SecurityElement.Escape(strOCOR_COD) & "</codigo_ocorrencia>" & vbNewLine
+                                        xmlArquivoTexto &= StrDup(2, strTAB) & "<descricao_ocorrencia>" & System.Security.SecurityElement.Escape(strOCOR_DESC) & "</descricao_ocorrencia>" & vbNewLine
                                         xmlArquivoTexto &= StrDup(2, strTAB) & "<calcula_media_ocorrencia>" & IIf(int_calc_media = 1, "Sim", "Não") & "</calcula_media_ocorrencia>" & vbNewLine
                                         ' Photo-required is driven by the same media flag as
                                         ' calcula_media_ocorrencia.

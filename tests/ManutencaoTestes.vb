@@ -178,6 +178,20 @@ Public Class ManutencaoTestes
         Assert.All(xml, Sub(l) Assert.Equal(vbTab & vbTab & vbTab & "<percentual_media>30%</percentual_media>", l))
     End Sub
 
+    <Fact>
+    Public Sub XmlAppLeituraComEComercialNoNomeEscreveXmlQueSeLe()
+        Ambiente.Sql("INSERT INTO `medidor` (`id`, `numero`) VALUES (75002, 'M-75002')", amb.Integracao("medicao"))
+        Ambiente.Sql("INSERT INTO `config` (`nomepar`, `valorpar`) VALUES ('PERCENTUALMEDIA', '30')", amb.Integracao("fatwin"))
+        Ambiente.Sql("DELETE FROM `uc` WHERE `id` = 75012;" &
+                     "INSERT INTO `uc` (`id`, `nome`, `endereco`, `grupo`, `situacao`, `id_medidor`, `rota`, `sequencia`, `zlc`) VALUES (75012, 'SILVA & FILHOS', 'RUA DO COMERCIO', 'B', 'L', 75002, 40, 2, '00101000124')", amb.Esquema)
+        Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsvQualidade", pasta)
+        Dim tela = Clicar("btn_xml_app_leitura")
+        Assert.Equal({"Gerado arquivo TESTE_LEITURA_10_2020.XML com sucesso em " & vbCrLf & pasta}, tela.Mensagens)
+        Dim xml = System.Xml.Linq.XDocument.Load(Path.Combine(pasta, "TESTE_LEITURA_10_2020.XML"))
+        Assert.Contains("SILVA & FILHOS", xml.Descendants("nome").Select(Function(n) n.Value))
+        Assert.Contains(vbTab & vbTab & "<nome>SILVA &amp; FILHOS</nome>", File.ReadAllLines(Path.Combine(pasta, "TESTE_LEITURA_10_2020.XML")))
+    End Sub
+
     '// Digita o texto no campo e sai dele, como o usuário
     Private Shared Sub Digitar(frm As Form, campo As String, texto As String)
         Dim c As Control = Tela.Campo(frm, campo)
