@@ -396,6 +396,9 @@ Public Class frmFerramentasTransferenciaEndereco
 
                 Dim vSql As String = ""
                 Dim rsBase As New Recordset
+                ' All the updates run in one transaction. After a failure the rest are skipped and
+                ' everything is rolled back below.
+                Dim vOk As Boolean = Executar("START TRANSACTION", True, True, 0)
 
                 ' SubItems(0) is the item text (id). Then 1 is zlc, 2 is nome, 3 is tabela and 4
                 ' is the role. A unit listed under both roles gets two updates.
@@ -431,7 +434,7 @@ Public Class frmFerramentasTransferenciaEndereco
                     vSql = vSql & "WHERE id = " & Item.SubItems(0).Text & " "
 
                     ' The statements are issued one by one in list order.
-                    Executar(vSql, True, True, 0)
+                    vOk = vOk AndAlso Executar(vSql, True, True, 0)
 
                 Next
 
@@ -449,13 +452,17 @@ Public Class frmFerramentasTransferenciaEndereco
                     vSql = vSql & "uf = '" & EscaparSql(txtUfEnderecoDestino.Text) & "' "
                     vSql = vSql & "WHERE id = " & Item.SubItems(0).Text & " "
 
-                    Executar(vSql, True, True, 0)
+                    vOk = vOk AndAlso Executar(vSql, True, True, 0)
 
                 Next
 
-                MsgBox("Transferência concluída!", MsgBoxStyle.Information)
-
-                LimparForm(Me)
+                If vOk AndAlso Executar("COMMIT", True, True, 0) Then
+                    MsgBox("Transferência concluída!", MsgBoxStyle.Information)
+                    LimparForm(Me)
+                Else
+                    Executar("ROLLBACK", True, True, 0)
+                    MsgBox("Problemas na transferência, nenhuma alteração foi gravada.", MsgBoxStyle.Exclamation)
+                End If
 
                 btTransferir.Enabled = True
                 btFechar.Enabled = True

@@ -250,4 +250,31 @@ Public Class MedicaoTestes
                                "SELECT `id`, `id_endereco`, `endereco`, `cep`, `bairro`, `distrito`, `municipio`, `uf` FROM `reclamante`) AS p ORDER BY `id`"))
     End Sub
 
+    <Fact>
+    Public Sub TransferenciaDeLogradouroQueFalhaNumaLinhaNaoGravaNenhuma()
+        Ambiente.Sql("DELETE FROM `logra_rua`; DELETE FROM `uc`; DELETE FROM `uc_nova_ligacao`; DELETE FROM `consumidor`; DELETE FROM `reclamante`;" &
+                     "INSERT INTO `logra_rua` (`id`, `descricao`) VALUES (11, 'RUA DAS FLORES'), (12, 'AVENIDA BRASIL');" &
+                     "INSERT INTO `uc` (`id`, `zlc`, `nome`, `id_endereco`, `endereco`) VALUES (801, '00101000801', 'LUCIA', 11, 'RUA DAS FLORES');" &
+                     "INSERT INTO `reclamante` (`id`, `nome`, `id_endereco`, `endereco`) VALUES (805, 'PAULA', 11, 'RUA DAS FLORES');" &
+                     "CREATE TRIGGER `t_reclamante_recusa` BEFORE UPDATE ON `reclamante` FOR EACH ROW SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = 'Reclamante recusado'", amb.Esquema)
+        Dim tela As New Tela
+        Dim confirmacao As New List(Of String)
+        Try
+            tela.Executar(Sub()
+                              Dim frm = Abrir(New frmFerramentasTransferenciaEndereco)
+                              CallByName(frm, "LocalizarEndereco", CallType.Method, 11, "Origem", False)
+                              CallByName(frm, "LocalizarEndereco", CallType.Method, 12, "Destino", False)
+                              ' A unidade passa; o reclamante, depois dela, é recusado pelo banco.
+                              CType(Tela.Campo(frm, "ListView1"), ListView).Items(0).Checked = True
+                              CType(Tela.Campo(frm, "ListView2"), ListView).Items(0).Checked = True
+                              Tela.ResponderSim(confirmacao)
+                              Tela.Clicar(frm, "btTransferir")
+                          End Sub)
+        Finally
+            Ambiente.Sql("DROP TRIGGER IF EXISTS `t_reclamante_recusa`", amb.Esquema)
+        End Try
+        Assert.Equal({"Erro: Reclamante recusado", "Problemas na transferência, nenhuma alteração foi gravada."}, tela.Mensagens)
+        Assert.Equal("801|11" & vbLf & "805|11", amb.Valor("SELECT CONCAT_WS('|', `id`, `id_endereco`) FROM `uc` UNION ALL SELECT CONCAT_WS('|', `id`, `id_endereco`) FROM `reclamante` ORDER BY 1"))
+    End Sub
+
 End Class
