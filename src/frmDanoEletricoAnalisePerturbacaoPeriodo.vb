@@ -327,7 +327,15 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
             If rstDocumento.RecordCount = 1 Then
                 'Referencia de extração de binário: http://www.codeproject.com/KB/aspnet/aspnet_10_blob.aspx?msg=209316
                 pArquivoTemp = My.Application.Info.DirectoryPath & "\" & pIdRegistro & "." & rstDocumento.Fields("tipo_documento").Value
-                Dim fs As New FileStream(pArquivoTemp, FileMode.Create, FileAccess.Write)
+                Dim fs As FileStream
+                Try
+                    fs = New FileStream(pArquivoTemp, FileMode.Create, FileAccess.Write)
+                Catch ex As IOException
+                    ' The viewer of an earlier click may still hold the file open.
+                    MsgBox("Erro Abrir Anexo: " & ex.Message, MsgBoxStyle.Exclamation)
+                    rstDocumento.Close()
+                    Exit Sub
+                End Try
                 fs.Write(rstDocumento.Fields("imagem").Value, 0, rstDocumento.Fields("imagem").Value.Length)
                 fs.Close()
                 'Referencia de chamada de executável do Windows: http://stackoverflow.com/a/5375831/3569421

@@ -410,6 +410,7 @@ Public Class DanoEletricoTestes
     Public Sub PdfDaAnaliseAindaAbertoNoVisualizadorAvisaEmVezDeFecharATela()
         ConcluirOs()
         Dim analise = amb.Valor("SELECT `id` FROM `analise_perturbacao` WHERE `protocolo` = " & Os)
+        amb.Valor("UPDATE `analise_perturbacao` SET `data_solicitacao` = `data`, `data_inicio` = `data`, `data_fim` = `data`, `id_colaborador` = 0, `id_causa` = 0, `id_servico` = 0 WHERE `id` = " & analise)
         Ambiente.Sql("INSERT INTO `documento` (`id_registro`, `nome_tabela`, `tipo_documento`, `imagem`) VALUES (" & analise & ", 'analise_perturbacao', 'PDF', '%PDF-1.4 ANALISE')", amb.Banco("arquivamento"))
         ' O visualizador do primeiro clique ainda com o arquivo aberto.
         Dim arquivo = Path.Combine(Path.GetDirectoryName(GetType(frmOrdemServicoVisualizacaoDanoEletrico).Assembly.Location), analise & ".PDF")
@@ -423,12 +424,18 @@ Public Class DanoEletricoTestes
                 tela.Executar(Sub()
                                   amb.UsarEmpresa()
                                   Tela.Mostrar(New frmOrdemServicoVisualizacaoDanoEletrico(CLng(Os), 1), True)
+                                  ' E o botão PDF da própria análise, aberta pela pesquisa, que grava o mesmo arquivo.
+                                  Dim f = Tela.Mostrar(New frmDanoEletricoAnalisePerturbacaoPeriodo(Os, 1))
+                                  f.Localizar(analise)
+                                  Tela.Clicar(f, "btnPdf")
+                                  f.Close()
                               End Sub)
             End Using
         Finally
             File.Delete(arquivo)
         End Try
-        Assert.StartsWith("Erro Abrir Anexo: ", Assert.Single(tela.Mensagens))
+        Assert.Equal(2, tela.Mensagens.Count)
+        Assert.All(tela.Mensagens, Sub(m) Assert.StartsWith("Erro Abrir Anexo: ", m))
     End Sub
 
     <Fact>
