@@ -110,7 +110,9 @@ Public Class frmReclamacaoVariacaoConsumo
             'Desabilitar o botão salvar
             btSalvar.Enabled = False
             'Pesquisar um sub protocolo
-            SQL = "SELECT MAX(sub_protocolo)+1 AS sub FROM atendimento_comercial WHERE protocolo = '" & EscaparMySql(protocolo) & "' "
+            ' The next number follows both the protocol's events and its orders, as AbrirOS does, so
+            ' an order already on the protocol is not given the same sub number.
+            SQL = "SELECT GREATEST(IFNULL((SELECT MAX(sub_protocolo) FROM atendimento_comercial WHERE protocolo = '" & EscaparMySql(protocolo) & "'), 0), IFNULL((SELECT MAX(id_sub) FROM os WHERE id = '" & EscaparMySql(protocolo) & "'), 0))+1 AS sub "
             If classMySQL.Consultar(SQL, rs, True, True) Then
                 If rs.RecordCount > 0 Then
                     ' If no value is read, sub_atendimento stays 0.

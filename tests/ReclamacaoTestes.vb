@@ -200,6 +200,26 @@ Public Class ReclamacaoTestes
         Assert.Equal({"2 RECLAMAÇÃO 20.11 INCLUÍDA.", "3 RECLAMAÇÃO 20.11 AGENDAMENTO COM O CONSUMIDOR PARA " & agenda.ToString("dd/MM/yyyy HH:mm:ss") & "."}, Historico(2024090105))
     End Sub
 
+    <Fact>
+    Public Sub ReclamacaoNumProtocoloComOrdensTomaOSubProtocoloSeguinteAoDelas()
+        ' O protocolo aberto (evento 1) já tem as ordens 2 e 3, que AbrirOS abriu sem evento próprio (o parcelamento 30.12.09).
+        amb.Valor("INSERT INTO `atendimento_comercial` (`protocolo`, `sub_protocolo`, `codigo_classificacao_comercial`, `evento`) VALUES (2024090124, 1, '', 'I')")
+        NovaOS(2024090124, 2, "30.06")
+        NovaOS(2024090124, 3, "30.06")
+        Dim tela As New Tela
+        tela.AoAbrir("frmReclamacaoVariacaoConsumo", Sub(f)
+                                                         Tela.Campo(f, "txtReclamacao").Text = "CONTA DOBROU"
+                                                         Tela.Clicar(f, "btSalvar")
+                                                         Tela.Clicar(f, "btFechar")
+                                                     End Sub)
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Tela.Mostrar(New frmReclamacaoVariacaoConsumo("2024090124", "20.11", 9101, 9102, 0, "U", "U"), True)
+                      End Sub)
+        Assert.Equal("2 30.06,3 30.06,4 20.11", amb.Valor("SELECT GROUP_CONCAT(`id_sub`, ' ', `id_class_comercial` ORDER BY `id_sub`) FROM `os` WHERE `id` = 2024090124"))
+        Assert.Equal({"4 RECLAMAÇÃO 20.11 INCLUÍDA."}, Historico(2024090124))
+    End Sub
+
     '// abre a conclusão como frmOrdemServico.MenusConclusao a abre (Show com dono) e conclui com os valores dados; devolve as mensagens
     Private Function Concluir(protocolo As Long, preencher As Action(Of Form), Optional relatorios As List(Of String) = Nothing) As List(Of String)
         Dim tela As New Tela
