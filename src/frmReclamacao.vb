@@ -80,7 +80,8 @@ Public Class frmReclamacao
             Exit Sub
         End If
 
-        Sql = "SELECT MAX(sub_protocolo)+1 AS sub FROM atendimento_comercial WHERE protocolo = '" & protocolo & "' "
+        ' The next number follows both the protocol's events and its orders, as AbrirOS does.
+        Sql = "SELECT GREATEST(IFNULL((SELECT MAX(sub_protocolo) FROM atendimento_comercial WHERE protocolo = '" & protocolo & "'), 0), IFNULL((SELECT MAX(id_sub) FROM os WHERE id = '" & protocolo & "'), 0))+1 AS sub "
         If Consultar(Sql, rs, True, True) Then
             If rs.RecordCount > 0 AndAlso Not IsDBNull(rs!sub.Value) Then sub_os = rs!sub
         End If
