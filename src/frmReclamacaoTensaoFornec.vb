@@ -115,7 +115,8 @@ Public Class frmReclamacaoTensaoFornec
             Exit Sub
         End If
 
-        sql = "SELECT MAX(sub_protocolo)+1 AS sub FROM atendimento_comercial WHERE protocolo = '" & protocolo & "' "
+        ' The next number follows both the protocol's events and its orders, as AbrirOS does.
+        sql = "SELECT GREATEST(IFNULL((SELECT MAX(sub_protocolo) FROM atendimento_comercial WHERE protocolo = '" & protocolo & "'), 0), IFNULL((SELECT MAX(id_sub) FROM os WHERE id = '" & protocolo & "'), 0))+1 AS sub "
 
         If Consultar(sql, rs, True, True) Then
             If rs.RecordCount > 0 Then

@@ -203,13 +203,13 @@ Public Class ReclamacaoTestes
     <Fact>
     Public Sub ReclamacaoNumProtocoloComOrdensTomaOSubProtocoloSeguinteAoDelas()
         ' Cada protocolo aberto (evento 1) já tem as ordens 2 e 3, que AbrirOS abriu sem evento próprio (o parcelamento 30.12.09).
-        For Each protocolo In {2024090124, 2024090125}
+        For Each protocolo In {2024090124, 2024090125, 2024090126}
             amb.Valor("INSERT INTO `atendimento_comercial` (`protocolo`, `sub_protocolo`, `codigo_classificacao_comercial`, `evento`) VALUES (" & protocolo & ", 1, '', 'I')")
             NovaOS(protocolo, 2, "30.06")
             NovaOS(protocolo, 3, "30.06")
         Next
         Dim tela As New Tela
-        For Each nome In {"frmReclamacaoVariacaoConsumo", "frmReclamacao"}
+        For Each nome In {"frmReclamacaoVariacaoConsumo", "frmReclamacao", "frmReclamacaoTensaoFornec"}
             tela.AoAbrir(nome, Sub(f)
                                    Tela.Campo(f, "txtReclamacao").Text = "CONTA DOBROU"
                                    Tela.Clicar(f, "btSalvar")
@@ -220,11 +220,14 @@ Public Class ReclamacaoTestes
                           amb.UsarEmpresa()
                           Tela.Mostrar(New frmReclamacaoVariacaoConsumo("2024090124", "20.11", 9101, 9102, 0, "U", "U"), True)
                           Tela.Mostrar(New frmReclamacao("2024090125", "20.03", 9101, 9102, 0, "U", "U"), True)
+                          Tela.Mostrar(New frmReclamacaoTensaoFornec("2024090126", "20.06", 9101, 9102, 0, "U", "U"), True)
                       End Sub)
         Assert.Equal("2 30.06,3 30.06,4 20.11", amb.Valor("SELECT GROUP_CONCAT(`id_sub`, ' ', `id_class_comercial` ORDER BY `id_sub`) FROM `os` WHERE `id` = 2024090124"))
         Assert.Equal({"4 RECLAMAÇÃO 20.11 INCLUÍDA."}, Historico(2024090124))
         Assert.Equal("2 30.06,3 30.06,4 20.03", amb.Valor("SELECT GROUP_CONCAT(`id_sub`, ' ', `id_class_comercial` ORDER BY `id_sub`) FROM `os` WHERE `id` = 2024090125"))
         Assert.Equal({"4 RECLAMAÇÃO 20.03 INCLUÍDA."}, Historico(2024090125))
+        Assert.Equal("2 30.06,3 30.06,4 20.06", amb.Valor("SELECT GROUP_CONCAT(`id_sub`, ' ', `id_class_comercial` ORDER BY `id_sub`) FROM `os` WHERE `id` = 2024090126"))
+        Assert.Equal({"4 RECLAMAÇÃO 20.06 INCLUÍDA."}, Historico(2024090126))
     End Sub
 
     '// abre a conclusão como frmOrdemServico.MenusConclusao a abre (Show com dono) e conclui com os valores dados; devolve as mensagens
