@@ -158,8 +158,9 @@ Partial Public Class frmReclamacaoOuvidoria
         ' The date comes from the database server, not the local clock, so the suggestion does not
         ' depend on the workstation time.
         Dim dtmDataAtual As DateTime = classPrincipal.GetDataHoraMySQL
-        ' This runs on every focus and overwrites any date already picked. For example, a server
-        ' date on day 20 of a 30-day month gives day 5 of the next month.
+        ' This runs only on the first focus, before any date is picked, so a date picked later is
+        ' kept. For example, a server date on day 20 of a 30-day month gives day 5 of the next month.
+        RemoveHandler dtpPrazo.GotFocus, AddressOf dtpPrazo_GotFocus
         dtpPrazo.Value = DateAdd(DateInterval.Day, 15, dtmDataAtual)
     End Sub
 

@@ -180,6 +180,34 @@ Public Class OuvidoriaTestes
     End Sub
 
     <Fact>
+    Public Sub PrazoEscolhidoFicaQuandoOCampoRecebeOFocoDeNovo()
+        Usuario(501, "OUVIDOR", perfilOuvidoria)
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          Dim painel = AbrirPainel()
+                          Tela.Clicar(painel, "tsbOuvidoria")
+                          Dim frm = Tela.Aberto("frmReclamacaoOuvidoria")
+                          CType(Tela.Campo(frm, "rbtSemProtocoloComTratativa"), RadioButton).Checked = True
+                          Tela.Clicar(frm, "btnLocalizaConsumidor")
+                          PesquisarEEscolher("frmPesquisaSimples_Consumidores", "BEATRIZ")
+                          Dim classificacao As ComboBox = Tela.Campo(frm, "cmbClassificacaoComercial")
+                          classificacao.SelectedIndex = classificacao.FindString("20.04 - ")
+                          Dim relato As TextBox = Tela.Campo(frm, "txtReclamacao")
+                          relato.Text = "PRAZO COMBINADO"
+                          ' Escolhe o prazo, vai ao relato e volta ao prazo.
+                          Dim prazo As DateTimePicker = Tela.Campo(frm, "dtpPrazo")
+                          Assert.True(prazo.Focus())
+                          prazo.Value = Date.Today.AddDays(12)
+                          Assert.True(relato.Focus())
+                          Assert.True(prazo.Focus())
+                          Tela.Clicar(frm, "tsbSalvar")
+                          Assert.True(frm.IsDisposed)
+                      End Sub)
+        Assert.Equal({"O registro da Ouvidoria foi gravado com sucesso!"}, tela.Mensagens)
+        Assert.Equal("1", Linha("ouvidoria", "DATE(`data_prazo`) = CURDATE() + INTERVAL 12 DAY"))
+    End Sub
+
+    <Fact>
     Public Sub OuvidorEditaOCasoEEncaminhaAUmSetorComUsuario()
         Caso(3, "PE", "ND", 1)
         amb.Valor("INSERT INTO `ouvidoria_os` (`id_ouvidoria`, `os_sequencia`, `os_protocolo`, `os_protocolo_sub`) SELECT 3, `sequencia_os`, `id`, `id_sub` FROM `os`")
