@@ -155,6 +155,8 @@ Partial Public Class frmReclamacaoOuvidoria
         objRst = Nothing
     End Sub
     Private Sub dtpPrazo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpPrazo.GotFocus
+        ' Only a new case takes the suggestion; an existing case keeps the deadline read from it.
+        If Not iblnNovo Then Exit Sub
         ' The date comes from the database server, not the local clock, so the suggestion does not
         ' depend on the workstation time.
         Dim dtmDataAtual As DateTime = classPrincipal.GetDataHoraMySQL

@@ -262,6 +262,8 @@ Public Class OuvidoriaTestes
                           Dim frm = Tela.Aberto("frmReclamacaoOuvidoria")
                           lido = Tela.Texto(frm, "txtIdConsumidor", "txtOSIdClassComercial", "cmbClassificacaoComercial") & "|" & CType(Tela.Campo(frm, "dtpPrazo"), DateTimePicker).Value.Date
                           Tela.Campo(frm, "txtReclamacao").Text = "CONTA REVISTA"
+                          ' Passar pelo prazo não troca o prazo gravado.
+                          Assert.True(CType(Tela.Campo(frm, "dtpPrazo"), DateTimePicker).Focus())
                           Tela.Clicar(frm, "tsbSalvar")
                           Assert.True(frm.IsDisposed)
                       End Sub)
