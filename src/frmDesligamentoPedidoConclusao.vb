@@ -347,7 +347,7 @@ Public Class frmDesligamentoPedidoConclusao
 
                     sSQL = sSQL & "medidor_tensao = '" & classPrincipal.SetStringMySql(txtTensao.Text, True) & "', "
                     sSQL = sSQL & "medidor_corrente = '" & classPrincipal.SetStringMySql(txtCorrente.Text, True) & "', "
-                    sSQL = sSQL & "medidor_constante = " & classPrincipal.SetDoubleMySql(CType(txtConstante.Text, Double)) & ", "
+                    sSQL = sSQL & "medidor_constante = " & If(Trim(txtConstante.Text) = "", "NULL", classPrincipal.SetDoubleMySql(CType(txtConstante.Text, Double))) & ", "
                     sSQL = sSQL & "medidor_leitura_kwh=" & classPrincipal.SetDoubleMySql(IIf(txtMedidorLeitura.Text.Length > 0, txtMedidorLeitura.Text, 0)) & ","
 
                     sSQL = sSQL & "medidor_lacre = '" & classPrincipal.SetStringMySql(txtLacreMedidor.Text, True) & "', "

@@ -315,6 +315,24 @@ Public Class ConclusaoOSTestes
         Assert.Equal("L", Valor("SELECT `situacao` FROM `unidb`", fatwin))
     End Sub
 
+    <Fact>
+    Public Sub DesligamentoAPedidoDeMedidorSemConstanteGravaAConclusao()
+        NovaOS(2024111003, 1, "30.03", "DESLIGAMENTO A PEDIDO")
+        Ambiente.Sql("UPDATE `medidor` SET `const_kwh` = NULL WHERE `id` = 10711", medicao)
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          Dim frm = Abrir(Function() New frmDesligamentoPedidoConclusao(2024111003, 1))
+                          Assert.Equal("", Tela.Texto(frm, "txtConstante"))
+                          Data(frm, "dtpDataConclusao", #5/6/2024 10:00:00 AM#)
+                          CType(Tela.Campo(frm, "lvColaborador"), ListView).Items(0).Checked = True
+                          Tela.Clicar(frm, "btConcluir")
+                          Assert.True(frm.IsDisposed)
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal("Concluída|Aprovada", Os(2024111003, 1))
+        Assert.Equal("10711|NULL|100.0000", Valor("SELECT `id_medidor`, IFNULL(`medidor_constante`, 'NULL'), `medidor_leitura_kwh` FROM `os_conclusao` WHERE `id` = 2024111003"))
+    End Sub
+
     ' ---- frmOrdemServicoConclusaoVerifLeitura ----
 
     <Fact>
