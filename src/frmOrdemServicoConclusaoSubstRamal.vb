@@ -146,6 +146,7 @@ Public Class frmOrdemServicoConclusaoSubstRamal
         Dim idUC, idRamal, idRamalAnterior As Integer
         Dim idConsumidor, idReclamante As Integer
         Dim retorno As Integer
+        Dim ok As Boolean
 
         If Not aprovada Then
 
@@ -178,6 +179,8 @@ Public Class frmOrdemServicoConclusaoSubstRamal
         End If
         strSQL &= "WHERE `id` = " & protocolo & " "
         strSQL &= "AND `id_sub` = " & sub_protocolo & " "
+        ' The conclusion's writes run in one transaction; when one fails, all are rolled back below.
+        classMySQL.Executar("START TRANSACTION", True, True, retorno)
         If classMySQL.Executar(strSQL, True, True, retorno) Then
 
             If Not aprovada Then
@@ -226,10 +229,10 @@ Public Class frmOrdemServicoConclusaoSubstRamal
             End If
             strSQL &= "`id_usuario` = " & classPrincipal.usuario.id & ", "
             strSQL &= "`data_hora_usuario` = CURRENT_TIMESTAMP() "
-            classMySQL.Executar(strSQL, True, True, retorno)
+            ok = classMySQL.Executar(strSQL, True, True, retorno)
 
             If aprovada Then
-                classMySQL.Executar("update uc set id_ramal=" & idRamal & " where id=" & idUC, True, True, retorno)
+                ok = ok AndAlso classMySQL.Executar("update uc set id_ramal=" & idRamal & " where id=" & idUC, True, True, retorno)
             End If
 
             If aprovada Then
@@ -242,7 +245,7 @@ Public Class frmOrdemServicoConclusaoSubstRamal
                 strSQL &= "`situacao` = 'I', "
                 strSQL &= "`data_servico` = '" & Format(Me.dtpConclusao.Value, "yyyy-MM-dd HH:mm:ss") & "' "
                 strSQL &= "WHERE `id` = " & CInt(Me.txtCodigoRamal.Text) & " "
-                classMySQL.Executar(strSQL, True, True, retorno)
+                ok = ok AndAlso classMySQL.Executar(strSQL, True, True, retorno)
                 classPrincipal.SalvarAuditoria("`" & classPrincipal.strBD_Medicao & "`.ramal", CInt(Me.txtCodigoRamal.Text), "U", Me.protocolo, Me.sub_protocolo, Me.txtCodigoComercial.Text)
 
                 classPrincipal.SalvarAuditoria("`" & classPrincipal.strBD_Medicao & "`.ramal", idRamalAnterior, "O", Me.protocolo, Me.sub_protocolo, Me.txtCodigoComercial.Text)
@@ -250,11 +253,13 @@ Public Class frmOrdemServicoConclusaoSubstRamal
                 strSQL &= "`situacao` = 'D', "
                 strSQL &= "`data_desativacao` = '" & Format(Me.dtpConclusao.Value, "yyyy-MM-dd HH:mm:ss") & "' "
                 strSQL &= "WHERE `id` = " & idRamalAnterior & " "
-                classMySQL.Executar(strSQL, True, True, retorno)
+                ok = ok AndAlso classMySQL.Executar(strSQL, True, True, retorno)
                 classPrincipal.SalvarAuditoria("`" & classPrincipal.strBD_Medicao & "`.ramal", idRamalAnterior, "U", Me.protocolo, Me.sub_protocolo, Me.txtCodigoComercial.Text)
             End If
+        End If
 
-        Else
+        If Not (ok AndAlso classMySQL.Executar("COMMIT", True, True, retorno)) Then
+            classMySQL.Executar("ROLLBACK", True, True, retorno)
             MsgBox("Ocorreu um erro ao concluir a OS!", MsgBoxStyle.Critical)
         End If
 

@@ -523,6 +523,27 @@ Public Class ConclusaoOSTestes
         Assert.Equal("CASA FECHADA|CLIENTE AUSENTE|0", Valor("SELECT `historico`, `justificativa`, `procedente` FROM `os_conclusao` WHERE `id` = 2024117002"))
     End Sub
 
+    <Fact>
+    Public Sub SubstituicaoDeRamalSemAConclusaoGravadaNaoConcluiAOS()
+        NovaOS(2024117003, 1, "30.12.05")
+        Ambiente.Sql("CREATE TRIGGER `t_conclusao_recusa` BEFORE INSERT ON `os_conclusao` FOR EACH ROW SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = 'Conclusao recusada'", amb.Esquema)
+        Dim tela As New Tela
+        Try
+            tela.Executar(Sub()
+                              Dim frm = Abrir(Function() New frmOrdemServicoConclusaoSubstRamal(2024117003, 1))
+                              Data(frm, "dtpConclusao", #5/6/2024 10:00:00 AM#)
+                              frm.GetType().GetMethod("LocalizarRamal").Invoke(frm, {10722})
+                              Tela.Clicar(frm, "btConcluir")
+                          End Sub)
+        Finally
+            Ambiente.Sql("DROP TRIGGER IF EXISTS `t_conclusao_recusa`", amb.Esquema)
+        End Try
+        Assert.Equal({"Erro: Conclusao recusada", "Ocorreu um erro ao concluir a OS!"}, tela.Mensagens)
+        Assert.Equal("Incluída|NULL", Os(2024117003, 1))
+        Assert.Equal("10721", Valor("SELECT `id_ramal` FROM `uc` WHERE `id` = 10701"))
+        Assert.Equal({"10721|I", "10722|V"}, Linhas("SELECT `id`, `situacao` FROM `ramal` ORDER BY `id`", medicao))
+    End Sub
+
     ' ---- frmOrdemServicoConclusaoDesligProgramado ----
 
     <Fact>
