@@ -248,6 +248,7 @@ Public Class frmOrdemServicoTrocaSituacao
         Dim texto As String
         Dim agora As Date
         Dim frmAguarde As Apoio.UI.frmAguarde
+        Dim ok As Boolean
 
         controles(0) = txtSolicitante
         controles(1) = cmbSituacao
@@ -266,6 +267,9 @@ Public Class frmOrdemServicoTrocaSituacao
 
             InserirRegistro(protocolo, codigo_classificacao_comercial, "F", 0, 0, "", 0, "", 0, "", "")
 
+            ' The order and everything written for it below run in one transaction; when the
+            ' unit's change fails, all of it is rolled back at the end.
+            ok = classMySQL.Executar("START TRANSACTION", True, True, 0)
             texto = ""
             'ABERTURA
             sub_protocolo = AbrirOS(protocolo, IIf(tipo_registro = "C" Or tipo_registro = "U", id_consumidor, id_reclamante), codigo_classificacao_comercial, txtSolicitante.Text, txtObs.Text, id_uc, tipo_instalacao, 0.0, "", 0, "", 0, 0.0)
@@ -310,7 +314,7 @@ Public Class frmOrdemServicoTrocaSituacao
 
             ' 2) Alteração da situação
             texto = "update uc set situacao='" & Mid(cmbSituacao.Text, 1, 1) & "' where id=" & id_uc
-            classMySQL.Executar(texto, True, True, 0)
+            ok = ok AndAlso classMySQL.Executar(texto, True, True, 0)
 
             ' 3) Conclusão O.S.
             ConcluirOS(protocolo, "Concluída", "Aprovada", sub_protocolo)
@@ -333,7 +337,12 @@ Public Class frmOrdemServicoTrocaSituacao
             classMySQL.Executar(texto, True, True, 0)
 
             salvo = True
-            MsgBox("Alteração realizada com sucesso.", MsgBoxStyle.Information, "Salvo")
+            If ok AndAlso classMySQL.Executar("COMMIT", True, True, 0) Then
+                MsgBox("Alteração realizada com sucesso.", MsgBoxStyle.Information, "Salvo")
+            Else
+                classMySQL.Executar("ROLLBACK", True, True, 0)
+                MsgBox("Ocorreu um erro ao realizar a alteração, nenhuma alteração foi gravada.", MsgBoxStyle.Exclamation)
+            End If
             frmAguarde.Close()
             Me.Close()
         End If
