@@ -268,7 +268,7 @@ Public Class frmOrdemServicoTrocaSituacao
             InserirRegistro(protocolo, codigo_classificacao_comercial, "F", 0, 0, "", 0, "", 0, "", "")
 
             ' The order and everything written for it below run in one transaction; when the
-            ' unit's change fails, all of it is rolled back at the end.
+            ' unit's change or the conclusion record fails, all of it is rolled back at the end.
             ok = classMySQL.Executar("START TRANSACTION", True, True, 0)
             texto = ""
             'ABERTURA
@@ -334,7 +334,7 @@ Public Class frmOrdemServicoTrocaSituacao
             texto &= "data_hora_usuario       ='" & Format(agora, "yyyy-MM-dd HH:mm:ss") & "',"
             texto &= "justificativa           ='" & SetStringMySql(txtObs.Text, False) & "'"
 
-            classMySQL.Executar(texto, True, True, 0)
+            ok = ok AndAlso classMySQL.Executar(texto, True, True, 0)
 
             salvo = True
             If ok AndAlso classMySQL.Executar("COMMIT", True, True, 0) Then

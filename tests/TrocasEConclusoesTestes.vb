@@ -104,6 +104,26 @@ Public Class TrocasEConclusoesTestes
     End Sub
 
     <Fact>
+    Public Sub TrocaDeSituacaoSemAConclusaoGravadaNaoMudaAUnidade()
+        Ambiente.Sql("CREATE TRIGGER `t_conclusao_recusa` BEFORE INSERT ON `os_conclusao` FOR EACH ROW SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = 'Conclusao recusada'", amb.Esquema)
+        Dim salvar As List(Of String)
+        Try
+            salvar = amb.AbrirModal(Function() New frmOrdemServicoTrocaSituacao("2024121005", "30.12.14", "7601", "7602", 0, "U", "U"),
+                                    Sub(f)
+                                        CType(Tela.Campo(f, "cmbSituacao"), ComboBox).SelectedIndex = 1
+                                        Tela.Campo(f, "txtObs").Text = "PEDIDO DO CONSUMIDOR"
+                                        Tela.ResponderSim(New List(Of String))
+                                        Tela.Clicar(f, "btSalvar")
+                                    End Sub)
+        Finally
+            Ambiente.Sql("DROP TRIGGER IF EXISTS `t_conclusao_recusa`", amb.Esquema)
+        End Try
+        Assert.Equal({"Erro: Conclusao recusada", "Ocorreu um erro ao realizar a alteração, nenhuma alteração foi gravada."}, salvar)
+        Assert.Equal("L", amb.Valor("SELECT `situacao` FROM `uc` WHERE `id` = 7602"))
+        Assert.Equal("0", amb.Valor("SELECT COUNT(*) FROM `os` WHERE `id` = 2024121005"))
+    End Sub
+
+    <Fact>
     Public Sub ConclusoesFechamDepoisDaListaQueAsAbriu()
         Dim tela As New Tela
         tela.Executar(Sub()
