@@ -268,11 +268,13 @@ Public Class frmOrdemServicoTrocaSituacao
             InserirRegistro(protocolo, codigo_classificacao_comercial, "F", 0, 0, "", 0, "", 0, "", "")
 
             ' The order and everything written for it below run in one transaction; when the
-            ' unit's change or the conclusion record fails, all of it is rolled back at the end.
+            ' order's opening, the unit's change or the conclusion record fails, all of it is
+            ' rolled back at the end.
             ok = classMySQL.Executar("START TRANSACTION", True, True, 0)
             texto = ""
             'ABERTURA
             sub_protocolo = AbrirOS(protocolo, IIf(tipo_registro = "C" Or tipo_registro = "U", id_consumidor, id_reclamante), codigo_classificacao_comercial, txtSolicitante.Text, txtObs.Text, id_uc, tipo_instalacao, 0.0, "", 0, "", 0, 0.0)
+            ok = ok AndAlso sub_protocolo > 0
             GravarHistoricoOs("OS de " & descricao_classificacao_comercial & " incluída.", id_uc, id_consumidor, id_reclamante, protocolo, sub_protocolo, "0")
             ' Mid from position 4 drops the "X - " prefix. For example, "D - DESLIGADO" becomes
             ' "DESLIGADO".

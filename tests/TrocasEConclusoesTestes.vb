@@ -124,6 +124,26 @@ Public Class TrocasEConclusoesTestes
     End Sub
 
     <Fact>
+    Public Sub TrocaDeSituacaoSemAOSAbertaNaoMudaAUnidade()
+        Ambiente.Sql("CREATE TRIGGER `t_os_recusa` BEFORE INSERT ON `os` FOR EACH ROW SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = 'OS recusada'", amb.Esquema)
+        Dim salvar As List(Of String)
+        Try
+            salvar = amb.AbrirModal(Function() New frmOrdemServicoTrocaSituacao("2024121006", "30.12.14", "7601", "7602", 0, "U", "U"),
+                                    Sub(f)
+                                        CType(Tela.Campo(f, "cmbSituacao"), ComboBox).SelectedIndex = 1
+                                        Tela.Campo(f, "txtObs").Text = "PEDIDO DO CONSUMIDOR"
+                                        Tela.ResponderSim(New List(Of String))
+                                        Tela.Clicar(f, "btSalvar")
+                                    End Sub)
+        Finally
+            Ambiente.Sql("DROP TRIGGER IF EXISTS `t_os_recusa`", amb.Esquema)
+        End Try
+        Assert.Equal({"Erro: OS recusada", "Ocorreu um erro ao realizar a alteração, nenhuma alteração foi gravada."}, salvar)
+        Assert.Equal("L", amb.Valor("SELECT `situacao` FROM `uc` WHERE `id` = 7602"))
+        Assert.Equal("0", amb.Valor("SELECT COUNT(*) FROM `os_conclusao` WHERE `id` = 2024121006"))
+    End Sub
+
+    <Fact>
     Public Sub ConclusoesFechamDepoisDaListaQueAsAbriu()
         Dim tela As New Tela
         tela.Executar(Sub()
