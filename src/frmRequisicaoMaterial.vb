@@ -457,8 +457,9 @@ Public Class frmRequisicaoMaterial
         Else
 
             Dim idMaterial As Long
-            If Not Long.TryParse(txtCodigoMat.Text.Trim(), idMaterial) Then
-                MsgBox("Código do material inválido.", vbExclamation, "Atenção")
+            ' A code typed without Enter leaves the material unlocated and txtTipoUC blank.
+            If Not Long.TryParse(txtCodigoMat.Text.Trim(), idMaterial) OrElse txtTipoUC.Text = "" Then
+                MsgBox("Código do material inválido ou não localizado.", vbExclamation, "Atenção")
                 txtCodigoMat.Focus()
                 Exit Sub
             End If

@@ -418,6 +418,30 @@ Public Class FatwinTestes
     End Sub
 
     <Fact>
+    Public Sub MaterialDigitadoSemEnterNaoApagaOItemJaGravado()
+        Dim almox = amb.Integracao("almox")
+        Ambiente.Sql("INSERT INTO `material` (`id`, `almox`, `regional`, `descricao`, `saldo_fisico`, `uc`, `unidade`) VALUES (61371, 'OB', 1, 'POSTE 9M', 40, 2, 'UN');" &
+                     "INSERT INTO `material_detalhe` (`id`) VALUES (61371);" &
+                     "INSERT INTO `saida` (`id`, `protocolo`, `sub_protocolo`, `beneficiado`, `data_requisicao`) VALUES (6151, 2024613023, 1, 'LUIZA', NOW());" &
+                     "INSERT INTO `saida_det` (`id_saida`, `id_material`, `descricao`, `unidade`, `quantidade_requisitada`, `uc`) VALUES (6151, 61371, 'POSTE 9M', 'UN', 4, '2')", almox)
+        Dim sequencia = amb.Inserir("DELETE FROM `os` WHERE `id` = 2024613023;" &
+                                    "INSERT INTO `os` (`id`, `id_sub`, `data`, `id_class_comercial`, `id_consumidor`, `id_uc`, `nome`, `solicitante`, `prazo`, `status`, `id_sub_parent`) VALUES " &
+                                    "(2024613023, 1, '2024-06-10 09:00:00', '30.96', 61301, 61302, 'LUIZA T615', 'LUIZA', 5, 'Incluída', 0)")
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Dim req = Tela.Mostrar(New frmRequisicaoMaterial(sequencia))
+                          req.LocalizarRequisicao(6151)
+                          ' O código do material já pedido, digitado sem Enter, e a nova quantidade.
+                          Tela.Campo(req, "txtCodigoMat").Text = "61371"
+                          Tela.Campo(req, "txtQuantRequisitada").Text = "6"
+                          Tela.Clicar(req, "btAddMaterial")
+                      End Sub)
+        Assert.Equal({"Código do material inválido ou não localizado."}, tela.Mensagens)
+        Assert.Equal("POSTE 9M|4.0000", Valor("SELECT `descricao`, `quantidade_requisitada` FROM `saida_det` WHERE `id_saida` = 6151", almox))
+    End Sub
+
+    <Fact>
     Public Sub SolicitarEnviaARequisicaoEmPdfAosColaboradoresPeloServidorSmtpDaEmpresa()
         Ambiente.Sql("INSERT INTO `setor` (`id`, `descricao`) VALUES (61451, 'OBRAS T614'); INSERT INTO `centro_custo` (`id`, `descricao`, `id_setor`) VALUES (9, 'REDES', 61451);" &
                      "INSERT INTO `saida` (`id`, `protocolo`, `sub_protocolo`, `id_setor`, `id_centro_custo`, `beneficiado`, `ordem`, `subordem`, `data_requisicao`) VALUES " &
