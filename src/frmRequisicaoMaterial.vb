@@ -228,7 +228,7 @@ Public Class frmRequisicaoMaterial
 
     ''' <summary>
     ''' id is the cad_ordem id in strBD_Vida. txtCodigoOrdem receives the id of the almox ordem row
-    ''' linked through id_vida.
+    ''' linked through id_vida, or id itself while no such row exists (Salvar then creates it).
     ''' </summary>
     Public Sub LocalizarOrdem(ByVal id As Double)
         Dim sSql As String = "select (select ordem.id from " & strBD_Almox & ".ordem where ordem.id_vida=" & id & ") as id_ordem_almox, cod_ordem,sub_ordem,descricao from " & strBD_Vida & ".cad_ordem where id_ordem=" & id & " and isnull(acoc_dt_emissao) and modelo_ordem='ODI'"
@@ -240,7 +240,7 @@ Public Class frmRequisicaoMaterial
         txtDescrOrdem.Text = ""
         If Consultar(sSql, rs, True, True) Then
             If rs.RecordCount > 0 Then
-                txtCodigoOrdem.Text = Format(rs.Fields("id_ordem_almox").Value, "00000")
+                txtCodigoOrdem.Text = Format(IIf(IsDBNull(rs.Fields("id_ordem_almox").Value), id, rs.Fields("id_ordem_almox").Value), "00000")
                 txtOrdem.Text = rs.Fields("cod_ordem").Value.ToString
                 txtSubOrdem.Text = rs.Fields("sub_ordem").Value.ToString
                 txtDescrOrdem.Text = rs.Fields("descricao").Value.ToString

@@ -418,6 +418,22 @@ Public Class FatwinTestes
     End Sub
 
     <Fact>
+    Public Sub OrdemAindaSemLinhaNoAlmoxSeEscolheComOCodigoDoVida()
+        amb.Integracao("almox")
+        Ambiente.Sql("INSERT INTO `cad_ordem` (`id_ordem`, `cod_ordem`, `sub_ordem`, `descricao`, `modelo_ordem`) VALUES (61641, 4616, '01', 'REDE NOVA T616', 'ODI')", amb.Integracao("vida"))
+        Dim tela As New Tela
+        Dim ordem As String = ""
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          ' A ordem que a pesquisa devolve, ainda sem linha no almoxarifado.
+                          Dim req = Tela.Mostrar(New frmRequisicaoMaterial(0))
+                          req.LocalizarOrdem(61641)
+                          ordem = Tela.Texto(req, "txtCodigoOrdem", "txtOrdem", "txtSubOrdem", "txtDescrOrdem")
+                      End Sub)
+        Assert.Equal("61641|4616|01|REDE NOVA T616", ordem)
+    End Sub
+
+    <Fact>
     Public Sub MaterialDigitadoSemEnterNaoApagaOItemJaGravado()
         Dim almox = amb.Integracao("almox")
         Ambiente.Sql("INSERT INTO `material` (`id`, `almox`, `regional`, `descricao`, `saldo_fisico`, `uc`, `unidade`) VALUES (61371, 'OB', 1, 'POSTE 9M', 40, 2, 'UN');" &
