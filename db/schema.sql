@@ -154,6 +154,7 @@ CREATE TABLE `ordem` (
   `ordem` bigint(20) DEFAULT NULL,
   `subordem` varchar(255) DEFAULT NULL,
   `tipo` varchar(255) DEFAULT NULL,
+  `tipo_instalacao` varchar(255) DEFAULT NULL,
   PRIMARY KEY (`id`)
 ) ENGINE=InnoDB DEFAULT CHARSET=latin1;
 

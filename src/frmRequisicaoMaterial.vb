@@ -417,7 +417,7 @@ Public Class frmRequisicaoMaterial
             If rs.RecordCount > 0 Then
                 Return rs.Fields("id").Value
             Else
-                sSql = "insert into ordem set "
+                sSql = "insert into " & strBD_Almox & ".ordem set "
                 sSql = sSql & "ordem='" & SetStringMySql(pOrdem, False) & "',"
                 sSql = sSql & "subordem='" & SetStringMySql(pSubordem, False) & "',"
                 sSql = sSql & "tipo='ODI',"
@@ -426,7 +426,7 @@ Public Class frmRequisicaoMaterial
                 sSql = sSql & "id_vida=" & pCodigoVida & ","
                 sSql = sSql & "descricao='" & SetStringMySql(pDescricao, False) & "'"
                 Executar(sSql, True, True, 0)
-                Return GetLastInsertID("ordem")
+                Return GetLastInsertID(strBD_Almox & ".ordem")
             End If
 
         End If

@@ -434,6 +434,35 @@ Public Class FatwinTestes
     End Sub
 
     <Fact>
+    Public Sub RequisicaoDeOrdemSemLinhaNoAlmoxCriaAOrdemNoAlmox()
+        Dim almox = amb.Integracao("almox")
+        Ambiente.Sql("INSERT INTO `cad_ordem` (`id_ordem`, `cod_ordem`, `sub_ordem`, `descricao`, `modelo_ordem`, `id_tipo_instalacao`) VALUES (61641, 4616, '01', 'REDE NOVA T616', 'ODI', 3)", amb.Integracao("vida"))
+        Ambiente.Sql("INSERT INTO `setor` (`id`, `descricao`) VALUES (61651, 'OBRAS T616'); INSERT INTO `centro_custo` (`id`, `descricao`, `id_setor`) VALUES (8, 'OBRAS RURAIS', 61651);" &
+                     "INSERT INTO `natureza` (`id`, `almox`, `regional`, `tipo`, `conta_deb`, `conta_cred`) VALUES (61661, 'OB', 1, 'Normal', '1.3', '2.4')", almox)
+        Dim sequencia = amb.Inserir("DELETE FROM `os` WHERE `id` = 2024613024;" &
+                                    "INSERT INTO `os` (`id`, `id_sub`, `data`, `id_class_comercial`, `id_consumidor`, `id_uc`, `nome`, `solicitante`, `prazo`, `status`, `id_sub_parent`) VALUES " &
+                                    "(2024613024, 1, '2024-06-10 09:00:00', '30.96', 61301, 61302, 'LUIZA T616', 'LUIZA', 5, 'Incluída', 0)")
+        classPrincipal.usuario.nome = "ATENDENTE T616"
+        Dim tela As New Tela
+        Dim ordem As String = ""
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          ' A ordem ainda sem linha no almoxarifado, que o salvar cria.
+                          Dim req = Tela.Mostrar(New frmRequisicaoMaterial(sequencia))
+                          req.LocalizarOrdem(61641)
+                          req.LocalizarSetor(61651)
+                          Tela.Clicar(req, "btSalvar")
+                          req.LocalizarRequisicao(CDbl(Tela.Campo(req, "txtCodigoPrincipal").Text))
+                          ordem = Tela.Texto(req, "txtOrdem", "txtSubOrdem", "txtDescrOrdem")
+                      End Sub)
+        Assert.Equal({"Dados salvos com sucesso."}, tela.Mensagens)
+        Dim linha = Valor("SELECT `id`, `id_vida`, `ordem`, `subordem`, `tipo`, `tipo_instalacao`, `descricao` FROM `ordem` WHERE `id_vida` = 61641", almox).Split("|"c)
+        Assert.Equal({"61641", "4616", "01", "ODI", "3", "REDE NOVA T616"}, linha.Skip(1))
+        Assert.Equal(linha(0), Valor("SELECT `id_ordem` FROM `saida`", almox))
+        Assert.Equal("4616|01|REDE NOVA T616", ordem)
+    End Sub
+
+    <Fact>
     Public Sub MaterialDigitadoSemEnterNaoApagaOItemJaGravado()
         Dim almox = amb.Integracao("almox")
         Ambiente.Sql("INSERT INTO `material` (`id`, `almox`, `regional`, `descricao`, `saldo_fisico`, `uc`, `unidade`) VALUES (61371, 'OB', 1, 'POSTE 9M', 40, 2, 'UN');" &
