@@ -429,10 +429,9 @@ Public Class frmPesquisaTaxasFatwin
         Dim qtdLinhas As Integer = 0
         Dim frmAguarde As New frmAguarde
         Dim numeroLinha As Integer = 1
-        sfd.ShowDialog()
-        ' Returning on an empty name happens before the form is disabled, so nothing needs
-        ' restoring.
-        If sfd.FileName = "" Then
+        ' Returning on a cancel or an empty name happens before the form is disabled, so nothing
+        ' needs restoring. A cancel keeps the previous export's name in sfd.FileName.
+        If sfd.ShowDialog() <> DialogResult.OK OrElse sfd.FileName = "" Then
             Exit Sub
         Else
             Me.Enabled = False

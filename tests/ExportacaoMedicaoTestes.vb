@@ -99,6 +99,24 @@ Public Class ExportacaoMedicaoTestes
     End Sub
 
     <Fact>
+    Public Sub PesquisaDeTaxasFatwinCanceladaNaSegundaExportacaoNaoGravaOArquivo()
+        Dim arquivo = Path.Combine(pasta, "taxas.xls")
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Dim pesquisa = Tela.Mostrar(New frmPesquisaTaxasFatwin)
+                          tela.AoAbrir("", Sub(f) Tela.Escolher(f, arquivo))
+                          Tela.Clicar(pesquisa, "btExportar")
+                          File.Delete(arquivo)
+                          ' Na segunda exportação, o usuário cancela o diálogo.
+                          tela.AoAbrir("", Sub(f) f.DialogResult = DialogResult.Cancel)
+                          Tela.Clicar(pesquisa, "btExportar")
+                      End Sub)
+        Assert.Equal({"Arquivo gerado com sucesso!"}, tela.Mensagens)
+        Assert.False(File.Exists(arquivo))
+    End Sub
+
+    <Fact>
     Public Sub PesquisaDeTaxasFatwinDeixaDeForaATaxaJaCobradaNoFatwin()
         Dim consumidor = amb.Inserir("INSERT INTO `consumidor` (`nome`, `consreg_fatwin`) VALUES ('MARIA COBRADA', 779)")
         Dim uc = amb.Inserir("INSERT INTO `uc` (`id_consumidor`, `tipo_fase`, `grupo`, `unid_id_fatwin`, `zlc`, `nome`) VALUES " &
