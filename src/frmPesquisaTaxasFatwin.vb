@@ -502,8 +502,13 @@ Public Class frmPesquisaTaxasFatwin
             numeroLinha = numeroLinha + 1
         Next
         ' SaveXls writes the legacy .xls format, which matches the dialog filter.
-        Arquivo.SaveXls(sfd.FileName)
-        MsgBox("Arquivo gerado com sucesso!", MsgBoxStyle.Information, "Fim da exportação!")
+        Try
+            Arquivo.SaveXls(sfd.FileName)
+            MsgBox("Arquivo gerado com sucesso!", MsgBoxStyle.Information, "Fim da exportação!")
+        Catch ex As Exception
+            ' The file may be open in another program or not writable.
+            MsgBox("Erro ao gerar o arquivo: " & ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         Me.Enabled = True
         frmAguarde.Close()
 

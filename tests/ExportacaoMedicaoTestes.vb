@@ -117,6 +117,29 @@ Public Class ExportacaoMedicaoTestes
     End Sub
 
     <Fact>
+    Public Sub PesquisaDeTaxasFatwinNoArquivoAbertoAvisaEDevolveATela()
+        Dim arquivo = Path.Combine(pasta, "taxas.xls")
+        Dim tela As New Tela
+        Dim habilitada As Boolean = False, aguarde As Boolean = True
+        ' O arquivo escolhido está aberto noutro programa.
+        Using aberto As New FileStream(arquivo, FileMode.Create, FileAccess.Write, FileShare.None)
+            tela.Executar(Sub()
+                              amb.UsarEmpresa()
+                              Dim pesquisa = Tela.Mostrar(New frmPesquisaTaxasFatwin)
+                              tela.AoAbrir("", Sub(f) Tela.Escolher(f, arquivo))
+                              Tela.Clicar(pesquisa, "btExportar")
+                              habilitada = pesquisa.Enabled
+                              aguarde = Tela.Aberto("frmAguarde") IsNot Nothing
+                          End Sub)
+        End Using
+        ' A primeira mensagem é a do diálogo, que pergunta se substitui o arquivo.
+        Assert.Equal(2, tela.Mensagens.Count)
+        Assert.StartsWith("Erro ao gerar o arquivo: ", tela.Mensagens(1))
+        Assert.True(habilitada)
+        Assert.False(aguarde)
+    End Sub
+
+    <Fact>
     Public Sub PesquisaDeTaxasFatwinDeixaDeForaATaxaJaCobradaNoFatwin()
         Dim consumidor = amb.Inserir("INSERT INTO `consumidor` (`nome`, `consreg_fatwin`) VALUES ('MARIA COBRADA', 779)")
         Dim uc = amb.Inserir("INSERT INTO `uc` (`id_consumidor`, `tipo_fase`, `grupo`, `unid_id_fatwin`, `zlc`, `nome`) VALUES " &
