@@ -52,8 +52,9 @@ Public Class frmPesquisaTaxasFatwin
         ' Only units with a nonzero unid_id_fatwin are included, because that id is part of the
         ' charge lookup.
         Sql = Sql & " AND uc.unid_id_fatwin <> 0 "
-        ' Both dates are inclusive and use yyyy-MM-dd whatever the machine culture.
-        Sql = Sql & " AND os.data_conclusao BETWEEN '" & Format(dtpDataInicial.Value, "yyyy-MM-dd") & "' AND '" & Format(dtpDataFinal.Value, "yyyy-MM-dd") & "'"
+        ' Both dates are inclusive (the final one up to 23:59:59) and use yyyy-MM-dd whatever the
+        ' machine culture.
+        Sql = Sql & " AND os.data_conclusao BETWEEN '" & Format(dtpDataInicial.Value, "yyyy-MM-dd") & "' AND '" & Format(dtpDataFinal.Value, "yyyy-MM-dd") & " 23:59:59'"
 
         If cmbServico.Text <> "" Then
             ' Takes the first 8 characters, the length of the longest code. A shorter code such as

@@ -99,6 +99,31 @@ Public Class ExportacaoMedicaoTestes
     End Sub
 
     <Fact>
+    Public Sub PesquisaDeTaxasFatwinTrazAOrdemConcluidaNoUltimoDiaDoPeriodo()
+        Dim consumidor = amb.Inserir("INSERT INTO `consumidor` (`nome`, `consreg_fatwin`) VALUES ('ANA DO FIM DO MES', 780)")
+        Dim uc = amb.Inserir("INSERT INTO `uc` (`id_consumidor`, `tipo_fase`, `grupo`, `unid_id_fatwin`, `zlc`, `nome`) VALUES " &
+                             "(" & consumidor & ", 'M', 'B', '890', '12345123458', 'ANA DO FIM DO MES')")
+        amb.Valor("INSERT INTO `os` (`id`, `id_class_comercial`, `descr_class_comercial`, `data_conclusao`, `status_sub`, `id_consumidor`, `id_uc`) VALUES " &
+                  "(1005, '30.07', 'AFERIÇÃO DE MEDIDOR', '2024-03-31 10:30:00', 'Aprovada', " & consumidor & ", " & uc & ")")
+        Ambiente.Sql("INSERT INTO `fatwin`.`codigos` (`num`, `descri`, `valor`) VALUES ('9040000021', 'AFERICAO', 45.5)")
+        Dim tela As New Tela
+        Dim linhas As String() = Nothing
+        Try
+            tela.Executar(Sub()
+                              amb.UsarEmpresa()
+                              Dim pesquisa = Tela.Mostrar(New frmPesquisaTaxasFatwin)
+                              CType(Tela.Campo(pesquisa, "dtpDataInicial"), DateTimePicker).Value = #3/1/2024#
+                              CType(Tela.Campo(pesquisa, "dtpDataFinal"), DateTimePicker).Value = #3/31/2024#
+                              Tela.Clicar(pesquisa, "btPesquisa")
+                              linhas = CType(Tela.Campo(pesquisa, "lvDevTaxas"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "|" & i.SubItems(13).Text).ToArray()
+                          End Sub)
+        Finally
+            Ambiente.Sql("DELETE FROM `fatwin`.`codigos` WHERE `num` = '9040000021' AND `descri` = 'AFERICAO'")
+        End Try
+        Assert.Equal({"30.07|1005"}, linhas)
+    End Sub
+
+    <Fact>
     Public Sub PesquisaDeTaxasFatwinCanceladaNaSegundaExportacaoNaoGravaOArquivo()
         Dim arquivo = Path.Combine(pasta, "taxas.xls")
         Dim tela As New Tela
