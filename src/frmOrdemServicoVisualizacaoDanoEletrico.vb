@@ -632,7 +632,7 @@ Public Class frmOrdemServicoVisualizacaoDanoEletrico
 
     ''' <summary>
     ''' Writes the stored document to a file named after the analysis id in the application folder.
-    ''' The file is opened with its associated program and deleted when that process exits.
+    ''' The file is opened with its associated program and deleted when this screen is destroyed.
     ''' </summary>
     Private Sub AbrirArquivoEletronico(ByVal pIdRegistro)
         Dim lSQL As String = ""
@@ -657,7 +657,9 @@ Public Class frmOrdemServicoVisualizacaoDanoEletrico
                 Try
                     fs = New FileStream(pArquivoTemp, FileMode.Create, FileAccess.Write)
                 Catch ex As IOException
-                    ' The viewer of an earlier click may still hold the file open.
+                    ' The viewer of an earlier click may still hold the file open; it is not this
+                    ' screen's to delete.
+                    pArquivoTemp = ""
                     MsgBox("Erro Abrir Anexo: " & ex.Message, MsgBoxStyle.Exclamation)
                     rst.Close()
                     Exit Sub
@@ -669,10 +671,8 @@ Public Class frmOrdemServicoVisualizacaoDanoEletrico
                 If (System.IO.File.Exists(pArquivoTemp)) Then
                     Dim p As New System.Diagnostics.Process()
                     p.StartInfo.FileName = pArquivoTemp
-                    ' EnableRaisingEvents must be set before Start, otherwise Exited is never
-                    ' raised and the file stays on disk.
-                    p.EnableRaisingEvents = True
-                    AddHandler p.Exited, AddressOf processoTerminou
+                    ' The started program may exit at once and hand the file to a viewer that
+                    ' reads it later, so the file stays until the screen goes (processoTerminou).
                     p.Start()
                 End If
 
@@ -686,12 +686,14 @@ Public Class frmOrdemServicoVisualizacaoDanoEletrico
         End If
     End Sub
 
-    Private Sub processoTerminou(ByVal sender As Object, ByVal e As EventArgs)
-        Dim p As Process = DirectCast(sender, Process)
-        ' Exited runs on a thread-pool thread. It deletes whatever path pArquivoTemp currently
-        ' holds.
+    Private Sub processoTerminou(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        ' Deletes whatever path pArquivoTemp currently holds; a viewer that still has it open
+        ' keeps it.
         If System.IO.File.Exists(pArquivoTemp) Then
-            System.IO.File.Delete(pArquivoTemp)
+            Try
+                System.IO.File.Delete(pArquivoTemp)
+            Catch ex As IOException
+            End Try
         End If
     End Sub
 
