@@ -676,7 +676,7 @@ Public Class frmDanoEletricoLaudo
     ''' <summary>
     ''' Expects exactly one document per id_registro. The blob is written next to the executable as
     ''' "&lt;id&gt;.&lt;type&gt;", e.g. 15 and PDF give "15.PDF". It opens with the program
-    ''' registered for that type and is deleted when that process exits.
+    ''' registered for that type and is deleted when this screen is destroyed.
     ''' </summary>
     Private Sub AbrirArquivoEletronico(ByVal pIdRegistro)
         Dim sqlConsulta As String = "SELECT `id`, `imagem`, `tipo_documento` FROM `" & classPrincipal.strBD_ArquivamentoEletronico & "`.`documento` WHERE `id_registro` = " & pIdRegistro & " AND `nome_tabela` = 'reclamacao_equipamento' "
@@ -687,8 +687,8 @@ Public Class frmDanoEletricoLaudo
                 With rstConsulta
                     If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount = 1 Then
-                            ' Each viewer process deletes the file it was started with when it
-                            ' exits.
+                            ' The file of the last click is deleted when the screen goes
+                            ' (processoTerminou).
                             pArquivoTemp = My.Application.Info.DirectoryPath & "\" & pIdRegistro & "." & IIf(IsDBNull(.Fields("tipo_documento").Value), "", .Fields("tipo_documento").Value)
                             Using saida As New FileStream(pArquivoTemp, FileMode.Create, FileAccess.Write)
                                 saida.Write(.Fields("imagem").Value, 0, .Fields("imagem").Value.Length)
@@ -697,8 +697,8 @@ Public Class frmDanoEletricoLaudo
                             If File.Exists(pArquivoTemp) Then
                                 Dim p As New Process
                                 p.StartInfo.FileName = pArquivoTemp
-                                p.EnableRaisingEvents = True
-                                AddHandler p.Exited, AddressOf processoTerminou
+                                ' The started program may exit at once and hand the file to a
+                                ' viewer that reads it later, so it is not deleted then.
                                 p.Start()
                             End If
                         Else
@@ -717,15 +717,15 @@ Public Class frmDanoEletricoLaudo
     End Sub
 
     ''' <summary>
-    ''' Exited is raised on a thread-pool thread, since no SynchronizingObject is set, so this
-    ''' handler must not touch controls.
+    ''' Runs when the screen is destroyed; a viewer that still has the file open keeps it.
     ''' </summary>
-    Private Sub processoTerminou(sender As Object, e As EventArgs)
-        Dim processo As Process
-        processo = CType(sender, Process)
-        Dim strArquivo As String = processo.StartInfo.FileName
+    Private Sub processoTerminou(sender As Object, e As EventArgs) Handles Me.Disposed
+        Dim strArquivo As String = pArquivoTemp
         If File.Exists(strArquivo) Then
-            File.Delete(strArquivo)
+            Try
+                File.Delete(strArquivo)
+            Catch ex As IOException
+            End Try
         End If
     End Sub
 
