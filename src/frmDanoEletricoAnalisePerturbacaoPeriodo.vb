@@ -331,7 +331,9 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
                 Try
                     fs = New FileStream(pArquivoTemp, FileMode.Create, FileAccess.Write)
                 Catch ex As IOException
-                    ' The viewer of an earlier click may still hold the file open.
+                    ' The viewer of an earlier click may still hold the file open; it is not this
+                    ' screen's to delete.
+                    pArquivoTemp = ""
                     MsgBox("Erro Abrir Anexo: " & ex.Message, MsgBoxStyle.Exclamation)
                     rstDocumento.Close()
                     Exit Sub
@@ -342,9 +344,8 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
                 If File.Exists(pArquivoTemp) Then
                     Dim myProcess As New Process()
                     myProcess.StartInfo.FileName = pArquivoTemp
-                    myProcess.EnableRaisingEvents = True
-                    ' processoTerminou deletes the file this viewer was started with when it exits.
-                    AddHandler myProcess.Exited, AddressOf processoTerminou
+                    ' The started program may exit at once and hand the file to a viewer that
+                    ' reads it later, so processoTerminou deletes it when the screen goes.
                     myProcess.Start()
                 End If
             Else
@@ -359,9 +360,12 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
         rstDocumento.Close()
     End Sub
 
-    Private Sub processoTerminou(ByVal sender As Object, ByVal e As EventArgs)
-        Dim myProcess As Process = sender
-        If File.Exists(myProcess.StartInfo.FileName) Then File.Delete(myProcess.StartInfo.FileName)
+    Private Sub processoTerminou(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Disposed
+        ' A viewer that still has the file open keeps it.
+        Try
+            If File.Exists(pArquivoTemp) Then File.Delete(pArquivoTemp)
+        Catch ex As IOException
+        End Try
     End Sub
 
     Public Sub Localizar(ByVal id As Double)
