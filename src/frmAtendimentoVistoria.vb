@@ -183,9 +183,9 @@ Public Class frmAtendimentoVistoria
 
         If classMySQL.Consultar(sql, rsUnidadeConsumidora, True, True) Then
             If rsUnidadeConsumidora.RecordCount > 0 Then
-                ' Shows the id_uc given to the constructor, not the selected row's column 7. The
-                ' print calls read this box back with CInt.
-                txtCodigoUC.Text = CStr(id_uc)
+                ' Shows the selected row's unit (column 7), whose data is loaded here. The print
+                ' calls read this box back with CInt.
+                txtCodigoUC.Text = lvOS.SelectedItems(0).SubItems(7).Text
                 txtNome.Text = rsUnidadeConsumidora.Fields("nome").Value.ToString
                 txtEndereco.Text = rsUnidadeConsumidora.Fields("endereco").Value.ToString
                 txtBairro.Text = rsUnidadeConsumidora.Fields("bairro").Value.ToString

@@ -366,6 +366,23 @@ Public Class AtendimentoServicosTestes
     End Sub
 
     <Fact>
+    Public Sub VistoriaPendenteMostraAUnidadeDaOSEscolhidaNaoADaMesa()
+        amb.Valor("INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('atendimento.30.08.AbrirVistoria', 'S')")
+        ' A consumidora tem pedidos pendentes na unidade escolhida na mesa (8205) e na segunda unidade (8204).
+        Pendente("20240304050609", "30.08")
+        Dim pedido = Pendente("20240304050610", "30.08", 8201, 8204)
+        Dim unidade As String = ""
+        Dim tela As New Tela
+        tela.AoAbrir("frmAtendimentoVistoria", Sub(f)
+                                                   CType(Tela.Campo(f, "lvOS"), ListView).Items.Cast(Of ListViewItem).First(Function(i) i.Text = pedido).Selected = True
+                                                   unidade = Tela.Texto(f, "txtCodigoUC", "txtNome")
+                                                   Tela.Clicar(f, "btFechar")
+                                               End Sub)
+        NaMesa(tela, Sub(frm) Tela.Clicar(frm, "mnuSolicitacaoServicos3008"), 8205)
+        Assert.Equal("8204|ANTONIA SEGUNDA UC T", unidade)
+    End Sub
+
+    <Fact>
     Public Sub LigacaoNovaPendentePedeNovaVistoriaEImprimeAOS()
         ' O consumidor sem unidade, com a ligação nova pedida (uc_nova_ligacao).
         amb.Valor("INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('atendimento.ImprimeProtocolo', 'S')")
