@@ -108,8 +108,8 @@ Partial Public Class frmAtendimentoComercial
         Dim strMenu() As String = Split(CStr(sender.Text), " - ")
         strMenu = Split(strMenu(0), ".")
 
-        ' Needs a selected row in the grid; with none, SelectedRows(0) throws.
-        If dtgResultado.SelectedRows(0).Cells("tipo_c").Value = "U" Then
+        ' With no selected row in the grid, VerificaAcessoMenu below asks for one.
+        If dtgResultado.SelectedRows.Count > 0 AndAlso dtgResultado.SelectedRows(0).Cells("tipo_c").Value = "U" Then
             intConsumidor = IIf(IsNumeric(txtCodigoConsumidor.Text), txtCodigoConsumidor.Text, 0)
             strRamal = txtNomeConsumidor.Text
             intCodigoUc = IIf(IsNumeric(txtCodigoUc.Text), txtCodigoUc.Text, 0)

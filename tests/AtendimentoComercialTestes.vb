@@ -141,6 +141,30 @@ Public Class AtendimentoComercialTestes
     End Sub
 
     <Fact>
+    Public Sub UrgenciaSemLinhaEscolhidaPedeOConsumidor()
+        Ambiente.Sql("DELETE FROM `classificacao_comercial` WHERE `id` = '200.05.01';" &
+                     "INSERT INTO `classificacao_comercial` (`id`, `descricao`, `flg_empresa`) VALUES ('200.05.01', 'FIO PARTIDO', 1)", amb.Esquema)
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          Dim frm = Abrir()
+                          Dim finalizar As ToolStripItem = Tela.Campo(frm, "btFinalizarAtendimento")
+                          Try
+                              CType(Tela.Campo(frm, "btIniciarAtendimento"), ToolStripItem).PerformClick()
+                              ' A pesquisa sem resultado deixa o menu de serviços ligado, sem linha escolhida.
+                              Tela.Campo(frm, "txtCriterios").Text = "NINGUEM COM ESTE NOME T"
+                              Tela.Campo(frm, "btPesquisar").PerformClick()
+                              Tela.Clicar(frm, "mnuUrgenciaEmergencia20001")
+                              CType(Tela.Campo(frm, "mnuUrgenciaEmergencia20005"), ToolStripMenuItem).DropDownItems(0).PerformClick()
+                              finalizar.PerformClick()
+                              frm.Close()
+                          Finally
+                              If finalizar.Enabled Then finalizar.PerformClick()
+                          End Try
+                      End Sub)
+        Assert.Equal({"Você precisa selecionar um consumidor antes de continuar!", "Você precisa selecionar um consumidor antes de continuar!"}, tela.Mensagens)
+    End Sub
+
+    <Fact>
     Public Sub TrocaDeAparelhosComOSAbertaAbreAVistoria()
         Ambiente.Sql("DELETE FROM `consumidor` WHERE `id` = 9853; DELETE FROM `uc` WHERE `id` = 9863; DELETE FROM `os` WHERE `id` = 2024120801;" &
                      "DELETE FROM `classificacao_comercial` WHERE `id` = '30.12.08'; DELETE FROM `configuracoes` WHERE `nome` = 'atendimento.30.12.08.AbrirVistoria';" &
