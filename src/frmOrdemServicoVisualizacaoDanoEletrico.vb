@@ -673,7 +673,12 @@ Public Class frmOrdemServicoVisualizacaoDanoEletrico
                     p.StartInfo.FileName = pArquivoTemp
                     ' The started program may exit at once and hand the file to a viewer that
                     ' reads it later, so the file stays until the screen goes (processoTerminou).
-                    p.Start()
+                    Try
+                        p.Start()
+                    Catch ex As System.ComponentModel.Win32Exception
+                        ' No program here opens this document type.
+                        MsgBox("Erro Abrir Anexo: " & ex.Message, MsgBoxStyle.Exclamation)
+                    End Try
                 End If
 
             Else

@@ -439,6 +439,24 @@ Public Class DanoEletricoTestes
     End Sub
 
     <Fact>
+    Public Sub PdfDaAnaliseSemProgramaQueOAbraAvisaEmVezDeFecharATela()
+        ConcluirOs()
+        Dim analise = amb.Valor("SELECT `id` FROM `analise_perturbacao` WHERE `protocolo` = " & Os)
+        Ambiente.Sql("INSERT INTO `documento` (`id_registro`, `nome_tabela`, `tipo_documento`, `imagem`) VALUES (" & analise & ", 'analise_perturbacao', 'PDF', '%PDF-1.4 ANALISE')", amb.Banco("arquivamento"))
+        ' Nenhum programa desta máquina abre o PDF (o Mono não acha com que abrir).
+        Dim tela As New Tela
+        tela.AoAbrir("frmOrdemServicoVisualizacaoDanoEletrico", Sub(f)
+                                                                    Tela.Clicar(f, "btnPdf")
+                                                                    f.Close()
+                                                                End Sub)
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Tela.Mostrar(New frmOrdemServicoVisualizacaoDanoEletrico(CLng(Os), 1), True)
+                      End Sub)
+        Assert.StartsWith("Erro Abrir Anexo: ", Assert.Single(tela.Mensagens))
+    End Sub
+
+    <Fact>
     Public Sub MenuDeReimpressaoDaVisualizacaoMostraCadaDocumentoDaReclamacao()
         Dim tela As New Tela
         Dim antes As New List(Of String), depois As New List(Of String)
