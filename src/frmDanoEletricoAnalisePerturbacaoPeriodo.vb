@@ -346,7 +346,12 @@ Public Class frmDanoEletricoAnalisePerturbacaoPeriodo
                     myProcess.StartInfo.FileName = pArquivoTemp
                     ' The started program may exit at once and hand the file to a viewer that
                     ' reads it later, so processoTerminou deletes it when the screen goes.
-                    myProcess.Start()
+                    Try
+                        myProcess.Start()
+                    Catch ex As System.ComponentModel.Win32Exception
+                        ' No program here opens this document type.
+                        MsgBox("Erro Abrir Anexo: " & ex.Message, MsgBoxStyle.Exclamation)
+                    End Try
                 End If
             Else
                 MsgBox("Houve um problema na consulta!" & vbNewLine & vbNewLine & _

@@ -442,6 +442,7 @@ Public Class DanoEletricoTestes
     Public Sub PdfDaAnaliseSemProgramaQueOAbraAvisaEmVezDeFecharATela()
         ConcluirOs()
         Dim analise = amb.Valor("SELECT `id` FROM `analise_perturbacao` WHERE `protocolo` = " & Os)
+        amb.Valor("UPDATE `analise_perturbacao` SET `data_solicitacao` = `data`, `data_inicio` = `data`, `data_fim` = `data`, `id_colaborador` = 0, `id_causa` = 0, `id_servico` = 0 WHERE `id` = " & analise)
         Ambiente.Sql("INSERT INTO `documento` (`id_registro`, `nome_tabela`, `tipo_documento`, `imagem`) VALUES (" & analise & ", 'analise_perturbacao', 'PDF', '%PDF-1.4 ANALISE')", amb.Banco("arquivamento"))
         ' Nenhum programa desta máquina abre o PDF (o Mono não acha com que abrir).
         Dim tela As New Tela
@@ -452,8 +453,14 @@ Public Class DanoEletricoTestes
         tela.Executar(Sub()
                           amb.UsarEmpresa()
                           Tela.Mostrar(New frmOrdemServicoVisualizacaoDanoEletrico(CLng(Os), 1), True)
+                          ' E o botão PDF da própria análise, aberta pela pesquisa.
+                          Dim f = Tela.Mostrar(New frmDanoEletricoAnalisePerturbacaoPeriodo(Os, 1))
+                          f.Localizar(analise)
+                          Tela.Clicar(f, "btnPdf")
+                          f.Close()
                       End Sub)
-        Assert.StartsWith("Erro Abrir Anexo: ", Assert.Single(tela.Mensagens))
+        Assert.Equal(2, tela.Mensagens.Count)
+        Assert.All(tela.Mensagens, Sub(m) Assert.StartsWith("Erro Abrir Anexo: ", m))
     End Sub
 
     <Fact>
