@@ -649,6 +649,8 @@ Public Class frmRelatorioControleAtendimentos
                                     If lstrChaveAtual <> lstrChaveBase Or .EOF Then
                                         'zera codigo
                                         If lngQtdConcluidasDentroPrazoSoma <> 0 And lsngPrazoMedioProcedenteTotGeral <> 0 Then
+                                            ' The average is the mean of the upheld rows' hours.
+                                            lsngPrazoMedioOs = Arredondar(lsngPrazoMedioProcedenteTotGeral / lngQtdConcluidasDentroPrazoSoma, 2)
                                             If lblnPrazoProrrogado Then
                                                 ' Same Der and Fer rule as the atendimento block,
                                                 ' counted over upheld rows only: the sum of their

@@ -346,6 +346,27 @@ Public Class RelatoriosTestes
     End Sub
 
     <Fact>
+    Public Sub ControleDeAtendimentosMostraNaMediaAMediaDasHorasDaClassificacao()
+        ReclamacoesDeMarco()
+        ' Uma segunda OS procedente da 20.01.01, concluída em 2,5 horas: com a de 30,5 horas, média de 16,5.
+        Ambiente.Sql("INSERT INTO `os` (`id`, `id_sub`, `sequencia_os`, `id_uc`, `nome`, `id_class_comercial`, `descr_class_comercial`, `data`, `data_conclusao`) VALUES " &
+                     "(2024030108, 1, 16, 0, 'FABIO', '20.01.01', 'FATURA ALTA', '2024-03-11 08:00:00', '2024-03-11 10:30:00');" &
+                     "INSERT INTO `os_conclusao` (`id`, `id_sub`, `procedente`) VALUES (2024030108, 1, 1)", amb.Esquema)
+        Dim tela As New Tela
+        Dim resultado As String() = Nothing
+        tela.Executar(Sub()
+                          Dim rel = Abrir(New frmRelatorioControleAtendimentos(False))
+                          CType(Tela.Campo(rel, "dtpMesAno"), DateTimePicker).Value = New Date(2024, 3, 1)
+                          CType(Tela.Campo(rel, "rbtFiltroAtendimentos"), RadioButton).Checked = True
+                          Tela.Clicar(rel, "tsbProcessar")
+                          resultado = CType(Tela.Campo(rel, "dtgResultado"), DataGridView).Rows.Cast(Of DataGridViewRow) _
+                                          .Select(Function(r) Convert.ToString(r.Cells("Código").Value) & "|" & Convert.ToString(r.Cells("Média").Value)).ToArray()
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal({"10.01|1,50", "20.01.01|16,50", "20.02|0,00", "30.01|0,00"}, resultado)
+    End Sub
+
+    <Fact>
     Public Sub ExportacaoAneelGravaUmArquivoPorCodigoComOsAtendimentosDoAno()
         Dim fatwin = amb.Integracao("fatwin")
         Ambiente.Sql("INSERT INTO `munic` (`nome`, `ibge`) VALUES ('CIDADE DOS TESTES', 3550308)", fatwin)
