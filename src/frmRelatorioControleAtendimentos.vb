@@ -434,6 +434,8 @@ Public Class frmRelatorioControleAtendimentos
                                     If lstrChaveAtual <> lstrChaveBase Or .EOF Then
                                         'zera codigo
                                         If lngQtdConcluidasDentroPrazo <> 0 And lsngPrazoMedioProcedenteTotal <> 0 Then
+                                            ' The average is the mean of the concluded rows' hours.
+                                            lsngPrazoMedioProcedente = Arredondar(lsngPrazoMedioProcedenteTotal / lngQtdConcluidasDentroPrazo, 2)
                                             If lblnPrazoProrrogado Then
                                                 ' Count times (total / count) equals the total, so
                                                 ' Der is the sum of the hours of the concluded rows:

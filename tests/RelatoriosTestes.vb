@@ -348,10 +348,13 @@ Public Class RelatoriosTestes
     <Fact>
     Public Sub ControleDeAtendimentosMostraNaMediaAMediaDasHorasDaClassificacao()
         ReclamacoesDeMarco()
-        ' Uma segunda OS procedente da 20.01.01, concluída em 2,5 horas: com a de 30,5 horas, média de 16,5.
+        ' Uma segunda OS procedente da 20.01.01, concluída em 2,5 horas: com a de 30,5 horas, média de 16,5. Um segundo
+        ' atendimento da 10.01, concluído em 2,5 horas: com o de 1,5 hora, média de 2.
         Ambiente.Sql("INSERT INTO `os` (`id`, `id_sub`, `sequencia_os`, `id_uc`, `nome`, `id_class_comercial`, `descr_class_comercial`, `data`, `data_conclusao`) VALUES " &
                      "(2024030108, 1, 16, 0, 'FABIO', '20.01.01', 'FATURA ALTA', '2024-03-11 08:00:00', '2024-03-11 10:30:00');" &
-                     "INSERT INTO `os_conclusao` (`id`, `id_sub`, `procedente`) VALUES (2024030108, 1, 1)", amb.Esquema)
+                     "INSERT INTO `os_conclusao` (`id`, `id_sub`, `procedente`) VALUES (2024030108, 1, 1);" &
+                     "INSERT INTO `atendimento_comercial` (`protocolo`, `sub_protocolo`, `codigo_classificacao_comercial`, `evento`, `data_hora`) VALUES " &
+                     "(2024030109, 1, '10.01', 'I', '2024-03-07 10:00:00'), (2024030109, 2, '10.01', 'F', '2024-03-07 12:30:00')", amb.Esquema)
         Dim tela As New Tela
         Dim resultado As String() = Nothing
         tela.Executar(Sub()
@@ -363,7 +366,7 @@ Public Class RelatoriosTestes
                                           .Select(Function(r) Convert.ToString(r.Cells("Código").Value) & "|" & Convert.ToString(r.Cells("Média").Value)).ToArray()
                       End Sub)
         Assert.Empty(tela.Mensagens)
-        Assert.Equal({"10.01|1,50", "20.01.01|16,50", "20.02|0,00", "30.01|0,00"}, resultado)
+        Assert.Equal({"10.01|2,00", "20.01.01|16,50", "20.02|0,00", "30.01|0,00"}, resultado)
     End Sub
 
     <Fact>
