@@ -775,6 +775,8 @@ Public Class frmRelatorioControleAtendimentos
                                     If lstrChaveAtual <> lstrChaveBase Or .EOF Then
                                         'zera codigo
                                         If lngQtdConcluidasDentroPrazoSoma <> 0 And lsngPrazoMedioProcedenteTotGeral <> 0 Then
+                                            ' The average is the mean of the upheld rows' hours.
+                                            lsngPrazoMedioOs = Arredondar(lsngPrazoMedioProcedenteTotGeral / lngQtdConcluidasDentroPrazoSoma, 2)
                                             If lblnPrazoProrrogado Then
                                                 lsngPrazoMedioCalculado = Arredondar((lngQtdConcluidasDentroPrazoSoma * (lsngPrazoMedioProcedenteTotGeral / lngQtdConcluidasDentroPrazoSoma)), 2)
                                                 lsngPercIndDentroPrazo = Arredondar((lngQtdConcluidasDentroPrazoSoma / lngQtdeUcBase * 1000), 2)

@@ -370,6 +370,29 @@ Public Class RelatoriosTestes
     End Sub
 
     <Fact>
+    Public Sub ControleDaOuvidoriaMostraNaMediaAMediaDasHorasDaClassificacao()
+        ReclamacoesDeMarco()
+        ' Duas manifestações procedentes da 60.01, concluídas em 1 e em 3 horas: média de 2.
+        Ambiente.Sql("INSERT INTO `classificacao_comercial` (`id`, `descricao`, `ouvidoria`) VALUES ('60', 'OUVIDORIA', 1), ('60.01', 'OUVIDORIA T', 1);" &
+                     "DELETE FROM `ouvidoria` WHERE `id_classificacao_comercial` = '60.01';" &
+                     "INSERT INTO `ouvidoria` (`id_classificacao_comercial`, `descricao_classificacao_comercial`, `data_inclusao`, `data_conclusao`, `data_prazo`, `procedente`) VALUES " &
+                     "('60.01', 'OUVIDORIA T', '2024-03-04 08:00:00', '2024-03-04 09:00:00', '2024-03-20 00:00:00', 1), " &
+                     "('60.01', 'OUVIDORIA T', '2024-03-05 08:00:00', '2024-03-05 11:00:00', '2024-03-20 00:00:00', 1)", amb.Esquema)
+        Dim tela As New Tela
+        Dim resultado As String() = Nothing
+        tela.Executar(Sub()
+                          ' Como o controle da ouvidoria o abre: com a ouvidoria escolhida.
+                          Dim rel = Abrir(New frmRelatorioControleAtendimentos(True))
+                          CType(Tela.Campo(rel, "dtpMesAno"), DateTimePicker).Value = New Date(2024, 3, 1)
+                          Tela.Clicar(rel, "tsbProcessar")
+                          resultado = CType(Tela.Campo(rel, "dtgResultado"), DataGridView).Rows.Cast(Of DataGridViewRow) _
+                                          .Select(Function(r) String.Join("|", {"Código", "Concluídas", "Procedente", "Média"}.Select(Function(c) Convert.ToString(r.Cells(c).Value)))).ToArray()
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal({"60.01|2|2|2,00"}, resultado)
+    End Sub
+
+    <Fact>
     Public Sub ExportacaoAneelGravaUmArquivoPorCodigoComOsAtendimentosDoAno()
         Dim fatwin = amb.Integracao("fatwin")
         Ambiente.Sql("INSERT INTO `munic` (`nome`, `ibge`) VALUES ('CIDADE DOS TESTES', 3550308)", fatwin)
