@@ -98,8 +98,12 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
                     If .RecordCount > 0 Then
 
                         ' exc_arq must hold a workbook with a "Plan1" sheet before the loop.
-                        ' Nothing else in this method assigns it.
-                        Call CriaCabecalhoCsv()
+                        ' Nothing else in this method assigns it. A cancelled folder dialog
+                        ' exports nothing.
+                        If Not CriaCabecalhoCsv() Then
+                            .Close()
+                            Exit Sub
+                        End If
 
                         ' Sets the progress bar's total to the record count. Each pass of the loop
                         ' then advances it by one.

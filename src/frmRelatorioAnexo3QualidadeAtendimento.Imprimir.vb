@@ -38,7 +38,11 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
         If booExportar Then
             ' Row 0 of the worksheet holds the header, so data starts at row 1.
             pintLinha = 1
-            CriaCabecalhoCsv()
+            If Not CriaCabecalhoCsv() Then
+                booExportar = False
+                frmA.Close()
+                Exit Sub
+            End If
         End If
 
         If Not booExportar Then
@@ -368,9 +372,9 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
 
     ''' <summary>
     ''' Starts a new workbook with the header row, asks for the target folder, and sets the file
-    ''' name used by the export.
+    ''' name used by the export. Returns False when the folder dialog is cancelled.
     ''' </summary>
-    Private Sub CriaCabecalhoCsv()
+    Private Function CriaCabecalhoCsv() As Boolean
 
         Dim mCaminho As Object
 
@@ -414,13 +418,14 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
         ' QualidadeAtendimento_20240315143005.csv.
         pNomeArquivo = "QualidadeAtendimento_" & Format(classPrincipal.GetDataHoraMySQL(), "yyyyMMddHHmmss") & ".csv"
 
-        ' Whatever SelectedPath holds after the dialog closes, including after Cancel, becomes the
-        ' export folder and is stored for next time.
-        sfd.ShowDialog()
+        ' The folder chosen becomes the export folder and is stored for next time; Cancel stops the
+        ' export.
+        If sfd.ShowDialog() <> DialogResult.OK Then Return False
         pCaminhoCsv = sfd.SelectedPath
 
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsvQualidade", pCaminhoCsv)
+        Return True
 
-    End Sub
+    End Function
 
 End Class

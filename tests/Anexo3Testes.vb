@@ -166,4 +166,27 @@ Public Class Anexo3Testes
         Assert.Equal("2|1", Ambiente.Sql("SELECT CONCAT_WS('|', COUNT(*), MIN(`xml_gerado`)) FROM `anexoiii_os` WHERE `ano_mes` = 202403", amb.Esquema))
     End Sub
 
+    <Fact>
+    Public Sub ExportacaoCanceladaNaEscolhaDaPastaNaoGravaNada()
+        ' O mês com uma OS gravada; a última pasta de exportação guardada é a do teste. A Tela cancela a escolha da pasta.
+        Dim pasta = IO.Path.Combine(IO.Path.GetTempPath(), "anexo3_t" & Process.GetCurrentProcess().Id)
+        IO.Directory.CreateDirectory(pasta)
+        Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsvQualidade", pasta)
+        Ambiente.Sql("INSERT INTO `uc` (`id`, `cidade`, `grupo`, `zlc`) VALUES (1, 'CIDADE A', 'B', '00101000001');" &
+                     "INSERT INTO `anexoiii_os` (`ano_mes`, `id_classificacao_comercial`, `id_uc`, `protocolo`, `pp`, `pv`, `valor`, `ordem_a`, `ordem_b`, `xml_gerado`) VALUES " &
+                     "(202403, '30.07', 1, 2024000601, 30, 10, 0, 16, 11, 0)", amb.Esquema)
+        Dim tela As New Tela
+        Try
+            tela.Executar(Sub()
+                              Dim rel = Abrir()
+                              CType(Tela.Campo(rel, "dtpMesAno"), DateTimePicker).Value = New Date(2024, 3, 1)
+                              Tela.Clicar(rel, "tsbExportar")
+                          End Sub)
+            Assert.Empty(tela.Mensagens)
+            Assert.Empty(IO.Directory.GetFiles(pasta))
+        Finally
+            IO.Directory.Delete(pasta, True)
+        End Try
+    End Sub
+
 End Class

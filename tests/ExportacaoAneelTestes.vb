@@ -26,6 +26,14 @@ Public Class ExportacaoAneelTestes
         Directory.Delete(pasta, True)
     End Sub
 
+    ''' <summary>As exportações só gravam com OK: o usuário confirma a pasta lembrada (o texto do diálogo fica em Dialogos).</summary>
+    Private Shared Sub ConfirmarPasta(tela As Tela)
+        tela.AoAbrir("", Sub(f)
+                             tela.Dialogos.Add(Tela.Textos(f))
+                             f.DialogResult = DialogResult.OK
+                         End Sub)
+    End Sub
+
     ''' <summary>Cria uma subpasta e a deixa no valor do registro onde a tela lembra a pasta da exportação; devolve-a.</summary>
     Private Function Lembrar(valor As String) As String
         Dim destino = Path.Combine(pasta, valor)
@@ -151,6 +159,7 @@ Public Class ExportacaoAneelTestes
                      "(202402, '30.07', 'AFERICAO', 30, 'U', 'CAIO', 1, 1, 2024000501, '003', '03', '000789', 'B', '2024-02-01 08:00:00', '2024-02-02 08:00:00', 1, 1, 0, 16, 11)", amb.Esquema)
         Dim destino = Lembrar("CaminhoCsvQualidade")
         Dim tela As New Tela
+        ConfirmarPasta(tela)
         tela.Executar(Sub()
                           amb.UsarEmpresa()
                           Dim rel = Tela.Mostrar(New frmRelatorioAnexo3QualidadeAtendimento())
@@ -185,11 +194,7 @@ Public Class ExportacaoAneelTestes
                      "(202402, 39, '3550308', 2, 2024, 7, 1), (202401, 39, '3550308', 1, 2024, 3, NULL)", amb.Esquema)
         Dim destino = Lembrar("CaminhoCsvQualidade")
         Dim tela As New Tela
-        ' Esta tela só exporta com OK: o usuário confirma a pasta lembrada.
-        tela.AoAbrir("", Sub(f)
-                             tela.Dialogos.Add(Tela.Textos(f))
-                             f.DialogResult = DialogResult.OK
-                         End Sub)
+        ConfirmarPasta(tela)
         tela.Executar(Sub()
                           amb.UsarEmpresa()
                           Dim frm = Tela.Mostrar(New frmGeraIndicadoresGerenciais())
