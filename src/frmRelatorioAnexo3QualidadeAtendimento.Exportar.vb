@@ -180,7 +180,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
     ''' Writes the month's ANEEL XML of Annex III, named as Annex I's (APLSCR, the five-digit agent code, _QAC_,
     ''' MMyyyy, _S and the sequence padded to 3), with one Indicador per line of the ANEEL model and alteracao S when
     ''' chkXmlAlteracao is ticked, into the folder chosen, and marks the month xml_gerado = 1, so that it can no
-    ''' longer be processed.
+    ''' longer be processed. A cancelled folder dialog writes and marks nothing.
     ''' </summary>
     Private Sub GeraXml()
         Dim strCodigoDistribuidora As String = Strings.Right("00000" & GetConfig("aneel.codigo_distribuidora", "00000"), 5)
@@ -214,7 +214,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
             strConteudo &= vbTab & "</Qualidade_Atendimento_Comercial>" & vbNewLine & "</servicoSCR>" & vbNewLine
 
             If mCaminho <> "" Then sfd.SelectedPath = mCaminho
-            sfd.ShowDialog()
+            If sfd.ShowDialog() <> DialogResult.OK Then Exit Sub
             pCaminhoCsv = sfd.SelectedPath
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsvQualidade", pCaminhoCsv)
             File.WriteAllText(pCaminhoCsv & "\" & strArquivo, strConteudo, Encoding.UTF8)

@@ -167,7 +167,7 @@ Public Class Anexo3Testes
     End Sub
 
     <Fact>
-    Public Sub ExportacaoCanceladaNaEscolhaDaPastaNaoGravaNada()
+    Public Sub ExportacoesCanceladasNaEscolhaDaPastaNaoGravamNada()
         ' O mês com uma OS gravada; a última pasta de exportação guardada é a do teste. A Tela cancela a escolha da pasta.
         Dim pasta = IO.Path.Combine(IO.Path.GetTempPath(), "anexo3_t" & Process.GetCurrentProcess().Id)
         IO.Directory.CreateDirectory(pasta)
@@ -181,9 +181,14 @@ Public Class Anexo3Testes
                               Dim rel = Abrir()
                               CType(Tela.Campo(rel, "dtpMesAno"), DateTimePicker).Value = New Date(2024, 3, 1)
                               Tela.Clicar(rel, "tsbExportar")
+                              ' O XML, confirmado na pergunta.
+                              Tela.ResponderSim(New List(Of String))
+                              Tela.Clicar(rel, "tsbExportarXml")
                           End Sub)
             Assert.Empty(tela.Mensagens)
             Assert.Empty(IO.Directory.GetFiles(pasta))
+            ' O mês ainda pode ser processado.
+            Assert.Equal("0", amb.Valor("SELECT `xml_gerado` FROM `anexoiii_os` WHERE `ano_mes` = 202403"))
         Finally
             IO.Directory.Delete(pasta, True)
         End Try

@@ -306,6 +306,7 @@ Public Class ExportacaoAneelTestes
         Dim destino = Lembrar("CaminhoCsvQualidade")
         Dim perguntas As New List(Of String)
         Dim tela As New Tela
+        ConfirmarPasta(tela)
         tela.Executar(Sub()
                           amb.UsarEmpresa()
                           Dim rel = Tela.Mostrar(New frmRelatorioAnexo3QualidadeAtendimento())
