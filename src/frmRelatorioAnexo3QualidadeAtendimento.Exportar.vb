@@ -229,6 +229,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
     ''' <summary>
     ''' Writes the IASC CSV of Annex III: for each month of the IASC range (chk_IASC checked) or for the chosen month,
     ''' one row per line of the ANEEL model with its totals, as in the XML; the company code and city as in Annex I's.
+    ''' A cancelled folder dialog writes nothing.
     ''' </summary>
     Private Sub GeraIasc()
         Dim dteMes As Date = IIf(chk_IASC.Checked, dtp_IASC_MesAno_Ini.Value, dtpMesAno.Value)
@@ -250,7 +251,7 @@ Partial Public Class frmRelatorioAnexo3QualidadeAtendimento
 
         pNomeArquivo = "IASC-ANEXOIII_" & Format(dteMes, "yyyyMM") & "_" & Format(dteFim, "yyyyMM") & ".csv"
         If mCaminho <> "" Then sfd.SelectedPath = mCaminho
-        sfd.ShowDialog()
+        If sfd.ShowDialog() <> DialogResult.OK Then Exit Sub
         pCaminhoCsv = sfd.SelectedPath
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsvIASC", pCaminhoCsv)
 

@@ -172,6 +172,7 @@ Public Class Anexo3Testes
         Dim pasta = IO.Path.Combine(IO.Path.GetTempPath(), "anexo3_t" & Process.GetCurrentProcess().Id)
         IO.Directory.CreateDirectory(pasta)
         Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsvQualidade", pasta)
+        Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsvIASC", pasta)
         Ambiente.Sql("INSERT INTO `uc` (`id`, `cidade`, `grupo`, `zlc`) VALUES (1, 'CIDADE A', 'B', '00101000001');" &
                      "INSERT INTO `anexoiii_os` (`ano_mes`, `id_classificacao_comercial`, `id_uc`, `protocolo`, `pp`, `pv`, `valor`, `ordem_a`, `ordem_b`, `xml_gerado`) VALUES " &
                      "(202403, '30.07', 1, 2024000601, 30, 10, 0, 16, 11, 0)", amb.Esquema)
@@ -184,6 +185,7 @@ Public Class Anexo3Testes
                               ' O XML, confirmado na pergunta.
                               Tela.ResponderSim(New List(Of String))
                               Tela.Clicar(rel, "tsbExportarXml")
+                              Tela.Clicar(rel, "btIasc")
                           End Sub)
             Assert.Empty(tela.Mensagens)
             Assert.Empty(IO.Directory.GetFiles(pasta))

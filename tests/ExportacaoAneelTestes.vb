@@ -347,6 +347,7 @@ Public Class ExportacaoAneelTestes
         Dim destino = Lembrar("CaminhoCsvIASC")
         Dim habilitados As New List(Of Boolean)
         Dim tela As New Tela
+        ConfirmarPasta(tela)
         Try
             tela.Executar(Sub()
                               amb.UsarEmpresa()
