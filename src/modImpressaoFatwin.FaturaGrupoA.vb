@@ -148,7 +148,7 @@ Partial Module modImpressaoFatwin
 		strSQL = strSQL & "     " & strBD_FatWin & ".buscavaloritem(faturas.itensserv,'0302010010') consmedidop,    " & vbCrLf
 		strSQL = strSQL & "     " & strBD_FatWin & ".buscavaloritem(faturas.itensserv,'0302010011') consmedidofp,   " & vbCrLf
 		strSQL = strSQL & "     " & strBD_FatWin & ".buscavaloritem(faturas.itensserv,'0302010009') consfaturadop,    " & vbCrLf
-		strSQL = strSQL & "     " & strBD_FatWin & ".buscavaloritem(faturas.itensserv,'0302010009') consfaturadofp,   " & vbCrLf
+		strSQL = strSQL & "     " & strBD_FatWin & ".buscavaloritem(faturas.itensserv,'0302010011') consfaturadofp,   " & vbCrLf
 		strSQL = strSQL & "     " & strBD_FatWin & ".buscavaloritem(faturas.itensserv,'0302010019') demmedidap,   " & vbCrLf
 		strSQL = strSQL & "     " & strBD_FatWin & ".buscavaloritem(faturas.itensserv,'0302010023') demmedidafp,    " & vbCrLf
 		strSQL = strSQL & "     " & strBD_FatWin & ".buscavaloritem(faturas.itensserv,'0302010021') demfaturp,    " & vbCrLf

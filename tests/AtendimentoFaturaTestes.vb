@@ -167,6 +167,19 @@ Public Class AtendimentoFaturaTestes
     End Sub
 
     <Fact>
+    Public Sub DemonstrativoDoGrupoAHorossazonalMostraOConsumoFaturadoForaDePonta()
+        ' A unidade no grupo A horossazonal verde, com o consumo na ponta e fora de ponta; o leiaute é o da empresa 302.
+        amb.Valor("UPDATE `configuracoes` SET `valor` = '' WHERE `nome` = 'integracao.bd.fatwin'; UPDATE `uc` SET `grupo` = 'AV' WHERE `id` = 8302")
+        Ambiente.Sql("UPDATE `nf` SET `grupo` = 'AV', `ta` = '01AV00', `itensserv` = '0302010010?120;0302010011?380;0302020010?60,5;0302020011?95,2;'", fatwin)
+        Dim tela As New Tela
+        Dim rpt = Demonstrativo(tela, 302)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal("FaturaSelritraGrupoAHoroVelha.rpt", rpt.Name)
+        ' O consumo faturado fora de ponta vem do item do consumo fora de ponta (0302010011).
+        Assert.Equal({"380.0000 380.0000"}, Linhas(rpt, "{0} {1}", "consmedidofp", "consfaturadofp"))
+    End Sub
+
+    <Fact>
     Public Sub InformacaoDeFaturasContaAsDaReservaNaQuantidadeTotal()
         ' A fatura de dezembro está em reserva; a de janeiro, em aberto.
         Ambiente.Sql("INSERT INTO `nf` (`cons_id`, `unid_id`, `grupo`, `zona`, `livro`, `conta`, `numnf`, `mesano`, `mesano_ref`, `anomes_fat`, `datavenc`, `valorliq`, `valortot`, `flgst`, `dataleit`, `dias`, `itensserv`) VALUES " &
