@@ -974,9 +974,9 @@ Public Class frmRelatorioAnexo1Reclamacao
         Try
             '// Abre caixa para informar o diretório
             If (caminho_salvar <> "") Then sfd.SelectedPath = caminho_salvar
-            ' The dialog result is not checked. The chosen or preset path is saved to the registry
-            ' and used; with no path nothing is exported.
-            sfd.ShowDialog(Me)
+            ' The chosen path is saved to the registry and used; on Cancel or with no path nothing
+            ' is exported.
+            If (sfd.ShowDialog(Me) <> Windows.Forms.DialogResult.OK) Then Exit Sub
             strCaminhoCsv = sfd.SelectedPath
             If (strCaminhoCsv = "") Then Exit Sub
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsv", strCaminhoCsv)
@@ -1229,7 +1229,8 @@ Public Class frmRelatorioAnexo1Reclamacao
     '/////////////////////////
     '// I A S C  ///////////
     '///////////////////////
-    Private Sub CriaCabecalhoCsvIASC()
+    ' Returns False when the folder dialog is cancelled.
+    Private Function CriaCabecalhoCsvIASC() As Boolean
         '// Objeto ExcelFile
         exc_arq = New GemBox.Spreadsheet.ExcelFile
         exc_arq.Worksheets.Add("Plan1")
@@ -1260,10 +1261,11 @@ Public Class frmRelatorioAnexo1Reclamacao
             pNomeArquivo = "IASC-ANEXOI_" & Format(GetDataHoraMySQL(), "yyyyMMddHHmmss") & ".csv"
         End If
         '// Abre diálogo para selecionar o diretório
-        sfd.ShowDialog()
+        If (sfd.ShowDialog() <> Windows.Forms.DialogResult.OK) Then Return False
         pCaminhoCsv = sfd.SelectedPath
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsvIASC", pCaminhoCsv)
-    End Sub
+        Return True
+    End Function
 
     ''' <summary>
     ''' Writes one row per iasc_tabela_1 entry for each month of the IASC range. The range comes
@@ -1288,7 +1290,7 @@ Public Class frmRelatorioAnexo1Reclamacao
         Dim r2 As New ADODB.Recordset
         Dim Col As Integer = 1
         '// Cria estrutura do Excel
-        CriaCabecalhoCsvIASC()
+        If (Not CriaCabecalhoCsvIASC()) Then Exit Sub
         '// Prepara barra de progresso
         BarraProgresso(pgb, tsslblPerc, tsslblInfo, 0, DateDiff(DateInterval.Month, dtp_IASC_MesAno_Ini.Value.Date, dtp_IASC_MesAno_Fim.Value.Date) + 1)
         '// Formata competencias de inicial e final

@@ -4,9 +4,8 @@ Imports Modulos
 ''' <summary>
 ''' As exportações em CSV e XML dos relatórios da ANEEL (Anexo I de reclamações, Anexo III da qualidade do atendimento,
 ''' indicadores gerenciais), abertos como o menu de frmPrincipal os abre (New() e Show com dono). Cada tela pergunta a
-''' pasta num FolderBrowserDialog já posto na pasta que ela lembra no registro e usa a que ele devolve, sem olhar a
-''' resposta: a Tela o cancela, e o arquivo vai para a pasta gravada no registro pelo teste. Os indicadores gerenciais só
-''' exportam com OK.
+''' pasta num FolderBrowserDialog já posto na pasta que ela lembra no registro e só exporta com OK: o teste confirma a
+''' pasta gravada no registro por ele; cancelada, nada é gravado.
 ''' </summary>
 <Collection("MelreLia")>
 Public Class ExportacaoAneelTestes
@@ -71,6 +70,7 @@ Public Class ExportacaoAneelTestes
         Dim pastaCsv = Lembrar("CaminhoCsv")
         Dim pastaIasc = Lembrar("CaminhoCsvIASC")
         Dim tela As New Tela
+        ConfirmarPasta(tela)
         Try
             tela.Executar(Sub()
                               amb.UsarEmpresa()
@@ -116,6 +116,24 @@ Public Class ExportacaoAneelTestes
                      "123;2025;1;CIDADE DOS TESTES;3550308;1;4;4;0;7,25" & vbLf &
                      "123;2025;1;CIDADE DOS TESTES;3550308;2;0;0;0;0,00" & vbLf &
                      "123;2025;1;CIDADE DOS TESTES;3550308;3;0;0;0;0,00" & vbLf, iasc)
+    End Sub
+
+    <Fact>
+    Public Sub Anexo1ExportacoesCanceladasNaEscolhaDaPastaNaoGravamNada()
+        Dim pastaCsv = Lembrar("CaminhoCsv")
+        Dim pastaIasc = Lembrar("CaminhoCsvIASC")
+        ' A Tela cancela a escolha da pasta lembrada.
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          amb.UsarEmpresa()
+                          Dim rel = Tela.Mostrar(New frmRelatorioAnexo1Reclamacao())
+                          Tela.Clicar(rel, "tsbExportarCsv")
+                          Tela.Clicar(rel, "IASCResumidoToolStripMenuItem")
+                      End Sub)
+        Assert.Equal(2, tela.Dialogos.Count)
+        Assert.Empty(tela.Mensagens)
+        Assert.Empty(Directory.GetFiles(pastaCsv))
+        Assert.Empty(Directory.GetFiles(pastaIasc))
     End Sub
 
     <Fact>
