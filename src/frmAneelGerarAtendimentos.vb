@@ -901,9 +901,11 @@ Public Class frmAneelGerarAtendimentos
                                 sfd.SelectedPath = strCaminho
                             End If
 
-                            ' The dialog result is not read. If the user cancels, the path already
-                            ' in SelectedPath is used and stored again.
-                            sfd.ShowDialog()
+                            ' If the user cancels, nothing is written or stored.
+                            If sfd.ShowDialog() <> DialogResult.OK Then
+                                .Close()
+                                Exit Sub
+                            End If
                             strId = sfd.SelectedPath
                             ' The folder is saved in the registry, and all three exports offer it
                             ' first.
@@ -1126,7 +1128,10 @@ Public Class frmAneelGerarAtendimentos
                                 sfd.SelectedPath = strCaminho
                             End If
 
-                            sfd.ShowDialog()
+                            If sfd.ShowDialog() <> DialogResult.OK Then
+                                .Close()
+                                Exit Sub
+                            End If
                             strId = sfd.SelectedPath
                             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\DDS", "CaminhoCsvQualidade", strId)
                             strLinha = ""
@@ -1215,7 +1220,10 @@ Public Class frmAneelGerarAtendimentos
                                 sfd.SelectedPath = strCaminho
                             End If
 
-                            sfd.ShowDialog()
+                            If sfd.ShowDialog() <> DialogResult.OK Then
+                                .Close()
+                                Exit Sub
+                            End If
                             strId = sfd.SelectedPath
                             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\DDS", "CaminhoCsvQualidade", strId)
                             strLinha = ""

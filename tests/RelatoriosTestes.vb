@@ -412,6 +412,11 @@ Public Class RelatoriosTestes
                      "INSERT INTO `os_conclusao` (`id`, `id_sub`, `procedente`) VALUES (2024030201, 1, 1)", amb.Esquema)
         Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\DDS", "CaminhoCsvQualidade", pasta)
         Dim tela As New Tela
+        ' O usuário confirma a pasta lembrada.
+        tela.AoAbrir("", Sub(f)
+                             tela.Dialogos.Add(Tela.Textos(f))
+                             f.DialogResult = DialogResult.OK
+                         End Sub)
         tela.Executar(Sub()
                           Dim frm = Abrir(New frmAneelGerarAtendimentos)
                           CType(Tela.Campo(frm, "dtpMesAno"), DateTimePicker).Value = New Date(2024, 3, 1)
@@ -426,6 +431,34 @@ Public Class RelatoriosTestes
         ' Pedido por outro consumidor: o nome e o documento do solicitante; em aberto, sem conclusão.
         Assert.Equal("39;1;INF;PAP;00102000345;JOSE REQUERENTE;98765432100;RUA DAS FLORES,10 - CENTRO;CIDADE DOS TESTES;3550308;RES;-12,5;-45,25;2024030202/1;06/03/2024;09:15;A;00/00/0000;00:00;SEGUNDA VIA;NA;5;;" & vbCrLf,
                      File.ReadAllText(Path.Combine(pasta, "EXEM_atendimentos_102_2024.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub ExportacoesAneelCanceladasNaEscolhaDaPastaNaoGravamNada()
+        ' Em 2024 um pedido de ressarcimento de dano elétrico e uma fatura; a Tela cancela a escolha da pasta lembrada.
+        Ambiente.Sql("INSERT INTO `nf` (`mesano_ref`, `fatura_final`, `flgmedfat`, `grupo`, `unid_id`) VALUES ('202403', 0, 'N', 'B', 81);" &
+                     "INSERT INTO `unidade_consumidora` (`unid_id`, `grupo`, `cidade`) VALUES (81, 'B', 'CIDADE DOS TESTES')", amb.Integracao("fatwin"))
+        Ambiente.Sql("DELETE FROM `os`; DELETE FROM `uc`; DELETE FROM `configuracoes` WHERE `nome` = 'aneel.codigo_distribuidora';" &
+                     "INSERT INTO `configuracoes` (`nome`, `valor`) VALUES ('aneel.codigo_distribuidora', '39');" &
+                     "INSERT INTO `uc` (`id`, `zlc`, `cidade`) VALUES (81, '00102000345', 'CIDADE DOS TESTES');" &
+                     "INSERT INTO `os` (`id`, `id_sub`, `id_uc`, `id_class_comercial`, `data`, `status`) VALUES (2024030301, 1, 81, '20.08', '2024-03-04 08:00:00', 'Aberto')", amb.Esquema)
+        Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\DDS", "CaminhoCsvQualidade", pasta)
+        Dim tela As New Tela
+        tela.Executar(Sub()
+                          Dim frm = Abrir(New frmAneelGerarAtendimentos)
+                          CType(Tela.Campo(frm, "dtpMesAno"), DateTimePicker).Value = New Date(2024, 3, 1)
+                          CType(Tela.Campo(frm, "dtpAnoIni"), DateTimePicker).Value = New Date(2024, 1, 1)
+                          CType(Tela.Campo(frm, "dtpAnoFim"), DateTimePicker).Value = New Date(2024, 1, 1)
+                          ' Os atendimentos, os danos elétricos e as unidades ativas.
+                          For Each modo In {"", "chkDanoEletrico", "chkQtdUcAtivas"}
+                              If modo <> "" Then CType(Tela.Campo(frm, modo), CheckBox).Checked = True
+                              Tela.Clicar(frm, "tsbProcessar")
+                              Tela.Clicar(frm, "tsbExportar")
+                          Next
+                      End Sub)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal(3, tela.Dialogos.Count)
+        Assert.Empty(Directory.GetFiles(pasta))
     End Sub
 
     <Fact>
