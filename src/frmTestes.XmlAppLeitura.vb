@@ -22,7 +22,7 @@ Partial Public Class frmTestes
     ''' covers group B units on route 40 that have a meter, followed by the occurrence types. The
     ''' chosen folder is stored in the registry value that also supplies the starting folder. If the
     ''' query returns no rows, the string stays empty and no file is written, but the closing
-    ''' message box is shown either way.
+    ''' message box is shown either way. A cancelled dialog writes, stores and shows nothing.
     ''' </summary>
     Private Sub btn_xml_app_leitura_Click(sender As Object, e As EventArgs) Handles btn_xml_app_leitura.Click
         Dim strTAB As String = Chr(9)
@@ -510,9 +510,7 @@ Partial Public Class frmTestes
                 sfd.SelectedPath = PathCsv
             End If
 
-            ' The dialog result is not read. Cancelling leaves SelectedPath as it was set above,
-            ' so the remembered folder is used again.
-            sfd.ShowDialog()
+            If sfd.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             PathCsv = sfd.SelectedPath
 

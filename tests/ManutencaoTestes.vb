@@ -44,6 +44,13 @@ Public Class ManutencaoTestes
         Return tela
     End Function
 
+    '// Uma Tela em que o usuário escolhe a pasta dos testes no diálogo
+    Private Function EscolhendoAPasta() As Tela
+        Dim tela As New Tela
+        tela.AoAbrir("", Sub(f) Tela.Escolher(f, pasta))
+        Return tela
+    End Function
+
     Private Shared Function Botoes(c As Control) As IEnumerable(Of Button)
         Return c.Controls.OfType(Of Button).Concat(c.Controls.Cast(Of Control).SelectMany(Function(f) Botoes(f)))
     End Function
@@ -169,9 +176,9 @@ Public Class ManutencaoTestes
         Ambiente.Sql("INSERT INTO `medidor` (`id`, `numero`) VALUES (75001, 'M-75001')", amb.Integracao("medicao"))
         Ambiente.Sql("DELETE FROM `uc` WHERE `id` = 75011;" &
                      "INSERT INTO `uc` (`id`, `nome`, `grupo`, `situacao`, `id_medidor`, `rota`, `sequencia`, `zlc`) VALUES (75011, 'LEITURA DE TESTE', 'B', 'L', 75001, 40, 1, '00101000123')", amb.Esquema)
-        ' A tela lembra a pasta no registro e a põe no diálogo, que a Tela cancela.
+        ' A tela lembra a pasta no registro e a põe no diálogo, onde o usuário a escolhe.
         Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsvQualidade", pasta)
-        Dim tela = Clicar("btn_xml_app_leitura")
+        Dim tela = Clicar("btn_xml_app_leitura", tela:=EscolhendoAPasta())
         Assert.Equal({"Gerado arquivo TESTE_LEITURA_10_2020.XML com sucesso em " & vbCrLf & pasta}, tela.Mensagens)
         Dim xml = File.ReadAllLines(Path.Combine(pasta, "TESTE_LEITURA_10_2020.XML")).Where(Function(l) l.Contains("<percentual_media>"))
         Assert.NotEmpty(xml)
@@ -185,11 +192,23 @@ Public Class ManutencaoTestes
         Ambiente.Sql("DELETE FROM `uc` WHERE `id` = 75012;" &
                      "INSERT INTO `uc` (`id`, `nome`, `endereco`, `grupo`, `situacao`, `id_medidor`, `rota`, `sequencia`, `zlc`) VALUES (75012, 'SILVA & FILHOS', 'RUA DO COMERCIO', 'B', 'L', 75002, 40, 2, '00101000124')", amb.Esquema)
         Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsvQualidade", pasta)
-        Dim tela = Clicar("btn_xml_app_leitura")
+        Dim tela = Clicar("btn_xml_app_leitura", tela:=EscolhendoAPasta())
         Assert.Equal({"Gerado arquivo TESTE_LEITURA_10_2020.XML com sucesso em " & vbCrLf & pasta}, tela.Mensagens)
         Dim xml = System.Xml.Linq.XDocument.Load(Path.Combine(pasta, "TESTE_LEITURA_10_2020.XML"))
         Assert.Contains("SILVA & FILHOS", xml.Descendants("nome").Select(Function(n) n.Value))
         Assert.Contains(vbTab & vbTab & "<nome>SILVA &amp; FILHOS</nome>", File.ReadAllLines(Path.Combine(pasta, "TESTE_LEITURA_10_2020.XML")))
+    End Sub
+
+    <Fact>
+    Public Sub XmlAppLeituraCanceladoNaEscolhaDaPastaNaoGravaNada()
+        Ambiente.Sql("INSERT INTO `medidor` (`id`, `numero`) VALUES (75003, 'M-75003')", amb.Integracao("medicao"))
+        Ambiente.Sql("DELETE FROM `uc` WHERE `id` = 75013;" &
+                     "INSERT INTO `uc` (`id`, `nome`, `grupo`, `situacao`, `id_medidor`, `rota`, `sequencia`, `zlc`) VALUES (75013, 'LEITURA CANCELADA', 'B', 'L', 75003, 40, 3, '00101000125')", amb.Esquema)
+        ' A tela lembra a pasta no registro e a põe no diálogo, que a Tela cancela.
+        Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\WELDAVIK", "CaminhoCsvQualidade", pasta)
+        Dim tela = Clicar("btn_xml_app_leitura")
+        Assert.Empty(tela.Mensagens)
+        Assert.Empty(Directory.GetFiles(pasta))
     End Sub
 
     '// Digita o texto no campo e sai dele, como o usuário
