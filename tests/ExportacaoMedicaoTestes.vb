@@ -99,31 +99,6 @@ Public Class ExportacaoMedicaoTestes
     End Sub
 
     <Fact>
-    Public Sub PesquisaDeTaxasFatwinTrazAOrdemConcluidaNoUltimoDiaDoPeriodo()
-        Dim consumidor = amb.Inserir("INSERT INTO `consumidor` (`nome`, `consreg_fatwin`) VALUES ('ANA DO FIM DO MES', 780)")
-        Dim uc = amb.Inserir("INSERT INTO `uc` (`id_consumidor`, `tipo_fase`, `grupo`, `unid_id_fatwin`, `zlc`, `nome`) VALUES " &
-                             "(" & consumidor & ", 'M', 'B', '890', '12345123458', 'ANA DO FIM DO MES')")
-        amb.Valor("INSERT INTO `os` (`id`, `id_class_comercial`, `descr_class_comercial`, `data_conclusao`, `status_sub`, `id_consumidor`, `id_uc`) VALUES " &
-                  "(1005, '30.07', 'AFERIÇÃO DE MEDIDOR', '2024-03-31 10:30:00', 'Aprovada', " & consumidor & ", " & uc & ")")
-        Ambiente.Sql("INSERT INTO `fatwin`.`codigos` (`num`, `descri`, `valor`) VALUES ('9040000021', 'AFERICAO', 45.5)")
-        Dim tela As New Tela
-        Dim linhas As String() = Nothing
-        Try
-            tela.Executar(Sub()
-                              amb.UsarEmpresa()
-                              Dim pesquisa = Tela.Mostrar(New frmPesquisaTaxasFatwin)
-                              CType(Tela.Campo(pesquisa, "dtpDataInicial"), DateTimePicker).Value = #3/1/2024#
-                              CType(Tela.Campo(pesquisa, "dtpDataFinal"), DateTimePicker).Value = #3/31/2024#
-                              Tela.Clicar(pesquisa, "btPesquisa")
-                              linhas = CType(Tela.Campo(pesquisa, "lvDevTaxas"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "|" & i.SubItems(13).Text).ToArray()
-                          End Sub)
-        Finally
-            Ambiente.Sql("DELETE FROM `fatwin`.`codigos` WHERE `num` = '9040000021' AND `descri` = 'AFERICAO'")
-        End Try
-        Assert.Equal({"30.07|1005"}, linhas)
-    End Sub
-
-    <Fact>
     Public Sub PesquisaDeTaxasFatwinCanceladaNaSegundaExportacaoNaoGravaOArquivo()
         Dim arquivo = Path.Combine(pasta, "taxas.xls")
         Dim tela As New Tela
@@ -171,8 +146,9 @@ Public Class ExportacaoMedicaoTestes
                              "(" & consumidor & ", 'M', 'B', '889', '12345123457', 'MARIA COBRADA')")
         amb.Valor("INSERT INTO `os` (`id`, `id_class_comercial`, `descr_class_comercial`, `data_conclusao`, `status_sub`, `id_consumidor`, `id_uc`) VALUES " &
                   "(1003, '30.07', 'AFERIÇÃO DE MEDIDOR', '2024-03-15 10:30:00', 'Aprovada', " & consumidor & ", " & uc & "), " &
-                  "(1004, '20.06', 'NÍVEL DE TENSÃO', '2024-03-18 10:30:00', 'Aprovada', " & consumidor & ", " & uc & ")")
-        ' A taxa da aferição já lançada no Fatwin (como frmConveniosTaxasDiversos a grava); a da tensão, não.
+                  "(1004, '20.06', 'NÍVEL DE TENSÃO', '2024-03-31 10:30:00', 'Aprovada', " & consumidor & ", " & uc & ")")
+        ' A taxa da aferição já lançada no Fatwin (como frmConveniosTaxasDiversos a grava); a da tensão, concluída no último dia
+        ' do período, não.
         Ambiente.Sql("INSERT INTO `fatwin`.`codigos` (`num`, `descri`, `valor`) VALUES ('9040000021', 'AFERICAO', 45.5), ('9040000031', 'TENSAO', 30);" &
                      "INSERT INTO `fatwin`.`taxas` (`zona`, `livro`, `conta`, `cons_id`, `unid_id`, `codigo`, `valor`, `dt_ini`, `dt_fim`, `ref`, `sit`) VALUES " &
                      "('123', '45', '123457', 779, 889, '9040000021', 45.5, '2024-03-01', '2024-03-31', '03/2024', 'Novo')")

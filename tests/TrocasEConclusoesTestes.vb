@@ -83,64 +83,29 @@ Public Class TrocasEConclusoesTestes
     End Sub
 
     <Fact>
-    Public Sub TrocaDeSituacaoQueOBancoRecusaNaoAbreNemConcluiAOS()
-        Ambiente.Sql("CREATE TRIGGER `t_uc_recusa` BEFORE UPDATE ON `uc` FOR EACH ROW SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = 'Situacao recusada'", amb.Esquema)
-        Dim salvar As List(Of String)
-        Try
-            salvar = amb.AbrirModal(Function() New frmOrdemServicoTrocaSituacao("2024121004", "30.12.14", "7601", "7602", 0, "U", "U"),
-                                    Sub(f)
-                                        CType(Tela.Campo(f, "cmbSituacao"), ComboBox).SelectedIndex = 1
-                                        Tela.Campo(f, "txtObs").Text = "PEDIDO DO CONSUMIDOR"
-                                        Tela.ResponderSim(New List(Of String))
-                                        Tela.Clicar(f, "btSalvar")
-                                    End Sub)
-        Finally
-            Ambiente.Sql("DROP TRIGGER IF EXISTS `t_uc_recusa`", amb.Esquema)
-        End Try
-        Assert.Equal({"Erro: Situacao recusada", "Ocorreu um erro ao realizar a alteração, nenhuma alteração foi gravada."}, salvar)
-        Assert.Equal("L", amb.Valor("SELECT `situacao` FROM `uc` WHERE `id` = 7602"))
-        Assert.Equal("0", amb.Valor("SELECT COUNT(*) FROM `os` WHERE `id` = 2024121004"))
-        Assert.Equal("30.12.14 I,30.12.14 F", amb.Eventos("2024121004"))
-    End Sub
-
-    <Fact>
-    Public Sub TrocaDeSituacaoSemAConclusaoGravadaNaoMudaAUnidade()
-        Ambiente.Sql("CREATE TRIGGER `t_conclusao_recusa` BEFORE INSERT ON `os_conclusao` FOR EACH ROW SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = 'Conclusao recusada'", amb.Esquema)
-        Dim salvar As List(Of String)
-        Try
-            salvar = amb.AbrirModal(Function() New frmOrdemServicoTrocaSituacao("2024121005", "30.12.14", "7601", "7602", 0, "U", "U"),
-                                    Sub(f)
-                                        CType(Tela.Campo(f, "cmbSituacao"), ComboBox).SelectedIndex = 1
-                                        Tela.Campo(f, "txtObs").Text = "PEDIDO DO CONSUMIDOR"
-                                        Tela.ResponderSim(New List(Of String))
-                                        Tela.Clicar(f, "btSalvar")
-                                    End Sub)
-        Finally
-            Ambiente.Sql("DROP TRIGGER IF EXISTS `t_conclusao_recusa`", amb.Esquema)
-        End Try
-        Assert.Equal({"Erro: Conclusao recusada", "Ocorreu um erro ao realizar a alteração, nenhuma alteração foi gravada."}, salvar)
-        Assert.Equal("L", amb.Valor("SELECT `situacao` FROM `uc` WHERE `id` = 7602"))
-        Assert.Equal("0", amb.Valor("SELECT COUNT(*) FROM `os` WHERE `id` = 2024121005"))
-    End Sub
-
-    <Fact>
-    Public Sub TrocaDeSituacaoSemAOSAbertaNaoMudaAUnidade()
-        Ambiente.Sql("CREATE TRIGGER `t_os_recusa` BEFORE INSERT ON `os` FOR EACH ROW SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = 'OS recusada'", amb.Esquema)
-        Dim salvar As List(Of String)
-        Try
-            salvar = amb.AbrirModal(Function() New frmOrdemServicoTrocaSituacao("2024121006", "30.12.14", "7601", "7602", 0, "U", "U"),
-                                    Sub(f)
-                                        CType(Tela.Campo(f, "cmbSituacao"), ComboBox).SelectedIndex = 1
-                                        Tela.Campo(f, "txtObs").Text = "PEDIDO DO CONSUMIDOR"
-                                        Tela.ResponderSim(New List(Of String))
-                                        Tela.Clicar(f, "btSalvar")
-                                    End Sub)
-        Finally
-            Ambiente.Sql("DROP TRIGGER IF EXISTS `t_os_recusa`", amb.Esquema)
-        End Try
-        Assert.Equal({"Erro: OS recusada", "Ocorreu um erro ao realizar a alteração, nenhuma alteração foi gravada."}, salvar)
-        Assert.Equal("L", amb.Valor("SELECT `situacao` FROM `uc` WHERE `id` = 7602"))
-        Assert.Equal("0", amb.Valor("SELECT COUNT(*) FROM `os_conclusao` WHERE `id` = 2024121006"))
+    Public Sub TrocaDeSituacaoQueOBancoRecusaNaoGravaNada()
+        ' Recusada a nova situação da unidade, a conclusão ou a abertura da OS, nada mais fica gravado e não se diz sucesso.
+        For Each caso In {New String() {"2024121004", "BEFORE UPDATE ON `uc`", "Situacao recusada"},
+                          New String() {"2024121005", "BEFORE INSERT ON `os_conclusao`", "Conclusao recusada"},
+                          New String() {"2024121006", "BEFORE INSERT ON `os`", "OS recusada"}}
+            Ambiente.Sql("CREATE TRIGGER `t_recusa` " & caso(1) & " FOR EACH ROW SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = '" & caso(2) & "'", amb.Esquema)
+            Dim salvar As List(Of String)
+            Try
+                salvar = amb.AbrirModal(Function() New frmOrdemServicoTrocaSituacao(caso(0), "30.12.14", "7601", "7602", 0, "U", "U"),
+                                        Sub(f)
+                                            CType(Tela.Campo(f, "cmbSituacao"), ComboBox).SelectedIndex = 1
+                                            Tela.Campo(f, "txtObs").Text = "PEDIDO DO CONSUMIDOR"
+                                            Tela.ResponderSim(New List(Of String))
+                                            Tela.Clicar(f, "btSalvar")
+                                        End Sub)
+            Finally
+                Ambiente.Sql("DROP TRIGGER IF EXISTS `t_recusa`", amb.Esquema)
+            End Try
+            Assert.Equal({"Erro: " & caso(2), "Ocorreu um erro ao realizar a alteração, nenhuma alteração foi gravada."}, salvar)
+            Assert.Equal("L", amb.Valor("SELECT `situacao` FROM `uc` WHERE `id` = 7602"))
+            Assert.Equal("0 0", amb.Valor("SELECT CONCAT((SELECT COUNT(*) FROM `os` WHERE `id` = " & caso(0) & "), ' ', (SELECT COUNT(*) FROM `os_conclusao` WHERE `id` = " & caso(0) & "))"))
+            Assert.Equal("30.12.14 I,30.12.14 F", amb.Eventos(caso(0)))
+        Next
     End Sub
 
     <Fact>
