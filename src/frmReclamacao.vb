@@ -70,7 +70,7 @@ Public Class frmReclamacao
     End Sub
     Private Sub btSalvar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSalvar.Click
         Dim aberturaOS As String = GetValorCampoTabela("`abre_os_vinculada`", "`classificacao_comercial`", "`id` = '" & codigo_classificacao_comercial & "' ", "", True)
-        Dim Sql As String, rs As New ADODB.Recordset, sub_os As Integer = 0, prazo As Integer = 0
+        Dim Sql As String, sub_os As Integer = 0, prazo As Integer = 0
 
         prazo = Prazo_Atendimento(codigo_classificacao_comercial, tipo_instalacao)
 
@@ -80,11 +80,8 @@ Public Class frmReclamacao
             Exit Sub
         End If
 
-        ' The next number follows both the protocol's events and its orders, as AbrirOS does.
-        Sql = "SELECT GREATEST(IFNULL((SELECT MAX(sub_protocolo) FROM atendimento_comercial WHERE protocolo = '" & protocolo & "'), 0), IFNULL((SELECT MAX(id_sub) FROM os WHERE id = '" & protocolo & "'), 0))+1 AS sub "
-        If Consultar(Sql, rs, True, True) Then
-            If rs.RecordCount > 0 AndAlso Not IsDBNull(rs!sub.Value) Then sub_os = rs!sub
-        End If
+        ' The next number follows both the protocol's events and its orders, as AbrirOS takes it.
+        sub_os = ProximoSubProtocolo(protocolo)
 
         Sql = "insert into os set "
         Sql &= "id = " & protocolo & ", "

@@ -104,7 +104,6 @@ Public Class frmReclamacaoTensaoFornec
 
     Private Sub btSalvar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSalvar.Click
 
-        Dim rs As New ADODB.Recordset
         Dim sql As String
         Dim subProtocolo As Integer = 0
         Dim prazoAtendimento As Integer = Prazo_Atendimento(codigo_classificacao_comercial, tipo_instalacao)
@@ -115,14 +114,8 @@ Public Class frmReclamacaoTensaoFornec
             Exit Sub
         End If
 
-        ' The next number follows both the protocol's events and its orders, as AbrirOS does.
-        sql = "SELECT GREATEST(IFNULL((SELECT MAX(sub_protocolo) FROM atendimento_comercial WHERE protocolo = '" & protocolo & "'), 0), IFNULL((SELECT MAX(id_sub) FROM os WHERE id = '" & protocolo & "'), 0))+1 AS sub "
-
-        If Consultar(sql, rs, True, True) Then
-            If rs.RecordCount > 0 Then
-                If Not IsDBNull(rs.Fields("sub").Value) Then subProtocolo = rs.Fields("sub").Value
-            End If
-        End If
+        ' The next number follows both the protocol's events and its orders, as AbrirOS takes it.
+        subProtocolo = ProximoSubProtocolo(protocolo)
 
         sql = "insert into os set "
         sql &= "id = " & protocolo & ", "

@@ -96,7 +96,6 @@ Public Class frmReclamacaoVariacaoConsumo
     Private Sub btSalvar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btSalvar.Click
         'Variáveis
         Dim SQL As String
-        Dim rs As New Recordset
         Dim sub_atendimento As Integer = 0
         ' The deadline depends on both the classification and the installation type, and is stored
         ' as `prazo`.
@@ -110,18 +109,9 @@ Public Class frmReclamacaoVariacaoConsumo
             'Desabilitar o botão salvar
             btSalvar.Enabled = False
             'Pesquisar um sub protocolo
-            ' The next number follows both the protocol's events and its orders, as AbrirOS does, so
-            ' an order already on the protocol is not given the same sub number.
-            SQL = "SELECT GREATEST(IFNULL((SELECT MAX(sub_protocolo) FROM atendimento_comercial WHERE protocolo = '" & EscaparMySql(protocolo) & "'), 0), IFNULL((SELECT MAX(id_sub) FROM os WHERE id = '" & EscaparMySql(protocolo) & "'), 0))+1 AS sub "
-            If classMySQL.Consultar(SQL, rs, True, True) Then
-                If rs.RecordCount > 0 Then
-                    ' If no value is read, sub_atendimento stays 0.
-                    If Not IsDBNull(rs!sub.Value) Then sub_atendimento = rs!sub.Value
-                End If
-            End If
-            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then
-                rs.Close()
-            End If
+            ' The next number follows both the protocol's events and its orders, as AbrirOS takes it,
+            ' so an order already on the protocol is not given the same sub number; 0 when the query fails.
+            sub_atendimento = ProximoSubProtocolo(protocolo)
             SQL = "INSERT INTO `os` SET "
             SQL &= "`id` = '" & EscaparMySql(protocolo) & "', "
             SQL &= "`id_sub` = " & sub_atendimento & ", "

@@ -338,6 +338,12 @@ Namespace Global.Modulos
             End If
         End Sub
 
+        ''' <summary>O sub-protocolo seguinte do protocolo: depois do maior dos seus atendimentos e das suas OS (0 quando a consulta falha).</summary>
+        Public Function ProximoSubProtocolo(ByVal pProtocolo As Object) As Integer
+            Dim protocolo As Decimal = Numero(pProtocolo)
+            Return CInt(LerValor("ProximoSubProtocolo", "SELECT GREATEST(IFNULL((SELECT MAX(`sub_protocolo`) FROM `atendimento_comercial` WHERE `protocolo` = ?), 0), IFNULL((SELECT MAX(`id_sub`) FROM `os` WHERE `id` = ?), 0)) + 1", 0, protocolo, protocolo))
+        End Function
+
         ''' <summary>
         ''' Abre uma ordem de serviço no protocolo (`os`.`id`) com o próximo sub-protocolo e devolve esse número
         ''' (0 quando não abriu). O INSERT em `os` é o último desta rotina, para GetLastInsertID("os") dar a sequência.
@@ -351,7 +357,7 @@ Namespace Global.Modulos
             Dim subProtocolo As Integer
             Dim strSQL As String
 
-            subProtocolo = CInt(LerValor("AbrirOS", "SELECT GREATEST(IFNULL((SELECT MAX(`sub_protocolo`) FROM `atendimento_comercial` WHERE `protocolo` = ?), 0), IFNULL((SELECT MAX(`id_sub`) FROM `os` WHERE `id` = ?), 0)) + 1", 0, protocolo, protocolo))
+            subProtocolo = ProximoSubProtocolo(protocolo)
             If subProtocolo <= 0 Then Return 0
 
             strSQL = "INSERT INTO `os` (`id`, `id_sub`, `data`, `id_consumidor`, `id_reclamante`, `id_uc`, `id_class_comercial`, `descr_class_comercial`, `nome`, `solicitante`, `historico`, "
