@@ -302,7 +302,6 @@ Partial Public Class frmTransfLigacao
         txtCepEntrega.Text = ""
         txtNumeroEntrega.Text = ""
         txtComplementoEntrega.Text = ""
-        txtRegImovel.Text = ""
     End Sub
     ''' <summary>
     ''' Callback target named in btLocalizaEnderecoEntrega_Click. It fills the delivery address fields

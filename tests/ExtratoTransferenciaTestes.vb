@@ -185,8 +185,8 @@ Public Class ExtratoTransferenciaTestes
         Dim atual = amb.Inserir("INSERT INTO `consumidor` (`nome`, `tipo`) VALUES ('CARLA ATUAL T', 'F')")
         Dim novo = amb.Inserir("INSERT INTO `consumidor` (`nome`, `cpf_cnpj`, `tipo`) VALUES ('DAVI NOVO T', '529.982.247-25', 'F')")
         ' Sem classe tarifária, como a importação do FatWin a deixa quando a subclasse não está cadastrada.
-        Dim uc = NovaUc(", `id_consumidor`, `id_classe`, `conjunto`, `dia_vencimento`, `unid_id_fatwin`, `id_endereco`, `id_endereco_entrega`, `endereco_entrega`",
-                        ", " & atual & ", 102, 'CJT8601', '25', 8604, 8605, 8606, 'RUA ANTIGA DE ENTREGA T'")
+        Dim uc = NovaUc(", `id_consumidor`, `id_classe`, `conjunto`, `dia_vencimento`, `unid_id_fatwin`, `id_endereco`, `id_endereco_entrega`, `endereco_entrega`, `registro_imovel`",
+                        ", " & atual & ", 102, 'CJT8601', '25', 8604, 8605, 8606, 'RUA ANTIGA DE ENTREGA T', 'MATRICULA 4417 T'")
         Dim janela = Transferencia(uc, Sub(f)
                                          Tela.Campo(f, "txtCodConsNovo").Text = CStr(novo)
                                          CallByName(f, "LocalizarConsumidor", CallType.Method, novo)
@@ -195,8 +195,8 @@ Public Class ExtratoTransferenciaTestes
                                          Tela.Clicar(f, "btSalvar")
                                      End Sub)
         Assert.Equal({"Transferência de titularidade concluída." & vbCrLf & vbCrLf & "Imprimir Demonstrativo de Alteração Cadastral?", "Deseja Imprimir o Contrato de Fornecimento?"}, janela.Mensagens)
-        Assert.Equal(novo & vbTab & "NULL" & vbTab & "8603",
-                     amb.Valor("SELECT `id_consumidor`, `id_endereco_entrega`, `id_classe_tarifaria` FROM `uc` WHERE `id` = " & uc))
+        Assert.Equal(novo & vbTab & "NULL" & vbTab & "8603" & vbTab & "MATRICULA 4417 T",
+                     amb.Valor("SELECT `id_consumidor`, `id_endereco_entrega`, `id_classe_tarifaria`, `registro_imovel` FROM `uc` WHERE `id` = " & uc))
     End Sub
 
 End Class
