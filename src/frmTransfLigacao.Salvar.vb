@@ -147,7 +147,7 @@ Partial Public Class frmTransfLigacao
         sql &= " `endereco_entrega` = '" & SetStringMySql(txtEnderecoEntrega.Text, False) & "', "
         sql &= " `cidade_entrega` = '" & SetStringMySql(txtMunicipioEntrega.Text, False) & "', "
         sql &= " `uf_entrega` = '" & SetStringMySql(txtUFentrega.Text, False) & "', "
-        sql &= " `distrito_entrega` = '" & SetStringMySql(txtBairroEntrega.Text, False) & "', "
+        sql &= " `distrito_entrega` = '" & SetStringMySql(txtDistritoEntrega.Text, False) & "', "
         sql &= " `bairro_entrega` = '" & SetStringMySql(txtBairroEntrega.Text, False) & "', "
         sql &= " `numero_entrega` = '" & SetStringMySql(txtNumeroEntrega.Text, False) & "', "
         sql &= " `cep_entrega` = '" & SetStringMySql(txtCepEntrega.Text, False) & "', "

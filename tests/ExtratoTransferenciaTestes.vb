@@ -174,8 +174,8 @@ Public Class ExtratoTransferenciaTestes
         Assert.Equal(ruaUc & "|RUA DA UC T", unidade)
     End Sub
 
-    <Fact>
-    Public Sub TransferenciaGravaAEntregaLimpaSemCodigoEATarifaDaClasse()
+    ''' <summary>Cadastra o que a gravação da transferência pede (classe 102, conjunto, vencimento, classificação) e os titulares; devolve o atual e o novo.</summary>
+    Private Function PrepararGravacao() As Integer()
         Ambiente.Sql("INSERT INTO `classe` (`codigo`, `descricao`) VALUES ('102', 'COMERCIAL T')", fatwin)
         amb.Valor("DELETE FROM `conjunto` WHERE `id` = 8601; INSERT INTO `conjunto` (`id`, `codigo`) VALUES (8601, 'CJT8601');" &
                   "DELETE FROM `dia_vencimento` WHERE `id` = 8602; INSERT INTO `dia_vencimento` (`id`, `dia`) VALUES (8602, 25);" &
@@ -184,6 +184,12 @@ Public Class ExtratoTransferenciaTestes
                   "INSERT INTO `classificacao_comercial` (`id`, `descricao`, `consumidor`, `ligado`) VALUES ('30.12.01', 'TRANSFERENCIA DE TITULARIDADE', 1, 1)")
         Dim atual = amb.Inserir("INSERT INTO `consumidor` (`nome`, `tipo`) VALUES ('CARLA ATUAL T', 'F')")
         Dim novo = amb.Inserir("INSERT INTO `consumidor` (`nome`, `cpf_cnpj`, `tipo`) VALUES ('DAVI NOVO T', '529.982.247-25', 'F')")
+        Return {atual, novo}
+    End Function
+
+    <Fact>
+    Public Sub TransferenciaGravaAEntregaLimpaSemCodigoEATarifaDaClasse()
+        Dim titulares = PrepararGravacao(), atual = titulares(0), novo = titulares(1)
         ' Sem classe tarifária, como a importação do FatWin a deixa quando a subclasse não está cadastrada.
         Dim uc = NovaUc(", `id_consumidor`, `id_classe`, `conjunto`, `dia_vencimento`, `unid_id_fatwin`, `id_endereco`, `id_endereco_entrega`, `endereco_entrega`, `registro_imovel`",
                         ", " & atual & ", 102, 'CJT8601', '25', 8604, 8605, 8606, 'RUA ANTIGA DE ENTREGA T', 'MATRICULA 4417 T'")
@@ -197,6 +203,19 @@ Public Class ExtratoTransferenciaTestes
         Assert.Equal({"Transferência de titularidade concluída." & vbCrLf & vbCrLf & "Imprimir Demonstrativo de Alteração Cadastral?", "Deseja Imprimir o Contrato de Fornecimento?"}, janela.Mensagens)
         Assert.Equal(novo & vbTab & "NULL" & vbTab & "8603" & vbTab & "MATRICULA 4417 T",
                      amb.Valor("SELECT `id_consumidor`, `id_endereco_entrega`, `id_classe_tarifaria`, `registro_imovel` FROM `uc` WHERE `id` = " & uc))
+    End Sub
+
+    <Fact>
+    Public Sub TransferenciaGravaOBairroEODistritoDaEntrega()
+        Dim titulares = PrepararGravacao()
+        Dim uc = NovaUc(", `id_consumidor`, `id_classe`, `conjunto`, `dia_vencimento`, `unid_id_fatwin`, `id_endereco`, `id_endereco_entrega`, `bairro_entrega`, `distrito_entrega`",
+                        ", " & titulares(0) & ", 102, 'CJT8601', '25', 8604, 8605, 8606, 'BAIRRO DA ENTREGA T', 'DISTRITO DA ENTREGA T'")
+        Transferencia(uc, Sub(f)
+                              Tela.Campo(f, "txtCodConsNovo").Text = CStr(titulares(1))
+                              CallByName(f, "LocalizarConsumidor", CallType.Method, titulares(1))
+                              Tela.Clicar(f, "btSalvar")
+                          End Sub)
+        Assert.Equal("BAIRRO DA ENTREGA T" & vbTab & "DISTRITO DA ENTREGA T", amb.Valor("SELECT `bairro_entrega`, `distrito_entrega` FROM `uc` WHERE `id` = " & uc))
     End Sub
 
 End Class
