@@ -465,6 +465,8 @@ Public Class frmRelatorioControleAtendimentos
                                         lsngPrazoMedioProcedenteTotal = 0
                                     End If
                                 Loop
+                                'atualiza os percentuais da estatistica
+                                Call CalculaPercentualEstatistico()
                             End If
                             .Close()
                         End If

@@ -282,6 +282,7 @@ Public Class RelatoriosTestes
         Dim tela As New Tela
         Dim resultado As String() = Nothing
         Dim estatistica As String() = Nothing
+        Dim estatisticaDez As String() = Nothing
         Dim recebidas As Double() = Nothing
         Dim rpt As ReportDocument = Nothing
         Dim rptAnexo As ReportDocument = Nothing
@@ -306,11 +307,20 @@ Public Class RelatoriosTestes
                           Tela.Clicar(rel, "tsbProcessar")
                           Tela.Clicar(rel, "tsbImprimir")
                           rptAnexo = Relatorios().Single()
+
+                          ' Só a família 10, que nenhuma OS tem: só os atendimentos do balcão.
+                          CType(Tela.Campo(rel, "rbtFiltroAtendimentos"), RadioButton).Checked = True
+                          CType(Tela.Campo(rel, "rbtFiltroIndividual"), RadioButton).Checked = True
+                          CType(Tela.Campo(rel, "lsvTiposAnexoI"), ListView).Items(0).Selected = True
+                          Tela.Clicar(rel, "tsbProcessar")
+                          estatisticaDez = ler("dtgEstatistica", {"Código", "Total", "Dentro Prazo", "P.D.P.", "Fora Prazo", "P.F.P.", "Abertas"})
                       End Sub)
         Assert.Empty(tela.Mensagens)
         Assert.Equal({"10.01|PEDIDO DE INFORMACAO|1|1|0|0|1,50", "20.01.01|FATURA ALTA|2|2|1|1|30,50", "20.02|ATENDIMENTO|1|0|0|0|0,00", "30.01|LIGACAO NOVA|1|1|0|1|0,00"}, resultado)
         ' Os percentuais sobre o total de todas as classificações (6).
         Assert.Equal({"10.01|1|1|16,67|0|0,00|0", "20.01.01|3|1|16,67|1|16,67|1", "20.02|1|0|0,00|0|0,00|1", "30.01|1|1|16,67|0|0,00|0"}, estatistica)
+        ' Sem OS, os percentuais sobre o total da família 10 (1).
+        Assert.Equal({"10.01|1|1|100,00|0|0,00|0"}, estatisticaDez)
         ' Uma coluna por família: 10, 20, 30, 40, 50, 60, 70 e 200.
         Assert.Equal({1.0, 3, 1, 0, 0, 0, 0, 0}, recebidas)
         Assert.Equal("relatorio_reclamacao_ouvidoria.rpt", rpt.Name)
