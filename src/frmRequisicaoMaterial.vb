@@ -74,7 +74,7 @@ Public Class frmRequisicaoMaterial
         ' Only requests of the current protocol and sub-protocol are found. An id from another
         ' service order behaves as not found.
         Dim sSql As String = "select beneficiado, data_requisicao, data_saida, data_cancelamento, protocolo, sub_protocolo, " & _
-                             "id_ordem,ordem,subordem,(select ordem.descricao from " & strBD_Almox & ".ordem where ordem.id=saida.id_ordem) as descricao_ordem, id_setor,id_centro_custo," & _
+                             "(select ordem.id_vida from " & strBD_Almox & ".ordem where ordem.id=saida.id_ordem) as id_vida,ordem,subordem,(select ordem.descricao from " & strBD_Almox & ".ordem where ordem.id=saida.id_ordem) as descricao_ordem, id_setor,id_centro_custo," & _
                              " requisitante, recebedor " & _
                              " from " & strBD_Almox & ".saida where id=" & id & " and protocolo=" & Protocolo & " and sub_protocolo=" & Sub_protocolo
         Dim rs As New ADODB.Recordset, rsItem As New ADODB.Recordset
@@ -92,7 +92,7 @@ Public Class frmRequisicaoMaterial
                 txtProtocolo.Text = rs.Fields("protocolo").Value.ToString
                 txtSubProtocolo.Text = rs.Fields("sub_protocolo").Value.ToString
                 txtSolicitante.Text = rs.Fields("beneficiado").Value.ToString
-                txtCodigoOrdem.Text = rs.Fields("id_ordem").Value.ToString
+                txtCodigoOrdem.Text = rs.Fields("id_vida").Value.ToString
                 txtOrdem.Text = rs.Fields("ordem").Value.ToString
                 txtSubOrdem.Text = rs.Fields("subordem").Value.ToString
                 txtDescrOrdem.Text = rs.Fields("descricao_ordem").Value.ToString
@@ -227,11 +227,11 @@ Public Class frmRequisicaoMaterial
     End Sub
 
     ''' <summary>
-    ''' id is the cad_ordem id in strBD_Vida. txtCodigoOrdem receives the id of the almox ordem row
-    ''' linked through id_vida, or id itself while no such row exists (Salvar then creates it).
+    ''' id is the cad_ordem id in strBD_Vida. txtCodigoOrdem receives id itself, as a loaded request
+    ''' shows the id_vida of its almox ordem row: Enter and Salvar read it as the cad_ordem id.
     ''' </summary>
     Public Sub LocalizarOrdem(ByVal id As Double)
-        Dim sSql As String = "select (select ordem.id from " & strBD_Almox & ".ordem where ordem.id_vida=" & id & ") as id_ordem_almox, cod_ordem,sub_ordem,descricao from " & strBD_Vida & ".cad_ordem where id_ordem=" & id & " and isnull(acoc_dt_emissao) and modelo_ordem='ODI'"
+        Dim sSql As String = "select cod_ordem,sub_ordem,descricao from " & strBD_Vida & ".cad_ordem where id_ordem=" & id & " and isnull(acoc_dt_emissao) and modelo_ordem='ODI'"
         Dim rs As New ADODB.Recordset
         ' The fields are cleared first, so an order that fails the filter leaves them empty.
         txtCodigoOrdem.Text = ""
@@ -240,7 +240,7 @@ Public Class frmRequisicaoMaterial
         txtDescrOrdem.Text = ""
         If Consultar(sSql, rs, True, True) Then
             If rs.RecordCount > 0 Then
-                txtCodigoOrdem.Text = Format(IIf(IsDBNull(rs.Fields("id_ordem_almox").Value), id, rs.Fields("id_ordem_almox").Value), "00000")
+                txtCodigoOrdem.Text = Format(id, "00000")
                 txtOrdem.Text = rs.Fields("cod_ordem").Value.ToString
                 txtSubOrdem.Text = rs.Fields("sub_ordem").Value.ToString
                 txtDescrOrdem.Text = rs.Fields("descricao").Value.ToString

@@ -436,9 +436,10 @@ Public Class FatwinTestes
     <Fact>
     Public Sub RequisicaoDeOrdemSemLinhaNoAlmoxCriaAOrdemNoAlmox()
         Dim almox = amb.Integracao("almox")
-        Ambiente.Sql("INSERT INTO `cad_ordem` (`id_ordem`, `cod_ordem`, `sub_ordem`, `descricao`, `modelo_ordem`, `id_tipo_instalacao`) VALUES (61641, 4616, '01', 'REDE NOVA T616', 'ODI', 3)", amb.Integracao("vida"))
+        Ambiente.Sql("INSERT INTO `cad_ordem` (`id_ordem`, `cod_ordem`, `sub_ordem`, `descricao`, `modelo_ordem`, `id_tipo_instalacao`) VALUES (61641, 4616, '01', 'REDE NOVA T616', 'ODI', 3), (61741, 4617, '02', 'REDE NOVA T617', 'ODI', 4)", amb.Integracao("vida"))
         Ambiente.Sql("INSERT INTO `setor` (`id`, `descricao`) VALUES (61651, 'OBRAS T616'); INSERT INTO `centro_custo` (`id`, `descricao`, `id_setor`) VALUES (8, 'OBRAS RURAIS', 61651);" &
-                     "INSERT INTO `natureza` (`id`, `almox`, `regional`, `tipo`, `conta_deb`, `conta_cred`) VALUES (61661, 'OB', 1, 'Normal', '1.3', '2.4')", almox)
+                     "INSERT INTO `natureza` (`id`, `almox`, `regional`, `tipo`, `conta_deb`, `conta_cred`) VALUES (61661, 'OB', 1, 'Normal', '1.3', '2.4');" &
+                     "INSERT INTO `ordem` (`id`, `id_vida`, `ordem`, `subordem`, `tipo`, `tipo_instalacao`, `descricao`) VALUES (61742, 61741, 4617, '01', 'ODI', '4', 'REDE NOVA T617')", almox)
         Dim sequencia = amb.Inserir("DELETE FROM `os` WHERE `id` = 2024613024;" &
                                     "INSERT INTO `os` (`id`, `id_sub`, `data`, `id_class_comercial`, `id_consumidor`, `id_uc`, `nome`, `solicitante`, `prazo`, `status`, `id_sub_parent`) VALUES " &
                                     "(2024613024, 1, '2024-06-10 09:00:00', '30.96', 61301, 61302, 'LUIZA T616', 'LUIZA', 5, 'Incluída', 0)")
@@ -447,19 +448,27 @@ Public Class FatwinTestes
         Dim ordem As String = ""
         tela.Executar(Sub()
                           amb.UsarEmpresa()
-                          ' A ordem ainda sem linha no almoxarifado, que o salvar cria.
+                          ' A ordem ainda sem linha no almoxarifado, que o salvar cria; relida a requisição, Enter no código da ordem.
                           Dim req = Tela.Mostrar(New frmRequisicaoMaterial(sequencia))
                           req.LocalizarOrdem(61641)
                           req.LocalizarSetor(61651)
                           Tela.Clicar(req, "btSalvar")
                           req.LocalizarRequisicao(CDbl(Tela.Campo(req, "txtCodigoPrincipal").Text))
-                          ordem = Tela.Texto(req, "txtOrdem", "txtSubOrdem", "txtDescrOrdem")
+                          Dim codigo As TextBox = Tela.Campo(req, "txtCodigoOrdem")
+                          codigo.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(codigo, {New KeyEventArgs(Keys.Enter)})
+                          ordem = Tela.Texto(req, "txtCodigoOrdem", "txtOrdem", "txtSubOrdem", "txtDescrOrdem")
+                          ' A ordem 61741, cuja linha no almoxarifado (achada pelo id_vida) é de outra subordem: o salvar cria a desta.
+                          req = Tela.Mostrar(New frmRequisicaoMaterial(sequencia))
+                          req.LocalizarOrdem(61741)
+                          req.LocalizarSetor(61651)
+                          Tela.Clicar(req, "btSalvar")
                       End Sub)
-        Assert.Equal({"Dados salvos com sucesso."}, tela.Mensagens)
+        Assert.Equal({"Dados salvos com sucesso.", "Dados salvos com sucesso."}, tela.Mensagens)
         Dim linha = Valor("SELECT `id`, `id_vida`, `ordem`, `subordem`, `tipo`, `tipo_instalacao`, `descricao` FROM `ordem` WHERE `id_vida` = 61641", almox).Split("|"c)
         Assert.Equal({"61641", "4616", "01", "ODI", "3", "REDE NOVA T616"}, linha.Skip(1))
-        Assert.Equal(linha(0), Valor("SELECT `id_ordem` FROM `saida`", almox))
-        Assert.Equal("4616|01|REDE NOVA T616", ordem)
+        Assert.Equal(linha(0), Valor("SELECT `id_ordem` FROM `saida` WHERE `ordem` = 4616", almox))
+        Assert.Equal("61641|4616|01|REDE NOVA T616", ordem)
+        Assert.Equal("61741|ODI|4|REDE NOVA T617", Valor("SELECT `id_vida`, `tipo`, `tipo_instalacao`, `descricao` FROM `ordem` WHERE `ordem` = 4617 AND `subordem` = '02'", almox))
     End Sub
 
     <Fact>
