@@ -464,9 +464,12 @@ Public Class frmRequisicaoMaterial
                 Exit Sub
             End If
             ' Deleting first makes adding a material already on this request replace its stored
-            ' row instead of creating a second row for the same id_saida and material.
+            ' row and list row instead of creating a second row for the same id_saida and material.
             Dim sSql As String = "delete from " & strBD_Almox & ".saida_det where id_saida=" & txtCodigoPrincipal.Text & " and id_material=" & idMaterial.ToString(System.Globalization.CultureInfo.InvariantCulture)
             Executar(sSql, True, True, 0)
+            For Each eItem As ListViewItem In lvMaterial.Items
+                If eItem.Text = Format(idMaterial, "00000") Then eItem.Remove() : Exit For
+            Next
             Dim unidade As String = GetValorCampoTabela("unidade", strBD_Almox & ".material", "id=" & idMaterial.ToString(System.Globalization.CultureInfo.InvariantCulture), "", True)
             sSql = "insert into " & strBD_Almox & ".saida_det set "
             sSql = sSql & "id_saida=" & SetDoubleMySql(txtCodigoPrincipal.Text) & ","

@@ -472,7 +472,7 @@ Public Class FatwinTestes
     End Sub
 
     <Fact>
-    Public Sub MaterialDigitadoSemEnterNaoApagaOItemJaGravado()
+    Public Sub MaterialJaGravadoSoSeTrocaLocalizadoENumaSoLinha()
         Dim almox = amb.Integracao("almox")
         Ambiente.Sql("INSERT INTO `material` (`id`, `almox`, `regional`, `descricao`, `saldo_fisico`, `uc`, `unidade`) VALUES (61371, 'OB', 1, 'POSTE 9M', 40, 2, 'UN');" &
                      "INSERT INTO `material_detalhe` (`id`) VALUES (61371);" &
@@ -482,6 +482,7 @@ Public Class FatwinTestes
                                     "INSERT INTO `os` (`id`, `id_sub`, `data`, `id_class_comercial`, `id_consumidor`, `id_uc`, `nome`, `solicitante`, `prazo`, `status`, `id_sub_parent`) VALUES " &
                                     "(2024613023, 1, '2024-06-10 09:00:00', '30.96', 61301, 61302, 'LUIZA T615', 'LUIZA', 5, 'Incluída', 0)")
         Dim tela As New Tela
+        Dim gravado As String = "", itens As String() = Nothing, total As String = ""
         tela.Executar(Sub()
                           amb.UsarEmpresa()
                           Dim req = Tela.Mostrar(New frmRequisicaoMaterial(sequencia))
@@ -490,9 +491,19 @@ Public Class FatwinTestes
                           Tela.Campo(req, "txtCodigoMat").Text = "61371"
                           Tela.Campo(req, "txtQuantRequisitada").Text = "6"
                           Tela.Clicar(req, "btAddMaterial")
+                          gravado = Valor("SELECT `descricao`, `quantidade_requisitada` FROM `saida_det` WHERE `id_saida` = 6151", almox)
+                          ' Localizado, a nova quantidade troca a linha gravada e a da lista.
+                          req.LocalizarMaterial(61371)
+                          Tela.Campo(req, "txtQuantRequisitada").Text = "6"
+                          Tela.Clicar(req, "btAddMaterial")
+                          itens = CType(Tela.Campo(req, "lvMaterial"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))).ToArray()
+                          total = Tela.Texto(req, "txtTotalItens")
                       End Sub)
         Assert.Equal({"Código do material inválido ou não localizado."}, tela.Mensagens)
-        Assert.Equal("POSTE 9M|4.0000", Valor("SELECT `descricao`, `quantidade_requisitada` FROM `saida_det` WHERE `id_saida` = 6151", almox))
+        Assert.Equal("POSTE 9M|4.0000", gravado)
+        Assert.Equal("POSTE 9M|6.0000", Valor("SELECT `descricao`, `quantidade_requisitada` FROM `saida_det` WHERE `id_saida` = 6151", almox))
+        Assert.Equal({"61371|POSTE 9M|UN|6,00|2"}, itens)
+        Assert.Equal("6", total)
     End Sub
 
     <Fact>
