@@ -106,6 +106,9 @@ Public Class frmRelAdesaoConvenio
     Dim rptDoc As ReportDocument
     Dim frmTempAguarde As New frmAguarde("Aguarde! Gerando relatório...")
 
+    ' The form stays disabled while the report is built, so a second click on print cannot start
+    ' another run from the DoEvents calls and refill the same work table.
+    Me.Enabled = False
     frmTempAguarde.Show(Me)
 
     ' garante que as variaveis estejam sempre zeradas ...
@@ -280,6 +283,7 @@ Public Class frmRelAdesaoConvenio
 
           ' The waiting form is closed on every exit path before any message is shown.
           If Not frmTempAguarde.IsDisposed Then frmTempAguarde.Close()
+          Me.Enabled = True
 
           MsgBox("Não foi possível localizar o arquivo `repConvenio.rpt`!", MsgBoxStyle.Critical)
           Exit Sub
@@ -311,6 +315,8 @@ Public Class frmRelAdesaoConvenio
       If Not frmTempAguarde.IsDisposed Then frmTempAguarde.Close()
 
     End If
+
+    Me.Enabled = True
 
   End Sub
 

@@ -149,6 +149,46 @@ Public Class RelatoriosTestes
     End Sub
 
     <Fact>
+    Public Sub AdesaoDeConvenioNaoAceitaOutroCliqueEmImprimirEnquantoGera()
+        Dim fatwin = amb.Integracao("fatwin")
+        Ambiente.Sql("INSERT INTO `codigos` (`num`, `descri`) VALUES ('9030000010', 'CONVENIO ASSOCIACAO');" &
+                     "INSERT INTO `convenios` (`cons_id`, `unid_id`, `zona`, `livro`, `conta`, `convenio`, `valor`, `dt_cadastro`) VALUES " &
+                     "(5001, 901, '001', '02', '000345', '9030000010', 15.5, '2024-03-10'), (5002, 902, '001', '02', '000346', '9030000010', 9, '2024-03-12'), " &
+                     "(5003, 903, '001', '02', '000347', '9030000010', 9, '2024-03-14')", fatwin)
+        Ambiente.Sql("DELETE FROM `consumidor`; DELETE FROM `uc`; DELETE FROM `temp_convenio`;" &
+                     "INSERT INTO `consumidor` (`id`, `consreg_fatwin`, `matricula`, `nome`, `telefone`, `data_cadastro`) VALUES " &
+                     "(11, 5001, 77, 'ANA', '', '2020-01-02'), (12, 5002, 78, 'BRUNO', '', '2020-01-02'), (13, 5003, 79, 'CAIO', '', '2020-01-02')", amb.Esquema)
+        Dim tela As New Tela
+        Dim rpts As List(Of ReportDocument) = Nothing
+        Dim clicou As Boolean = False, habilitada As Boolean = False
+        tela.Executar(Sub()
+                          Dim rel = Abrir(New frmRelAdesaoConvenio)
+                          CType(Tela.Campo(rel, "dtpDataInicial"), DateTimePicker).Value = New Date(2024, 3, 1)
+                          CType(Tela.Campo(rel, "dtpDataFinal"), DateTimePicker).Value = New Date(2024, 3, 31)
+                          ' O segundo clique vem no DoEvents do laço, gravada a primeira linha da geração, pelo caminho do mouse
+                          ' (o ToolStrip solta o botão sobre o item), que num item desabilitado não clica; PerformClick clicaria.
+                          Dim soltar = GetType(ToolStripItem).GetMethod("FireEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                          Dim clique As New Timer With {.Interval = 1}
+                          AddHandler clique.Tick, Sub()
+                                                      If amb.Valor("SELECT COUNT(*) FROM `temp_convenio`") = "0" Then Return
+                                                      clique.Stop()
+                                                      clicou = True
+                                                      soltar.Invoke(Tela.Campo(rel, "btImprimir"), {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0), [Enum].Parse(soltar.GetParameters()(1).ParameterType, "MouseUp")})
+                                                  End Sub
+                          clique.Start()
+                          Tela.Clicar(rel, "btImprimir")
+                          clique.Dispose()
+                          habilitada = rel.Enabled
+                          rpts = Relatorios()
+                      End Sub)
+        Assert.True(clicou)
+        Assert.True(habilitada)
+        Assert.Empty(tela.Mensagens)
+        Assert.Equal("11" & vbLf & "12" & vbLf & "13", amb.Valor("SELECT `id_consumidor` FROM `temp_convenio` ORDER BY `id_consumidor`"))
+        Assert.Equal({"77|ANA", "78|BRUNO", "79|CAIO"}, Linhas(rpts.Single(), "matricula", "nome"))
+    End Sub
+
+    <Fact>
     Public Sub OSReclamacaoListaAsOSDosTiposMarcadosEResumePorTipo()
         Ambiente.Sql("DELETE FROM `classificacao_comercial`; DELETE FROM `os`; DELETE FROM `tmp_rel_os_det`;" &
                      "INSERT INTO `classificacao_comercial` (`id`, `descricao`) VALUES ('20', 'RECLAMACAO'), ('20.01', 'FATURA ALTA'), ('30.02', 'RELIGACAO'), ('70.01', 'OUTROS');" &
