@@ -324,7 +324,7 @@ Public Class FatwinTestes
                           Tela.Clicar(frm, "btPesquisar")
                           processar = CType(Tela.Campo(frm, "btProcessar"), ToolStripButton).Enabled
                           Dim lv As ListView = Tela.Campo(frm, "lvResultado")
-                          linhas = lv.Items.Cast(Of ListViewItem).Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))).ToArray()
+                          linhas = Tela.Linhas(frm, "lvResultado")
                           Tela.Clicar(frm, "btProcessar")
                           lv.Items(0).Checked = True
                           Tela.ResponderSim(confirmacoes)
@@ -378,7 +378,7 @@ Public Class FatwinTestes
                           req.GetType().GetMethod("LocalizarMaterial").Invoke(req, {61371.0})
                           Tela.Campo(req, "txtQuantRequisitada").Text = "12,5"
                           Tela.Clicar(req, "btAddMaterial")
-                          itens = CType(Tela.Campo(req, "lvMaterial"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))).ToArray()
+                          itens = Tela.Linhas(req, "lvMaterial")
                           Tela.Clicar(req, "btImprimir")
                           rpt = Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio)().Single(Function(f) f.Visible).cryRpt
                       End Sub)
@@ -496,7 +496,7 @@ Public Class FatwinTestes
                           req.LocalizarMaterial(61371)
                           Tela.Campo(req, "txtQuantRequisitada").Text = "6"
                           Tela.Clicar(req, "btAddMaterial")
-                          itens = CType(Tela.Campo(req, "lvMaterial"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))).ToArray()
+                          itens = Tela.Linhas(req, "lvMaterial")
                           total = Tela.Texto(req, "txtTotalItens")
                       End Sub)
         Assert.Equal({"Código do material inválido ou não localizado."}, tela.Mensagens)
@@ -542,7 +542,7 @@ Public Class FatwinTestes
                           Tela.Clicar(req, "btEmail")
                           Dim envio = Tela.Aberto("frmEnvioEmail")
                           Dim lv As ListView = Tela.Campo(envio, "lvColaborador")
-                          colaboradores = lv.Items.Cast(Of ListViewItem).Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))).ToArray()
+                          colaboradores = Tela.Linhas(envio, "lvColaborador")
                           mensagem = Tela.Campo(envio, "txtMensagem").Text
                           ' Sem destinatário marcado, não envia.
                           Tela.Clicar(envio, "btEnviar")

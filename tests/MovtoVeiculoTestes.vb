@@ -34,12 +34,6 @@ Public Class MovtoVeiculoTestes
         CType(Tela.Campo(frm, "btSalvar"), ToolStripButton).PerformClick()
     End Sub
 
-    '// as linhas de uma lista, cada uma com as colunas separadas por "|"
-    Private Shared Function Linhas(frm As Form, lista As String) As String()
-        Return CType(Tela.Campo(frm, lista), ListView).Items.Cast(Of ListViewItem) _
-            .Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))).ToArray()
-    End Function
-
     '// o que as pesquisas de veículo, de ordem e de colaboradores devolvem: elas chamam a tela pelo nome
     Private Shared Sub Escolher(frm As Form, veiculo As Integer, ordem As Integer, ParamArray colaboradores() As Integer)
         CallByName(frm, "LocalizarVeiculo", CallType.Method, veiculo)
@@ -58,9 +52,9 @@ Public Class MovtoVeiculoTestes
         Dim codigo As String = ""
         Dim durante As String() = Nothing, naChegada As String() = Nothing, consulta As String() = Nothing, equipe As String() = Nothing
         tela.AoAbrir("frmOrdemServicoConsMovto", Sub(f)
-                                                     consulta = Linhas(f, "lvMovto")
+                                                     consulta = Tela.Linhas(f, "lvMovto")
                                                      CType(Tela.Campo(f, "lvMovto"), ListView).Items(0).Selected = True
-                                                     equipe = Linhas(f, "lvColaborador")
+                                                     equipe = Tela.Linhas(f, "lvColaborador")
                                                      f.Close()
                                                  End Sub)
         tela.Executar(Sub()
@@ -80,13 +74,13 @@ Public Class MovtoVeiculoTestes
 
                           ' Atender > Informações, com o veículo ainda fora: sem tempo nem km rodados.
                           Dim info = Tela.Mostrar(New Veiculos.Movto.frmMovtoVeiculoInfo(uc, seq, classPrincipal.strBD_Veiculos, classPrincipal.strBancoDados))
-                          durante = Linhas(info, "lvMovto")
+                          durante = Tela.Linhas(info, "lvMovto")
                           info.Close()
 
                           ' Atender > Desalocar plantão > o movimento: a tela abre o movimento ainda sem chegada da OS.
                           Dim desalocar = Tela.Mostrar(New Veiculos.Movto.frmMovtoVeiculo(CDbl(uc), CDbl(seq)))
                           naChegada = {"txtCodigo", "txtCodigoVeiculo", "txtPlaca", "txtOrdem", "txtSubOrdem", "txtKmSaida"}.Select(Function(n) Tela.Texto(desalocar, n)) _
-                                          .Concat(Linhas(desalocar, "lvColaborador")).ToArray()
+                                          .Concat(Tela.Linhas(desalocar, "lvColaborador")).ToArray()
                           Assert.False(CType(Tela.Campo(desalocar, "txtKmSaida"), Control).Enabled)
                           CType(Tela.Campo(desalocar, "dtpChegada"), DateTimePicker).Value = chegada
                           Tela.Campo(desalocar, "txtKmChegada").Text = "12537"

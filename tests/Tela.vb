@@ -162,6 +162,11 @@ Public Class Tela
         Return String.Join("|", nomes.Select(Function(n) CStr(Campo(form, n).Text)))
     End Function
 
+    ''' <summary>As linhas da lista (ListView) do formulário com este nome, cada uma com as colunas separadas por "|".</summary>
+    Public Shared Function Linhas(form As Object, lista As String) As String()
+        Return CType(Campo(form, lista), ListView).Items.Cast(Of ListViewItem).Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))).ToArray()
+    End Function
+
     ''' <summary>Clica no botão ou item de menu do formulário com este nome.</summary>
     Public Shared Sub Clicar(form As Object, nome As String)
         CallByName(Campo(form, nome), "PerformClick", CallType.Method)
